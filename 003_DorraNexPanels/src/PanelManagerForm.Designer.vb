@@ -1,0 +1,5 @@
+Option Compare Text
+
+Partial Class PanelManagerForm
+
+End Class

@@ -1,0 +1,9 @@
+Namespace Enums
+''' <summary>
+''' Any value other than SingleLine is formatted as multiple lines.
+''' </summary>
+<CLSCompliant(True)> Public Enum LineFormatStyle
+    SingleLine
+    MultiLine
+End Enum
+End Namespace

@@ -1,0 +1,27 @@
+Namespace Forms
+Public Class PrintFormatsDialog
+
+  Public Shared Shadows Function Display(Optional ByVal ParentForm As System.Windows.Forms.Form = Nothing) As System.Windows.Forms.DialogResult
+    Return BriroZo.Forms.Display(New PrintFormatsDialog, ParentForm)
+  End Function
+
+  ''' <summary>
+  ''' Private, so instances are only created through Display.
+  ''' </summary>
+  Private Sub New()
+
+    '
+    ' Required for Windows Form Designer support
+    '
+    InitializeComponent()
+
+  End Sub
+
+  Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    ' Setting DialogResult closes the modal dialog, returning Cancel exactly as the Cancel button
+    ' does.
+    Me.DialogResult = DialogResult.Cancel
+  End Sub
+
+End Class
+End Namespace

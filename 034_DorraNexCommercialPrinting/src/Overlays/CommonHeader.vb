@@ -1,0 +1,200 @@
+Imports DataDynamics.ActiveReports
+Imports DataDynamics.ActiveReports.Document
+
+Imports BriroZo.ActiveReports
+Imports BriroZo.ActiveReports.Reports.OverlayReport
+
+Imports DorraNex.Commercial.Reports
+
+Namespace Overlays
+
+    ''' <summary>
+    ''' Page header overlay for one inspection. Only the page header section has content; the detail
+    ''' and footer sections are zero height and hidden.
+    ''' </summary>
+    Public Class CommonHeader
+        Inherits OverlayReport
+
+        ''' <summary>
+        ''' Inspection must not be Nothing, because its SiteAddress and DateRange are read here.
+        ''' </summary>
+        Sub New(ByVal Inspection As DorraNex.Commercial.Objects.Inspection)
+            MyBase.New("Common Header")
+
+            ' This call is required by the Windows Form Designer.
+            InitializeComponent()
+
+            Me.Inspection = Inspection
+            With Inspection
+                Me.tbAddress.Text = .SiteAddress.FormattedAddress()
+                Me.tbAddressLabel.Visible = False
+                Me.tbDateReported.Text = .DateRange.FormattedString
+            End With
+
+            ' This replaces the margins set in InitializeComponent, so it has to stay after that
+            ' call.
+            PageSettings.Margins = New Margins(0.75, 0.0, 0.75, 0.0)
+
+            ' The report runs inside the constructor, so the texts and margins above must already
+            ' be set.
+            Run()
+            ' Add any initialization after the InitializeComponent() call.
+
+        End Sub
+
+        Public ReadOnly Inspection As DorraNex.Commercial.Objects.Inspection
+
+        Protected Overrides Overloads Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                If Not Components Is Nothing Then
+                    Components.Dispose()
+                End If
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Private WithEvents tbAddressLabel As DataDynamics.ActiveReports.TextBox
+        Private WithEvents tbDateTimeLabel As DataDynamics.ActiveReports.TextBox
+        Private WithEvents tbAddress As DataDynamics.ActiveReports.TextBox
+        Private WithEvents ThisPageHeaderSection As DataDynamics.ActiveReports.PageHeader
+        Private WithEvents ThisDetailSection As DataDynamics.ActiveReports.Detail
+        Private WithEvents ThisPageFooterSection As DataDynamics.ActiveReports.PageFooter
+
+        'NOTE: The following procedure is required by the ActiveReports Designer
+        'It can be modified using the ActiveReports Designer.
+        'Do not modify it using the code editor.
+        Private WithEvents tbDateReported As DataDynamics.ActiveReports.TextBox
+        Private WithEvents Divider As DataDynamics.ActiveReports.Line
+        <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+            Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(CommonHeader))
+            Me.ThisPageHeaderSection = New DataDynamics.ActiveReports.PageHeader
+            Me.Divider = New DataDynamics.ActiveReports.Line
+            Me.tbDateTimeLabel = New DataDynamics.ActiveReports.TextBox
+            Me.tbAddressLabel = New DataDynamics.ActiveReports.TextBox
+            Me.tbDateReported = New DataDynamics.ActiveReports.TextBox
+            Me.tbAddress = New DataDynamics.ActiveReports.TextBox
+            Me.ThisDetailSection = New DataDynamics.ActiveReports.Detail
+            Me.ThisPageFooterSection = New DataDynamics.ActiveReports.PageFooter
+            CType(Me.tbDateTimeLabel, System.ComponentModel.ISupportInitialize).BeginInit()
+            CType(Me.tbAddressLabel, System.ComponentModel.ISupportInitialize).BeginInit()
+            CType(Me.tbDateReported, System.ComponentModel.ISupportInitialize).BeginInit()
+            CType(Me.tbAddress, System.ComponentModel.ISupportInitialize).BeginInit()
+            '
+            'ThisPageHeader
+            '
+            Me.ThisPageHeaderSection.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Divider, Me.tbDateTimeLabel, Me.tbAddressLabel, Me.tbDateReported, Me.tbAddress})
+            Me.ThisPageHeaderSection.Height = 1.2!
+            Me.ThisPageHeaderSection.Name = "ThisPageHeaderSection"
+            '
+            'Divider
+            '
+            Me.Divider.LineColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
+            Me.Divider.LineWeight = 1.0!
+            Me.Divider.Name = "Divider"
+            Me.Divider.Tag = ""
+            Me.Divider.X1 = 0.0!
+            Me.Divider.X2 = 6.885417!
+            Me.Divider.Y1 = 0.95!
+            Me.Divider.Y2 = 0.95!
+            '
+            'tbDateTimeLabel
+            '
+            Me.tbDateTimeLabel.DistinctField = ""
+            Me.tbDateTimeLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.tbDateTimeLabel.HyperLink = Nothing
+            Me.tbDateTimeLabel.Location = CType(resources.GetObject("tbDateTimeLabel.Location"), System.Drawing.PointF)
+            Me.tbDateTimeLabel.Name = "tbDateTimeLabel"
+            Me.tbDateTimeLabel.OutputFormat = Nothing
+            Me.tbDateTimeLabel.Size = CType(resources.GetObject("tbDateTimeLabel.Size"), System.Drawing.SizeF)
+            Me.tbDateTimeLabel.Tag = ""
+            Me.tbDateTimeLabel.Text = "Inspection Date/Time:"
+            '
+            'tbAddressLabel
+            '
+            Me.tbAddressLabel.DistinctField = ""
+            Me.tbAddressLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.tbAddressLabel.HyperLink = Nothing
+            Me.tbAddressLabel.Location = CType(resources.GetObject("tbAddressLabel.Location"), System.Drawing.PointF)
+            Me.tbAddressLabel.Name = "tbAddressLabel"
+            Me.tbAddressLabel.OutputFormat = Nothing
+            Me.tbAddressLabel.Size = CType(resources.GetObject("tbAddressLabel.Size"), System.Drawing.SizeF)
+            Me.tbAddressLabel.Tag = ""
+            Me.tbAddressLabel.Text = "Inspection Address:"
+            '
+            'tbDateReported
+            '
+            Me.tbDateReported.DistinctField = ""
+            Me.tbDateReported.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.tbDateReported.HyperLink = Nothing
+            Me.tbDateReported.Location = CType(resources.GetObject("tbDateReported.Location"), System.Drawing.PointF)
+            Me.tbDateReported.Name = "tbDateReported"
+            Me.tbDateReported.OutputFormat = Nothing
+            Me.tbDateReported.Size = CType(resources.GetObject("tbDateReported.Size"), System.Drawing.SizeF)
+            Me.tbDateReported.Tag = ""
+            Me.tbDateReported.Text = "tbDateReported"
+            '
+            'tbAddress
+            '
+            Me.tbAddress.DistinctField = ""
+            Me.tbAddress.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+            Me.tbAddress.HyperLink = Nothing
+            Me.tbAddress.Location = CType(resources.GetObject("tbAddress.Location"), System.Drawing.PointF)
+            Me.tbAddress.Name = "tbAddress"
+            Me.tbAddress.OutputFormat = Nothing
+            Me.tbAddress.Size = CType(resources.GetObject("tbAddress.Size"), System.Drawing.SizeF)
+            Me.tbAddress.Tag = ""
+            Me.tbAddress.Text = "tbAddress"
+            '
+            'ThisDetailSection
+            '
+            Me.ThisDetailSection.Height = 0.0!
+            Me.ThisDetailSection.Name = "ThisDetailSection"
+            Me.ThisDetailSection.Visible = False
+            '
+            'ThisPageFooterSection
+            '
+            Me.ThisPageFooterSection.Height = 0.0!
+            Me.ThisPageFooterSection.Name = "ThisPageFooterSection"
+            Me.ThisPageFooterSection.Visible = False
+            '
+            'Me
+            '
+            Me.PageSettings.Margins.Bottom = 0.0!
+            Me.PageSettings.Margins.Top = 0.0!
+            Me.PageSettings.PaperHeight = 11.0!
+            Me.PageSettings.PaperWidth = 8.5!
+            Me.PrintWidth = 6.885417!
+            Me.Sections.Add(Me.ThisPageHeaderSection)
+            Me.Sections.Add(Me.ThisDetailSection)
+            Me.Sections.Add(Me.ThisPageFooterSection)
+            CType(Me.tbDateTimeLabel, System.ComponentModel.ISupportInitialize).EndInit()
+            CType(Me.tbAddressLabel, System.ComponentModel.ISupportInitialize).EndInit()
+            CType(Me.tbDateReported, System.ComponentModel.ISupportInitialize).EndInit()
+            CType(Me.tbAddress, System.ComponentModel.ISupportInitialize).EndInit()
+
+        End Sub
+
+#Region "‘From the Report’ Methods"
+
+        Protected Overrides Sub OnReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+            MyBase.OnReportStart(sender, e)
+
+            Me.ExtendControls(Me.tbAddress, Me.tbDateReported)
+            Me.SpanControls(Me.Divider)
+
+            ' This stays zero while the report runs. OnReportEnd then sets it to the header
+            ' section height, 1.2 as designed.
+            Me._RequiredHeight = 0.0
+        End Sub
+
+        Protected Overrides Sub OnReportEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+            MyBase.OnReportEnd(sender, e)
+
+            Me._RequiredHeight = Me.ThisPageHeaderSection.Height
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace

@@ -1,0 +1,4 @@
+Namespace DAL
+Partial Class AppSettingsAccess
+End Class
+End Namespace

@@ -1,0 +1,11 @@
+Namespace Enums
+Public Enum ContentType
+    ''' <summary>
+    ''' RawRTF is 0, so an unset value reads as RawRTF.
+    ''' </summary>
+    RawRTF
+    TextFile
+    RtfFile
+    PdfFile
+End Enum
+End Namespace

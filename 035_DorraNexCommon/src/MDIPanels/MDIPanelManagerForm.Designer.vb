@@ -1,0 +1,34 @@
+Namespace MDIPanels
+  <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+  Partial Class MDIPanelManagerForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+      If disposing AndAlso components IsNot Nothing Then
+        components.Dispose()
+      End If
+      MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer. 
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+      SuspendLayout()
+      '
+      'MDIPanelManagerForm
+      '
+      ClientSize = New System.Drawing.Size(292, 266)
+      Name = "PanelManagerForm"
+      ResumeLayout(False)
+
+    End Sub
+
+  End Class
+End Namespace

@@ -1,0 +1,6 @@
+''' <summary>
+''' All behaviour comes from MDIPanels.MDIPanel; this class adds nothing.
+''' </summary>
+Public Class PrintViewPanel
+    Inherits MDIPanels.MDIPanel
+End Class

@@ -1,0 +1,36 @@
+Imports System.Windows.Forms
+
+Namespace Forms
+Public Class InputBoxEx
+
+#Region "Public Members"
+
+    Public Shared Function Display(ByVal Title As String, ByVal Prompt As String, ByVal DefaultValue As String) As String
+        Dim I As New InputBoxEx
+        With I
+            .Text = Title
+            .lblPrompt.Text = Prompt
+            .tbValue.Text = DefaultValue
+        End With
+        ' Cancel returns Nothing, while OK with a blank box returns an empty string, so callers
+        ' can tell them apart. OK text is trimmed.
+        If I.ShowDialog(Form.ActiveForm) = DialogResult.Cancel Then
+            Return Nothing
+        Else
+            Return I.tbValue.Text.Trim
+        End If
+    End Function
+
+#End Region
+
+#Region "Constructors"
+
+    Private Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+#End Region
+
+End Class
+End Namespace
