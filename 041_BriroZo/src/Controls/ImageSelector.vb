@@ -157,7 +157,7 @@ Public Class ImageSelector
                 If MaximumImageWidth = 0 AndAlso MaximumImageHeight = 0 Then
                     Image = Bitmap.FromFile(Value)
                 Else
-                    Image = GDI.LoadImageResized(Value, MaximumImageWidth, MaximumImageHeight, ResizeModeEnum.ProportionateShrinkOnly, ImageResizeQuality.HighQuality)
+                    Image = Utils.GDI.LoadImageResized(Value, MaximumImageWidth, MaximumImageHeight, ResizeModeEnum.ProportionateShrinkOnly, ImageResizeQuality.HighQuality)
                 End If
                 ' This must follow the Image assignment, because the Image setter clears
                 ' _ImageFileName.

@@ -17,13 +17,13 @@ Public Class WeakRefsCollection
 	Public Sub HoldReference(ByVal StrongRef As Object, ByVal Key As String)
 
 		' Add the missing weak reference to the cache object
-		m_cxWeakRefs.Add(IO.FixPath(Key.ToLower, True), New WeakReference(StrongRef))
+		m_cxWeakRefs.Add(Utils.IO.FixPath(Key.ToLower, True), New WeakReference(StrongRef))
 
 	End Sub
 
 	Public Function GetExistingReference(ByVal Key As String) As Object
 
-		Key = IO.FixPath(Key.ToLower, True)
+		Key = Utils.IO.FixPath(Key.ToLower, True)
 		Dim tmpWeakRef As WeakReference = CType(m_cxWeakRefs.Item(Key), WeakReference)
 		If tmpWeakRef Is Nothing Then Return Nothing
 		If tmpWeakRef.IsAlive Then
@@ -41,7 +41,7 @@ Public Class WeakRefsCollection
 
 		' Remove the specified key from the WeakRefsCollection
 
-		m_cxWeakRefs.Remove(IO.FixPath(Key.ToLower, True))
+		m_cxWeakRefs.Remove(Utils.IO.FixPath(Key.ToLower, True))
 
 	End Sub
 

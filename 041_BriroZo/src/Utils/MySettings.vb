@@ -6,11 +6,11 @@ Public Class MySettings
 
     Public Shared AssignConnectionString As AssignConnectionStringDelegate
 
-    Public Shared Function GetCommonConnectionStringBuilder() As Data.SqlClient.SqlConnectionStringBuilder
+    Public Shared Function GetCommonConnectionStringBuilder() As System.Data.SqlClient.SqlConnectionStringBuilder
         Return GetCommonConnectionStringBuilder("MainConnectionString")
     End Function
 
-    Public Shared Function GetCommonConnectionStringBuilder(ByVal AppConfigConnectionStringName As String) As Data.SqlClient.SqlConnectionStringBuilder
+    Public Shared Function GetCommonConnectionStringBuilder(ByVal AppConfigConnectionStringName As String) As System.Data.SqlClient.SqlConnectionStringBuilder
 
         ' When IsRunTime is False this returns Nothing, so callers must handle Nothing.
         If Utils.Development.IsRunTime Then
@@ -21,7 +21,7 @@ Public Class MySettings
 
             Try
                 'Load the connection string from the app.config file
-                ConnectionString = Utils.AppConfig.GetAppSetting(AppConfigConnectionStringName).Trim
+                ConnectionString = AppConfig.GetAppSetting(AppConfigConnectionStringName).Trim
 
                 ' Trim runs first, so a value made only of spaces counts as missing.
                 If (ConnectionString Is Nothing) OrElse (ConnectionString.Length = 0) Then

@@ -99,7 +99,7 @@ Public Class Text
 
     End Function
 
-    Public Shared Function StripChars(ByVal Text As String, ByVal CharClassToAllow As Enums.CharClassEnum) As String
+    Public Shared Function StripChars(ByVal Text As String, ByVal CharClassToAllow As BriroZo.Enums.CharClassEnum) As String
         ' Removes the characters of the given class.
         Return StripChars(Text, Utils.Text.CharacterClasses.GetCharsByClass(CharClassToAllow))
     End Function
@@ -125,7 +125,7 @@ Public Class Text
     End Function
 #Region "Mapping Character Classes"
 
-    Public Shared Function FilterChars(ByVal s As String, ByVal CharClassToStrip As Enums.CharClassEnum)
+    Public Shared Function FilterChars(ByVal s As String, ByVal CharClassToStrip As BriroZo.Enums.CharClassEnum)
         ' Keeps only the characters of the given class.
         Return FilterChars(s, CharacterClasses.GetCharsByClass(CharClassToStrip))
     End Function
@@ -175,14 +175,14 @@ Public Class Text
         ''' <param name="CharClass">The character class to retrieve.</param>
         ''' <returns>An array of characters corresponding to [CharClass]. By default, this is the Whitespace characters.</returns>
         ''' <remarks>Whitespace is tab, carriage return, linefeed and space</remarks>
-        Public Shared Function GetCharsByClass(ByVal CharClass As Enums.CharClassEnum) As Char()
+        Public Shared Function GetCharsByClass(ByVal CharClass As BriroZo.Enums.CharClassEnum) As Char()
             Enums.ValidateEnum(CharClass)
             Select Case CharClass
-                Case Enums.CharClassEnum.AlphaChars : Return AlphaChars
-                Case Enums.CharClassEnum.AlphaLowerChars : Return AlphaLowerChars
-                Case Enums.CharClassEnum.AlphaNumericChars : Return AlphaNumericChars
-                Case Enums.CharClassEnum.AlphaUpperChars : Return AlphaUpperChars
-                Case Enums.CharClassEnum.NumericChars : Return NumericChars
+                Case BriroZo.Enums.CharClassEnum.AlphaChars : Return AlphaChars
+                Case BriroZo.Enums.CharClassEnum.AlphaLowerChars : Return AlphaLowerChars
+                Case BriroZo.Enums.CharClassEnum.AlphaNumericChars : Return AlphaNumericChars
+                Case BriroZo.Enums.CharClassEnum.AlphaUpperChars : Return AlphaUpperChars
+                Case BriroZo.Enums.CharClassEnum.NumericChars : Return NumericChars
                 ' Any other value gives the whitespace characters.
                 Case Else : Return WhitespaceChars
             End Select

@@ -145,7 +145,7 @@ Public Class Data
                                                    ByVal FieldToConcat As String, _
                                                    Optional ByVal Delimiter As String = ",") As String
         Dim R As DataRow
-        Dim SB As Text.StringBuilder = New Text.StringBuilder
+        Dim SB As System.Text.StringBuilder = New System.Text.StringBuilder
 
         With SB
             For Each r In dt.Rows
@@ -184,7 +184,7 @@ Public Class Data
     End Function
 
     Public Shared Function DataRowToString(ByVal R As DataRow) As String
-        Dim SB As Text.StringBuilder = New Text.StringBuilder
+        Dim SB As System.Text.StringBuilder = New System.Text.StringBuilder
 
         For Ctr As Integer = 0 To R.Table.Columns.Count - 1
             SB.AppendLine(String.Format("{0} = {1}", R.Table.Columns.Item(Ctr).ColumnName, R.Item(Ctr).ToString))

@@ -12,7 +12,7 @@ Public Class Development
     ''' call. Later calls return the cached result.
     ''' </summary>
     Public Shared Function IsDesignTime() As Boolean
-        Static ThisFile As IO.FileInfo = New IO.FileInfo(Application.ExecutablePath)
+        Static ThisFile As System.IO.FileInfo = New System.IO.FileInfo(Application.ExecutablePath)
         Static Result As Boolean = (ThisFile.Name.ToLower = "devenv.exe")
 
         Return Result

@@ -122,8 +122,8 @@ Public NotInheritable Class GDI
             ' gives 400x300 with ZoomOnly, 300x200 with ShrinkOnly and 300x300 with both.
             Dim d As Size = OriginalSize
 
-            If (Not (ResizeMode And ResizeModeEnum.ZoomOnly) = Nothing) Then d = New Size((Math.Max(d.Width, TargetSize.Width)), (Math.Max(d.Height, TargetSize.Height)))
-            If (Not (ResizeMode And ResizeModeEnum.ShrinkOnly) = Nothing) Then d = New Size((Math.Min(d.Width, TargetSize.Width)), (Math.Min(d.Height, TargetSize.Height)))
+            If (Not (ResizeMode And ResizeModeEnum.ZoomOnly) = Nothing) Then d = New Size((System.Math.Max(d.Width, TargetSize.Width)), (System.Math.Max(d.Height, TargetSize.Height)))
+            If (Not (ResizeMode And ResizeModeEnum.ShrinkOnly) = Nothing) Then d = New Size((System.Math.Min(d.Width, TargetSize.Width)), (System.Math.Min(d.Height, TargetSize.Height)))
             Return d
         End If
     End Function

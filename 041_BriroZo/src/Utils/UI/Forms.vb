@@ -125,7 +125,7 @@ Namespace Utils.UI
             ''' <summary>
             ''' For App.exe the file is App.exe.WindowState.
             ''' </summary>
-            Public Shared ReadOnly DataFile As New IO.FileInfo(Windows.Forms.Application.ExecutablePath & ".WindowState")
+            Public Shared ReadOnly DataFile As New System.IO.FileInfo(Windows.Forms.Application.ExecutablePath & ".WindowState")
 
             Shared Sub New()
 
@@ -141,7 +141,7 @@ Namespace Utils.UI
 
             Private Shared ReadOnly Property UserName() As String
                 Get
-                    Return Security.Principal.WindowsIdentity.GetCurrent.Name
+                    Return System.Security.Principal.WindowsIdentity.GetCurrent.Name
                 End Get
             End Property
 
@@ -167,16 +167,16 @@ Namespace Utils.UI
 
             ''' <returns>Returns false if there is no saved window state (ie prior to first call to SavePosition)</returns>
             Public Shared Function PositionForm(ByVal FormToPosition As Form) As Boolean
-                Return PositionForm(FormToPosition, Enums.PositionTypeEnum.All, True)
+                Return PositionForm(FormToPosition, BriroZo.Enums.PositionTypeEnum.All, True)
             End Function
 
             ''' <returns>Returns false if there is no saved window state (ie prior to first call to SavePosition)</returns>
-            Public Shared Function PositionForm(ByVal FormToPosition As Form, ByVal PositionType As Enums.PositionTypeEnum, Optional ByVal RestoreIfMinimized As Boolean = True) As Boolean
+            Public Shared Function PositionForm(ByVal FormToPosition As Form, ByVal PositionType As BriroZo.Enums.PositionTypeEnum, Optional ByVal RestoreIfMinimized As Boolean = True) As Boolean
                 Return PositionForm(FormToPosition, FormToPosition.Name, PositionType, RestoreIfMinimized)
             End Function
 
             ''' <returns>Returns false if there is no saved window state (ie prior to first call to SavePosition)</returns>
-            Public Shared Function PositionForm(ByVal FormToPosition As Form, ByVal KeyName As String, ByVal PositionType As Enums.PositionTypeEnum, Optional ByVal RestoreIfMinimized As Boolean = True) As Boolean
+            Public Shared Function PositionForm(ByVal FormToPosition As Form, ByVal KeyName As String, ByVal PositionType As BriroZo.Enums.PositionTypeEnum, Optional ByVal RestoreIfMinimized As Boolean = True) As Boolean
 
                 Dim row As DAL.WindowStateManagerDataSet.SavedWindowStatesRow
 
@@ -191,18 +191,18 @@ Namespace Utils.UI
 
                     ' Each flag is applied on its own, so Location Or Size leaves the window state
                     ' untouched.
-                    If (PositionType And Enums.PositionTypeEnum.Location) <> 0 Then
+                    If (PositionType And BriroZo.Enums.PositionTypeEnum.Location) <> 0 Then
                         ' Manual stops the start position from overriding the restored location
                         ' when the form is shown.
                         .StartPosition = FormStartPosition.Manual
                         .Location = New Point(row.X, row.Y)
                     End If
 
-                    If (PositionType And Enums.PositionTypeEnum.Size) <> 0 Then
+                    If (PositionType And BriroZo.Enums.PositionTypeEnum.Size) <> 0 Then
                         .Size = New Size(row.Width, row.Height)
                     End If
 
-                    If (PositionType And Enums.PositionTypeEnum.WindowState) <> 0 Then
+                    If (PositionType And BriroZo.Enums.PositionTypeEnum.WindowState) <> 0 Then
                         .WindowState = row.WindowState
                     End If
 
