@@ -6,15 +6,15 @@ Imports BriroZo.Utils
 ''' CheckControls or TextBoxBasesToCheck. CA1065 is suppressed because the single-box property
 ''' throws from its getter.
 ''' </summary>
-<Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Design", "CA1065:DoNotRaiseExceptionsInUnexpectedLocations")> _
+<System.Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Design", "CA1065:DoNotRaiseExceptionsInUnexpectedLocations")> _
 Public Class DialogSpellChecker
     Inherits Keyoti.RapidSpell.RapidSpellDialog
 
     Private Const TextBoxBaseToCheckErrorText As String = "DialogSpellChecker doesn't support the direct use of the TextBoxBaseToCheck property"
 
-    <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never), _
+    <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), _
      System.ComponentModel.Browsable(False), _
-     System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Overloads Property TextBoxBaseToCheck() As System.Windows.Forms.TextBoxBase
         <DebuggerHidden()> Get
             ' Both accessors throw. The property is hidden from the editor, the property grid
@@ -26,9 +26,9 @@ Public Class DialogSpellChecker
         End Set
     End Property
 
-    <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never), _
+    <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), _
      System.ComponentModel.Browsable(False), _
-     System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+     System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Overloads Property TextBoxBasesToCheck() As System.Windows.Forms.TextBoxBase()
         <DebuggerHidden()> Get
             Return MyBase.TextBoxBasesToCheck
@@ -45,9 +45,9 @@ Public Class DialogSpellChecker
         End Set
     End Property
 
-    <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never), _
+    <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), _
      System.ComponentModel.Browsable(False), _
-     System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden), _
+     System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), _
      DebuggerHidden()> _
     Public Shadows Sub Check()
         MyBase.Check()

@@ -51,7 +51,7 @@ Public NotInheritable Class InlineSpellChecker
         ' When ReplaceAll is set, all registrations are dropped before Item is added, so Item
         ' ends up alone.
         If ReplaceAll Then Me.UnregisterAllControls()
-        Dim newList As Keyoti.RapidSpell.IAYTTextBox() = Utils.Arrays.AddToArray(Of Keyoti.RapidSpell.IAYTTextBox)(Me.TextComponents, Item, Utils.Arrays.ItemArrayNullOptions.CreateArray)
+        Dim newList As Keyoti.RapidSpell.IAYTTextBox() = Utils.Arrays.AddToArray(Of Keyoti.RapidSpell.IAYTTextBox)(Me.TextComponents, Item, Utils.Arrays.ItemArrayNullOptions.CreateNewArray)
         ' Success means the list grew. If Item was not added, the length is unchanged and
         ' False is returned. With no prior list the result is always True.
         Dim sucesss As Boolean = (Me.TextComponents Is Nothing OrElse newList.Length > Me.TextComponents.Length)

@@ -12,7 +12,7 @@ Public NotInheritable Class Thesaurus
     ''' The default cap is 50 suggestions. Nothing means no cap.
     ''' </summary>
     Private p_Throttle As Nullable(Of Integer) = 50
-    <System.ComponentModel.Browsable(False), ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden), ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
+    <System.ComponentModel.Browsable(False), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Advanced)> _
     Public Property Throttle As Nullable(Of Integer)
         Get
             Return p_Throttle

@@ -693,7 +693,7 @@ Public Class DynamicMenuData
         Public Function GetItemsRows(ParamArray Groups() As String) As ItemsRow()
             ' Only top-level entries, those with no parent, are returned. Child entries are
             ' reached through ItemsRow.GetItemsRows.
-            Dim sql As New Text.StringBuilder("[Parent_ID] IS NULL")
+            Dim sql As New System.Text.StringBuilder("[Parent_ID] IS NULL")
             If Groups IsNot Nothing AndAlso Groups.Length > 0 Then
                 ' Single quotes are doubled for the filter expression syntax, and a Nothing
                 ' group becomes an empty string. Example: Groups {"Edit", "O'Neil"} gives

@@ -5,7 +5,7 @@ Public Class DynamicMenuEditorDialog
 
     Public Shared Sub Display(ByVal GroupName As String, Optional ByVal ParentForm As Form = Nothing)
 
-        Forms.Display(New DynamicMenuEditorDialog(GroupName), ParentForm)
+        Utils.UI.Forms.Display(New DynamicMenuEditorDialog(GroupName), ParentForm)
 
     End Sub
 

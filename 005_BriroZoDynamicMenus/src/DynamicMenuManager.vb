@@ -31,6 +31,7 @@ Public Class DynamicMenuManager : Inherits System.ComponentModel.Component
         AboveOnly = 1
         BelowOnly = 2
         AboveAndBelow = AboveOnly Or BelowOnly
+        Both = AboveAndBelow
     End Enum
 
     'Private Members
@@ -194,7 +195,7 @@ Public Class DynamicMenuManager : Inherits System.ComponentModel.Component
     Public Function IsIndexMidSentence(ByVal text As String, ByVal index As Integer) As Boolean
         Dim chars As Char() = text.ToCharArray
         Dim FoundSpace As Boolean = False
-        For i As Integer = Math.Min(index, chars.Length - 1) To 0 Step -1
+        For i As Integer = System.Math.Min(index, chars.Length - 1) To 0 Step -1
             Select Case chars(i)
                 Case " "c
                     FoundSpace = True

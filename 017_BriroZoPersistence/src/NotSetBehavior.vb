@@ -22,4 +22,10 @@ Public Enum NotSetBehavior As Short
     ''' </summary>
     ''' <remarks></remarks>
     ReturnEmpty
+
+    ''' <summary>
+    ''' Return the default of the property's type (0, False, Nothing...)
+    ''' </summary>
+    ''' <remarks></remarks>
+    UseTypeDefault
 End Enum

@@ -49,6 +49,15 @@ Public Class XMLPersistedObjectBase : Implements IXmlSerializable, IEnumerable(O
         Me.XML = XML
         New_Worker()
     End Sub
+    Sub New(ByVal NotSetBehavior As NotSetBehavior)
+        Me.NotSetBehavior = NotSetBehavior
+        New_Worker()
+    End Sub
+    Sub New(ByVal ManagedObject As Object, ByVal NotSetBehavior As NotSetBehavior)
+        Me.ManagedObject = ManagedObject
+        Me.NotSetBehavior = NotSetBehavior
+        New_Worker()
+    End Sub
 #End Region
 
 #Region "PUBLIC: Serialization Functions"
@@ -377,6 +386,12 @@ Public Class XMLPersistedObjectBase : Implements IXmlSerializable, IEnumerable(O
                     Return Nothing
                 Case NotSetBehavior.ReturnEmpty
                     Return String.Empty
+                Case NotSetBehavior.UseTypeDefault
+                    Dim PropInfo As PropertyInfo = GetPropertyFromName(PropertyName)
+                    If PropInfo IsNot Nothing AndAlso PropInfo.PropertyType.IsValueType Then
+                        Return Activator.CreateInstance(PropInfo.PropertyType)
+                    End If
+                    Return Nothing
                 Case Else
                     Throw New Exception( _
                         String.Format("The property '{0}' has not yet been initialized and doesn't have a default value.", _
@@ -495,6 +510,16 @@ Public Class XMLPersistedObjectBase : Implements IXmlSerializable, IEnumerable(O
         End Get
     End Property
 
+
+    ''' <summary>
+    ''' Gets the value kept under the type's full name; the first read stores a new instance of
+    ''' the type, as the DefaultNewObjTypeToPersist overload does.
+    ''' </summary>
+    Public ReadOnly Property Value(ByVal ValueType As Type) As Object
+        Get
+            Return Value(ValueType.FullName, ValueType, New Object() {})
+        End Get
+    End Property
 
     ''' <summary>
     ''' Indicates whether values are present within the item that will be serialized to XML

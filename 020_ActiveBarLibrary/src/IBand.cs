@@ -94,5 +94,14 @@ namespace ActiveBarLibrary
 		[DispId(156)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		bool TrackPopupEx([In] int x, [In] int y, [In] int Left, [In] int Top, [In] int right, [In] int bottom);
+
+		/// <summary>
+		/// Properties the code reads and sets on a band.
+		/// </summary>
+		Tools Tools { get; }
+		bool DisplayHandles { get; set; }
+		DockingArea DockingArea { get; set; }
+		bool Wrappable { get; set; }
+		BandFlags Flags { get; set; }
 	}
 }

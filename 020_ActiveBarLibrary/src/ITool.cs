@@ -66,5 +66,12 @@ namespace ActiveBarLibrary
         stdole.StdPicture GetPicture([In] int Index);
         [DispId(139)]
         void SetFocus();
+
+        /// <summary>
+        /// Properties the code reads and sets on a tool.
+        /// </summary>
+        string Name { get; set; }
+        bool Enabled { get; set; }
+        bool Visible { get; set; }
     }
 }

@@ -11,21 +11,49 @@ namespace ActiveBarLibrary {
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute((Int16)(4160))]
     [global::System.Runtime.InteropServices.GuidAttribute("E4F874A1-56ED-11D0-9C43-00A0C90F29FC")]
     public interface IActiveBar {
-        /// <summary>
-        /// DispId -512 is the standard OLE font property id, so containers that look for the stock
-        /// font reach this getter. The Bindable flag (4) lets the property report changes to a
-        /// data-binding host.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
+
+        // Properties the wrapper reads and writes; Font, picture and ControlFont are the get/putref
+        // halves of the let_ methods below.
         [global::System.Runtime.InteropServices.DispIdAttribute(-512)]
-        [global::System.Runtime.InteropServices.TypeLibFuncAttribute((Int16)(4))]
-        stdole.StdFont get_Font();
+        stdole.StdFont Font { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-523)]
+        stdole.StdPicture picture { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(142)]
+        stdole.StdFont ControlFont { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(131)]
+        Bands Bands { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(39)]
+        bool DisplayToolTips { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(40)]
+        bool DisplayKeysInToolTip { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(67)]
+        Tools Tools { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(89)]
+        Band ActiveBand { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(115)]
+        BitDepth ColorDepth { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(119)]
+        string DataPath { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(126)]
+        MenuFontStyles MenuFontStyle { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(128)]
+        string LocaleString { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-501)]
+        uint BackColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-513)]
+        uint ForeColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(132)]
+        uint HighlightColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(133)]
+        uint ShadowColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(140)]
+        int Palette { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(161)]
+        bool UseHooks { get; set; }
 
         /// <summary>
-        /// let_ is the by-value property put for the font. It shares DispId -512 with the getter
-        /// and the by-reference set_ below, and the three differ only in how the argument is
+        /// let_ is the by-value property put for the font. It shares DispId -512 with the Font property
+        /// (get and by-reference put), and they differ only in how the argument is
         /// passed.
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -33,28 +61,6 @@ namespace ActiveBarLibrary {
         [global::System.Runtime.InteropServices.DispIdAttribute(-512)]
         [global::System.Runtime.InteropServices.TypeLibFuncAttribute((Int16)(4))]
         void let_Font([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] stdole.StdFont retval);
-        
-        /// <summary>
-        /// set_ is the property put by reference, so it takes the font by ref. It keeps its own
-        /// vtable slot, so it must stay between let_Font and get_picture.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [global::System.Runtime.InteropServices.DispIdAttribute(-512)]
-        [global::System.Runtime.InteropServices.TypeLibFuncAttribute((Int16)(4))]
-        void set_Font([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ref stdole.StdFont retval);
-        
-        /// <summary>
-        /// DispId -523 is the standard OLE picture property id. The lower-case name matches the
-        /// type library entry and is kept as it stands, because the dispatch lookup goes by id and
-        /// the vtable order goes by position.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
-        [global::System.Runtime.InteropServices.DispIdAttribute(-523)]
-        [global::System.Runtime.InteropServices.TypeLibFuncAttribute((Int16)(4))]
-        stdole.StdPicture get_picture();
         
         /// <summary>
         /// By-value put for the picture, paired with the getter above under the same DispId.
@@ -66,41 +72,12 @@ namespace ActiveBarLibrary {
         void let_picture([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] stdole.StdPicture retval);
         
         /// <summary>
-        /// By-reference put for the picture. It uses the same id and Bindable flag as the getter,
-        /// so the three picture members must stay together in this order.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [global::System.Runtime.InteropServices.DispIdAttribute(-523)]
-        [global::System.Runtime.InteropServices.TypeLibFuncAttribute((Int16)(4))]
-        void set_picture([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ref stdole.StdPicture retval);
-        
-        /// <summary>
-        /// The control font is a separate property from the stock Font (DispId 142, not -512), with
-        /// no Bindable flag. Setting one does not go through the other's accessor.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [return: global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
-        [global::System.Runtime.InteropServices.DispIdAttribute(142)]
-        stdole.StdFont get_ControlFont();
-        
-        /// <summary>
         /// By-value put for the control font, under the same DispId as its getter.
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [global::System.Runtime.CompilerServices.SpecialName()]
         [global::System.Runtime.InteropServices.DispIdAttribute(142)]
         void let_ControlFont([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] stdole.StdFont retval);
-        
-        /// <summary>
-        /// By-reference put for the control font. The interface arguments are marshaled as COM
-        /// interface pointers, not as managed Font objects.
-        /// </summary>
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.CompilerServices.SpecialName()]
-        [global::System.Runtime.InteropServices.DispIdAttribute(142)]
-        void set_ControlFont([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ref stdole.StdFont retval);
         
         /// <summary>
         /// No arguments and no return value. The HRESULT is not preserved, so a native failure
@@ -353,47 +330,38 @@ namespace ActiveBarLibrary {
     }
     
     /// <summary>
-    /// The event delegates are flagged hidden (0x10) and not COM-visible. Each one's parameter list
+    /// The event delegates are not COM-visible. Each one's parameter list
     /// and marshaling must stay identical to the matching member of IActiveBarEvents, or the call
     /// into the handler will fail.
     /// </summary>
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_BandCloseEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Band Band);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_BandMoveEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Band Band);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_BandOpenEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Band Band);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_BandResizeEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Band Band);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_ClickEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_ComboDropEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_ComboSelChangeEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     /// <summary>
     /// Matches the argument-less DataReady event.
     /// </summary>
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_DataReadyEventHandler();
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_DblClickEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     /// <summary>
@@ -401,68 +369,53 @@ namespace ActiveBarLibrary {
     /// on CancelDisplay.
     /// </summary>
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_ErrorEventHandler([global::System.Runtime.InteropServices.In] short Number, [global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ReturnString Description, [global::System.Runtime.InteropServices.In] int Scode, [global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string Source, [global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string HelpFile, [global::System.Runtime.InteropServices.In] int HelpContext, [global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.Out, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ReturnBool CancelDisplay);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_GotFocusEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_KeyDownEventHandler([global::System.Runtime.InteropServices.In] short KeyCode, [global::System.Runtime.InteropServices.In] short Shift);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_KeyUpEventHandler([global::System.Runtime.InteropServices.In] short KeyCode, [global::System.Runtime.InteropServices.In] short Shift);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_LostFocusEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_MenuItemEnterEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_MenuItemExitEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_MouseEnterEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_MouseExitEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_NewToolbarEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ReturnString Name);
 
     /// <summary>
     /// Like the PageChange event it mirrors, Page has no In attribute.
     /// </summary>
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_PageChangeEventHandler([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Page Page);
 
     /// <summary>
     /// The handler receives the ReturnBool it can use to cancel, the same object the event passes.
     /// </summary>
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_PreCustomizeMenuEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] ReturnBool Cancel);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_PreSysMenuEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Band Band);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_ResetEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string BandName);
 
     [global::System.Runtime.InteropServices.ComVisible(false)]
-    [global::System.Runtime.InteropServices.TypeLibType((Int16)(0x10))]
     public delegate void IActiveBarEvents_TextChangeEventHandler([global::System.Runtime.InteropServices.In, global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.Interface)] global::ActiveBarLibrary.Tool Tool);
 }

@@ -81,6 +81,9 @@ namespace ActiveBarLibrary
         public virtual extern StdPicture GetPicture([In] int Index);
         [DispId(0x8b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetFocus();
+        public virtual extern string Name { get; set; }
+        public virtual extern bool Enabled { get; set; }
+        public virtual extern bool Visible { get; set; }
     }
 
     /// <summary>

@@ -19,16 +19,74 @@ namespace ActiveBarLibrary
 	[Guid("E4F874A0-56ED-11D0-9C43-00A0C90F29FC")]
 	public class ActiveBarClass : IActiveBar, ActiveBar, IActiveBarEvents_Event
 	{
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
+
+		// Properties the wrapper reads and writes; Font, picture and ControlFont are the get/putref
+		// halves of the let_ methods below.
 		[DispId(-512)]
-		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		public virtual extern StdFont get_Font();
+		public virtual extern StdFont Font { get; set; }
+		[DispId(-523)]
+		public virtual extern StdPicture picture { get; set; }
+		[DispId(142)]
+		public virtual extern StdFont ControlFont { get; set; }
+		[DispId(131)]
+		public virtual extern Bands Bands { get; }
+		[DispId(39)]
+		public virtual extern bool DisplayToolTips { get; set; }
+		[DispId(40)]
+		public virtual extern bool DisplayKeysInToolTip { get; set; }
+		[DispId(67)]
+		public virtual extern Tools Tools { get; }
+		[DispId(89)]
+		public virtual extern Band ActiveBand { get; }
+		[DispId(115)]
+		public virtual extern BitDepth ColorDepth { get; set; }
+		[DispId(119)]
+		public virtual extern string DataPath { get; set; }
+		[DispId(126)]
+		public virtual extern MenuFontStyles MenuFontStyle { get; set; }
+		[DispId(128)]
+		public virtual extern string LocaleString { get; set; }
+		[DispId(-501)]
+		public virtual extern uint BackColor { get; set; }
+		[DispId(-513)]
+		public virtual extern uint ForeColor { get; set; }
+		[DispId(132)]
+		public virtual extern uint HighlightColor { get; set; }
+		[DispId(133)]
+		public virtual extern uint ShadowColor { get; set; }
+		[DispId(140)]
+		public virtual extern int Palette { get; set; }
+		[DispId(161)]
+		public virtual extern bool UseHooks { get; set; }
+
+		public virtual extern event IActiveBarEvents_PageChangeEventHandler PageChange;
+		public virtual extern event IActiveBarEvents_KeyUpEventHandler KeyUp;
+		public virtual extern event IActiveBarEvents_KeyDownEventHandler KeyDown;
+		public virtual extern event IActiveBarEvents_PreCustomizeMenuEventHandler PreCustomizeMenu;
+		public virtual extern event IActiveBarEvents_MenuItemExitEventHandler MenuItemExit;
+		public virtual extern event IActiveBarEvents_MenuItemEnterEventHandler MenuItemEnter;
+		public virtual extern event IActiveBarEvents_MouseExitEventHandler MouseExit;
+		public virtual extern event IActiveBarEvents_MouseEnterEventHandler MouseEnter;
+		public virtual extern event IActiveBarEvents_DataReadyEventHandler DataReady;
+		public virtual extern event IActiveBarEvents_PreSysMenuEventHandler PreSysMenu;
+		public virtual extern event IActiveBarEvents_ErrorEventHandler Error;
+		public virtual extern event IActiveBarEvents_BandResizeEventHandler BandResize;
+		public virtual extern event IActiveBarEvents_BandMoveEventHandler BandMove;
+		public virtual extern event IActiveBarEvents_LostFocusEventHandler LostFocus;
+		public virtual extern event IActiveBarEvents_GotFocusEventHandler GotFocus;
+		public virtual extern event IActiveBarEvents_DblClickEventHandler DblClick;
+		public virtual extern event IActiveBarEvents_BandCloseEventHandler BandClose;
+		public virtual extern event IActiveBarEvents_BandOpenEventHandler BandOpen;
+		public virtual extern event IActiveBarEvents_TextChangeEventHandler TextChange;
+		public virtual extern event IActiveBarEvents_ComboSelChangeEventHandler ComboSelChange;
+		public virtual extern event IActiveBarEvents_ComboDropEventHandler ComboDrop;
+		public virtual extern event IActiveBarEvents_NewToolbarEventHandler NewToolbar;
+		public virtual extern event IActiveBarEvents_ResetEventHandler Reset;
+		public virtual extern event IActiveBarEvents_ClickEventHandler Click;
 
 		/// <summary>
-		/// let_ and set_ share DispId -512 with get_Font: let_ assigns by value (property put),
-		/// set_ assigns by reference (property putref). Keep all three on the same DispId or
+		/// let_Font shares DispId -512 with the Font property: let_ assigns by value (property put),
+		/// the property setter by reference (property putref). Keep them on the same DispId or
 		/// late-bound callers reach different members.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
@@ -36,23 +94,6 @@ namespace ActiveBarLibrary
 		[DispId(-512)]
 		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
 		public virtual extern void let_Font([MarshalAs(UnmanagedType.Interface)][In] StdFont retval);
-
-		/// <summary>
-		/// The font is passed by ref because putref hands over the interface reference itself
-		/// rather than a copy of its value.
-		/// </summary>
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(-512)]
-		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
-		public virtual extern void set_Font([MarshalAs(UnmanagedType.Interface)][In] ref StdFont retval);
-
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(-523)]
-		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		public virtual extern StdPicture get_picture();
 
 		/// <summary>
 		/// DispId -523 is shared by get, let and set of the picture; change them together.
@@ -63,18 +104,6 @@ namespace ActiveBarLibrary
 		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
 		public virtual extern void let_picture([MarshalAs(UnmanagedType.Interface)][In] StdPicture retval);
 
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(-523)]
-		[TypeLibFunc(TypeLibFuncFlags.FBindable)]
-		public virtual extern void set_picture([MarshalAs(UnmanagedType.Interface)][In] ref StdPicture retval);
-
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(142)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		public virtual extern StdFont get_ControlFont();
-
 		/// <summary>
 		/// ControlFont follows the same get/let/set triple on DispId 142 as Font does on -512.
 		/// </summary>
@@ -82,11 +111,6 @@ namespace ActiveBarLibrary
 		[SpecialName]
 		[DispId(142)]
 		public virtual extern void let_ControlFont([MarshalAs(UnmanagedType.Interface)][In] StdFont retval);
-
-		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-		[SpecialName]
-		[DispId(142)]
-		public virtual extern void set_ControlFont([MarshalAs(UnmanagedType.Interface)][In] ref StdFont retval);
 
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(38)]
@@ -263,6 +287,12 @@ namespace ActiveBarLibrary
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(156)]
 		public virtual extern bool TrackPopupEx([In] int x, [In] int y, [In] int Left, [In] int Top, [In] int right, [In] int bottom);
+
+		public virtual extern Tools Tools { get; }
+		public virtual extern bool DisplayHandles { get; set; }
+		public virtual extern DockingArea DockingArea { get; set; }
+		public virtual extern bool Wrappable { get; set; }
+		public virtual extern BandFlags Flags { get; set; }
 	}
 
 	/// <summary>

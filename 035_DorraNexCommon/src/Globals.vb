@@ -42,6 +42,21 @@ Public Module Globals
     Private _AppPathsBase As AppPathsBase
 #End Region
 
+#Region " Application Info "
+    Public ReadOnly Property AppInfo() As Objects.AppInfoClass
+        Get
+            Return Objects.AppInfoClass.GetSingleInstance()
+        End Get
+    End Property
+
+    Public ReadOnly Property UserOptions() As Objects.UserOptions
+        Get
+            Static options As New Objects.UserOptions()
+            Return options
+        End Get
+    End Property
+#End Region
+
 #Region " Company Info "
     Public ReadOnly Property CompanyInfo() As CompanyInfoRow
         Get

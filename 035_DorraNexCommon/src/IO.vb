@@ -13,6 +13,7 @@ Public Class IO
         Inspection
         System
         History
+        SystemFiles = System
     End Enum
 
 #Region " Backups "
@@ -67,7 +68,7 @@ Public Class IO
         FD.CheckPathExists = True
         FD.Multiselect = allowMultiSelect
         If (FD.ShowDialog() = DialogResult.Cancel) Then
-            Return Nothing
+            Return New String() {}
         Else
             ' FileNames is an array even with multi-select off, holding one entry in that
             ' case.

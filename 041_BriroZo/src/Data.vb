@@ -1,9 +1,8 @@
 Imports System.Data
 
-Public Class Data
-
-	Private Sub New()
-	End Sub
+' See DataSet.vb: the old class Data is a module of the namespace BriroZo.Data.
+Namespace Data
+Public Module DataExtendedProperties
 
 	Public Class ExtendedPropertiesManager
 
@@ -109,4 +108,5 @@ Public Class Data
 
 	End Class
 
-End Class
+End Module
+End Namespace

@@ -2,7 +2,10 @@ Option Explicit On
 
 Imports System.Data
 
-Partial Public Class Data
+' The old top-level class Data clashed with the namespace BriroZo.Data (016, 031): its two files are now
+' modules of that namespace, so callers still name BriroZo.Data.MoveRow and Imports BriroZo.Data.
+Namespace Data
+Public Module DataRows
 
 #Region "Public Shared Methods"
 
@@ -10,7 +13,7 @@ Partial Public Class Data
 	''' Positions are zero-based and are converted with CInt, so values beyond the Integer range
 	''' throw. Returns the target position.
 	''' </summary>
-	Public Shared Function MoveRow(ByVal Table As DataTable, ByVal FromRowPos As Long, ByVal ToRowPos As Long, _
+	Public Function MoveRow(ByVal Table As DataTable, ByVal FromRowPos As Long, ByVal ToRowPos As Long, _
 	Optional ByVal AcceptChanges As Boolean = True) As Integer
 
 		' Check if positions are identical
@@ -24,7 +27,7 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Function MoveRow(ByVal RowToMove As DataRow, ByVal ToRowPos As Long, _
+	Public Function MoveRow(ByVal RowToMove As DataRow, ByVal ToRowPos As Long, _
 	Optional ByVal AcceptChanges As Boolean = True) As Integer
 
 		SafeRemoveRow(RowToMove)
@@ -38,7 +41,7 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Function SwapRows(ByVal Table As DataTable, ByVal RowA As Long, ByVal RowB As Long, _
+	Public Function SwapRows(ByVal Table As DataTable, ByVal RowA As Long, ByVal RowB As Long, _
 	Optional ByVal AcceptChanges As Boolean = True) As Integer
 
 		' Check if positions are identical
@@ -79,7 +82,7 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Function SafeRemoveRow(ByRef RowToRemove As DataRow) As DataRow
+	Public Function SafeRemoveRow(ByRef RowToRemove As DataRow) As DataRow
 
 		' Remove [RowToRemove] from its associated DataTable without losing changes
 		Dim TempCols() As Object = RowToRemove.ItemArray
@@ -89,14 +92,14 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Function IsInRowRange(ByVal Table As DataTable, ByVal Row As Integer) As Boolean
+	Public Function IsInRowRange(ByVal Table As DataTable, ByVal Row As Integer) As Boolean
 
 		' Check if the specified Row pointer is within a valid range for the provided DataTable
 		Return (Not (Row < 0 OrElse Row >= Table.Rows.Count))
 
 	End Function
 
-	Public Shared Function FindRowIndexByField(ByVal DataTable As DataTable, _
+	Public Function FindRowIndexByField(ByVal DataTable As DataTable, _
 	ByVal FieldName As String, ByVal Value As String) As Integer
 
 		' Returns the first matching index, or -1 when nothing matches.
@@ -108,7 +111,7 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Function FindRowByField(ByVal DataTable As DataTable, _
+	Public Function FindRowByField(ByVal DataTable As DataTable, _
 	 ByVal FieldName As String, ByVal Value As String) As DataRow
 
 		Dim RowPos As Integer = FindRowIndexByField(DataTable, FieldName, Value)
@@ -118,14 +121,14 @@ Partial Public Class Data
 
 	End Function
 
-	Public Shared Sub AssignDefaultsToNullFields(ByVal T As DataTable)
+	Public Sub AssignDefaultsToNullFields(ByVal T As DataTable)
 		Dim tmpRow As DataRow
 		For Each tmpRow In T.Rows
 			AssignDefaultsToNullFields(tmpRow)
 		Next
 	End Sub
 
-	Public Shared Sub AssignDefaultsToNullFields(ByVal R As DataRow)
+	Public Sub AssignDefaultsToNullFields(ByVal R As DataRow)
 
 		For Cell As Integer = 0 To R.Table.Columns.Count - 1
 			' Only DBNull cells are replaced. A column without a DefaultValue leaves them DBNull.
@@ -134,7 +137,7 @@ Partial Public Class Data
 
 	End Sub
 
-	Public Shared Function InitFirstRow(ByVal T As DataTable) As DataRow
+	Public Function InitFirstRow(ByVal T As DataTable) As DataRow
 
 		' You pass a table to this procedure before binding it to a form to the [DefaultValue] of all columns
 		' are initialized to all fields in just the first row (then accepts changes in the table).
@@ -144,6 +147,7 @@ Partial Public Class Data
 			' If no rows exist in the DataTable, then add one!
 			If .Rows.Count = 0 Then .Rows.Add(.NewRow)
 			AssignDefaultsToNullFields(.Rows(0))
+			Return .Rows(0)
 
 		End With
 
@@ -151,4 +155,5 @@ Partial Public Class Data
 
 #End Region
 
-End Class
+End Module
+End Namespace

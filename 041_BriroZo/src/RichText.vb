@@ -51,7 +51,7 @@ Public Class RichText
 
 				' Counts only tab, CR, LF and space; other whitespace characters are kept.
 				For i = chars.Length - 1 To 0 Step -1
-					If (-1 = Array.IndexOf(Text.CharacterClasses.WhitespaceChars, chars(i))) Then Exit For
+					If (-1 = Array.IndexOf(Utils.Text.CharacterClasses.WhitespaceChars, chars(i))) Then Exit For
 					spaces += 1
 				Next
 				' In a single-line If, both statements after Then are conditional.
@@ -59,7 +59,7 @@ Public Class RichText
 
 				spaces = 0
 				For i = 0 To chars.Length - 1
-					If (-1 = Array.IndexOf(Text.CharacterClasses.WhitespaceChars, chars(i))) Then Exit For
+					If (-1 = Array.IndexOf(Utils.Text.CharacterClasses.WhitespaceChars, chars(i))) Then Exit For
 					spaces += 1
 				Next
 				If (spaces > 0) Then .Select(0, spaces) : .SelectedText = String.Empty

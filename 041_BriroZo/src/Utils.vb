@@ -1,21 +1,15 @@
-Public Class Utils
-	Private Sub New()
-	End Sub
+' The old top-level class Utils clashed with the namespace BriroZo.Utils: its members now stand in
+' that namespace (a module's members are named through it: BriroZo.Utils.IsDesignTime), the
+' design-time test is Utils.Development's and MakeStringArray is Utils.Text's.
+Namespace Utils
+Public Module UtilsModule
 
-	Public Shared Function IsDesignTime() As Boolean
-		' Static locals run once, so the executable name is read and lowercased only on the
-		' first call.
-		Static fi As New IO.FileInfo(Application.ExecutablePath)
-		Static ret As Boolean = (fi.Name.ToLower() = "devenv.exe")
-		Return ret
+	Public Function IsDesignTime() As Boolean
+		Return Development.IsDesignTime()
 	End Function
 
-	Public Shared Function IsRunTime() As Boolean
+	Public Function IsRunTime() As Boolean
 		Return Not (IsDesignTime())
-	End Function
-
-	Public Shared Function MakeStringArray(ByVal ParamArray Values() As String) As String()
-		Return Values
 	End Function
 
 	''' <summary>
@@ -26,7 +20,7 @@ Public Class Utils
 	''' applications written in C# and VB .NET.
 	''' </summary>
 	''' <returns>Mutex if this instance is the only instance, otherwise <b>Nothing</b></returns>
-	Public Shared Function GetSingleInstanceMutex() As System.Threading.Mutex
+	Public Function GetSingleInstanceMutex() As System.Threading.Mutex
 		Dim Created As Boolean
 
 		' The name is "_" plus the entry assembly name: an assembly named Editor gives
@@ -43,4 +37,5 @@ Public Class Utils
 			Return Nothing
 		End If
 	End Function
-End Class
+End Module
+End Namespace

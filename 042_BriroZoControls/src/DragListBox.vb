@@ -1,5 +1,5 @@
-Imports BriroZo.Win32API
-Imports BriroZo.Win32API.HelperFunctions
+Imports BriroZo.Win32
+Imports BriroZo.Win32.HelperFunctions
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports System.Drawing
@@ -59,7 +59,7 @@ Public Class DragListBox : Inherits ListBox
                     ' Set up a capture so that we can watch mouse events
                     ' even if they happen outside of the listbox...
                     If _AllowDragOutside Then _
-                        user32.SetCapture(Handle.ToInt32)
+                        Capture = True
 
                     ' select item
                     SelectedIndex = nDragIndex
@@ -89,7 +89,7 @@ Public Class DragListBox : Inherits ListBox
             Case &H202 ' WM_LBUTTONUP
                 ' Released on every button-up, even when no capture was taken, and the drag
                 ' ends. The message still reaches the base below.
-                user32.ReleaseCapture()
+                Capture = False
                 nDragIndex = -1
         End Select
 

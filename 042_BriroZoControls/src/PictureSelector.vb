@@ -1,6 +1,6 @@
 Imports System.IO
 Imports BriroZo.Objects
-Imports BriroZo.Win32API.GDI
+Imports BriroZo.Utils.GDI
 
 ''' <summary>
 ''' User control showing one image, with a single button that switches between select and remove
@@ -275,7 +275,7 @@ Public Class PictureSelector
         End With
         ' A cancelled dialog leaves the selector unchanged.
         If ofd.ShowDialog(Me) = DialogResult.OK Then ' then show the image
-            Me.picMain.Image = ResizeImage(ofd.FileName, _MaximumImageWidth, _MaximumImageHeight)
+            Me.picMain.Image = LoadImageResized(ofd.FileName, _MaximumImageWidth, _MaximumImageHeight)
         End If
     End Sub
 
@@ -300,7 +300,7 @@ Public Class PictureSelector
 
         ' A path that does not exist clears the current image instead of raising an error.
         If objFileInfo.Exists Then
-            Me.picMain.Image = CacheImageFileInMemory(objFileInfo.FullName)
+            Me.picMain.Image = CacheLoadImageFile(objFileInfo.FullName)
         Else
             ' otherwise dump the in memory image file
             Me.DumpInMemoryImage()

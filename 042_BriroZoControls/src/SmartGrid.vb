@@ -82,7 +82,7 @@ Public Class SmartGrid
         With Me.flexMain
             ' In the designer, sample rows make the control visible. At runtime the grid stays
             ' empty until a DataTable is assigned.
-            If Utils.IsDesignTime Then
+            If Utils.Development.IsDesignTime Then
                 .Rows.Count = 4
                 .Cols.Count = 2
                 .Item(2, 1) = "Sample Text"
@@ -223,7 +223,7 @@ Public Class SmartGrid
 
         Set(ByVal Value As Boolean)
             Me._ShowColHeaders = Value
-            If Utils.IsDesignTime Then Exit Property
+            If Utils.Development.IsDesignTime Then Exit Property
         End Set
     End Property
 
@@ -612,22 +612,10 @@ Public Class SmartGrid
     '------------------------------------------------------------------------
     'FUNCTION MoveSelectedDataRow
     Public Function MoveSelectedDataRow(ByVal Direction As MoveRowDirectionType)
-        Dim intPageSize As Integer, intOldIndex As Integer, intRowCount As Integer, intNewIndex As Integer
+        Dim intOldIndex As Integer, intNewIndex As Integer
         With Me.flexMain
-            ' A page is the visible rows minus one. TopRow 5 and BottomRow 25 give 19.
-            intPageSize = .BottomRow - .TopRow - 1
             intOldIndex = Me.SelectedDataRowIndex
-            ' This is the last data row index, not a count. With 10 data rows it is 9.
-            intRowCount = .Rows.Count - .Rows.Fixed - 1
-
-            Select Case Direction
-                Case MoveRowDirectionType.MoveUpByRow : intNewIndex = System.Math.Max(intOldIndex - 1, 0)
-                Case MoveRowDirectionType.MoveDownByRow : intNewIndex = System.Math.Min(intOldIndex + 1, intRowCount)
-                Case MoveRowDirectionType.MoveUpByPage : intNewIndex = System.Math.Max(intOldIndex - intPageSize, 0)
-                Case MoveRowDirectionType.MoveDownByPage : intNewIndex = System.Math.Min(intOldIndex + intPageSize, intRowCount)
-                Case MoveRowDirectionType.MoveToTop : intNewIndex = 0
-                Case MoveRowDirectionType.MoveToBottom : intNewIndex = intRowCount
-            End Select
+            intNewIndex = TargetRowIndex(intOldIndex, Direction)
 
             Me.SuspendEvents = True
             ' The index returned by Data.MoveRow decides where the cursor and the event arguments
@@ -648,14 +636,34 @@ Public Class SmartGrid
         End With
     End Function
 
+    'FUNCTION TargetRowIndex: where a move in Direction takes the data row at OldIndex
+    Private Function TargetRowIndex(ByVal OldIndex As Integer, ByVal Direction As MoveRowDirectionType) As Integer
+        With Me.flexMain
+            ' A page is the visible rows minus one. TopRow 5 and BottomRow 25 give 19.
+            Dim intPageSize As Integer = .BottomRow - .TopRow - 1
+            ' This is the last data row index, not a count. With 10 data rows it is 9.
+            Dim intRowCount As Integer = .Rows.Count - .Rows.Fixed - 1
+
+            Select Case Direction
+                Case MoveRowDirectionType.MoveUpByRow : Return System.Math.Max(OldIndex - 1, 0)
+                Case MoveRowDirectionType.MoveDownByRow : Return System.Math.Min(OldIndex + 1, intRowCount)
+                Case MoveRowDirectionType.MoveUpByPage : Return System.Math.Max(OldIndex - intPageSize, 0)
+                Case MoveRowDirectionType.MoveDownByPage : Return System.Math.Min(OldIndex + intPageSize, intRowCount)
+                Case MoveRowDirectionType.MoveToTop : Return 0
+                Case MoveRowDirectionType.MoveToBottom : Return intRowCount
+            End Select
+        End With
+    End Function
+
     '------------------------------------------------------------------------
     'FUNCTION MoveRow
     Public Function MoveRow(ByVal RowIndex As Integer, ByVal Direction As Integer) As Integer
-        Dim intNewIndex As Integer
+        Dim intNewIndex As Integer = TargetRowIndex(RowIndex, Direction)
 
-        Data.MoveRow(Me.DataTable, RowIndex, intNewIndex, True)
+        intNewIndex = Data.MoveRow(Me.DataTable, RowIndex, intNewIndex, True)
         Me.LastDataRowIndex = intNewIndex
         RaiseEvent RowOrderChanged(Me, New SmartGrid.DataRowEventArgs(Me.SelectedDataRow, Me.SelectedDataRowIndex))
+        Return intNewIndex
     End Function
 
     '------------------------------------------------------------------------
@@ -689,7 +697,7 @@ Public Class SmartGrid
         ' At runtime a disabled control shows SystemColors.Control. _BackColor is kept so that
         ' enabling the control again restores the chosen color. In the designer the chosen color
         ' always shows.
-        Dim clr As System.Drawing.Color = IIf((Me.Enabled OrElse Utils.IsDesignTime), Me._BackColor, SystemColors.Control)
+        Dim clr As System.Drawing.Color = IIf((Me.Enabled OrElse Utils.Development.IsDesignTime), Me._BackColor, SystemColors.Control)
         Me.flexMain.BackColor = clr
         ' The empty area below the last row is painted in the same color, so the control looks
         ' uniform.

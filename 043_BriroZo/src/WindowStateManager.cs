@@ -189,7 +189,12 @@ namespace BriroZo
         {
             Size = 1,
             Location = 2,
-            SizeAndLocation = 3
+            SizeAndLocation = 3,
+            // The callers' other names for size and location together.
+            SizeAndPosition = SizeAndLocation,
+            PositionAndSize = SizeAndLocation,
+            SizeAndLocationOnly = SizeAndLocation,
+            Recursive = SizeAndLocation | 4
         }
         #endregion
 

@@ -137,7 +137,7 @@ namespace BriroZo.Zip {
         #region summarize total file count
         // The total is counted up front so progress can be reported against it while files are
         // added.
-        IO.DeepPathInfo summary = IO.GetDeepPathInfo(_sourceDir.FullName);
+        Utils.IO.DeepPathInfo summary = Utils.IO.GetDeepPathInfo(_sourceDir.FullName);
         _totalFileCount = summary.TotalFiles;
         #endregion
         
@@ -255,7 +255,7 @@ namespace BriroZo.Zip {
     private Exception _info;
    
     public enum AbortTypes {
-      SystemAbort, UserAbort
+      SystemAbort, UserAbort, Cancel = UserAbort
     };
 
     /// <summary>Instantiates a new instance of a cancel condition event argument.</summary>

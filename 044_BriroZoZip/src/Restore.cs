@@ -130,14 +130,14 @@ namespace BriroZo.Zip {
             foreach (C1ZipEntry entry in packetZip.Entries) {
               // Part contents are placed relative to the folder holding the part, which is the
               // target folder.
-              string node = resolveEntryPath(IO.FixPath(packet.DirectoryName, true), entry.FileName);
+              string node = resolveEntryPath(Utils.IO.FixPath(packet.DirectoryName, true), entry.FileName);
               
               // Directory entries only create the folder and raise no progress update.
               if ((entry.Attributes & FileAttributes.Directory) != 0) {
-                IO.EnsurePathExists(node);
+                Utils.IO.EnsurePathExists(node);
               } else {
                 FileInfo target = new FileInfo(node);
-                IO.EnsurePathExists(target.DirectoryName);
+                Utils.IO.EnsurePathExists(target.DirectoryName);
                 
                 packetZip.Entries.Extract(entry.FileName, target.FullName);
                 this.OnUpdate(target, ++filesProcessed, totalFileCount);

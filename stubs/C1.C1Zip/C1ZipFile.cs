@@ -14,7 +14,8 @@ namespace C1.C1Zip
     {
         private readonly C1ZipEntryCollection _entries;
         private string _fileName;
-        private int _batch;
+        private ZipArchive _batch;
+        private bool _fresh;
 
         public C1ZipFile() { _entries = new C1ZipEntryCollection(this); }
 
@@ -34,7 +35,7 @@ namespace C1.C1Zip
             if (!string.IsNullOrEmpty(dir)) Directory.CreateDirectory(dir);
             using (var fs = new FileStream(full, FileMode.Create, FileAccess.ReadWrite))
             using (new ZipArchive(fs, ZipArchiveMode.Create)) { }
-            _fileName = full;
+            _fileName = full; _fresh = true;
         }
 
         /// <summary>Opens an existing archive; a missing file is created empty.</summary>
@@ -47,11 +48,25 @@ namespace C1.C1Zip
             _fileName = full;
         }
 
-        public void Close() { _batch = 0; _fileName = null; }
+        public void Close() { CloseBatch(); _fileName = null; _fresh = false; }
 
-        /// <summary>Batches only group updates; every change is written at once.</summary>
-        public void OpenBatch() { _batch++; }
-        public void CloseBatch() { if (_batch > 0) _batch--; }
+        /// <summary>
+        /// Keeps the archive open for many Adds until CloseBatch writes it; a newly created archive
+        /// is streamed to disk as entries are added.
+        /// </summary>
+        public void OpenBatch()
+        {
+            if (_batch == null) _batch = OpenArchive(_fresh ? ZipArchiveMode.Create : ZipArchiveMode.Update);
+        }
+
+        public void CloseBatch()
+        {
+            if (_batch == null) return;
+            _batch.Dispose(); _batch = null; _fresh = false;
+        }
+
+        internal ZipArchive BeginUpdate() { return _batch ?? OpenArchive(ZipArchiveMode.Update); }
+        internal void EndUpdate(ZipArchive zip) { if (zip != _batch) zip.Dispose(); }
 
         internal ZipArchive OpenArchive(ZipArchiveMode mode) { return OpenArchive(mode, _fileName); }
 
@@ -67,14 +82,9 @@ namespace C1.C1Zip
     /// <summary>One entry of an archive, named with '/' between folders.</summary>
     public class C1ZipEntry
     {
-        internal C1ZipEntry(string fileName, long size, DateTime date)
-        {
-            FileName = fileName; SizeUncompressed = size; Date = date;
-        }
+        internal C1ZipEntry(string fileName) { FileName = fileName; }
 
         public string FileName { get; private set; }
-        public long SizeUncompressed { get; private set; }
-        public DateTime Date { get; private set; }
 
         /// <summary>Entries whose name ends with '/' are folders.</summary>
         public FileAttributes Attributes
@@ -95,18 +105,11 @@ namespace C1.C1Zip
             var list = new List<C1ZipEntry>();
             using (var zip = _owner.OpenArchive(ZipArchiveMode.Read))
                 foreach (var e in zip.Entries)
-                    list.Add(new C1ZipEntry(e.FullName, e.Length, e.LastWriteTime.DateTime));
+                    list.Add(new C1ZipEntry(e.FullName));
             return list;
         }
 
         public int Count { get { return Read().Count; } }
-
-        public C1ZipEntry this[int index] { get { return Read()[index]; } }
-
-        public C1ZipEntry this[string name]
-        {
-            get { return Read().Find(e => string.Equals(e.FileName, name, StringComparison.OrdinalIgnoreCase)); }
-        }
 
         public IEnumerator GetEnumerator() { return Read().GetEnumerator(); }
 
@@ -135,16 +138,21 @@ namespace C1.C1Zip
         /// <summary>Adds a file under the given entry name.</summary>
         public void Add(string fileName, string entryName)
         {
-            using (var zip = _owner.OpenArchive(ZipArchiveMode.Update))
+            var zip = _owner.BeginUpdate();
+            try
             {
-                var old = zip.GetEntry(entryName);
-                if (old != null) old.Delete();
+                if (zip.Mode == ZipArchiveMode.Update)
+                {
+                    var old = zip.GetEntry(entryName);
+                    if (old != null) old.Delete();
+                }
                 var entry = zip.CreateEntry(entryName, CompressionLevel.Optimal);
                 entry.LastWriteTime = File.GetLastWriteTime(fileName);
                 using (var src = new FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
                 using (var dst = entry.Open())
                     src.CopyTo(dst);
             }
+            finally { _owner.EndUpdate(zip); }
         }
 
         /// <summary>Extracts an entry to a file, creating its folder and replacing the file.</summary>
@@ -161,15 +169,6 @@ namespace C1.C1Zip
                 using (var dst = new FileStream(full, FileMode.Create, FileAccess.Write))
                     src.CopyTo(dst);
                 File.SetLastWriteTime(full, entry.LastWriteTime.DateTime);
-            }
-        }
-
-        public void Remove(string entryName)
-        {
-            using (var zip = _owner.OpenArchive(ZipArchiveMode.Update))
-            {
-                var entry = zip.GetEntry(entryName);
-                if (entry != null) entry.Delete();
             }
         }
     }

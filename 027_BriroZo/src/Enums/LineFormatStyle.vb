@@ -5,5 +5,6 @@ Namespace Enums
 <CLSCompliant(True)> Public Enum LineFormatStyle
     SingleLine
     MultiLine
+    FourLines
 End Enum
 End Namespace

@@ -25,9 +25,9 @@ Public Class CheckedGrid
 
   End Sub
 
-  <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Always), _
+  <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), _
       System.ComponentModel.Browsable(True), _
-      System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible)> _
+      System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)> _
   Public Overrides Property Text() As String
     Get
       Return Me.tslText.Text
@@ -47,8 +47,8 @@ Public Class CheckedGrid
     End Set
   End Property
  
-  <System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden), _
-      System.ComponentModel.EditorBrowsable(CType(-1, ComponentModel.EditorBrowsableState)), _
+  <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+      System.ComponentModel.EditorBrowsable(CType(-1, System.ComponentModel.EditorBrowsableState)), _
       System.ComponentModel.Browsable(False)> _
   Public Property DataSource() As Object
     Get

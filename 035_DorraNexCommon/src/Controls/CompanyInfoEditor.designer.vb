@@ -27,7 +27,7 @@ Partial Class CompanyInfoEditor
         Me.tbName = New System.Windows.Forms.TextBox()
         Me.lblName = New System.Windows.Forms.Label()
         Me.lblTagLine = New System.Windows.Forms.Label()
-        Me.tbTagLine = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbTagLine = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.tbCompany = New System.Windows.Forms.TextBox()
         Me.lblCompany = New System.Windows.Forms.Label()
         Me.grpAddress = New System.Windows.Forms.GroupBox()
@@ -40,12 +40,12 @@ Partial Class CompanyInfoEditor
         Me.lblDescription = New System.Windows.Forms.Label()
         Me.lblHeading = New System.Windows.Forms.Label()
         Me.lblValue = New System.Windows.Forms.Label()
-        Me.tbCustom1Label = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbCustom1Label = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.tbColon1 = New System.Windows.Forms.Label()
-        Me.tbCustom1Value = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbCustom2Label = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbCustom1Value = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbCustom2Label = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.tbColon2 = New System.Windows.Forms.Label()
-        Me.tbCustom2Value = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbCustom2Value = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.MainTabControl = New System.Windows.Forms.TabControl()
         Me.tabGeneralInfo = New System.Windows.Forms.TabPage()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -53,15 +53,15 @@ Partial Class CompanyInfoEditor
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.tbPhone1Label = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbPhone1Label = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.tbPhone1Value = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbPhone2Label = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbPhone1Value = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbPhone2Label = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.tbPhone2Value = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbPhone3Label = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbPhone2Value = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbPhone3Label = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.tbPhone3Value = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbPhone3Value = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.tabCompanyLogo = New System.Windows.Forms.TabPage()
         Me.grpLogo = New System.Windows.Forms.GroupBox()
         Me.LogoSelector = New BriroZo.Controls.ImageSelector()
@@ -870,7 +870,7 @@ Partial Class CompanyInfoEditor
     Friend WithEvents MainAddressEditor As DorraNex.Common.Controls.AddressEditor
     Friend WithEvents lblName As System.Windows.Forms.Label
     Friend WithEvents lblTagLine As System.Windows.Forms.Label
-    Friend WithEvents tbTagLine As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbTagLine As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents tfeContactInfo As DorraNex.Common.Controls.TextFieldEditor
     Friend WithEvents grpAddress As System.Windows.Forms.GroupBox
     Friend WithEvents grpNameAndTagline As System.Windows.Forms.GroupBox
@@ -879,10 +879,10 @@ Partial Class CompanyInfoEditor
     Friend WithEvents tlpCustomFields As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents tbColon1 As System.Windows.Forms.Label
     Friend WithEvents tbColon2 As System.Windows.Forms.Label
-    Friend WithEvents tbCustom1Label As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbCustom2Value As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbCustom2Label As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbCustom1Value As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbCustom1Label As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbCustom2Value As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbCustom2Label As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbCustom1Value As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents lblDescription As System.Windows.Forms.Label
     Friend WithEvents lblHeading As System.Windows.Forms.Label
     Friend WithEvents lblValue As System.Windows.Forms.Label
@@ -909,15 +909,15 @@ Partial Class CompanyInfoEditor
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents tbPhone1Label As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone1Label As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents tbPhone1Value As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbPhone2Label As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone1Value As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone2Label As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents tbPhone2Value As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbPhone3Label As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone2Value As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone3Label As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents tbPhone3Value As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbPhone3Value As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox

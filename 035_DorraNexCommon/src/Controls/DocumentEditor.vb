@@ -92,7 +92,7 @@ Public Class DocumentEditor
                 Else
                     ' The content type follows the file extension, e.g. "report.pdf" becomes
                     ' PdfFile. A path with any other extension, or none, returns False.
-                    Select Case IO.Path.GetExtension(Me.efpMain.Text).ToUpper
+                    Select Case System.IO.Path.GetExtension(Me.efpMain.Text).ToUpper
                         Case ".PDF" : .Item("ContentType_ID") = Enums.ContentType.PdfFile
                         Case ".RTF" : .Item("ContentType_ID") = Enums.ContentType.RtfFile
                         Case ".TXT" : .Item("ContentType_ID") = Enums.ContentType.TextFile

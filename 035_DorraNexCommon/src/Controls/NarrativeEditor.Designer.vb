@@ -27,12 +27,12 @@ Partial Class NarrativeEditor
         Me.NarrativeTypeLabel = New System.Windows.Forms.Label
         Me.NarrativeTabControl = New System.Windows.Forms.TabControl
         Me.tabFullText = New System.Windows.Forms.TabPage
-        Me.ebFullText = New BriroZo.Controls.EditBox
+        Me.ebFullText = New Global.DorraNex.Common.Controls.EditBox
         Me.tabReference = New System.Windows.Forms.TabPage
-        Me.ebNotes = New BriroZo.Controls.EditBox
+        Me.ebNotes = New Global.DorraNex.Common.Controls.EditBox
         Me.ilTabs = New System.Windows.Forms.ImageList(Me.components)
         Me.SummaryLabel = New System.Windows.Forms.Label
-        Me.tbSummary = New BriroZo.Controls.SpellCheckTextBox
+        Me.tbSummary = New Global.DorraNex.Common.Controls.SpellCheckTextBox
         Me.MainHeaderStrip = New BriroZo.Controls.HeaderStrip
         Me.tslMain = New System.Windows.Forms.ToolStripLabel
         Me.toolExpand = New System.Windows.Forms.ToolStripButton
@@ -230,13 +230,13 @@ Partial Class NarrativeEditor
     Friend WithEvents tabFullText As System.Windows.Forms.TabPage
     Friend WithEvents tabReference As System.Windows.Forms.TabPage
     Friend WithEvents SummaryLabel As System.Windows.Forms.Label
-    Friend WithEvents tbSummary As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbSummary As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents MainHeaderStrip As BriroZo.Controls.HeaderStrip
     Friend WithEvents tslMain As System.Windows.Forms.ToolStripLabel
     Friend WithEvents toolExpand As System.Windows.Forms.ToolStripButton
     Friend WithEvents ilTabs As System.Windows.Forms.ImageList
-    Public WithEvents ebFullText As BriroZo.Controls.EditBox
-    Public WithEvents ebNotes As BriroZo.Controls.EditBox
+    Public WithEvents ebFullText As Global.DorraNex.Common.Controls.EditBox
+    Public WithEvents ebNotes As Global.DorraNex.Common.Controls.EditBox
     Public WithEvents DirtyStateManager As BriroZo.Components.DirtyStateManager
 
 End Class

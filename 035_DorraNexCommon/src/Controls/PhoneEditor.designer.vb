@@ -30,11 +30,11 @@ Partial Class PhoneEditor
         Me.lblMobile = New System.Windows.Forms.Label()
         Me.lblHome = New System.Windows.Forms.Label()
         Me.lblBusiness = New System.Windows.Forms.Label()
-        Me.tbHome = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbBusiness = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbMobile = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbFax = New BriroZo.Controls.SpellCheckTextBox()
-        Me.tbOther = New BriroZo.Controls.SpellCheckTextBox()
+        Me.tbHome = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbBusiness = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbMobile = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbFax = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
+        Me.tbOther = New Global.DorraNex.Common.Controls.SpellCheckTextBox()
         Me.lblFax = New System.Windows.Forms.Label()
         Me.lblOther = New System.Windows.Forms.Label()
         Me.DirtyStateManager = New BriroZo.Components.DirtyStateManager()
@@ -213,11 +213,11 @@ Partial Class PhoneEditor
     Friend WithEvents lblMobile As System.Windows.Forms.Label
     Friend WithEvents lblHome As System.Windows.Forms.Label
     Friend WithEvents lblBusiness As System.Windows.Forms.Label
-    Friend WithEvents tbHome As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbBusiness As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbMobile As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbFax As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbOther As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbHome As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbBusiness As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbMobile As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbFax As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbOther As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents lblFax As System.Windows.Forms.Label
     Friend WithEvents lblOther As System.Windows.Forms.Label
     Friend WithEvents DirtyStateManager As BriroZo.Components.DirtyStateManager

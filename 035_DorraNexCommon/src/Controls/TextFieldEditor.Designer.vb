@@ -27,19 +27,19 @@ Partial Class TextFieldEditor
         Me.lblField3 = New System.Windows.Forms.Label
         Me.lblField2 = New System.Windows.Forms.Label
         Me.lblField1 = New System.Windows.Forms.Label
-        Me.tbField2 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField1 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField3 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField4 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField5 = New BriroZo.Controls.SpellCheckTextBox
+        Me.tbField2 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField1 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField3 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField4 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField5 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
         Me.lblField4 = New System.Windows.Forms.Label
         Me.lblField5 = New System.Windows.Forms.Label
         Me.lblField6 = New System.Windows.Forms.Label
         Me.lblField7 = New System.Windows.Forms.Label
         Me.lblField8 = New System.Windows.Forms.Label
-        Me.tbField6 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField7 = New BriroZo.Controls.SpellCheckTextBox
-        Me.tbField8 = New BriroZo.Controls.SpellCheckTextBox
+        Me.tbField6 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField7 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
+        Me.tbField8 = New Global.DorraNex.Common.Controls.SpellCheckTextBox
         Me.DirtyStateManager = New Brirozo.Components.DirtyStateManager
         Me.tlpMain.SuspendLayout()
         Me.SuspendLayout()
@@ -300,20 +300,20 @@ Partial Class TextFieldEditor
     Friend WithEvents lblField3 As System.Windows.Forms.Label
     Friend WithEvents lblField2 As System.Windows.Forms.Label
     Friend WithEvents lblField1 As System.Windows.Forms.Label
-    Friend WithEvents tbField2 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField1 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField3 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField4 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField5 As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbField2 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField1 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField3 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField4 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField5 As Global.DorraNex.Common.Controls.SpellCheckTextBox
     Friend WithEvents lblField4 As System.Windows.Forms.Label
     Friend WithEvents lblField5 As System.Windows.Forms.Label
     Friend WithEvents DirtyStateManager As Brirozo.Components.DirtyStateManager
     Friend WithEvents lblField6 As System.Windows.Forms.Label
     Friend WithEvents lblField7 As System.Windows.Forms.Label
     Friend WithEvents lblField8 As System.Windows.Forms.Label
-    Friend WithEvents tbField6 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField7 As BriroZo.Controls.SpellCheckTextBox
-    Friend WithEvents tbField8 As BriroZo.Controls.SpellCheckTextBox
+    Friend WithEvents tbField6 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField7 As Global.DorraNex.Common.Controls.SpellCheckTextBox
+    Friend WithEvents tbField8 As Global.DorraNex.Common.Controls.SpellCheckTextBox
 
 End Class
 End Namespace

@@ -57,13 +57,13 @@ Public Class ProbableCostsDataSetEx
 
     End Sub
 
-    Private _DataFile As IO.FileInfo
+    Private _DataFile As System.IO.FileInfo
     <System.ComponentModel.Browsable(False), System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public Property DataFile() As IO.FileInfo
+    Public Property DataFile() As System.IO.FileInfo
         Get
             Return _DataFile
         End Get
-        Set(ByVal Value As IO.FileInfo)
+        Set(ByVal Value As System.IO.FileInfo)
             _DataFile = Value
             Reload()
         End Set

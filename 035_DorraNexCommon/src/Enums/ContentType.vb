@@ -7,5 +7,6 @@ Public Enum ContentType
     TextFile
     RtfFile
     PdfFile
+    UnknownContentType = -1
 End Enum
 End Namespace

@@ -11,6 +11,10 @@ Namespace Enums
         Form = 1
         Contract
         Letter
+        Forms = Form
+        Contracts = Contract
+        Letters = Letter
+        SendLetter = Letter
     End Enum
 
 End Namespace

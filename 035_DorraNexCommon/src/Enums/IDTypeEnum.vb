@@ -11,6 +11,14 @@ Namespace Enums
         ''' </summary>
         Parent
         Sibling
+        ' Other names the callers use: the ID given is the owner's (Parent) or the item's own (Sibling).
+        ParentID = Parent
+        InspectionID = Parent
+        Inspection = Parent
+        ID = Sibling
+        DBId = Sibling
+        Old = Sibling
+        IVTemp = Sibling
     End Enum
 
 End Namespace

@@ -4,9 +4,9 @@ Namespace Events
    Public Class EditModeEventArgs
       Inherits EventArgs
 
-      Public ReadOnly EditMode As Common.Enums.EditModeEnum
+      Public ReadOnly EditMode As BriroZo.Enums.EditModeEnum
 
-      Public Sub New(EditMode As Common.Enums.EditModeEnum)
+      Public Sub New(EditMode As BriroZo.Enums.EditModeEnum)
          Me.EditMode = EditMode
       End Sub
    End Class

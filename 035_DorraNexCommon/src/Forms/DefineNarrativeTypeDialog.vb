@@ -178,7 +178,7 @@ Public Class DefineNarrativeTypeDialog
 
     Private Shared Function DisplayWorker(ByRef F As DefineNarrativeTypeDialog, _
                                           ByRef ParentForm As Form) As DAL.NarrativeTypeAccess.NarrativeTypesRow
-        Dim Result As DialogResult = Utils.UI.Forms.Display(F, ParentForm)
+        Dim Result As DialogResult = BriroZo.Utils.UI.Forms.Display(F, ParentForm)
         If Result = DialogResult.OK Then
             ' Returns the added or edited row, or Nothing if the dialog was cancelled.
             Return F.SelectedNarrativeType

@@ -17,7 +17,7 @@ Public Class LookupListEditDialog
     Public Shared Function Display(ByVal ItemCollection As LookupAccess.LookupCollection, ByVal PreSelectedID As Integer?, ByVal LookupType As String, Optional ByVal ParentForm As Form = Nothing) As DAL.LookupAccess.LookupValuesRow
         Dim mForm As New LookupListEditDialog(ItemCollection, PreSelectedID, LookupType)
 
-        If (Utils.UI.Forms.Display(mForm, ParentForm) = System.Windows.Forms.DialogResult.Cancel) Then
+        If (BriroZo.Utils.UI.Forms.Display(mForm, ParentForm) = System.Windows.Forms.DialogResult.Cancel) Then
             Return Nothing
         Else
             ' This is whatever row is current at close time, and it may have been added or renamed

@@ -3,6 +3,7 @@ Option Compare Text
 Imports DorraNex.Common.Forms.BaseForms.ItemEditDialogBase
 Imports DorraNex.Common.DAL.Collections.DocumentFolderCollection
 Imports DorraNex.Common.DAL.Collections.IVCollectionBase
+Imports DorraNex.Common.DAL.Collections
 Imports DorraNex.Common.Enums
 Imports BriroZo.Utils.UI.Forms
 Imports BriroZo.Enums.EditModeEnum
@@ -70,7 +71,7 @@ Public Class NewDocumentDialog
 
             ' Case is ignored here: ToUpper and Option Compare Text both let "Report.pdf" match
             ' ".PDF".
-            Dim extension As String = IO.Path.GetExtension(efpMain.SelectedFile.AbsolutePath).ToUpper
+            Dim extension As String = System.IO.Path.GetExtension(efpMain.SelectedFile.AbsolutePath).ToUpper
             If extension = ".PDF" Then
                 Me.ActiveItem.Item("ContentType_ID") = ContentType.PdfFile
             ElseIf extension = ".RTF" Then

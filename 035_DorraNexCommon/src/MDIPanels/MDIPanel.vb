@@ -3,7 +3,7 @@ Option Compare Text
 Imports DorraNex.Common.MDIPanels.MDIPanelManagerForm
 
 Namespace MDIPanels
-  Partial Class MDIPanel
+  Public Partial Class MDIPanel
 
     Public Event RefreshData(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event Touched(ByVal sender As Object, ByVal e As System.EventArgs)

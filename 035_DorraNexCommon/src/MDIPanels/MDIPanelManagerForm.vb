@@ -2,7 +2,7 @@ Option Compare Text
 
 Imports System.Windows.Forms
 Namespace MDIPanels
-  Partial Class MDIPanelManagerForm
+  Public Partial Class MDIPanelManagerForm
 
 #Region "Constructor"
     Public Sub New()

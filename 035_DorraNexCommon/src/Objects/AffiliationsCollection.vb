@@ -53,7 +53,7 @@ Public Class AffiliationsCollection
 
         '1st, make sure the specified folder exists...
         If Not FileExists Then
-            BriroZo.IO.EnsurePathExists(_DataFile.Directory.FullName)
+            BriroZo.Utils.IO.EnsurePathExists(_DataFile.Directory.FullName)
             FileExists = True
         End If
 

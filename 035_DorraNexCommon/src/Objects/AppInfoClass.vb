@@ -3,7 +3,7 @@ Option Compare Text
 Imports DorraNex.Common.Exceptions
 Imports DorraNex.Common.Security
 Imports DorraNex.Common.Settings
-Imports BriroZo.IO
+Imports BriroZo.Utils.IO
 
 Namespace Objects
 '***************************************************************************************************************

@@ -29,7 +29,7 @@ Public NotInheritable Class ApplicationSettingsManager
             ' An existing name is written in place and a new one is inserted, so one assignment
             ' covers both the first save and later changes.
             If CBool(Adapter.SettingExists(Name, MyScope)) Then
-                Adapter.Update(Name, CInt(value), CStr(MyScope))
+                Adapter.Update(Name, value, MyScope)
             Else
                 Adapter.Insert(Name, value, MyScope)
             End If

@@ -8,11 +8,11 @@ Namespace Objects
 Public Class CompaniesCollection
     Inherits KeyedItemCollection
 
-    Private ReadOnly DataFile As IO.FileInfo
+    Private ReadOnly DataFile As System.IO.FileInfo
     Private ReadOnly DataSet As DataSet
 
 #Region "Constructors"
-    Public Sub New(ByVal File As IO.FileInfo, ByVal Source As DataSet)
+    Public Sub New(ByVal File As System.IO.FileInfo, ByVal Source As DataSet)
         ' Only the first table backs the items; the whole DataSet is kept so Save writes every
         ' table to the same file.
         MyBase.New(Source.Tables(0))

@@ -8,11 +8,11 @@ Namespace Objects
 Public Class ContactsCollection
     Inherits KeyedItemCollection
 
-    Private ReadOnly DataFile As IO.FileInfo
+    Private ReadOnly DataFile As System.IO.FileInfo
     Private ReadOnly DataSet As DataSet
 
 #Region "Constructors"
-    Public Sub New(ByVal File As IO.FileInfo, ByVal Source As DataSet)
+    Public Sub New(ByVal File As System.IO.FileInfo, ByVal Source As DataSet)
         ' The collection works on the first table only; the DataSet is kept so Save can write
         ' every table back to the same file.
         MyBase.New(Source.Tables(0))

@@ -61,7 +61,7 @@ Namespace Objects
 
 #Region "Public Properties:"
 
-        Public Property CacheUpdates() As Boolean
+        Public Property CacheUpdates() As Boolean Implements IDataRowItem.CacheUpdates
 
             Get
 

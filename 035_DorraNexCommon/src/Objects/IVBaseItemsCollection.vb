@@ -1,7 +1,7 @@
 Option Compare Text
 
 Imports System, System.IO, System.Threading
-Imports BriroZo.Data, BriroZo.Objects, BriroZo.IO
+Imports BriroZo.Data, BriroZo.Objects, BriroZo.Utils.IO
 Imports DorraNex.Common.Enums
 Imports DorraNex.Common.Exceptions, DorraNex.Common
 
@@ -201,7 +201,7 @@ Namespace Objects
 
         End Property
 
-        Public ReadOnly Property DataFile() As IO.FileInfo
+        Public ReadOnly Property DataFile() As System.IO.FileInfo
 
             Get
 

@@ -1,5 +1,5 @@
 Imports System.io, System.Reflection
-Imports BriroZo.IO, BriroZo.Text
+Imports BriroZo.Utils.IO, BriroZo.Text
 Imports DorraNex.Common.Interfaces
 
 Namespace Objects

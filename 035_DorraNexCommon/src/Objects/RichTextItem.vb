@@ -13,8 +13,8 @@ Namespace Objects
 
       Protected Friend Sub New(ContainingCollection As IVBaseItemsCollection, Key As String)
          MyBase.New(ContainingCollection, Key)
-         m_ContentFile = IO.GetFileInDir(Directory, "Content.rtf", False)
-         If m_ContentFile.Exists Then m_Contents = IO.ReadTextFileContents(m_ContentFile)
+         m_ContentFile = BriroZo.Utils.IO.GetFileInDir(Directory, "Content.rtf", False)
+         If m_ContentFile.Exists Then m_Contents = BriroZo.Utils.IO.ReadTextFileContents(m_ContentFile)
       End Sub
 
       Public Property Content As String
@@ -23,7 +23,7 @@ Namespace Objects
          End Get
          Set(value As String)
             m_Contents = value
-            IO.WriteTextFileContents(m_ContentFile, m_Contents)
+            BriroZo.Utils.IO.WriteTextFileContents(m_ContentFile, m_Contents)
          End Set
       End Property
 

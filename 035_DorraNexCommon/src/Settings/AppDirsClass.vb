@@ -28,7 +28,7 @@ Namespace Settings
       End Function
 
       Private Sub New()
-         BaseAppPath = IO.FixPath(Application.StartupPath, True)
+         BaseAppPath = BriroZo.Utils.IO.FixPath(Application.StartupPath, True)
 
          'initialize all directories
          m_MainExeDir = InitDir(BaseAppPath)
@@ -61,7 +61,7 @@ Namespace Settings
       End Function
 
       Public Function MainExeDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_MainExeDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_MainExeDir, FileName, FileMustExist)
       End Function
 
       'backup dir
@@ -70,7 +70,7 @@ Namespace Settings
       End Function
 
       Public Function BackupsDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_BackupsDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_BackupsDir, FileName, FileMustExist)
       End Function
 
       'image dir
@@ -79,7 +79,7 @@ Namespace Settings
       End Function
 
       Public Function ImagesDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_ImagesDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_ImagesDir, FileName, FileMustExist)
       End Function
 
       'inspection dir
@@ -88,7 +88,7 @@ Namespace Settings
       End Function
 
       Public Function InspectionsDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_InspectionsDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_InspectionsDir, FileName, FileMustExist)
       End Function
 
       'libraries dir
@@ -97,7 +97,7 @@ Namespace Settings
       End Function
 
       Public Function LibrariesDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_LibrariesDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_LibrariesDir, FileName, FileMustExist)
       End Function
 
       'lookup dir
@@ -106,7 +106,7 @@ Namespace Settings
       End Function
 
       Public Function LookupsDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_LookupsDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_LookupsDir, FileName, FileMustExist)
       End Function
 
       'schemas dir
@@ -115,7 +115,7 @@ Namespace Settings
       End Function
 
       Public Function SchemasDir(Filename As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_SchemasDir, Filename, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_SchemasDir, Filename, FileMustExist)
       End Function
 
       'settings dir
@@ -124,7 +124,7 @@ Namespace Settings
       End Function
 
       Public Function SettingsDir(Filename As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_SettingsDir, Filename, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_SettingsDir, Filename, FileMustExist)
       End Function
 
       'sounds dir
@@ -133,7 +133,7 @@ Namespace Settings
       End Function
 
       Public Function SoundsDir(FileName As String, Optional FileMustExist As Boolean = True) As FileInfo
-         Return IO.GetFileInDir(m_SoundsDir, FileName, FileMustExist)
+         Return BriroZo.Utils.IO.GetFileInDir(m_SoundsDir, FileName, FileMustExist)
       End Function
 
    End Class

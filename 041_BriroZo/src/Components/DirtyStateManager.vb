@@ -61,7 +61,8 @@ Namespace Components
                 ' While disabled, the new value is discarded rather than stored for later.
                 If Not _Enabled Then Exit Property
                 ' deal with uninitialized static var state
-                If Not Prev.Equals(_IsDirty) Then
+                If Not Prev.Equals(Value) Then
+                    Prev = Value
                     ' Assigned before the buttons are touched, because the lines below read
                     ' IsDirty and must see the new value.
                     _IsDirty = Value

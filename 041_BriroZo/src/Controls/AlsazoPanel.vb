@@ -29,6 +29,18 @@ Public Class AlsazoPanel
         Sunken = 7
         SunkenInner = 8
         SunkenOuter = 9
+        ' The callers' other names, each drawn as the Border3DStyle it reads as.
+        [Single] = Flat
+        EtchedIn = Etched
+        Dent = Etched
+        EtchedOut = Bump
+        Inset = Sunken
+        BevelInset = Sunken
+        InsetThin = SunkenOuter
+        Outset = Raised
+        OutsetDouble = Raised
+        BevelRaisedFixed = Raised
+        RaisedInset = RaisedInner
     End Enum
     Private _OuterBorderStyle As PanelBorderStyle = PanelBorderStyle.Raised
     Public Property OuterBorderStyle() As PanelBorderStyle

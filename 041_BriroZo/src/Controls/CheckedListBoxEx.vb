@@ -167,11 +167,11 @@ Public Class CheckedListBoxEx
     <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Always), _
     System.ComponentModel.Browsable(False), _
     System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public Property ItemStringCollection() As Collections.Specialized.StringCollection
+    Public Property ItemStringCollection() As System.Collections.Specialized.StringCollection
         Get
             Return Utils.Text.TextBlockToStringCollection(Me.Text)
         End Get
-        Set(ByVal Value As Collections.Specialized.StringCollection)
+        Set(ByVal Value As System.Collections.Specialized.StringCollection)
             ' Goes through Text, so the same trimming, blank-line dropping and clearing apply.
             Me.Text = Utils.Text.StringCollectionToTextBlock(Value)
         End Set

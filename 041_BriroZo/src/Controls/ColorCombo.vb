@@ -63,7 +63,7 @@ Namespace Controls
             SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
 
             ' Set draw mode.
-            MyBase.DrawMode = Windows.Forms.DrawMode.OwnerDrawVariable
+            MyBase.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawVariable
 
         End Sub
 #End Region
@@ -261,6 +261,18 @@ Namespace Controls
                     ' Default processing.
                     MyBase.WndProc(m)
             End Select
+        End Sub
+#End Region
+
+#Region " On Size Changed "
+        ''' <summary>
+        ''' The edit area lies inside the 2-pixel frame, left of the drop-down button; the edit swatch
+        ''' sits at its left end, SwatchWidth wide.
+        ''' </summary>
+        Protected Overrides Sub OnSizeChanged(ByVal e As System.EventArgs)
+            MyBase.OnSizeChanged(e)
+            EditClipRect = New Rectangle(2, 2, System.Math.Max(0, ClientSize.Width - SystemInformation.VerticalScrollBarWidth - 4), System.Math.Max(0, ClientSize.Height - 4))
+            EditSwatchRect = New Rectangle(EditClipRect.Left + 1, EditClipRect.Top + 1, _SwatchWidth, System.Math.Max(0, EditClipRect.Height - 2))
         End Sub
 #End Region
 

@@ -56,7 +56,7 @@ Namespace Controls
             SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
 
             ' Set draw mode.
-            MyBase.DrawMode = Windows.Forms.DrawMode.OwnerDrawVariable
+            MyBase.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawVariable
         End Sub
 #End Region
 

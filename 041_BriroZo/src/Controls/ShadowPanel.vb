@@ -149,7 +149,12 @@ Namespace Controls
 
 #Region "Nonbrowsable but serializeable properties: Padding"
 
-        Private DefaultPadding As Padding
+        Private DefaultPadding As New Padding(0)
+
+        ''' <summary>Starts with the default Padding, which keeps the 2-pixel band of the outline and shadow.</summary>
+        Public Sub New()
+            Padding = DefaultPadding
+        End Sub
 
         ''' <summary>Gets or sets the padding of the ShadowPanel. It currently does not work yet.</summary>
         Public Shadows Property Padding() As Padding
@@ -172,8 +177,7 @@ Namespace Controls
         End Property
         ''' <summary>Resets the Padding to the default value.</summary>
         Public Sub ResetPadding()
-            ' DefaultPadding is never assigned, so this sets the public value to zero and the base
-            ' Padding to 2 on each side.
+            ' The public value goes back to zero and the base Padding to 2 on each side.
             Padding = DefaultPadding
         End Sub
         ''' <summary>Used by designers to determine whether or not to serialize Padding changes.</summary>

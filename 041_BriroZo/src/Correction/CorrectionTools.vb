@@ -49,6 +49,8 @@ Namespace Correction
             Never
             CancelOnly
             Always
+            ' 023's name for a check that speaks up only when it had something to say: after a cancel.
+            WhenSuggested = CancelOnly
         End Enum
 
         Private Shared WithEvents SpellChecker As New C1.Win.C1Spell.C1Spell

@@ -10,6 +10,11 @@ Namespace Enums
         Size = 2
         WindowState = 4
         All = Location Or Size Or WindowState
+        ' Centred forms keep the start position they were given and take back their size only.
+        Center = Size
+        CenterParent = Size
+        NormalCentered = Size
+        MainFormPositionStyle = All
     End Enum
 
     Public Enum IsDirtyEnum
@@ -28,6 +33,18 @@ Namespace Enums
     Public Enum EditModeEnum
         AddNew
         Update
+        ' The callers' other names for the two modes, and None for no edit under way.
+        Add = AddNew
+        AddMode = AddNew
+        AddNewItem = AddNew
+        Create = AddNew
+        CreateNew = AddNew
+        [New] = AddNew
+        NewItem = AddNew
+        Edit = Update
+        EditMode = Update
+        EditSingleItem = Update
+        None = 2
     End Enum
 
     <CLSCompliant(True)> _
@@ -35,6 +52,8 @@ Namespace Enums
         Loaded
         Cleared
         Reset
+        Initialized = Loaded
+        Uninitialized = Cleared
     End Enum
 
     Public Enum TestCondition
@@ -48,12 +67,21 @@ Namespace Enums
         Hover
         Pressed
         Disabled
+        Hot = Hover
+        ' 003's close button: Up is the hovered look, Down the pressed one, Current redraws the last.
+        Up = Hover
+        Down = Pressed
+        Current = Last
     End Enum
 
     Public Enum CheckModeEnum
         CheckAll = 1
         UncheckAll = 0
         ToggleChecked = -1
+        Checked = CheckAll
+        Unchecked = UncheckAll
+        Toggle = ToggleChecked
+        ParentFilter = 2
     End Enum
 
     Public Enum CharClassEnum
@@ -81,6 +109,8 @@ Namespace Enums
     Public Enum ImageTypeEnum
         [Default]
         Custom
+        Embedded = [Default]
+        None = 2
     End Enum
 
     Public Enum MoveCopyModeEnum
@@ -91,6 +121,8 @@ Namespace Enums
     Public Enum DeleteTypeEnum
         Normal
         Strong
+        Delete = Normal
+        ItemByAction = 2
     End Enum
 
     Public Enum TrueFalseNotSetEnum
@@ -109,11 +141,16 @@ Namespace Enums
         ''' </summary>
         MoveUp = -1
         MoveDown = 1
+        Up = MoveUp
+        Down = MoveDown
     End Enum
 
     Public Enum ImageResizeQuality
         Fast
         HighQuality
+        Low = Fast
+        High = HighQuality
+        Better = HighQuality
     End Enum
 
     Public Enum ToggleBoolean
@@ -128,6 +165,22 @@ Namespace Enums
         Plural
         Possessive
         Data
+        ' The callers' other names: each reads as one of the four above, but PluralPossessive.
+        Name = Singular
+        Normal = Singular
+        Lower = Singular
+        Proper = Singular
+        Display = Singular
+        DisplayName = Singular
+        TypeName = Singular
+        UpperSingular = Singular
+        CollectionName = Plural
+        UpperPlural = Plural
+        SinglePossessive = Possessive
+        PossessiveSingular = Possessive
+        DataName = Data
+        PluralPossessive = 4
+        PossessivePlural = PluralPossessive
     End Enum
 
     <CLSCompliant(True)> _
@@ -152,6 +205,33 @@ Namespace Enums
         ''' </summary>
         ProportionateZoomOnly = &H5
         ProportionateShrinkOnly = &H6
+        MaintainAspectRatio = MaintainProportions
+        ReduceOnly = ProportionateShrinkOnly
+        Fit = ZoomOrShrink Or MaintainProportions
+        ''' <summary>
+        ''' Scales in proportion until the target is covered, then cuts the overhang equally from both sides.
+        ''' </summary>
+        CropToFill = &H8
+    End Enum
+
+    ' From the old top-level class Enums (Enums.vb, out of the build), whose callers name them here.
+    Public Enum LineFormatStyleEnum
+        SingleLine = -1
+        MultiLine = 0
+        LabelOnEnd = 1
+        LineFormat_SingleLine = SingleLine
+    End Enum
+
+    Public Enum TriStateEnum
+        [True] = -1
+        [False] = 0
+        Unknown = -2
+    End Enum
+
+    Public Enum TrueFalseUnknownEnum
+        [True] = TriStateEnum.True
+        [False] = TriStateEnum.False
+        Unknown = 2
     End Enum
 
     <Flags()> _

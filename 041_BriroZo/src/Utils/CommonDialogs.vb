@@ -62,7 +62,7 @@ Public Class CommonDialogs
             .Multiselect = False
             .Title = Title
             ' Only OK returns a path; a cancel falls through to Nothing.
-            If .ShowDialog = Windows.Forms.DialogResult.OK Then Return .FileName
+            If .ShowDialog = System.Windows.Forms.DialogResult.OK Then Return .FileName
         End With
         Return Nothing
     End Function
@@ -82,7 +82,7 @@ Public Class CommonDialogs
             .Multiselect = True
             .Title = Title
             ' S stays Nothing unless the user confirms with OK.
-            If .ShowDialog = Windows.Forms.DialogResult.OK Then S = .FileNames
+            If .ShowDialog = System.Windows.Forms.DialogResult.OK Then S = .FileNames
         End With
 
         Return S

@@ -192,5 +192,74 @@ Public Class Text
     End Class
 
 #End Region
+
+    ' From the old top-level class Text (Text.vb, out of the build), whose callers use it.
+	''' <summary>
+	''' Joins trimmed values with vbCrLf and skips any that trim to empty. A null value throws.
+	''' </summary>
+	Public Class StringStacker
+		Private sbThis As New StringBuilder()
+
+		Public Shared Function Stack(ByVal ParamArray Values() As String) As String
+			Dim ss As New StringStacker("")
+			Dim value As String
+
+			For Each value In Values
+				' The empty second argument trims to nothing and adds no line.
+				ss.AddString(value, "")
+			Next
+
+			Return (ss.ToString())
+		End Function
+
+		Public Sub New(ByVal ParamArray Values() As String)
+			AddString(Values)
+		End Sub
+
+		Public Function AddString(ByVal ParamArray Values() As String) As Object
+			Dim value As String
+			For Each value In Values
+				value = value.Trim()
+
+				If (value.Length > 0) Then
+					With sbThis
+						If (.Length > 0) Then .Append(vbCrLf)
+						.Append(value)
+					End With
+				End If
+			Next
+
+			Return (sbThis.Length)
+		End Function
+
+		Public Function AddStringWithLabel(ByVal Text As String, ByVal Prefix As String) As Integer
+			Return (AddStringWithLabel(Text, Prefix, ""))
+		End Function
+
+		''' <summary>
+		''' Prefix and Suffix are added untrimmed, and only when Text is not empty after
+		''' trimming.
+		''' </summary>
+		Public Function AddStringWithLabel(ByVal Text As String, ByVal Prefix As String, ByVal Suffix As String) As Integer
+			Text = Text.Trim()
+
+			With sbThis
+				If (Text.Length > 0) Then
+					If (.Length > 0) Then .Append(vbCrLf)
+					.Append(Prefix & Text & Suffix)
+				End If
+
+				Return (.Length)
+			End With
+		End Function
+
+		Public Overrides Function ToString() As String
+			Return (sbThis.ToString())
+		End Function
+
+		Public Sub Reset()
+			sbThis = New StringBuilder()
+		End Sub
+	End Class
 End Class
 End Namespace

@@ -67,6 +67,17 @@ Public NotInheritable Class GDI
     ''' copy. The caller must not dispose the source while still using the result.
     ''' </summary>
     Public Shared Function ResizeImage(ByVal SourceImage As Image, ByVal TargetSize As Size, Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions, Optional ByVal ImageQuality As ImageResizeQuality = ImageResizeQuality.HighQuality) As Image
+        If (ResizeMode And ResizeModeEnum.CropToFill) <> 0 Then
+            Dim Factor As Double = System.Math.Max(TargetSize.Width / SourceImage.Width, TargetSize.Height / SourceImage.Height)
+            Dim Scaled As New Size(CInt(SourceImage.Width * Factor), CInt(SourceImage.Height * Factor))
+            Dim Cropped As New Bitmap(TargetSize.Width, TargetSize.Height)
+            Using g As Graphics = Graphics.FromImage(Cropped)
+                If ImageQuality <> ImageResizeQuality.Fast Then g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                g.DrawImage(SourceImage, (TargetSize.Width - Scaled.Width) \ 2, (TargetSize.Height - Scaled.Height) \ 2, Scaled.Width, Scaled.Height)
+            End Using
+            Return Cropped
+        End If
+
         Dim Size As Size = AdjustSize(SourceImage.Size, TargetSize, ResizeMode)
 
         'The adjusted size matches the original resolution, return the SourceImage that was passed in

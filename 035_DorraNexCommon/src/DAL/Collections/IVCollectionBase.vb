@@ -761,7 +761,7 @@ Namespace DAL.Collections
 
             Catch ex As Exception
                 ' If this database exception occurred, it should us back out (leaving the cur row to be the one that caused the erro)
-                If AddedRow Then Utils.Data.RemoveRow(Row, True)
+                If AddedRow Then BriroZo.Utils.Data.RemoveRow(Row, True)
                 Throw ex
             End Try
 

@@ -42,7 +42,7 @@ Public Class SelectLibraryDialog
     ''' </summary>
     Public Shared Function Display(ByVal Libraries As DAL.Collections.IVCollectionBase, ByVal SelectedLibrary As ILibrary, Optional ByVal ParentForm As Form = Nothing) As ILibrary
         Dim mForm As New SelectLibraryDialog(Libraries, SelectedLibrary)
-        If Utils.UI.Forms.Display(mForm, ParentForm) = System.Windows.Forms.DialogResult.OK Then
+        If BriroZo.Utils.UI.Forms.Display(mForm, ParentForm) = System.Windows.Forms.DialogResult.OK Then
             Return mForm.SelectedLibraryRow
         Else
             Return Nothing

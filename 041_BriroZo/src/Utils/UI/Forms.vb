@@ -125,7 +125,7 @@ Namespace Utils.UI
             ''' <summary>
             ''' For App.exe the file is App.exe.WindowState.
             ''' </summary>
-            Public Shared ReadOnly DataFile As New System.IO.FileInfo(Windows.Forms.Application.ExecutablePath & ".WindowState")
+            Public Shared ReadOnly DataFile As New System.IO.FileInfo(System.Windows.Forms.Application.ExecutablePath & ".WindowState")
 
             Shared Sub New()
 

@@ -113,12 +113,12 @@ Namespace Utils.UI
                 ' A bottom-docked strip gets a line on its top edge and a top-docked strip one on
                 ' its bottom edge. Other docks get no line.
                 Select Case e.ToolStrip.Dock
-                    Case Windows.Forms.DockStyle.Bottom
+                    Case System.Windows.Forms.DockStyle.Bottom
                         ' A pen width of 0 draws a one-pixel line.
                         Using outline As Pen = New Pen(SystemColors.Control, 0)
                             e.Graphics.DrawLine(outline, 0, 0, bounds.Width, 0)
                         End Using
-                    Case Windows.Forms.DockStyle.Top
+                    Case System.Windows.Forms.DockStyle.Top
                         Using outline As Pen = New Pen(SystemColors.ControlDark, 0)
                             e.Graphics.DrawLine(outline, 0, bounds.Height - 1, bounds.Width, bounds.Height - 1)
                         End Using

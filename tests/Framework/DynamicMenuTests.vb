@@ -1,0 +1,67 @@
+Imports NUnit.Framework
+Imports BriroZo.DynamicMenus
+
+Namespace Framework
+    ''' <summary>The mouse menu editor (R17) keeps its rows in DynamicMenuData; text boxes show them through DynamicMenuManager.</summary>
+    <TestFixture()> Public Class DynamicMenuTests
+
+        Private Shared Store As String = Nothing
+
+        <OneTimeSetUp()> Public Sub Initialize()
+            Try
+                DynamicMenuData.InitializeDynamicMenus(Function() Store, Sub(XML As String) Store = XML)
+            Catch ex As Exception
+                ' Already set by an earlier fixture in this process; its store serves as well.
+            End Try
+        End Sub
+
+        <Test()> Public Sub SavedRowsComeBackAsAMenuForTheirGroup()
+            Dim Data As DynamicMenuData = Globals.MasterDynamicMenuData
+            Data.Items.Clear()
+            Dim Roof As DynamicMenuData.ItemsRow = Data.Items.AddItemsRow("Roof", 2, "TestGroup")
+            Data.Items.AddItemsRow("Cracked", 1, "TestGroup", Roof.ID)
+            Data.Items.AddItemsRow("Attic", 1, "TestGroup")
+            Data.Items.AddItemsRow("Elsewhere", 1, "OtherGroup")
+            Data.PersistMenuData()
+
+            ' A fresh load from the store, as at the next start.
+            Data.Items.Clear()
+            Data.ResetMenuData()
+            Assert.AreEqual(4, Data.Items.Rows.Count)
+
+            Dim Menu As New ContextMenuStrip()
+            Menu.Items.Add("Cut")
+            Dim Manager As New DynamicMenuManager()
+            Manager.SurroundingSeparators = DynamicMenuManager.SurroundingSeparatorsType.Both
+            Manager.ToolStrip = Menu
+            Manager.GroupName = "TestGroup"
+
+            Dim Texts As New List(Of String)
+            For Each Item As ToolStripItem In Menu.Items
+                Texts.Add(If(TypeOf Item Is ToolStripSeparator, "-", Item.Text))
+            Next
+            Assert.AreEqual(New String() {"Cut", "-", "Attic", "Roof", "-"}, Texts.ToArray())
+            Dim RoofItem As ToolStripMenuItem = DirectCast(Menu.Items(3), ToolStripMenuItem)
+            Assert.AreEqual("Cracked", RoofItem.DropDownItems(0).Text)
+
+            ' Changing the group takes the old group's items (and separators) out again.
+            Manager.GroupName = "OtherGroup"
+            Assert.AreEqual(4, Menu.Items.Count)
+            Assert.AreEqual("Elsewhere", Menu.Items(2).Text)
+        End Sub
+
+        <Test()> Public Sub LeafItemsRaiseItemClickWithTheirText()
+            Dim Data As DynamicMenuData = Globals.MasterDynamicMenuData
+            Data.Items.Clear()
+            Data.Items.AddItemsRow("Stained", 1, "ClickGroup")
+            Dim Menu As New ContextMenuStrip()
+            Dim Manager As New DynamicMenuManager()
+            Manager.ToolStrip = Menu
+            Manager.GroupName = "ClickGroup"
+            Dim Clicked As String = Nothing
+            AddHandler Manager.ItemClick, Sub(s, e) Clicked = e.Item.Text
+            Menu.Items(0).PerformClick()
+            Assert.AreEqual("Stained", Clicked)
+        End Sub
+    End Class
+End Namespace
