@@ -54,6 +54,11 @@ Public Class TOCItems
 
     End Sub
 
+    ''' <summary>Adds a top-level entry with its label as its text.</summary>
+    Public Sub SetTOCItemsRow(ByVal PageNumber As Integer, ByVal PageOffset As Single, ByVal Label As String)
+        Me.AddTOCItemsRow(PageNumber, PageOffset, Label, 0, Label)
+    End Sub
+
 End Class
 
   

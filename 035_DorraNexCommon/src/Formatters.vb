@@ -53,5 +53,21 @@ Public NotInheritable Class Formatters
                                          As String
     Return Format([DateTime], FormatString)
   End Function
+  ''' <summary>
+  ''' A North American number typed in any form: 10 digits give "(555) 123-4567", 7 digits
+  ''' "123-4567"; other text is returned trimmed, as typed.
+  ''' </summary>
+  Public Shared Function PhoneNumber(ByVal [Text] As String) As String
+    If [Text] Is Nothing Then Return String.Empty
+    Dim Digits As String = New String([Text].Where(AddressOf Char.IsDigit).ToArray())
+    Select Case Digits.Length
+      Case 10
+        Return String.Format("({0}) {1}-{2}", Digits.Substring(0, 3), Digits.Substring(3, 3), Digits.Substring(6))
+      Case 7
+        Return String.Format("{0}-{1}", Digits.Substring(0, 3), Digits.Substring(3))
+      Case Else
+        Return [Text].Trim
+    End Select
+  End Function
 #End Region
 End Class

@@ -55,6 +55,12 @@ Public Module Globals
             Return options
         End Get
     End Property
+
+    Public ReadOnly Property PrintFormatManager() As Objects.PrintFormatManagerClass
+        Get
+            Return Objects.PrintFormatManagerClass.GetSingleInstance()
+        End Get
+    End Property
 #End Region
 
 #Region " Company Info "

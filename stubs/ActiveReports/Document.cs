@@ -127,9 +127,9 @@ namespace DataDynamics.ActiveReports.Document
                 {
                     Page p = _pages[current];
                     GraphicsState st = e.Graphics.Save();
-                    e.Graphics.PageUnit = GraphicsUnit.Inch;
-                    e.Graphics.PageScale = 1f;
-                    p.DrawInches(e.Graphics);
+                    e.Graphics.PageUnit = GraphicsUnit.Pixel;
+                    float k = e.Graphics.DpiX;
+                    p.DrawPixels(e.Graphics, k, -e.PageSettings.HardMarginX / 100f * k, -e.PageSettings.HardMarginY / 100f * k);
                     e.Graphics.Restore(st);
                     current++;
                     e.HasMorePages = current <= to;
@@ -173,6 +173,9 @@ namespace DataDynamics.ActiveReports.Document
         /// <summary>The items drawn on this page, in drawing order (for exporters).</summary>
         public IList<PageItem> DrawItems { get { return Items.AsReadOnly(); } }
 
+        /// <summary>Draws everything on source over this page, at the same places.</summary>
+        public void Overlay(Page source) { Items.AddRange(source.Items); }
+
         public void AddBookmark(string label) { AddBookmark(label, 0f); }
         public void AddBookmark(string label, float offset) { PageBookmarks.Add(new Bookmark(label, offset)); }
 
@@ -190,20 +193,39 @@ namespace DataDynamics.ActiveReports.Document
         public void Draw(Graphics g, RectangleF bounds)
         {
             GraphicsState st = g.Save();
-            float scale = bounds.Width / (Width * g.DpiX);
-            g.PageUnit = GraphicsUnit.Inch;
-            g.PageScale = scale;
-            g.TranslateTransform(bounds.X / (scale * g.DpiX), bounds.Y / (scale * g.DpiY));
-            g.SetClip(new RectangleF(0, 0, Width, Height));
-            g.FillRectangle(Brushes.White, 0, 0, Width, Height);
-            DrawInches(g);
+            g.PageUnit = GraphicsUnit.Pixel;
+            g.SetClip(bounds);
+            g.FillRectangle(Brushes.White, bounds);
+            DrawPixels(g, bounds.Width / Width, bounds.X, bounds.Y);
             g.Restore(st);
         }
 
-        internal void DrawInches(Graphics g)
+        /// <summary>Paints the page with k pixels to the inch, its corner at (x, y).</summary>
+        internal void DrawPixels(Graphics g, float k, float x, float y)
         {
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            foreach (PageItem item in Items) item.Draw(g);
+            Scaler sc = new Scaler { K = k, X = x, Y = y, Dpi = g.DpiY };
+            foreach (PageItem item in Items) item.Draw(g, sc);
+        }
+    }
+
+    /// <summary>Maps page inches to pixels of a Graphics (kept in pixels, which libgdiplus handles best).</summary>
+    internal sealed class Scaler
+    {
+        public float K, X, Y, Dpi;
+        private readonly Dictionary<Font, Font> _fonts = new Dictionary<Font, Font>();
+        public PointF P(PointF p) { return new PointF(X + p.X * K, Y + p.Y * K); }
+        public RectangleF R(RectangleF r) { return new RectangleF(X + r.X * K, Y + r.Y * K, r.Width * K, r.Height * K); }
+        public float Pen(float points) { return Math.Max(points / 72f * K, 1f); }
+        public Font F(Font f)
+        {
+            Font s;
+            if (!_fonts.TryGetValue(f, out s))
+            {
+                s = new Font(f.FontFamily, Math.Max(f.SizeInPoints * K / Dpi, 0.5f), f.Style, GraphicsUnit.Point);
+                _fonts[f] = s;
+            }
+            return s;
         }
     }
 
@@ -211,7 +233,7 @@ namespace DataDynamics.ActiveReports.Document
     public abstract class PageItem
     {
         public RectangleF Bounds;
-        internal abstract void Draw(Graphics g);
+        internal abstract void Draw(Graphics g, Scaler s);
         internal abstract PageItem Moved(float dx, float dy);
     }
 
@@ -221,15 +243,23 @@ namespace DataDynamics.ActiveReports.Document
         public Font Font;
         public Color Color;
         public TextAlignment Alignment;
-        internal override void Draw(Graphics g)
+        /// <summary>Width of the text as laid out, in inches.</summary>
+        public float Width { get { return TextLayout.Measure(Text, Font).Width; } }
+        internal override void Draw(Graphics g, Scaler s)
         {
             using (SolidBrush b = new SolidBrush(Color))
             {
-                float w = TextLayout.Measure(Text, Font).Width;
+                float w = Width;
                 float x = Bounds.X;
                 if (Alignment == TextAlignment.Center) x += (Bounds.Width - w) / 2;
                 else if (Alignment == TextAlignment.Right) x += Bounds.Width - w;
-                g.DrawString(Text, Font, b, x, Bounds.Y, StringFormat.GenericTypographic);
+                // Text is cut off at the sides of its box, as a control's text is.
+                GraphicsState st = g.Save();
+                RectangleF clip = s.R(Bounds);
+                clip.Inflate(2, 2);
+                g.SetClip(clip, CombineMode.Intersect);
+                g.DrawString(Text, s.F(Font), b, s.P(new PointF(x, Bounds.Y)), StringFormat.GenericTypographic);
+                g.Restore(st);
             }
         }
         internal override PageItem Moved(float dx, float dy)
@@ -244,10 +274,10 @@ namespace DataDynamics.ActiveReports.Document
         public Color Color;
         /// <summary>Pen width in points.</summary>
         public float Weight;
-        internal override void Draw(Graphics g)
+        internal override void Draw(Graphics g, Scaler s)
         {
-            using (Pen p = new Pen(Color, Math.Max(Weight, 0.5f) / 72f))
-                g.DrawLine(p, From, To);
+            using (Pen p = new Pen(Color, s.Pen(Weight)))
+                g.DrawLine(p, s.P(From), s.P(To));
         }
         internal override PageItem Moved(float dx, float dy)
         {
@@ -262,11 +292,12 @@ namespace DataDynamics.ActiveReports.Document
         public Color Fill = Color.Transparent;
         public Color Line = Color.Transparent;
         public float Weight = 1f;
-        internal override void Draw(Graphics g)
+        internal override void Draw(Graphics g, Scaler s)
         {
-            if (Fill.A > 0) using (SolidBrush b = new SolidBrush(Fill)) g.FillRectangle(b, Bounds);
-            if (Line.A > 0) using (Pen p = new Pen(Line, Math.Max(Weight, 0.5f) / 72f))
-                    g.DrawRectangle(p, Bounds.X, Bounds.Y, Bounds.Width, Bounds.Height);
+            RectangleF r = s.R(Bounds);
+            if (Fill.A > 0) using (SolidBrush b = new SolidBrush(Fill)) g.FillRectangle(b, r);
+            if (Line.A > 0) using (Pen p = new Pen(Line, s.Pen(Weight)))
+                    g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height);
         }
         internal override PageItem Moved(float dx, float dy)
         {
@@ -277,7 +308,7 @@ namespace DataDynamics.ActiveReports.Document
     public sealed class ImageItem : PageItem
     {
         public Image Image;
-        internal override void Draw(Graphics g) { g.DrawImage(Image, Bounds); }
+        internal override void Draw(Graphics g, Scaler s) { g.DrawImage(Image, s.R(Bounds)); }
         internal override PageItem Moved(float dx, float dy)
         {
             ImageItem i = (ImageItem)MemberwiseClone(); i.Bounds.Offset(dx, dy); return i;

@@ -292,10 +292,16 @@ namespace DataDynamics.ActiveReports
             List<PageItem> items = new List<PageItem>();
             float h = Render(s, items);
             s.RaiseBeforePrint();
+            GroupHeader gh = s as GroupHeader;
             if (cols > 1) PlaceInColumn(s, items, h, d, cols);
             else
             {
                 FlushColumns();
+                // A group kept together starts on a new page when its header and first detail
+                // (at its designed height) would not fit on this one.
+                if (gh != null && gh.GroupKeepTogether != GroupKeepTogether.None && _detail != null && _detail.Visible && !_continuous
+                    && _y > _top + Eps && h + _detail.Height > _bottom - _y + Eps && h + _detail.Height <= _bottom - _top)
+                    _breakPending = true;
                 Place(s, items, h);
             }
             s.RaiseAfterPrint();

@@ -64,11 +64,18 @@ namespace DataDynamics.ActiveReports.Export.Pdf
                     f = new XFont(t.Font.FontFamily.Name, t.Font.SizeInPoints, st);
                     fonts[t.Font] = f;
                 }
-                double w = g.MeasureString(t.Text, f).Width;
+                // The line keeps the width it was laid out with (the fonts here may be wider or
+                // narrower than the layout's), and is cut off at the sides of its box.
+                double w = P(t.Width);
+                double pdfW = g.MeasureString(t.Text, f).Width;
                 double x = P(t.Bounds.X);
                 if (t.Alignment == TextAlignment.Center) x += (P(t.Bounds.Width) - w) / 2;
                 else if (t.Alignment == TextAlignment.Right) x += P(t.Bounds.Width) - w;
+                XGraphicsState saved = g.Save();
+                g.IntersectClip(new XRect(P(t.Bounds.X) - 1, P(t.Bounds.Y) - 1, P(t.Bounds.Width) + 2, P(t.Bounds.Height) + 2));
+                if (pdfW > 0 && w > 0) g.ScaleAtTransform(Math.Max(Math.Min(w / pdfW, 1.5), 0.5), 1, new XPoint(x, P(t.Bounds.Y)));
                 g.DrawString(t.Text, f, new XSolidBrush(C(t.Color)), x, P(t.Bounds.Y), XStringFormats.TopLeft);
+                g.Restore(saved);
                 return;
             }
             LineItem l = item as LineItem;

@@ -19,8 +19,9 @@ namespace DataDynamics.ActiveReports
             {
                 if (_g == null)
                 {
+                    // Measured in pixels and divided by the resolution: libgdiplus ignores PageUnit here.
                     _g = Graphics.FromImage(new Bitmap(1, 1));
-                    _g.PageUnit = GraphicsUnit.Inch;
+                    _g.PageUnit = GraphicsUnit.Pixel;
                 }
                 return _g;
             }
@@ -34,7 +35,7 @@ namespace DataDynamics.ActiveReports
                 float h = LineHeight(font);
                 if (string.IsNullOrEmpty(text)) return new SizeF(0, h);
                 SizeF s = G.MeasureString(text, font, PointF.Empty, StringFormat.GenericTypographic);
-                return new SizeF(s.Width, h);
+                return new SizeF(s.Width / G.DpiX, h);
             }
         }
 

@@ -756,7 +756,7 @@ namespace C1.Win.C1FlexGrid
             CellStyle style = GetCellStyleResolved(r, c);
             if (IsSelected(r, c))
             {
-                var hl = new CellStyle(this, null, style);
+                var hl = new CellStyle(null, null, style); // not owned: setting it repaints nothing
                 hl.BackColor = _styles.Highlight.BackColor; hl.ForeColor = _styles.Highlight.ForeColor;
                 style = hl;
             }
@@ -842,13 +842,18 @@ namespace C1.Win.C1FlexGrid
         private void DrawTreeGlyph(Graphics g, Row row, Rectangle sym)
         {
             var node = row.Node;
-            int cx = sym.Left + sym.Width / 2, cy = sym.Top + sym.Height / 2;
+            int indent = _tree.Indent, left = sym.Left - row._level * indent, cy = sym.Top + sym.Height / 2;
+            Func<int, int> lineX = lvl => left + Math.Max(0, lvl - 1) * indent + indent / 2;
+            int cx = sym.Left + indent / 2;
             if ((_tree.Style & TreeStyleFlags.Lines) != 0)
                 using (var p = new Pen(_tree.LineColor) { DashStyle = System.Drawing.Drawing2D.DashStyle.Dot })
                 {
-                    g.DrawLine(p, cx, cy, sym.Right, cy);
-                    if (node.GetNode(NodeTypeEnum.PreviousSibling) != null || node.Parent != null) g.DrawLine(p, cx, sym.Top, cx, cy);
-                    if (node.GetNode(NodeTypeEnum.NextSibling) != null) g.DrawLine(p, cx, cy, cx, sym.Bottom);
+                    int lx = lineX(row._level);
+                    g.DrawLine(p, lx, cy, sym.Right, cy);
+                    if (node.GetNode(NodeTypeEnum.PreviousSibling) != null || node.Parent != null) g.DrawLine(p, lx, sym.Top, lx, cy);
+                    if (node.GetNode(NodeTypeEnum.NextSibling) != null) g.DrawLine(p, lx, cy, lx, sym.Bottom);
+                    for (Node a = node.Parent; a != null; a = a.Parent)
+                        if (a.GetNode(NodeTypeEnum.NextSibling) != null) g.DrawLine(p, lineX(a.Level), sym.Top, lineX(a.Level), sym.Bottom);
                 }
             if ((_tree.Style & TreeStyleFlags.Symbols) != 0 && node.Children > 0)
             {

@@ -63,6 +63,20 @@ namespace TdsServer
 
         public Session(string database, int spid) { Spid = spid; Use(string.IsNullOrEmpty(database) ? "master" : database); }
 
+        // Catalog views that scripts use to ask whether an object exists.
+        static readonly string[] CatalogViews = {
+            "sys_objects AS SELECT name, rowid AS object_id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, CASE type WHEN 'view' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc, 1 AS schema_id FROM main.sqlite_master WHERE type IN ('table','view') UNION ALL SELECT name, -rowid, 'P', 'SQL_STORED_PROCEDURE', 1 FROM main.__procedures",
+            "sysobjects AS SELECT name, object_id AS id, type AS xtype, type FROM sys_objects",
+            "sys_tables AS SELECT name, object_id, 1 AS schema_id FROM sys_objects WHERE type = 'U'",
+            "sys_views AS SELECT name, object_id, 1 AS schema_id FROM sys_objects WHERE type = 'V'",
+            "sys_procedures AS SELECT name, object_id, 1 AS schema_id FROM sys_objects WHERE type = 'P'",
+            "sys_indexes AS SELECT i.name AS name, t.rowid AS object_id FROM main.sqlite_master i JOIN main.sqlite_master t ON t.name = i.tbl_name AND t.type = 'table' WHERE i.type = 'index'",
+            "sys_columns AS SELECT m.rowid AS object_id, p.name AS name, p.cid + 1 AS column_id FROM main.sqlite_master m, pragma_table_info(m.name) p WHERE m.type = 'table'",
+            "information_schema_tables AS SELECT 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND name <> '__procedures'",
+            "information_schema_columns AS SELECT 'dbo' AS TABLE_SCHEMA, m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, lower(p.type) AS DATA_TYPE, CASE p.[notnull] WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE FROM main.sqlite_master m, pragma_table_info(m.name) p WHERE m.type = 'table'",
+            "information_schema_routines AS SELECT 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, 'PROCEDURE' AS ROUTINE_TYPE FROM main.__procedures",
+        };
+
         public static string DbPath(string name) { return Path.Combine(DataDir, name + ".db"); }
 
         public void Use(string name)
@@ -74,6 +88,7 @@ namespace TdsServer
             db.Exec("PRAGMA foreign_keys=ON");
             db.Exec("CREATE TABLE IF NOT EXISTS __procedures (name TEXT PRIMARY KEY COLLATE NOCASE, source TEXT)");
             db.CreateFunction("db_name", 0, a => name);
+            foreach (var v in CatalogViews) db.Exec("CREATE TEMP VIEW IF NOT EXISTS " + v);
             var old = Database;
             if (Db != null) Db.Dispose();
             Db = db; Database = name;
@@ -499,8 +514,32 @@ namespace TdsServer
                 return;
             }
             int changes;
+            List<Tok> outputInto = null;
+            bool returning = false;
+            if (first == "INSERT" || first == "UPDATE" || first == "DELETE") toks = OutputClause(toks, out returning, out outputInto);
             var sql = Translator.Translate(toks, VarTypes(f));
             var raw = Exec(sql, f, out changes);
+            if (returning)
+            {
+                changes = raw == null ? 0 : raw.Rows.Count;
+                if (outputInto != null && raw != null)
+                {
+                    var ins = new List<Tok> { new Tok(TK.Word, "INSERT", 0, 0), new Tok(TK.Word, "INTO", 0, 0) };
+                    ins.AddRange(outputInto);
+                    var head = Translator.Translate(ins, VarTypes(f));
+                    var vals = string.Join(", ", Enumerable.Range(0, raw.Names.Length).Select(x => "@__o" + x));
+                    foreach (var row in raw.Rows)
+                    {
+                        var binder = Binder(f);
+                        Db.Execute(head + " VALUES (" + vals + ")", nm => nm.StartsWith("@__o") ? row[int.Parse(nm.Substring(4))] : binder(nm), out _c);
+                    }
+                }
+                else if (raw != null)
+                {
+                    Sink.Result(Values.Build(raw));
+                }
+                raw = null;
+            }
             if (raw != null && raw.Names.Length > 0 && (first == "SELECT" || first == "WITH" || first == "VALUES" || first == "PRAGMA"))
             {
                 var rs = Values.Build(raw);
@@ -518,6 +557,46 @@ namespace TdsServer
                 return;
             }
             Sink.Done(0, null, f.InProc);
+        }
+
+        /// <summary>Moves "OUTPUT inserted.x, ... [INTO target (cols)]" to SQLite's RETURNING.</summary>
+        static List<Tok> OutputClause(List<Tok> toks, out bool returning, out List<Tok> into)
+        {
+            returning = false; into = null;
+            int d = 0, at = -1;
+            for (int i = 0; i < toks.Count; i++)
+            {
+                if (toks[i].K == TK.LParen) d++; else if (toks[i].K == TK.RParen) d--;
+                else if (d == 0 && toks[i].Is("OUTPUT")) { at = i; break; }
+            }
+            if (at < 0) return toks;
+            int end = at + 1; d = 0;
+            for (; end < toks.Count; end++)
+            {
+                var k = toks[end];
+                if (k.K == TK.LParen) d++; else if (k.K == TK.RParen) d--;
+                else if (d == 0 && (k.Is("INTO") || k.Is("VALUES") || k.Is("SELECT") || k.Is("FROM") || k.Is("WHERE") || k.Is("DEFAULT"))) break;
+            }
+            var items = new List<Tok>();
+            for (int i = at + 1; i < end; i++)
+            {
+                if ((toks[i].Is("INSERTED") || toks[i].Is("DELETED")) && i + 1 < end && toks[i + 1].K == TK.Dot) { i++; continue; }
+                items.Add(toks[i]);
+            }
+            int resume = end;
+            if (end < toks.Count && toks[end].Is("INTO"))
+            {
+                int s = end + 1, e = s + 1;
+                while (e < toks.Count && toks[e].K == TK.Dot) e += 2;
+                if (e < toks.Count && toks[e].K == TK.LParen) { while (toks[e].K != TK.RParen) e++; e++; }
+                into = toks.GetRange(s, e - s);
+                resume = e;
+            }
+            var o = toks.Take(at).Concat(toks.Skip(resume)).ToList();
+            o.Add(new Tok(TK.Word, "RETURNING", 0, 0));
+            o.AddRange(items);
+            returning = true;
+            return o;
         }
 
         void AlterTable(List<Tok> toks, Frame f)

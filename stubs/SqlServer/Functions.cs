@@ -129,6 +129,23 @@ namespace TdsServer
                     default: return null;
                 }
             });
+            db.CreateFunction("__xml_value", 3, a =>
+            {
+                var n = XmlSelect(a[0], a[1]);
+                if (n == null) return null;
+                var v = Values.ToVarType(n.InnerText, Values.ToText(a[2]));
+                return v is DateTime || v is Guid || v is decimal ? Values.ToText(v) : v;
+            });
+            db.CreateFunction("__xml_exist", 2, a => XmlSelect(a[0], a[1]) == null ? 0L : 1L);
+            db.CreateFunction("stuff", 4, a =>
+            {
+                if (a[0] == null || a[1] == null || a[2] == null) return null;
+                var str = Values.ToText(a[0]); int st = (int)Values.ToLong(a[1]) - 1, n = (int)Values.ToLong(a[2]);
+                if (st < 0 || st > str.Length) return null;
+                return str.Substring(0, st) + (Values.ToText(a[3]) ?? "") + str.Substring(Math.Min(str.Length, st + n));
+            });
+            db.CreateFunction("upper", 1, a => a[0] == null ? null : Values.ToText(a[0]).ToUpperInvariant());
+            db.CreateFunction("lower", 1, a => a[0] == null ? null : Values.ToText(a[0]).ToLowerInvariant());
             db.CreateFunction("user_name", 0, a => "dbo");
             db.CreateFunction("suser_sname", 0, a => "sa");
             db.CreateFunction("system_user", 0, a => "sa");
@@ -153,6 +170,14 @@ namespace TdsServer
             };
             db.CreateFunction("object_id", 1, objectId);
             db.CreateFunction("object_id", 2, objectId);
+        }
+
+        static System.Xml.XmlNode XmlSelect(object xml, object xpath)
+        {
+            if (xml == null || xpath == null) return null;
+            var doc = new System.Xml.XmlDocument();
+            try { doc.LoadXml(Values.ToText(xml)); } catch (System.Xml.XmlException) { return null; }
+            return doc.SelectSingleNode(Values.ToText(xpath));
         }
 
         static string Left(string s, int n) { return n >= s.Length ? s : s.Substring(0, Math.Max(0, n)); }

@@ -88,8 +88,7 @@ namespace TdsServer
                     if ((u == "EXEC" || u == "EXECUTE") && !sawValues && !sawSelect) { sawSelect = true; continue; }
                 }
                 if (kind == "UPDATE" && u == "SET" && !sawSet) { sawSet = true; continue; }
-                if ((u == "DELETE" || u == "UPDATE" || u == "SET") && (pu == "ON" || pu == "DELETE" || pu == "UPDATE")) continue;
-                if (u == "SET" && pu == "ON") continue;
+                if ((kind == "CREATE" || kind == "ALTER") && (u == "DELETE" || u == "UPDATE" || u == "SET") && (pu == "ON" || pu == "DELETE" || pu == "UPDATE")) continue;
                 if (kind == "CURSOR" && u == "SELECT" && pu == "FOR") continue;
                 if (kind == "CURSOR" && u == "UPDATE" && pu == "FOR") continue;
                 return i;

@@ -46,6 +46,8 @@ namespace TdsServer
 
         public delegate void FuncCallback(IntPtr ctx, int argc, IntPtr argv);
         [DllImport(Lib)] public static extern int sqlite3_create_function_v2(IntPtr db, byte[] name, int nArg, int eTextRep, IntPtr app, FuncCallback xFunc, IntPtr xStep, IntPtr xFinal, IntPtr xDestroy);
+        public delegate int CollateCallback(IntPtr arg, int len1, IntPtr s1, int len2, IntPtr s2);
+        [DllImport(Lib)] public static extern int sqlite3_create_collation(IntPtr db, byte[] name, int eTextRep, IntPtr arg, CollateCallback cmp);
         [DllImport(Lib)] public static extern int sqlite3_value_type(IntPtr v);
         [DllImport(Lib)] public static extern long sqlite3_value_int64(IntPtr v);
         [DllImport(Lib)] public static extern double sqlite3_value_double(IntPtr v);
@@ -94,7 +96,17 @@ namespace TdsServer
             if (rc != 0) throw new SqliteException(rc, "cannot open " + path);
             Native.sqlite3_busy_timeout(Handle, 30000);
             Functions.Register(this);
+            // Text compares case-insensitively beyond ASCII, as SQL Server's default collation does.
+            Native.sqlite3_create_collation(Handle, Native.Z("NOCASE"), 1, IntPtr.Zero, nocase);
         }
+
+        static readonly Native.CollateCallback nocase = (arg, l1, p1, l2, p2) =>
+        {
+            var a = new byte[l1]; var b = new byte[l2];
+            if (l1 > 0) Marshal.Copy(p1, a, 0, l1);
+            if (l2 > 0) Marshal.Copy(p2, b, 0, l2);
+            return Math.Sign(string.Compare(Encoding.UTF8.GetString(a), Encoding.UTF8.GetString(b), StringComparison.OrdinalIgnoreCase));
+        };
 
         public void CreateFunction(string name, int nArg, Func<object[], object> f)
         {

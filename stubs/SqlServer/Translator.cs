@@ -55,6 +55,8 @@ namespace TdsServer
                 if (toks[i].Is("CLUSTERED") || toks[i].Is("NONCLUSTERED")) i++;
                 if (toks[i].Is("INDEX")) return CreateIndex(toks, varType);
             }
+            if (toks.Count > 3 && toks[0].Is("UPDATE")) toks = UpdateFrom(toks);
+            if (toks.Count > 3 && toks[0].Is("DELETE")) toks = DeleteFrom(toks);
             if (toks.Count >= 1 && toks[0].Is("TRUNCATE"))
                 return "DELETE FROM " + Expr(toks.Skip(2).ToList(), varType);
             return Expr(toks, varType);
@@ -134,7 +136,16 @@ namespace TdsServer
                     case TK.Num: o.Add(k.T); continue;
                     case TK.Comma: o.Add(","); continue;
                     case TK.Semi: continue;
-                    case TK.Dot: o.Add("."); continue;
+                    case TK.Dot:
+                        if (next != null && (next.Is("value") || next.Is("exist")) && i + 2 < b && toks[i + 2].K == TK.LParen && o.Count > 0)
+                        {
+                            // xmlcolumn.value('xpath', 'type') / .exist('xpath')
+                            var col = o[o.Count - 1]; o.RemoveAt(o.Count - 1);
+                            if (o.Count >= 2 && o[o.Count - 1] == ".") { col = o[o.Count - 2] + "." + col; o.RemoveRange(o.Count - 2, 2); }
+                            o.Add("__xml_" + next.T.ToLowerInvariant()); o.Add("("); o.Add(col); o.Add(",");
+                            depth++; i += 2; continue;
+                        }
+                        o.Add("."); continue;
                     case TK.LParen: depth++; o.Add("("); continue;
                     case TK.RParen:
                         if (limits.Count > 0 && limits.Peek().Key == depth) o.Add(limits.Pop().Value);
@@ -153,6 +164,8 @@ namespace TdsServer
                             o.Add(k.T); continue;
                         }
                     case TK.Quoted:
+                        if (next != null && next.K == TK.Dot && i + 2 < b && (k.T.Equals("sys", StringComparison.OrdinalIgnoreCase) || k.T.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase)))
+                        { o.Add(Quote(k.T.ToLowerInvariant() + "_" + toks[i + 2].T.ToLowerInvariant())); i += 2; continue; }
                         if (next != null && next.K == TK.Dot && (k.T.Equals("dbo", StringComparison.OrdinalIgnoreCase))) { i++; continue; }
                         if (next != null && next.K == TK.Dot && i + 3 < b && toks[i + 2].T.Equals("dbo", StringComparison.OrdinalIgnoreCase) && toks[i + 3].K == TK.Dot) { i += 3; continue; }
                         if (next != null && next.K == TK.Dot && i + 2 < b && toks[i + 2].K == TK.Dot) { i += 2; continue; }
@@ -212,6 +225,118 @@ namespace TdsServer
                 if (k.T.Length > 0) o.Add(k.T);
             }
             while (limits.Count > 0) o.Add(limits.Pop().Value);
+        }
+
+        static readonly HashSet<string> JoinWords = new HashSet<string>(StringComparer.OrdinalIgnoreCase) { "INNER", "LEFT", "RIGHT", "FULL", "CROSS", "JOIN", "OUTER", "ON", "WHERE", "ORDER", "GROUP", "OPTION", "WITH" };
+
+        static List<int> TopWords(List<Tok> toks, string word)
+        {
+            var r = new List<int>(); int d = 0;
+            for (int i = 0; i < toks.Count; i++)
+            {
+                if (toks[i].K == TK.LParen) d++; else if (toks[i].K == TK.RParen) d--;
+                else if (d == 0 && toks[i].Is(word)) r.Add(i);
+            }
+            return r;
+        }
+
+        /// <summary>Reads "name[.name] [AS] [alias]" at i; returns table name and alias.</summary>
+        static int TableRef(List<Tok> toks, int i, int end, out string table, out string alias)
+        {
+            table = toks[i].T; i++;
+            while (i + 1 < end && toks[i].K == TK.Dot) { table = toks[i + 1].T; i += 2; }
+            alias = null;
+            if (i < end && toks[i].Is("AS")) i++;
+            if (i < end && toks[i].IsName && !(toks[i].K == TK.Word && JoinWords.Contains(toks[i].T))) { alias = toks[i].T; i++; }
+            return i;
+        }
+
+        static Tok W(string s) { return new Tok(TK.Word, s, 0, 0); }
+
+        /// <summary>T-SQL "UPDATE t SET ... FROM t JOIN x ON c WHERE w" as SQLite's UPDATE ... FROM x WHERE c AND w.</summary>
+        static List<Tok> UpdateFrom(List<Tok> toks)
+        {
+            var sets = TopWords(toks, "SET"); var froms = TopWords(toks, "FROM");
+            if (sets.Count == 0 || froms.Count == 0 || froms[0] < sets[0]) return toks;
+            int from = froms[0];
+            var wheres = TopWords(toks, "WHERE").Where(x => x > from).ToList();
+            int fromEnd = wheres.Count > 0 ? wheres[0] : toks.Count;
+            string target = toks[1].T; int ti = 2;
+            while (ti + 1 < sets[0] && toks[ti].K == TK.Dot) { target = toks[ti + 1].T; ti += 2; }
+            string table, alias;
+            int after = TableRef(toks, from + 1, fromEnd, out table, out alias);
+            if (!target.Equals(table, StringComparison.OrdinalIgnoreCase) && !target.Equals(alias ?? "", StringComparison.OrdinalIgnoreCase)) return toks;
+            var o = new List<Tok> { W("UPDATE"), new Tok(TK.Quoted, table, 0, 0) };
+            if (alias != null) { o.Add(W("AS")); o.Add(new Tok(TK.Quoted, alias, 0, 0)); }
+            // SET list without qualifiers on the assigned columns
+            var setToks = toks.GetRange(sets[0], from - sets[0]);
+            for (int i = 0; i < setToks.Count; i++)
+            {
+                if (i + 3 < setToks.Count && setToks[i].IsName && setToks[i + 1].K == TK.Dot && setToks[i + 3].K == TK.Op && setToks[i + 3].T == "=" && (setToks[i - 1].K == TK.Comma || setToks[i - 1].Is("SET"))) { i++; continue; }
+                o.Add(setToks[i]);
+            }
+            var rest = toks.GetRange(after, fromEnd - after);
+            var conds = new List<Tok>();
+            if (rest.Count > 0)
+            {
+                int j = 0;
+                if (rest[j].K == TK.Comma) j++;
+                else
+                {
+                    while (j < rest.Count && (rest[j].Is("INNER") || rest[j].Is("LEFT") || rest[j].Is("OUTER") || rest[j].Is("CROSS"))) j++;
+                    if (j < rest.Count && rest[j].Is("JOIN")) j++;
+                }
+                int on = -1, d = 0, k = j;
+                for (; k < rest.Count; k++)
+                {
+                    if (rest[k].K == TK.LParen) d++; else if (rest[k].K == TK.RParen) d--;
+                    else if (d == 0 && on < 0 && rest[k].Is("ON")) on = k;
+                    else if (d == 0 && on >= 0 && (rest[k].Is("INNER") || rest[k].Is("LEFT") || rest[k].Is("JOIN") || rest[k].Is("CROSS") || rest[k].Is("RIGHT") || rest[k].Is("FULL"))) break;
+                }
+                o.Add(W("FROM"));
+                if (on < 0) o.AddRange(rest.Skip(j));
+                else
+                {
+                    o.AddRange(rest.GetRange(j, on - j));
+                    conds = rest.GetRange(on + 1, k - on - 1);
+                    o.AddRange(rest.Skip(k));
+                }
+            }
+            if (conds.Count > 0 || wheres.Count > 0)
+            {
+                o.Add(W("WHERE"));
+                if (conds.Count > 0) { o.Add(new Tok(TK.LParen, "(", 0, 0)); o.AddRange(conds); o.Add(new Tok(TK.RParen, ")", 0, 0)); }
+                if (conds.Count > 0 && wheres.Count > 0) o.Add(W("AND"));
+                if (wheres.Count > 0) { o.Add(new Tok(TK.LParen, "(", 0, 0)); o.AddRange(toks.Skip(wheres[0] + 1)); o.Add(new Tok(TK.RParen, ")", 0, 0)); }
+            }
+            return o;
+        }
+
+        /// <summary>T-SQL "DELETE [FROM] t FROM t JOIN ..." as DELETE ... WHERE rowid IN (SELECT t.rowid FROM ...).</summary>
+        static List<Tok> DeleteFrom(List<Tok> toks)
+        {
+            var froms = TopWords(toks, "FROM");
+            int i = 1;
+            if (froms.Count > 0 && froms[0] == 1) { froms.RemoveAt(0); i = 2; }
+            if (froms.Count == 0) return toks;
+            int from = froms[0];
+            string target = toks[i].T; i++;
+            while (i + 1 < from && toks[i].K == TK.Dot) { target = toks[i + 1].T; i += 2; }
+            // find the real table behind an alias
+            string table = target;
+            for (int j = from + 1; j < toks.Count; j++)
+            {
+                if (toks[j].IsName && (j == from + 1 || toks[j - 1].Is("JOIN") || toks[j - 1].K == TK.Comma))
+                {
+                    string t, a; TableRef(toks, j, toks.Count, out t, out a);
+                    if (a != null && a.Equals(target, StringComparison.OrdinalIgnoreCase)) { table = t; break; }
+                }
+            }
+            var o = new List<Tok> { W("DELETE"), W("FROM"), new Tok(TK.Quoted, table, 0, 0), W("WHERE"), W("rowid"), W("IN"), new Tok(TK.LParen, "(", 0, 0),
+                W("SELECT"), new Tok(TK.Quoted, target, 0, 0), new Tok(TK.Dot, ".", 0, 0), W("rowid") };
+            o.AddRange(toks.Skip(from));
+            o.Add(new Tok(TK.RParen, ")", 0, 0));
+            return o;
         }
 
         static string CastExpr(string expr, string type)

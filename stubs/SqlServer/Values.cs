@@ -7,7 +7,7 @@ using System.Text;
 
 namespace TdsServer
 {
-    internal enum ColKind { TinyInt, SmallInt, Int, BigInt, Bit, Float, Money, Decimal, DateTime, Guid, NVarChar, VarBinary }
+    internal enum ColKind { TinyInt, SmallInt, Int, BigInt, Bit, Real, Float, Money, Decimal, DateTime, Guid, NVarChar, VarBinary }
 
     internal sealed class Column
     {
@@ -119,7 +119,8 @@ namespace TdsServer
                 case "smallint": return ColKind.SmallInt;
                 case "tinyint": return ColKind.TinyInt;
                 case "bit": case "boolean": return ColKind.Bit;
-                case "float": case "real": case "double": return ColKind.Float;
+                case "real": return ColKind.Real;
+                case "float": case "double": return ColKind.Float;
                 case "money": case "smallmoney": scale = 4; return ColKind.Money;
                 case "decimal": case "numeric":
                     {
@@ -148,7 +149,7 @@ namespace TdsServer
             {
                 case ColKind.TinyInt: case ColKind.SmallInt: case ColKind.Int: case ColKind.BigInt: return ToLong(v);
                 case ColKind.Bit: return ToLong(v) != 0;
-                case ColKind.Float: return ToDouble(v);
+                case ColKind.Float: case ColKind.Real: return ToDouble(v);
                 case ColKind.Money: case ColKind.Decimal: return ToDecimal(v);
                 case ColKind.DateTime: return ToDate(v);
                 case ColKind.Guid: return ToGuid(v);

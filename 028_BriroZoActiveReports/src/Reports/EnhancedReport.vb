@@ -140,6 +140,10 @@ Namespace Reports
 #Region "Sections"
 
 		<DefaultValue(True)> Public Property AddDefaultBookmark() As Boolean = True
+		''' <summary>The designer pattern's container, disposed by the reports' Dispose.</summary>
+		Protected components As System.ComponentModel.IContainer
+		''' <summary>Images a report loads while it runs; the caller disposes them after the report.</summary>
+		Public ReadOnly ImagesCollection As New List(Of Image)
 		Public HeaderOverlay As OverlayReport
 		Public FirstPageHeaderOverlay As OverlayReport
 		Public FooterOverlay As OverlayReport
@@ -242,6 +246,15 @@ Namespace Reports
 					' 0.5) / 3 = 2.333.
 					Return (DesignerWidth - ((.ColumnCount - 1) * .ColumnSpacing)) / .ColumnCount
 				End With
+			End Get
+		End Property
+
+		''' <summary>The width of one detail column, the same as DetailWidth.</summary>
+		<Browsable(False)> _
+		<DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+		Public ReadOnly Property ColumnWidth() As Single
+			Get
+				Return DetailWidth
 			End Get
 		End Property
 
@@ -395,6 +408,15 @@ Namespace Reports
 					End If
 				End If
 				_DefaultBookmarkNameName = value
+			End Set
+		End Property
+
+		Public Property DefaultBookmark() As String
+			Get
+				Return DefaultBookmarkName
+			End Get
+			Set(ByVal value As String)
+				DefaultBookmarkName = value
 			End Set
 		End Property
 
@@ -560,7 +582,7 @@ Namespace Reports
 			SpanControls(Me.DesignerWidth, ControlSorter.FullSizedControls)
 		End Sub
 
-		Private Sub SpanControls(ByVal Width As Single, _
+		Protected Sub SpanControls(ByVal Width As Single, _
 		  ByVal ParamArray ControlsToSpan() As DataDynamics.ActiveReports.ARControl)
 			For Each C As DataDynamics.ActiveReports.ARControl In ControlsToSpan
 				' A Line is positioned by its endpoints rather than by Left and Width.
@@ -775,8 +797,8 @@ Namespace Reports
 		''' Chr(160) is the non-breaking space.
 		''' </summary>
 		Protected NbSp As String = Chr(160)
-		Protected Dots As String = Globals.RepeatStr(".", 256)
-		Protected SpacedDots As String = Globals.RepeatStr(NbSp & ".", 256)
+		Protected Dots As String = BriroZo.Utils.Text.RepeatStr(".", 256)
+		Protected SpacedDots As String = BriroZo.Utils.Text.RepeatStr(NbSp & ".", 256)
 		Protected NoDataEventFired As Boolean = False
 		Private Sub EnhancedReport_NoData(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.NoData
 			NoDataEventFired = True

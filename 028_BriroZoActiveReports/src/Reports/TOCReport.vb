@@ -343,7 +343,7 @@ Public Class TOCReport
         ' Add a DataColumn to the TOC items DataTable to store a
         ' reference to the TOC items' corresponding detail section
         ' row
-        Globals.AppendSelfReferencingColumn(Me.TOCItems)
+        BriroZo.Utils.Data.AppendSelfReferencingColumn(Me.TOCItems)
 
         ' Set the text of the tbReportName placeholder
         tbReportName.Text = Me.Name

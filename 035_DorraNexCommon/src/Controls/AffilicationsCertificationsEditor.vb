@@ -49,6 +49,20 @@ Public Class AffilicationsCertificationsEditor
 
 #Region " Event Handlers "
 
+    ''' <summary>
+    ''' Asks for picture files and adds each as an affiliation, then reloads the list.
+    ''' </summary>
+    Private Sub ImportPictures()
+      Using ofd As New OpenFileDialog
+        ofd.Title = "Import Affiliation and Certification Pictures"
+        ofd.Filter = "Pictures (*.bmp;*.gif;*.jpg;*.jpeg;*.png)|*.bmp;*.gif;*.jpg;*.jpeg;*.png|All Files (*.*)|*.*"
+        ofd.Multiselect = True
+        If ofd.ShowDialog(Me.ParentForm) <> DialogResult.OK Then Exit Sub
+        Globals.MainAffiliationsCollection.ImportPictures(ofd.FileNames)
+        Globals.MainAffiliationThumbnailsCollection.Load(False)
+      End Using
+    End Sub
+
     Private Sub slAffiliations_ToolClicked(ByRef Sender As Object, ByRef E As SmartList.ToolClickedEventArgs) Handles slAffiliations.ToolClicked
       ' Marked handled up front and reset only for unrecognized tools, which leaves those to the
       ' list's own handling.

@@ -173,6 +173,20 @@ Partial Public Class CompanyInfoEditor
     Me.DirtyStateManager.IsDirty = True
   End Sub
 
+  ''' <summary>
+  ''' Asks for picture files and adds each as an affiliation, then reloads the list.
+  ''' </summary>
+  Private Sub ImportPictures()
+    Using ofd As New OpenFileDialog
+      ofd.Title = "Import Affiliation and Certification Pictures"
+      ofd.Filter = "Pictures (*.bmp;*.gif;*.jpg;*.jpeg;*.png)|*.bmp;*.gif;*.jpg;*.jpeg;*.png|All Files (*.*)|*.*"
+      ofd.Multiselect = True
+      If ofd.ShowDialog(Me.ParentForm) <> DialogResult.OK Then Exit Sub
+      Globals.MainAffiliationsCollection.ImportPictures(ofd.FileNames)
+      Globals.MainAffiliationThumbnailsCollection.Load(False)
+    End Using
+  End Sub
+
   Private Sub slAffiliations_ToolClicked(ByRef Sender As Object, ByRef E As SmartList.ToolClickedEventArgs) Handles slAffiliations.ToolClicked
     ' Handled is assumed True so the tools below replace the SmartList's defaults. Case Else
     ' clears it so any other tool keeps its default behaviour.
@@ -183,7 +197,7 @@ Partial Public Class CompanyInfoEditor
       Case "toolEdit"
         SimpleItemDialog.Display(E.SmartList.Items, BriroZo.Enums.EditModeEnum.Edit, "Caption", Me.ParentForm)
       Case "toolDelete"
-        ConfirmDeleteDialog.Prompt(E.SmartList.Items, "Caption", Me.ParentForm)
+        Forms.ConfirmDeleteDialog.Prompt(E.SmartList.Items, "Caption", Me.ParentForm)
       Case Else
         E.Handled = False
     End Select

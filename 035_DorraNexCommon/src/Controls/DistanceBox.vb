@@ -66,7 +66,7 @@ Public Class DistanceBox
 #Region " Public Properties "
         Public Property Value() As Single?
             Get
-                Return Parsers.ParseNullableSingle(Me.Text, 0)
+                Return Parsers.ParseNullableSingle(Me.Text, 0, Nothing)
             End Get
             Set(ByVal Value As Single?)
                 Me.Text = Formatters.FormatDistance(Value)

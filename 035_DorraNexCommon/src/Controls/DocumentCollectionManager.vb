@@ -84,7 +84,7 @@ Public Class DocumentCollectionManager
                 Call SimpleItemDialog.Display(_Items, BriroZo.Enums.EditModeEnum.Edit, "Name", Me.ParentForm)
                 Call UpdateEditor(_Items.CurrentRow)
             Case "toolDelete"
-                Call ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Name", Me.ParentForm)
+                Call Forms.ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Name", Me.ParentForm)
                 Call UpdateEditor(_Items.CurrentRow)
             Case Else
                 e.Handled = False

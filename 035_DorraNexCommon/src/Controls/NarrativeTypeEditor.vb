@@ -35,7 +35,7 @@ Public Class NarrativeTypeEditor
         If r Is Nothing Then
             ' An unknown name opens the define dialog prefilled with the typed text. If that
             ' dialog returns Nothing, the text stays as typed and validation is not cancelled.
-            r = Forms.DefineNarrativeTypeDialog.Display(Me.Text, Nothing)
+            r = Forms.DefineNarrativeTypeDialog.Display(Me.Text, CType(Nothing, Form))
             If Not r Is Nothing Then
                 Me.Text = r.Name
             End If

@@ -20,6 +20,24 @@ Partial Class AffiliationsAccess
       End If
     End Sub
 
+    ''' <summary>
+    ''' Adds one affiliation per picture file, at the end of the list, captioned with the file's
+    ''' name, with its image and an 80 by 80 thumbnail, and saves them.
+    ''' </summary>
+    Public Sub ImportPictures(ByVal FileNames As String())
+      For Each FileName As String In FileNames
+        Dim Row As AffiliationsRow = CType(CreateNewRow(), AffiliationsRow)
+        Row.Caption = System.IO.Path.GetFileNameWithoutExtension(FileName)
+        Row.Selected = False
+        Using Img As Image = Image.FromFile(FileName)
+          Row.ImageData = BriroZo.Utils.GDI.CreateByteArrayFromImage(Img, Imaging.ImageFormat.Jpeg)
+          Row.ThumbnailData = BriroZo.Utils.GDI.CreateByteArrayFromImage(BriroZo.Utils.GDI.ResizeImage(Img, 80, 80, BriroZo.Enums.ResizeModeEnum.Fit, BriroZo.Enums.ImageResizeQuality.HighQuality), Imaging.ImageFormat.Jpeg)
+        End Using
+        AddRow(Row)
+      Next
+      Save()
+    End Sub
+
   End Class
 
   Public Class AffiliationsThumbnailsCollection

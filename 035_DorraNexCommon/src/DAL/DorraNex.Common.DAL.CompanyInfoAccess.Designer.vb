@@ -1302,7 +1302,7 @@ Public Class CompanyInfoAccess
             End Set
         End Property
 
-        Default Public ReadOnly Property FormattedPhone(ByVal LineFormatStyle As BriroZo.Enums.LineFormatStyle) As String
+        Public ReadOnly Property FormattedPhone(ByVal LineFormatStyle As BriroZo.Enums.LineFormatStyle) As String
             Get
                 Dim sb As New System.Text.StringBuilder
                 AppendPhoneNumber(sb, Phone1Label, Phone1Value, LineFormatStyle)

@@ -12,14 +12,14 @@ Partial Public Class ConfirmDeleteDialog : Inherits Form
     End Function
     Public Shared Function Prompt(ByVal Item As DataRow, ByVal NameCol As String, ByVal ParentForm As Form) As DialogResult
         Dim ConfirmDeleteDialog As New ConfirmDeleteDialog(Item, NameCol)
-        UI.Forms.Display(ConfirmDeleteDialog, ParentForm)
+        Return UI.Forms.Display(ConfirmDeleteDialog, ParentForm)
     End Function
     Public Shared Function Prompt(ByVal Items As IVCollectionBase, ByVal NameCol As String) As DialogResult
         Return Prompt(Items, NameCol, Nothing)
     End Function
     Public Shared Function Prompt(ByVal Items As IVCollectionBase, ByVal NameCol As String, ByVal ParentForm As Form) As DialogResult
         Dim ConfirmDeleteDialog As New ConfirmDeleteDialog(Items, NameCol)
-        UI.Forms.Display(ConfirmDeleteDialog, ParentForm)
+        Return UI.Forms.Display(ConfirmDeleteDialog, ParentForm)
     End Function
 
     Public ReadOnly DataRow As DataRow

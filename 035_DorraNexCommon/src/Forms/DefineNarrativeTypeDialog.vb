@@ -227,7 +227,7 @@ Public Class DefineNarrativeTypeDialog
             .FullOpen = True
             .Color = NarrativeTypeColor
             ' Cancelling the color picker leaves the current color unchanged.
-            If .ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If .ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             NarrativeTypeColor = .Color
         End With
     End Sub

@@ -280,7 +280,7 @@ Public Class GeneralCommentEditDialog
             Me.Close()
         Catch SQLErr As SqlClient.SqlException
             'If the item was a add attempt, then remove the row
-            If m_EditMode = EditModeEnum.AddNew Then RemoveRow(m_DataRow)
+            If m_EditMode = EditModeEnum.AddNew Then BriroZo.Utils.Data.RemoveRow(m_DataRow)
 
             'Restore the cursor back to its original Appearance
             Me.Cursor = Cursors.Default

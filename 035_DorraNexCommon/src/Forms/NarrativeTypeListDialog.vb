@@ -19,7 +19,7 @@ Public Class NarrativeTypeListDialog
      ) As NarrativeTypesRow
         Dim form As NarrativeTypeListDialog
         form = New NarrativeTypeListDialog(PreSelectedNarrativeType)
-        Select Case form.Display()
+        Select Case BriroZo.Utils.UI.Forms.Display(form)
             Case Windows.Forms.DialogResult.OK
                 Return form.SelectedItem
         End Select

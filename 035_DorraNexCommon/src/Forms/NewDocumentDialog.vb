@@ -18,7 +18,7 @@ Public Class NewDocumentDialog
           ByVal Items As IVCollectionBase, _
           ByVal ParentForm As Form _
         ) As DialogResult
-        Return New NewDocumentDialog(Items).Display(ParentForm)
+        Return BriroZo.Utils.UI.Forms.Display(New NewDocumentDialog(Items), ParentForm)
     End Function
 
     Private Sub New(ByVal Items As IVCollectionBase)

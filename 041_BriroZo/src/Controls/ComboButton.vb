@@ -87,6 +87,15 @@ Partial Public Class ComboButton
 				If _ImageType = ImageTypeEnum.Custom AndAlso _Image IsNot Nothing Then e.Graphics.DrawImage(_Image, PictureRect)
 
 			End With
+		Catch When Not VisualStyles.VisualStyleRenderer.IsSupported
+			' Without visual styles (Mono has none) the same parts are drawn with ControlPaint.
+			Dim State As ButtonState = If(_DrawState = DrawStateEnum.Pressed, ButtonState.Pushed, If(_DrawState = DrawStateEnum.Disabled, ButtonState.Inactive, ButtonState.Normal))
+			If _ImageType = ImageTypeEnum.Default Then
+				ControlPaint.DrawComboButton(e.Graphics, ButtonRect, State)
+			Else
+				ControlPaint.DrawButton(e.Graphics, ButtonRect, State)
+				If _ImageType = ImageTypeEnum.Custom AndAlso _Image IsNot Nothing Then e.Graphics.DrawImage(_Image, PictureRect)
+			End If
 		Catch
 		End Try
 	End Sub

@@ -109,8 +109,9 @@ Namespace Enums
     Public Enum ImageTypeEnum
         [Default]
         Custom
+        ' 035's designers: Embedded is the built-in arrow, None no built-in picture (the Image shows).
         Embedded = [Default]
-        None = 2
+        None = Custom
     End Enum
 
     Public Enum MoveCopyModeEnum

@@ -20,6 +20,18 @@ Namespace IO
             Return Utils.IO.EnsurePathExists(Path)
         End Function
 
+        Public Function EnsurePathExists(ByVal Directory As System.IO.DirectoryInfo) As System.IO.DirectoryInfo
+            Return Utils.IO.EnsurePathExists(Directory)
+        End Function
+
+        Public Sub CopyFolder(ByVal SourceDir As String, ByVal DestDir As String, Optional ByVal Recursive As Boolean = True, Optional ByVal CopyFiles As Boolean = True, Optional ByVal FileCopiedCallback As Utils.IO.FileCopiedCallbackDef = Nothing, Optional ByVal FolderCopiedCallback As Utils.IO.FolderCopiedCallbackDef = Nothing)
+            Utils.IO.CopyFolder(SourceDir, DestDir, Recursive, CopyFiles, FileCopiedCallback, FolderCopiedCallback)
+        End Sub
+
+        Public Function GetDeepPathInfo(ByVal Directory As System.IO.DirectoryInfo) As Utils.IO.DeepPathInfo
+            Return Utils.IO.GetDeepPathInfo(Directory)
+        End Function
+
         Public Function ReadTextFileContents(ByVal FileName As String, Optional ByVal FailIfNotExists As Boolean = True) As String
             Return Utils.IO.ReadTextFileContents(FileName, FailIfNotExists)
         End Function

@@ -277,8 +277,9 @@ Public Class [IO]
         Else
             ' The trailing slash is removed first, so "C:\Windows\" splits the same way as
             ' "C:\Windows".
-            Dim FixedDirectory As String = FixPath(DirectoryName, False)
-            Dim DirParts() As String = FixedDirectory.Split("\"c)
+            Dim FixedDirectory As String = FixPath(DirectoryName, False).TrimEnd("/"c)
+            ' Mono gives paths with "/", which split the same way.
+            Dim DirParts() As String = FixedDirectory.Split("\"c, "/"c)
             Dim Tail As String = String.Empty
             For i As Integer = 1 To Levels
                 ' Builds the tail from the end. For example, "C:\Windows\System32" with Levels 2

@@ -1,4 +1,4 @@
-Imports BriroZo.Forms, BriroZo.Parsers
+Imports BriroZo.Forms, BriroZo.Parsers, DorraNex.Common.Formatters
 
 Namespace Forms.DropDownForms
 
@@ -38,7 +38,7 @@ Public Class DistanceCalculator
     Private Sub ValidatingHandler(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tbDistanceStart.Validating, tbDistanceEnd.Validating
 
         Dim Tb As TextBox = DirectCast(sender, TextBox)
-        Dim Distance As Nullable(Of Single) = ParseNullableSingle(Tb.Text, 0)
+        Dim Distance As Nullable(Of Single) = ParseNullableSingle(Tb.Text, 0, Nothing)
 
         If Distance.HasValue = True Then
             ' Rewriting the text raises TextChanged again, so the total is recomputed from the

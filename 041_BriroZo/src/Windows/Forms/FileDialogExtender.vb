@@ -1,10 +1,10 @@
 Namespace Windows.Forms
     ''' <summary>
-    ''' Sets the view (icons, list, details, thumbnails, tiles) that the file dialogs of the form whose
-    ''' WndProc passes messages here open in. Mono's file dialogs are WinForms forms of their own and
-    ''' take no view command from their owner, so under Mono they keep the view they open with.
+    ''' Plain stand-in (the class is missing; its work needs the Windows shell): it holds the view
+    ''' (icons, list, details, thumbnails, tiles) that the file dialogs of the form passing its messages
+    ''' to WndProc should open in. Mono's file dialogs are WinForms forms of their own and take no view
+    ''' command from their owner, so they keep the view they open with.
     ''' </summary>
-    <System.ComponentModel.ToolboxItem(True)> _
     Public Class FileDialogExtender : Inherits System.ComponentModel.Component
 
         ''' <summary>The shell view commands, by their command numbers.</summary>

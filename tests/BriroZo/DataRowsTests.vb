@@ -1,0 +1,84 @@
+Imports System.Data
+Imports NUnit.Framework
+
+Namespace BriroZoFramework
+    ''' <summary>
+    ''' BriroZo.Data (the old top-level class, now a module of that namespace) moves rows in the lists of
+    ''' 023, 032, 034 and 042 and fills the one-row option tables of 034 and 035.
+    ''' </summary>
+    <TestFixture()> Public Class DataRowsTests
+
+        Private Shared Function Table(ByVal ParamArray Names() As String) As DataTable
+            Dim T As New DataTable("Items")
+            T.Columns.Add("Name", GetType(String))
+            For Each N As String In Names
+                T.Rows.Add(N)
+            Next
+            T.AcceptChanges()
+            Return T
+        End Function
+
+        Private Shared Function NamesOf(ByVal T As DataTable) As String
+            Return String.Join(",", T.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Name"))))
+        End Function
+
+        <Test()> Public Sub InitFirstRowAddsAndReturnsTheRowWithDefaults()
+            Dim T As New DataTable("Options")
+            T.Columns.Add("Copies", GetType(Integer)).DefaultValue = 1
+            T.Columns.Add("Title", GetType(String)).DefaultValue = "Report"
+
+            Dim Row As DataRow = BriroZo.Data.InitFirstRow(T)
+
+            Assert.AreEqual(1, T.Rows.Count)
+            Assert.AreSame(T.Rows(0), Row)
+            Assert.AreEqual(1, Row("Copies"))
+            Assert.AreEqual("Report", Row("Title"))
+        End Sub
+
+        <Test()> Public Sub InitFirstRowFillsOnlyTheNullFieldsOfTheExistingRow()
+            Dim T As New DataTable("Options")
+            T.Columns.Add("Copies", GetType(Integer)).DefaultValue = 1
+            T.Columns.Add("Title", GetType(String)).DefaultValue = "Report"
+            T.Rows.Add(3, DBNull.Value)
+
+            Dim Row As DataRow = BriroZo.Data.InitFirstRow(T)
+
+            Assert.AreEqual(1, T.Rows.Count)
+            Assert.AreEqual(3, Row("Copies"))
+            Assert.AreEqual("Report", Row("Title"))
+        End Sub
+
+        <Test()> Public Sub MoveRowPutsTheRowAtThePositionInTheShortenedTable()
+            Dim T As DataTable = Table("a", "b", "c", "d", "e")
+
+            Dim NewPos As Integer = BriroZo.Data.MoveRow(T, 1, 3)
+
+            Assert.AreEqual(3, NewPos)
+            Assert.AreEqual("a,c,d,b,e", NamesOf(T))
+            Assert.AreEqual(DataRowState.Unchanged, T.Rows(3).RowState)
+        End Sub
+
+        <Test()> Public Sub MoveRowKeepsUnsavedChangesOfTheMovedRow()
+            Dim T As DataTable = Table("a", "b", "c")
+            T.Rows(0)("Name") = "A"
+
+            BriroZo.Data.MoveRow(T, 0, 2, False)
+
+            Assert.AreEqual("b,c,A", NamesOf(T))
+        End Sub
+
+        <Test()> Public Sub SwapRowsExchangesTwoRowsInEitherOrder()
+            Dim T As DataTable = Table("a", "b", "c", "d", "e")
+            BriroZo.Data.SwapRows(T, 3, 1)
+            Assert.AreEqual("a,d,c,b,e", NamesOf(T))
+        End Sub
+
+        <Test()> Public Sub FindRowIndexByFieldGivesMinusOneWhenNothingMatches()
+            Dim T As DataTable = Table("a", "b")
+            Assert.AreEqual(1, BriroZo.Data.FindRowIndexByField(T, "Name", "b"))
+            Assert.AreEqual(-1, BriroZo.Data.FindRowIndexByField(T, "Name", "z"))
+            Assert.IsNull(BriroZo.Data.FindRowByField(T, "Name", "z"))
+        End Sub
+
+    End Class
+End Namespace
