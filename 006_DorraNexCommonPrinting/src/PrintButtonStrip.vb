@@ -11,6 +11,9 @@ Imports System.ComponentModel
         Print
         CreatePDF
         Close
+        ' The names the print options dialog (038) uses.
+        ScreenPreview = Preview
+        PDF = CreatePDF
     End Enum
 
     Public Delegate Sub RequestActionEventHandler(ByVal Sender As Object, ByVal e As ActionEventArgs)

@@ -7,6 +7,15 @@ Public Enum ImportActionEnum
     InsertNew_Delete = 2
     Merge_AddAndUpdateOnly = 3
     Merge_AddUpdateDelete = 4
+    ' The names the transport classes (040) test: the restore dialog's choices under them.
+    ImportAsCopy = InsertNew
+    Rename = InsertNew_Rename
+    Modify = Merge_AddAndUpdateOnly
+    Replace = Merge_AddUpdateDelete
+    Copy = 5
+    NewCopy = 6
+    Append = 7
+    UpdateNoSpaceCheck = 8
 End Enum
 
 Public Enum ImportTypeEnum
@@ -14,4 +23,12 @@ Public Enum ImportTypeEnum
     Inspections = 1
     System = 2
     History = 3
+    ' The names the transport classes (040) and their callers (024) use.
+    Library = Libraries
+    R5 = Libraries
+    Inspection = Inspections
+    InspectionImport = Inspections
+    SystemComponent = System
+    SystemFiles = System
+    SystemTypes = System
 End Enum

@@ -118,18 +118,24 @@ namespace DataDynamics.ActiveReports.Document
                     to = Math.Min(pd.PrinterSettings.ToPage - 1, to);
                 }
                 int current = from;
+                Page first = _pages[from];
+                pd.DefaultPageSettings.Landscape = first.Width > first.Height;
+                pd.DefaultPageSettings.PaperSize = new PaperSize("Report", (int)Math.Round(Math.Min(first.Width, first.Height) * 100), (int)Math.Round(Math.Max(first.Width, first.Height) * 100));
                 pd.QueryPageSettings += (s, e) =>
                 {
                     Page p = _pages[current];
                     e.PageSettings.Landscape = p.Width > p.Height;
+                    e.PageSettings.PaperSize = new PaperSize("Report", (int)Math.Round(Math.Min(p.Width, p.Height) * 100), (int)Math.Round(Math.Max(p.Width, p.Height) * 100));
                 };
                 pd.PrintPage += (s, e) =>
                 {
                     Page p = _pages[current];
                     GraphicsState st = e.Graphics.Save();
                     e.Graphics.PageUnit = GraphicsUnit.Pixel;
-                    float k = e.Graphics.DpiX;
-                    p.DrawPixels(e.Graphics, k, -e.PageSettings.HardMarginX / 100f * k, -e.PageSettings.HardMarginY / 100f * k);
+                    // Mono's PostScript printing surface works in points whatever its unit and resolution say.
+                    bool mono = Type.GetType("Mono.Runtime") != null;
+                    float k = mono ? 72f : e.Graphics.DpiX;
+                    p.DrawPixels(e.Graphics, k, -e.PageSettings.HardMarginX / 100f * k, -e.PageSettings.HardMarginY / 100f * k, mono ? 72f : e.Graphics.DpiY);
                     e.Graphics.Restore(st);
                     current++;
                     e.HasMorePages = current <= to;
@@ -201,10 +207,12 @@ namespace DataDynamics.ActiveReports.Document
         }
 
         /// <summary>Paints the page with k pixels to the inch, its corner at (x, y).</summary>
-        internal void DrawPixels(Graphics g, float k, float x, float y)
+        internal void DrawPixels(Graphics g, float k, float x, float y) { DrawPixels(g, k, x, y, g.DpiY); }
+
+        internal void DrawPixels(Graphics g, float k, float x, float y, float dpi)
         {
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            Scaler sc = new Scaler { K = k, X = x, Y = y, Dpi = g.DpiY };
+            Scaler sc = new Scaler { K = k, X = x, Y = y, Dpi = dpi, Clip = !g.VisibleClipBounds.IsEmpty };
             foreach (PageItem item in Items) item.Draw(g, sc);
         }
     }
@@ -213,6 +221,7 @@ namespace DataDynamics.ActiveReports.Document
     internal sealed class Scaler
     {
         public float K, X, Y, Dpi;
+        public bool Clip;
         private readonly Dictionary<Font, Font> _fonts = new Dictionary<Font, Font>();
         public PointF P(PointF p) { return new PointF(X + p.X * K, Y + p.Y * K); }
         public RectangleF R(RectangleF r) { return new RectangleF(X + r.X * K, Y + r.Y * K, r.Width * K, r.Height * K); }
@@ -257,7 +266,7 @@ namespace DataDynamics.ActiveReports.Document
                 GraphicsState st = g.Save();
                 RectangleF clip = s.R(Bounds);
                 clip.Inflate(2, 2);
-                g.SetClip(clip, CombineMode.Intersect);
+                if (s.Clip) g.SetClip(clip, CombineMode.Intersect);
                 g.DrawString(Text, s.F(Font), b, s.P(new PointF(x, Bounds.Y)), StringFormat.GenericTypographic);
                 g.Restore(st);
             }

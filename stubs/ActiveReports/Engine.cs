@@ -75,7 +75,7 @@ namespace DataDynamics.ActiveReports
             _paperH = landscape ? ps.PaperWidth : ps.PaperHeight;
             if (!_continuous) StartPage();
 
-            if (_rh != null) PrintSection(_rh, null);
+            if (_rh != null) PrintSection(_rh);
 
             int count = 0;
             object[] prev = null;
@@ -113,7 +113,7 @@ namespace DataDynamics.ActiveReports
                 }
                 if (level >= 0) PrintHeaders(level);
                 Accumulate();
-                if (_detail != null) PrintSection(_detail, null);
+                if (_detail != null) PrintSection(_detail);
                 prev = values;
                 prevFields = Snapshot();
             }
@@ -126,7 +126,7 @@ namespace DataDynamics.ActiveReports
             }
             else PrintFooters(0);
             FlushColumns();
-            if (_rf != null) PrintSection(_rf, null);
+            if (_rf != null) PrintSection(_rf);
             if (!_continuous) EndPage();
             _r.RaiseReportEnd();
         }
@@ -191,7 +191,7 @@ namespace DataDynamics.ActiveReports
                         || (string.IsNullOrEmpty(tb.SummaryGroup) && _summaryFooter.TryGetValue(tb, out f) && f == FooterOf(i));
                     if (mine) _sums[tb] = 0;
                 }
-                PrintSection(_gh[i], null);
+                PrintSection(_gh[i]);
                 _activeGroups = i + 1;
             }
         }
@@ -201,7 +201,7 @@ namespace DataDynamics.ActiveReports
             for (int i = _gh.Count - 1; i >= downTo; i--)
             {
                 GroupFooter f = FooterOf(i);
-                if (f != null) PrintSection(f, null);
+                if (f != null) PrintSection(f);
                 _activeGroups = i;
             }
         }
@@ -277,7 +277,7 @@ namespace DataDynamics.ActiveReports
             if (_col > 0) { _y = _rowTop + _rowHeight; _col = 0; }
         }
 
-        private void PrintSection(Section s, object unused)
+        private void PrintSection(Section s)
         {
             Bind(s);
             s.RaiseFormat();

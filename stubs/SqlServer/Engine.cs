@@ -77,7 +77,14 @@ namespace TdsServer
             "information_schema_routines AS SELECT 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, 'PROCEDURE' AS ROUTINE_TYPE FROM main.__procedures",
         };
 
-        public static string DbPath(string name) { return Path.Combine(DataDir, name + ".db"); }
+        public static string DbPath(string name)
+        {
+            var p = Path.Combine(DataDir, name + ".db");
+            if (!File.Exists(p) && Directory.Exists(DataDir))
+                foreach (var f in Directory.GetFiles(DataDir, "*.db"))
+                    if (string.Equals(Path.GetFileName(f), name + ".db", StringComparison.OrdinalIgnoreCase)) return f;
+            return p;
+        }
 
         public void Use(string name)
         {
@@ -150,6 +157,8 @@ namespace TdsServer
         /// <summary>Runs a stored procedure; returns its return status and fills output arguments.</summary>
         public int ExecuteProc(string name, List<ProcArg> args, Frame caller)
         {
+            if (name.Contains(".")) name = name.Substring(name.LastIndexOf('.') + 1);
+            name = name.Trim('[', ']');
             var lname = name.ToLowerInvariant();
             if (lname == "sp_executesql")
             {
@@ -461,10 +470,31 @@ namespace TdsServer
             };
         }
 
+        /// <summary>Types of variables (@name) and, for plain names, "text" when every table column of
+        /// that name holds text (so that + between them concatenates).</summary>
         Func<string, string> VarTypes(Frame f)
         {
-            return name => { Var v; return f.Vars.TryGetValue(name, out v) ? v.Type : null; };
+            return name =>
+            {
+                Var v;
+                if (name.StartsWith("@")) return f.Vars.TryGetValue(name, out v) ? v.Type : null;
+                if (textColumns == null)
+                {
+                    textColumns = new Dictionary<string, bool>(StringComparer.OrdinalIgnoreCase);
+                    int c;
+                    var r = Db.Execute("SELECT p.name, p.type FROM sqlite_master m, pragma_table_info(m.name) p WHERE m.type = 'table' AND m.name NOT LIKE 'sqlite%' AND p.type <> ''", null, out c);
+                    foreach (var row in r.Rows)
+                    {
+                        var col = (string)row[0]; bool text = Translator.IsTextType((string)row[1] ?? "");
+                        bool prev;
+                        textColumns[col] = textColumns.TryGetValue(col, out prev) ? prev && text : text;
+                    }
+                }
+                bool t;
+                return textColumns.TryGetValue(name, out t) && t ? "nvarchar" : null;
+            };
         }
+        Dictionary<string, bool> textColumns;
 
         RawResult Query(List<Tok> toks, Frame f)
         {
@@ -513,10 +543,30 @@ namespace TdsServer
                 Console.Error.WriteLine("[tds] ignored: " + string.Join(" ", toks.Take(4).Select(x => x.T)));
                 return;
             }
+            if (first == "CREATE" || first == "ALTER" || first == "DROP") textColumns = null;
+            if (first == "CREATE" && toks.Count > 2 && toks[1].Is("TABLE") && toks[2].T.StartsWith("#")) f.TempTables.Add(Translator.Quote(toks[2].T));
             int changes;
             List<Tok> outputInto = null;
             bool returning = false;
             if (first == "INSERT" || first == "UPDATE" || first == "DELETE") toks = OutputClause(toks, out returning, out outputInto);
+            if (first == "SELECT")
+            {
+                // SELECT ... INTO t FROM ... creates t
+                int d = 0;
+                for (int i = 1; i < toks.Count; i++)
+                {
+                    if (toks[i].K == TK.LParen) d++; else if (toks[i].K == TK.RParen) d--;
+                    else if (d == 0 && toks[i].Is("FROM")) break;
+                    else if (d == 0 && toks[i].Is("INTO") && i + 1 < toks.Count)
+                    {
+                        var create = new List<Tok> { new Tok(TK.Word, "CREATE", 0, 0), new Tok(TK.Word, "TABLE", 0, 0), toks[i + 1], new Tok(TK.Word, "AS", 0, 0) };
+                        if (toks[i + 1].T.StartsWith("#")) { create.Insert(1, new Tok(TK.Word, "TEMP", 0, 0)); f.TempTables.Add(Translator.Quote(toks[i + 1].T)); }
+                        toks = create.Concat(toks.Take(i)).Concat(toks.Skip(i + 2)).ToList();
+                        first = "CREATE";
+                        break;
+                    }
+                }
+            }
             var sql = Translator.Translate(toks, VarTypes(f));
             var raw = Exec(sql, f, out changes);
             if (returning)

@@ -144,6 +144,9 @@ namespace TdsServer
                 if (st < 0 || st > str.Length) return null;
                 return str.Substring(0, st) + (Values.ToText(a[3]) ?? "") + str.Substring(Math.Min(str.Length, st + n));
             });
+            // T-SQL LIKE: case-insensitive beyond ASCII, with [abc] / [^abc] character sets.
+            db.CreateFunction("like", 2, a => a[0] == null || a[1] == null ? null : (object)(LikeRegex(Values.ToText(a[0]), null).IsMatch(Values.ToText(a[1])) ? 1L : 0L));
+            db.CreateFunction("like", 3, a => a[0] == null || a[1] == null ? null : (object)(LikeRegex(Values.ToText(a[0]), Values.ToText(a[2])).IsMatch(Values.ToText(a[1])) ? 1L : 0L));
             db.CreateFunction("upper", 1, a => a[0] == null ? null : Values.ToText(a[0]).ToUpperInvariant());
             db.CreateFunction("lower", 1, a => a[0] == null ? null : Values.ToText(a[0]).ToLowerInvariant());
             db.CreateFunction("user_name", 0, a => "dbo");
@@ -164,7 +167,7 @@ namespace TdsServer
                 int c;
                 var name = Values.ToText(a[0]) ?? "";
                 name = name.Split('.').Last().Trim('[', ']');
-                var r = db.Execute("SELECT rowid FROM sqlite_master WHERE name = @n COLLATE NOCASE UNION ALL SELECT -rowid FROM __procedures WHERE name = @n", n => name, out c);
+                var r = db.Execute("SELECT rowid FROM sqlite_master WHERE name = @n COLLATE NOCASE UNION ALL SELECT -rowid FROM __procedures WHERE name = @n UNION ALL SELECT 1000000 + rowid FROM sqlite_temp_master WHERE name = @n", n => name, out c);
                 if (r == null || r.Rows.Count == 0) return null;
                 return r.Rows[0][0];
             };
@@ -178,6 +181,36 @@ namespace TdsServer
             var doc = new System.Xml.XmlDocument();
             try { doc.LoadXml(Values.ToText(xml)); } catch (System.Xml.XmlException) { return null; }
             return doc.SelectSingleNode(Values.ToText(xpath));
+        }
+
+        static readonly System.Collections.Concurrent.ConcurrentDictionary<string, System.Text.RegularExpressions.Regex> likeCache =
+            new System.Collections.Concurrent.ConcurrentDictionary<string, System.Text.RegularExpressions.Regex>();
+
+        static System.Text.RegularExpressions.Regex LikeRegex(string pattern, string escape)
+        {
+            return likeCache.GetOrAdd(pattern + "\0" + escape, k =>
+            {
+                var sb = new System.Text.StringBuilder("^");
+                for (int i = 0; i < pattern.Length; i++)
+                {
+                    char ch = pattern[i];
+                    if (escape != null && escape.Length > 0 && ch == escape[0] && i + 1 < pattern.Length) { sb.Append(System.Text.RegularExpressions.Regex.Escape(pattern[++i].ToString())); continue; }
+                    if (ch == '%') sb.Append(".*");
+                    else if (ch == '_') sb.Append('.');
+                    else if (ch == '[' && pattern.IndexOf(']', i + 1) > i + 1)
+                    {
+                        int e = pattern.IndexOf(']', i + 1);
+                        var set = pattern.Substring(i + 1, e - i - 1);
+                        bool neg = set.StartsWith("^");
+                        if (neg) set = set.Substring(1);
+                        sb.Append(neg ? "[^" : "[").Append(set.Replace("\\", "\\\\")).Append(']');
+                        i = e;
+                    }
+                    else sb.Append(System.Text.RegularExpressions.Regex.Escape(ch.ToString()));
+                }
+                sb.Append('$');
+                return new System.Text.RegularExpressions.Regex(sb.ToString(), System.Text.RegularExpressions.RegexOptions.IgnoreCase | System.Text.RegularExpressions.RegexOptions.Singleline | System.Text.RegularExpressions.RegexOptions.CultureInvariant);
+            });
         }
 
         static string Left(string s, int n) { return n >= s.Length ? s : s.Substring(0, Math.Max(0, n)); }

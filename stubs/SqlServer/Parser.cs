@@ -88,6 +88,7 @@ namespace TdsServer
                     if ((u == "EXEC" || u == "EXECUTE") && !sawValues && !sawSelect) { sawSelect = true; continue; }
                 }
                 if (kind == "UPDATE" && u == "SET" && !sawSet) { sawSet = true; continue; }
+                if (kind == "WITH" && prev.K == TK.RParen && !sawSelect && (u == "SELECT" || u == "INSERT" || u == "UPDATE" || u == "DELETE")) { sawSelect = true; kind = u; continue; }
                 if ((kind == "CREATE" || kind == "ALTER") && (u == "DELETE" || u == "UPDATE" || u == "SET") && (pu == "ON" || pu == "DELETE" || pu == "UPDATE")) continue;
                 if (kind == "CURSOR" && u == "SELECT" && pu == "FOR") continue;
                 if (kind == "CURSOR" && u == "UPDATE" && pu == "FOR") continue;
@@ -262,7 +263,7 @@ namespace TdsServer
                 case "ELSE":
                     throw new ParseError("Incorrect syntax near the keyword 'ELSE'.");
                 case "WITH":
-                    return new SqlStmt { Toks = TakeStatement("SELECT") };
+                    return new SqlStmt { Toks = TakeStatement("WITH") };
                 default:
                     return new SqlStmt { Toks = TakeStatement(c.Up) };
             }

@@ -87,7 +87,7 @@ namespace TdsServer
     {
         public IntPtr Handle;
         public readonly string Path;
-        static readonly List<Native.FuncCallback> keep = new List<Native.FuncCallback>();
+        readonly List<Native.FuncCallback> keep = new List<Native.FuncCallback>(); // alive as long as the connection
 
         public SqliteDb(string path)
         {

@@ -50,7 +50,7 @@ namespace TdsServer
             if (toks.Count >= 2 && toks[0].Is("CREATE"))
             {
                 int i = 1;
-                if (toks[i].Is("TABLE")) return CreateTable(toks, varType);
+                if (toks[i].Is("TABLE") && toks.Any(x => x.K == TK.LParen) && !toks.Any(x => x.Is("AS"))) return CreateTable(toks, varType);
                 if (toks[i].Is("UNIQUE")) i++;
                 if (toks[i].Is("CLUSTERED") || toks[i].Is("NONCLUSTERED")) i++;
                 if (toks[i].Is("INDEX")) return CreateIndex(toks, varType);
@@ -100,8 +100,11 @@ namespace TdsServer
         {
             if (i < 0 || i >= toks.Count) return false;
             var k = toks[i];
+            if (!left && k.IsName && i + 2 < toks.Count && toks[i + 1].K == TK.Dot && toks[i + 2].IsName) { i += 2; k = toks[i]; }
             if (k.K == TK.Str) return true;
             if (k.K == TK.Var && c.VarType != null) return IsTextType(c.VarType(k.T));
+            if (k.IsName && c.VarType != null && !(i + 1 < toks.Count && (toks[i + 1].K == TK.LParen || toks[i + 1].K == TK.Dot && left)) && !(k.K == TK.Word && (k.Is("NULL") || k.Is("THEN") || k.Is("ELSE") || k.Is("SELECT"))))
+                return IsTextType(c.VarType(k.T));
             if (left && k.K == TK.RParen)
             {
                 // ... CAST(x AS nvarchar(..)) + or CONVERT(nvarchar, x) +
@@ -109,12 +112,19 @@ namespace TdsServer
                 for (; j >= 0; j--) { if (toks[j].K == TK.RParen) d++; else if (toks[j].K == TK.LParen) { d--; if (d == 0) break; } }
                 if (j > 0 && (toks[j - 1].Is("CAST") || toks[j - 1].Is("CONVERT")))
                     return toks.Skip(j).Take(i - j).Any(x => x.K == TK.Word && IsTextType(x.T));
+                if (j > 0 && (toks[j - 1].Is("ISNULL") || toks[j - 1].Is("COALESCE")))
+                    return toks.Skip(j).Take(i - j).Any(x => x.K == TK.Str || (x.K == TK.Var || x.IsName) && c.VarType != null && IsTextType(c.VarType(x.T)));
                 if (j > 0 && (toks[j - 1].Is("LTRIM") || toks[j - 1].Is("RTRIM") || toks[j - 1].Is("UPPER") || toks[j - 1].Is("LOWER") || toks[j - 1].Is("REPLACE") || toks[j - 1].Is("SUBSTRING") || toks[j - 1].Is("LEFT") || toks[j - 1].Is("RIGHT"))) return true;
             }
             if (!left && (k.Is("CAST") || k.Is("CONVERT")))
             {
                 int e = Match(toks, i + 1, toks.Count);
                 return toks.Skip(i).Take(e - i).Any(x => x.K == TK.Word && IsTextType(x.T));
+            }
+            if (!left && (k.Is("ISNULL") || k.Is("COALESCE")) && i + 1 < toks.Count && toks[i + 1].K == TK.LParen)
+            {
+                int e = Match(toks, i + 1, toks.Count);
+                return toks.Skip(i).Take(e - i).Any(x => x.K == TK.Str || (x.K == TK.Var || x.IsName) && c.VarType != null && IsTextType(c.VarType(x.T)));
             }
             if (!left && (k.Is("LTRIM") || k.Is("RTRIM") || k.Is("UPPER") || k.Is("LOWER") || k.Is("REPLACE") || k.Is("SUBSTRING"))) return true;
             return false;

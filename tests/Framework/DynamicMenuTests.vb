@@ -63,5 +63,26 @@ Namespace Framework
             Menu.Items(0).PerformClick()
             Assert.AreEqual("Stained", Clicked)
         End Sub
+        <Test()> Public Sub EditorSavesItsTreeAsTheGroupsRows()
+            Dim Data As DynamicMenuData = Globals.MasterDynamicMenuData
+            Data.Items.Clear()
+            Data.Items.AddItemsRow("Gutters", 1, "EditGroup")
+            Data.Items.AddItemsRow("Loose", 2, "EditGroup")
+            Using F As New Form(), Editor As New DynamicMenuEditor()
+                Editor.GroupName = "EditGroup"
+                F.Controls.Add(Editor)
+                F.Show()
+                Dim Tree As TreeView = DirectCast(Editor.Controls.Find("treeMain", True)(0), TreeView)
+                Tree.SelectedNode = Tree.Nodes(1)
+                ' "Move right" makes "Loose" a child of "Gutters".
+                DirectCast(Editor.Controls.Find("btnMoveRt", True)(0), Button).PerformClick()
+                Editor.Save(True)
+            End Using
+            Data.ResetMenuData()
+            Dim Top As DynamicMenuData.ItemsRow() = Data.Items.GetItemsRows("EditGroup")
+            Assert.AreEqual(1, Top.Length)
+            Assert.AreEqual("Gutters", Top(0).Value)
+            Assert.AreEqual("Loose", Top(0).GetItemsRows()(0).Value)
+        End Sub
     End Class
 End Namespace

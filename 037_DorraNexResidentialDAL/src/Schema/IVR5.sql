@@ -5,7 +5,7 @@
 -- Stored procedures: backup (spBackup_*), restore (sp<Table>_UpdateFromTransport / _InsertFromTransport),
 -- move and copy of library and inspection items, library creation from a source library, and a report source.
 -- A new database is at the current version (DatabaseVersion), so the start-up check runs no migration.
-SET NOCOUNT ON
+SET NOCOUNT ON;
 GO
 
 CREATE TABLE [DatabaseVersion] (
@@ -413,6 +413,11 @@ INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Lender'
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Insurance Agent', 0, 5)
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Contractor', 0, 6)
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Other', 0, 7)
+-- Each inspection contact's type names a subtype; its Parent_ID is the directory's contact type (InspectionContactManager).
+INSERT INTO [ContactSubtypes] ([Parent_ID], [Child_ID], [IsSystemType], [TypeName], [Sort]) SELECT [ID], 1, [IsSystemType], [TypeName], [Sort] FROM [ContactTypes]
+INSERT INTO [ContactSubtypes] ([Parent_ID], [Child_ID], [IsSystemType], [TypeName], [Sort]) SELECT [ID], 2, 0, 'Buyer''s Agent', [Sort] FROM [ContactTypes] WHERE [TypeName] = 'Agent'
+INSERT INTO [ContactSubtypes] ([Parent_ID], [Child_ID], [IsSystemType], [TypeName], [Sort]) SELECT [ID], 3, 0, 'Seller''s Agent', [Sort] FROM [ContactTypes] WHERE [TypeName] = 'Agent'
+-- The lookup lists the editors name (LookupCombo.LookupCollectionKey, LookupCollection); a missing type stops its editor.
 INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('PersonsPresent', 'Persons Present')
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsPresent', 'Client', 1)
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsPresent', 'Buyer', 2)
@@ -420,6 +425,44 @@ INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsP
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsPresent', 'Buyer''s Agent', 4)
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsPresent', 'Seller''s Agent', 5)
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('PersonsPresent', 'Tenant', 6)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('States', 'States')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Cities', 'Cities')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Zip', 'Zip Codes')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Climate', 'Climate')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Climate', 'Clear', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Climate', 'Cloudy', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Climate', 'Rain', 3)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Climate', 'Snow', 4)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Temp', 'Temperature')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Humidity', 'Humidity')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('ConstructionType', 'Construction Type')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('ConstructionType', 'Wood Frame', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('ConstructionType', 'Masonry', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('ConstructionType', 'Steel Frame', 3)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('ApproxYearBuilt', 'Approximate Year Built')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('ApproxArea', 'Approximate Area')
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('BuildingStyle', 'Building Style')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('BuildingStyle', 'Single Family', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('BuildingStyle', 'Townhouse', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('BuildingStyle', 'Condominium', 3)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Stories', 'Stories')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Stories', '1', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Stories', '1.5', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Stories', '2', 3)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Stories', '3', 4)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Orientation', 'Orientation')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Orientation', 'North', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Orientation', 'South', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Orientation', 'East', 3)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Orientation', 'West', 4)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Furnished', 'Furnished')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Furnished', 'Yes', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Furnished', 'No', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Furnished', 'Partially', 3)
+INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Foundation', 'Foundation')
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Slab', 1)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Crawl Space', 2)
+INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Basement', 3)
 INSERT INTO [PrintFormatPresets] ([Name]) VALUES ('Default')
 GO
 
@@ -432,7 +475,7 @@ CREATE PROCEDURE [spLibraries_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [Libraries] SET [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
         [PrintOptionsXML] = @PrintOptionsXML,
@@ -448,7 +491,7 @@ CREATE PROCEDURE [spLibraries_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [Libraries] WHERE 1 = 1)
     INSERT INTO [Libraries] ([Name], [Sort], [PrintOptionsXML], [VirtualColumnsXML])
@@ -464,7 +507,7 @@ CREATE PROCEDURE [spLibrarySections_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibrarySections] SET [Parent_ID] = @Parent_ID,
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
@@ -480,7 +523,7 @@ CREATE PROCEDURE [spLibrarySections_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibrarySections] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibrarySections] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -496,7 +539,7 @@ CREATE PROCEDURE [spLibraryCategories_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryCategories] SET [Parent_ID] = @Parent_ID,
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
@@ -512,7 +555,7 @@ CREATE PROCEDURE [spLibraryCategories_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryCategories] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryCategories] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -528,7 +571,7 @@ CREATE PROCEDURE [spLibraryComponents_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryComponents] SET [Parent_ID] = @Parent_ID,
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
@@ -544,7 +587,7 @@ CREATE PROCEDURE [spLibraryComponents_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryComponents] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryComponents] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -563,7 +606,7 @@ CREATE PROCEDURE [spLibraryNarratives_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryNarratives] SET [Parent_ID] = @Parent_ID,
         [NarrativeType] = @NarrativeType,
         [Summary] = @Summary,
@@ -585,7 +628,7 @@ CREATE PROCEDURE [spLibraryNarratives_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryNarratives] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryNarratives] ([Parent_ID], [NarrativeType], [Summary], [FullText], [Selected], [Sort], [VirtualColumnsXML])
@@ -605,7 +648,7 @@ CREATE PROCEDURE [spLibraryNarrativePictures_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryNarrativePictures] SET [Parent_ID] = @Parent_ID,
         [Caption] = @Caption,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
@@ -629,7 +672,7 @@ CREATE PROCEDURE [spLibraryNarrativePictures_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryNarrativePictures] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryNarrativePictures] ([Parent_ID], [Caption], [Sort], [OriginalImageData], [AnnotationData], [CompositeImageData], [CompositeThumbnailData], [VirtualColumnsXML])
@@ -648,7 +691,7 @@ CREATE PROCEDURE [spLibraryDocuments_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryDocuments] SET [Parent_ID] = @Parent_ID,
         [DocumentType_ID] = @DocumentType_ID,
         [ContentType_ID] = @ContentType_ID,
@@ -670,7 +713,7 @@ CREATE PROCEDURE [spLibraryDocuments_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryDocuments] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryDocuments] ([Parent_ID], [DocumentType_ID], [ContentType_ID], [Name], [Content], [Sort], [VirtualColumnsXML])
@@ -688,7 +731,7 @@ CREATE PROCEDURE [spLibraryGeneralComments_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LibraryGeneralComments] SET [Parent_ID] = @Parent_ID,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
         [Selected] = @Selected,
@@ -708,7 +751,7 @@ CREATE PROCEDURE [spLibraryGeneralComments_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryGeneralComments] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryGeneralComments] ([Parent_ID], [Sort], [Selected], [Summary], [FullText], [VirtualColumnsXML])
@@ -732,7 +775,7 @@ CREATE PROCEDURE [spInspections_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @Library_ID = (SELECT [ID] FROM [Libraries] WHERE [Name] = @Library_Name)
     UPDATE [Inspections] SET [Name] = @Name,
         [Library_ID] = @Library_ID,
@@ -763,7 +806,7 @@ CREATE PROCEDURE [spInspections_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @Library_ID = (SELECT [ID] FROM [Libraries] WHERE [Name] = @Library_Name)
     -- The invoice is restored after its inspection and links itself (spInvoices_InsertFromTransport).
     SET @Invoice_ID = NULL
@@ -786,7 +829,7 @@ CREATE PROCEDURE [spInspectionSections_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same name.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibrarySections] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     UPDATE [InspectionSections] SET [Parent_ID] = @Parent_ID,
@@ -811,7 +854,7 @@ CREATE PROCEDURE [spInspectionSections_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibrarySections] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionSections] WHERE [Parent_ID] = @Parent_ID)
@@ -832,7 +875,7 @@ CREATE PROCEDURE [spInspectionCategories_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same name.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryCategories] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     UPDATE [InspectionCategories] SET [Parent_ID] = @Parent_ID,
@@ -857,7 +900,7 @@ CREATE PROCEDURE [spInspectionCategories_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryCategories] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionCategories] WHERE [Parent_ID] = @Parent_ID)
@@ -878,7 +921,7 @@ CREATE PROCEDURE [spInspectionComponents_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same name.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryComponents] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     UPDATE [InspectionComponents] SET [Parent_ID] = @Parent_ID,
@@ -903,7 +946,7 @@ CREATE PROCEDURE [spInspectionComponents_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryComponents] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionComponents] WHERE [Parent_ID] = @Parent_ID)
@@ -926,7 +969,7 @@ CREATE PROCEDURE [spInspectionNarratives_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same summary.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryNarratives] WHERE [ID] = @LibraryItem_ID AND [Summary] = @LibraryItem_Summary)
     UPDATE [InspectionNarratives] SET [Parent_ID] = @Parent_ID,
@@ -955,7 +998,7 @@ CREATE PROCEDURE [spInspectionNarratives_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryNarratives] WHERE [ID] = @LibraryItem_ID AND [Summary] = @LibraryItem_Summary)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarratives] WHERE [Parent_ID] = @Parent_ID)
@@ -978,7 +1021,7 @@ CREATE PROCEDURE [spInspectionNarrativePictures_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same caption.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryNarrativePictures] WHERE [ID] = @LibraryItem_ID AND [Caption] = @LibraryItem_Caption)
     UPDATE [InspectionNarrativePictures] SET [Parent_ID] = @Parent_ID,
@@ -1007,7 +1050,7 @@ CREATE PROCEDURE [spInspectionNarrativePictures_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryNarrativePictures] WHERE [ID] = @LibraryItem_ID AND [Caption] = @LibraryItem_Caption)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarrativePictures] WHERE [Parent_ID] = @Parent_ID)
@@ -1029,7 +1072,7 @@ CREATE PROCEDURE [spInspectionDocuments_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same name.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryDocuments] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     UPDATE [InspectionDocuments] SET [Parent_ID] = @Parent_ID,
@@ -1056,7 +1099,7 @@ CREATE PROCEDURE [spInspectionDocuments_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryDocuments] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionDocuments] WHERE [Parent_ID] = @Parent_ID)
@@ -1077,7 +1120,7 @@ CREATE PROCEDURE [spInspectionContacts_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [InspectionContacts] SET [Inspection_ID] = @Inspection_ID,
         [ContactType] = @ContactType,
         [Name] = @Name,
@@ -1101,7 +1144,7 @@ CREATE PROCEDURE [spInspectionContacts_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionContacts] WHERE [Inspection_ID] = @Inspection_ID)
     INSERT INTO [InspectionContacts] ([Inspection_ID], [ContactType], [Name], [Company], [PhotoData], [IsClientRepresentative], [Sort], [VirtualColumnsXML])
@@ -1121,7 +1164,7 @@ CREATE PROCEDURE [spInspectionGeneralComments_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     -- The library item is kept only where this database holds it under the same summary.
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryGeneralComments] WHERE [ID] = @LibraryItem_ID AND [Summary] = @LibraryItem_Summary)
     UPDATE [InspectionGeneralComments] SET [Parent_ID] = @Parent_ID,
@@ -1146,7 +1189,7 @@ CREATE PROCEDURE [spInspectionGeneralComments_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryGeneralComments] WHERE [ID] = @LibraryItem_ID AND [Summary] = @LibraryItem_Summary)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionGeneralComments] WHERE [Parent_ID] = @Parent_ID)
@@ -1161,7 +1204,7 @@ CREATE PROCEDURE [spInvoices_UpdateFromTransport]
     @Inspection_ID int
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [Inspections] SET [Invoice_ID] = @ID WHERE [ID] = @Inspection_ID
     UPDATE [Invoices] SET [ContactPhotoData] = @ContactPhotoData,
         [VirtualColumnsXML] = @VirtualColumnsXML
@@ -1174,7 +1217,7 @@ CREATE PROCEDURE [spInvoices_InsertFromTransport]
     @Inspection_ID int
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [Invoices] ([ContactPhotoData], [VirtualColumnsXML])
     VALUES (@ContactPhotoData, @VirtualColumnsXML)
     DECLARE @NewID int
@@ -1193,7 +1236,7 @@ CREATE PROCEDURE [spInvoiceLineItems_UpdateFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [InvoiceLineItems] SET [Invoice_ID] = @Invoice_ID,
         [Quantity] = @Quantity,
         [Description] = @Description,
@@ -1214,7 +1257,7 @@ CREATE PROCEDURE [spInvoiceLineItems_InsertFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [InvoiceLineItems] ([Invoice_ID], [Quantity], [Description], [Cost], [IsTaxable], [IsSelected], [VirtualColumnsXML])
     VALUES (@Invoice_ID, @Quantity, @Description, @Cost, @IsTaxable, @IsSelected, @VirtualColumnsXML)
 END
@@ -1227,7 +1270,7 @@ CREATE PROCEDURE [spContacts_UpdateFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [Contacts] SET [Name] = @Name,
         [Company] = @Company,
         [PhotoData] = @PhotoData,
@@ -1242,7 +1285,7 @@ CREATE PROCEDURE [spContacts_InsertFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [Contacts] ([Name], [Company], [PhotoData], [VirtualColumnsXML])
     VALUES (@Name, @Company, @PhotoData, @VirtualColumnsXML)
 END
@@ -1252,7 +1295,7 @@ CREATE PROCEDURE [spLookupTypes_UpdateFromTransport]
     @Name nvarchar(32)
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LookupTypes] SET [Name] = @Name
     WHERE [Key] = @Key
 END
@@ -1262,7 +1305,7 @@ CREATE PROCEDURE [spLookupTypes_InsertFromTransport]
     @Name nvarchar(32)
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [LookupTypes] ([Key], [Name])
     VALUES (@Key, @Name)
 END
@@ -1275,7 +1318,7 @@ CREATE PROCEDURE [spLookupValues_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [LookupValues] SET [LookupType_Key] = @LookupType_Key,
         [Value] = @Value,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END
@@ -1289,7 +1332,7 @@ CREATE PROCEDURE [spLookupValues_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LookupValues] WHERE [LookupType_Key] = @LookupType_Key)
     INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort])
@@ -1304,7 +1347,7 @@ CREATE PROCEDURE [spNarrativeTypes_UpdateFromTransport]
     @IgnoreSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [NarrativeTypes] SET [Name] = @Name,
         [ColorString] = @ColorString,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END
@@ -1318,7 +1361,7 @@ CREATE PROCEDURE [spNarrativeTypes_InsertFromTransport]
     @RecalcSort bit = 0
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [NarrativeTypes] WHERE 1 = 1)
     INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort])
@@ -1333,7 +1376,7 @@ CREATE PROCEDURE [spCompanyInfo_UpdateFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [CompanyInfo] SET [ContactName] = @ContactName,
         [CompanyName] = @CompanyName,
         [LogoData] = @LogoData,
@@ -1348,7 +1391,7 @@ CREATE PROCEDURE [spCompanyInfo_InsertFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [CompanyInfo] ([ContactName], [CompanyName], [LogoData], [VirtualColumnsXML])
     VALUES (@ContactName, @CompanyName, @LogoData, @VirtualColumnsXML)
 END
@@ -1362,7 +1405,7 @@ CREATE PROCEDURE [spInspectionHistory_UpdateFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [InspectionHistory] SET [Inspection_ID] = @Inspection_ID,
         [Name] = @Name,
         [ClientName] = @ClientName,
@@ -1379,7 +1422,7 @@ CREATE PROCEDURE [spInspectionHistory_InsertFromTransport]
     @VirtualColumnsXML xml
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     INSERT INTO [InspectionHistory] ([Inspection_ID], [Name], [ClientName], [Contacts], [VirtualColumnsXML])
     VALUES (@Inspection_ID, @Name, @ClientName, @Contacts, @VirtualColumnsXML)
 END
@@ -1390,7 +1433,7 @@ CREATE PROCEDURE [spBackup_Libraries]
     @ID int = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SELECT l.[ID], l.[Name], l.[Sort], l.[PrintOptionsXML], l.[VirtualColumnsXML] FROM [Libraries] l WHERE (@ID IS NULL OR l.[ID] = @ID) ORDER BY l.[Sort], l.[Name]
     SELECT t0.[ID], t0.[Parent_ID], t0.[Name], t0.[Sort], t0.[VirtualColumnsXML] FROM [LibrarySections] t0 INNER JOIN [Libraries] l ON l.[ID] = t0.[Parent_ID] WHERE (@ID IS NULL OR l.[ID] = @ID) ORDER BY t0.[Sort]
     SELECT t1.[ID], t1.[Parent_ID], t1.[Name], t1.[Sort], t1.[VirtualColumnsXML] FROM [LibraryCategories] t1 INNER JOIN [LibrarySections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Libraries] l ON l.[ID] = t0.[Parent_ID] WHERE (@ID IS NULL OR l.[ID] = @ID) ORDER BY t1.[Sort]
@@ -1406,7 +1449,7 @@ CREATE PROCEDURE [spBackup_Inspections]
     @ID int = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SELECT i.[ID], i.[Name], i.[Library_ID], i.[Invoice_ID], i.[CoverImageData], i.[CoverImageThumbnailData], i.[ChildSectionsLoaded], i.[ChildDocumentsLoaded], i.[ChildGeneralCommentsLoaded], i.[Sort], i.[PrintOptionsXML], i.[VirtualColumnsXML], l.[Name] AS [Library_Name] FROM [Inspections] i LEFT JOIN [Libraries] l ON l.[ID] = i.[Library_ID] WHERE (@ID IS NULL OR i.[ID] = @ID)
     SELECT t0.[ID], t0.[Parent_ID], t0.[LibraryItem_ID], t0.[Name], t0.[Sort], t0.[ItemState], t0.[ChildrenLoaded], t0.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionSections] t0 INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibrarySections] li ON li.[ID] = t0.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t0.[Sort]
     SELECT t1.[ID], t1.[Parent_ID], t1.[LibraryItem_ID], t1.[Name], t1.[Sort], t1.[ItemState], t1.[ChildrenLoaded], t1.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionCategories] t1 INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryCategories] li ON li.[ID] = t1.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t1.[Sort]
@@ -1424,7 +1467,7 @@ GO
 CREATE PROCEDURE [spBackup_System]
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SELECT [ID], [Name], [ColorString], [Sort] FROM [NarrativeTypes]
     SELECT [Key], [Name] FROM [LookupTypes]
     SELECT [ID], [LookupType_Key], [Value], [Sort] FROM [LookupValues]
@@ -1446,7 +1489,7 @@ CREATE PROCEDURE [spBackup_InspectionHistory]
     @EndDate datetime = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SELECT [ID], [Inspection_ID], [Name], [ClientName], [Contacts], [VirtualColumnsXML] FROM [InspectionHistory]
     WHERE (@InspectionName IS NULL OR @InspectionName = '' OR [Name] LIKE '%' + @InspectionName + '%')
       AND (@ClientName IS NULL OR @ClientName = '' OR [ClientName] LIKE '%' + @ClientName + '%')
@@ -1465,7 +1508,7 @@ CREATE PROCEDURE [spInspectionHistory_GetID]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SET @ID = (SELECT TOP 1 [ID] FROM [InspectionHistory] WHERE [Name] = @Name
         AND ISNULL(CAST([VirtualColumnsXML] AS nvarchar(max)), '') = ISNULL(CAST(@VirtualColumnsXML AS nvarchar(max)), ''))
 END
@@ -1474,7 +1517,7 @@ GO
 CREATE PROCEDURE [spReports_AffiliationsCertificationsReport]
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     SELECT [ID], [Caption], [Sort], [ImageData], [Selected] FROM [Affiliations] WHERE [Selected] = 1 ORDER BY [Sort], [Caption]
     SELECT [Content] AS [Value] FROM [ApplicationText] WHERE [Name] = 'Certifications'
 END
@@ -1492,7 +1535,7 @@ CREATE PROCEDURE [spLibraryNarratives_Copy]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryNarratives] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryNarratives] ([Parent_ID], [Summary], [Sort], [VirtualColumnsXML], [NarrativeType], [FullText], [Selected])
@@ -1515,7 +1558,7 @@ CREATE PROCEDURE [spLibraryComponents_Copy]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryComponents] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryComponents] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -1544,7 +1587,7 @@ CREATE PROCEDURE [spLibraryCategories_Copy]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryCategories] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibraryCategories] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -1573,7 +1616,7 @@ CREATE PROCEDURE [spLibrarySections_Copy]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibrarySections] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [LibrarySections] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML])
@@ -1596,7 +1639,7 @@ CREATE PROCEDURE [spLibrarySections_Move]
     @NewName nvarchar(64) = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibrarySections] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [LibrarySections] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort
@@ -1610,7 +1653,7 @@ CREATE PROCEDURE [spLibraryCategories_Move]
     @NewName nvarchar(64) = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryCategories] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [LibraryCategories] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort
@@ -1624,7 +1667,7 @@ CREATE PROCEDURE [spLibraryComponents_Move]
     @NewName nvarchar(64) = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryComponents] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [LibraryComponents] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort
@@ -1638,7 +1681,7 @@ CREATE PROCEDURE [spLibraryNarratives_Move]
     @NewName nvarchar(256) = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [LibraryNarratives] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [LibraryNarratives] SET [Parent_ID] = @Parent_ID, [Summary] = ISNULL(NULLIF(@NewName, ''), [Summary]), [Sort] = @Sort
@@ -1657,7 +1700,7 @@ CREATE PROCEDURE [spInspectionNarratives_Copy]
     @VirtualColumnsXML xml = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarratives] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [InspectionNarratives] ([Parent_ID], [Summary], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [FullText], [NarrativeType], [Selected], [SyncLibrary], [ChildrenLoaded])
@@ -1681,7 +1724,7 @@ CREATE PROCEDURE [spInspectionComponents_Copy]
     @CopyNarratives bit = 1
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionComponents] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [InspectionComponents] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
@@ -1712,7 +1755,7 @@ CREATE PROCEDURE [spInspectionCategories_Copy]
     @CopyNarratives bit = 1
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionCategories] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [InspectionCategories] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
@@ -1742,7 +1785,7 @@ CREATE PROCEDURE [spInspectionSections_Copy]
     @CopyNarratives bit = 1
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionSections] WHERE [Parent_ID] = @Parent_ID)
     INSERT INTO [InspectionSections] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
@@ -1766,7 +1809,7 @@ CREATE PROCEDURE [spInspectionSections_Move]
     @SyncLibrary bit = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionSections] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [InspectionSections] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort, [SyncLibrary] = ISNULL(@SyncLibrary, [SyncLibrary])
@@ -1781,7 +1824,7 @@ CREATE PROCEDURE [spInspectionCategories_Move]
     @SyncLibrary bit = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionCategories] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [InspectionCategories] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort, [SyncLibrary] = ISNULL(@SyncLibrary, [SyncLibrary])
@@ -1796,7 +1839,7 @@ CREATE PROCEDURE [spInspectionComponents_Move]
     @SyncLibrary bit = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionComponents] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [InspectionComponents] SET [Parent_ID] = @Parent_ID, [Name] = ISNULL(NULLIF(@NewName, ''), [Name]), [Sort] = @Sort, [SyncLibrary] = ISNULL(@SyncLibrary, [SyncLibrary])
@@ -1811,7 +1854,7 @@ CREATE PROCEDURE [spInspectionNarratives_Move]
     @SyncLibrary bit = NULL
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     DECLARE @Sort int
     SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarratives] WHERE [Parent_ID] = @Parent_ID)
     UPDATE [InspectionNarratives] SET [Parent_ID] = @Parent_ID, [Summary] = ISNULL(NULLIF(@NewName, ''), [Summary]), [Sort] = @Sort, [SyncLibrary] = ISNULL(@SyncLibrary, [SyncLibrary])
@@ -1825,7 +1868,7 @@ CREATE PROCEDURE [spLibraries_CopyContent]
     @TargetID int
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [Libraries] SET [PrintOptionsXML] = (SELECT [PrintOptionsXML] FROM [Libraries] WHERE [ID] = @SourceID)
     WHERE [ID] = @TargetID AND [PrintOptionsXML] IS NULL
     DECLARE @ChildID int, @ChildSort int, @NewChildID int
@@ -1852,7 +1895,7 @@ CREATE PROCEDURE [spInspections_Copy]
     @CopyNarrativesAndPictures bit = 1
 AS
 BEGIN
-    SET NOCOUNT ON
+    SET NOCOUNT ON;
     UPDATE [Inspections] SET [Library_ID] = (SELECT [Library_ID] FROM [Inspections] WHERE [ID] = @SourceID),
         [PrintOptionsXML] = (SELECT [PrintOptionsXML] FROM [Inspections] WHERE [ID] = @SourceID)
     WHERE [ID] = @TargetID

@@ -3,10 +3,10 @@ Public NotInheritable Class Reflection
 #Region "Public Variables"
     ''' <summary>
     ''' Read once from the entry assembly, so the company and product are those of the exe, not of
-    ''' this library.
+    ''' this library; a host with no entry assembly (a test runner) gets this library's.
     ''' </summary>
     Public Shared ReadOnly ExeAssemblyInfo As New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo( _
-                System.Reflection.Assembly.GetEntryAssembly() _
+                If(System.Reflection.Assembly.GetEntryAssembly(), System.Reflection.Assembly.GetExecutingAssembly()) _
                 )
 #End Region
 #Region "Public Functions"

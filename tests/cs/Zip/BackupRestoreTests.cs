@@ -82,6 +82,8 @@ namespace Stubs.Tests.Zip
             Assert.IsTrue(done.WaitOne(30000));
             Assert.IsNotNull(cancelled);
             Assert.AreEqual(CancelEventArgs.AbortTypes.SystemAbort, cancelled.AbortType);
+            // The target is removed after the Cancel event, when the restore thread ends.
+            for (int i = 0; i < 100 && Directory.Exists(target); i++) Thread.Sleep(50);
             Assert.IsFalse(Directory.Exists(target));
         }
     }
