@@ -270,7 +270,7 @@ Public Class DragListBox : Inherits ListBox
                 Return True
             ElseIf MessageBox.Show("The item '" & v & "' already appears in the list." & _
                 vbNewLine & vbNewLine & "Try again?", "Item Already Exists", _
-                MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No _
+                MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No _
                 Then
                 Return False
             End If
@@ -286,7 +286,7 @@ Public Class DragListBox : Inherits ListBox
 
         If MessageBox.Show("Are you sure you want to remove '" & SelectedItem & "' from the list?", _
             "Remove item?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = _
-            Windows.Forms.DialogResult.No Then Return False
+            System.Windows.Forms.DialogResult.No Then Return False
 
         Dim delIdx As Integer = SelectedIndex
         Items.RemoveAt(delIdx)

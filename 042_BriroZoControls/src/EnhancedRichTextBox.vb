@@ -95,7 +95,7 @@ Public Class EnhancedRichTextBox
         Dim e As New CancelEventArgs(False)
         RaiseEvent BeforeSpellCheck(Me, e)
         If e.Cancel Then Exit Sub
-        'TEMPFIX BriroZo.Correction.SpellChecker.CheckSpelling(rtbMain)
+        BriroZo.Correction.SpellChecker.CheckSpelling(rtbMain)
     End Sub
 
 End Class

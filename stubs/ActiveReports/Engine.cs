@@ -474,13 +474,14 @@ namespace DataDynamics.ActiveReports
             RichTextBox rtb = c as RichTextBox;
             if (rtb != null)
             {
-                string text = rtb.Text;
-                float need = string.IsNullOrEmpty(text) ? 0 : TextLayout.Wrap(text, rtb.Font, c.Width, true).Count * TextLayout.LineHeight(rtb.Font);
+                List<PageItem> lines = new List<PageItem>();
+                float need = string.IsNullOrEmpty(rtb.Text) ? 0
+                    : RichText.Layout(lines, RichText.Parse(rtb.RTF, rtb.Font, rtb.ForeColor, rtb.SelectionAlignment), box);
                 if (rtb.CanGrow && need > h) h = need;
                 if (rtb.CanShrink && need < h) h = need;
                 box.Height = h;
                 Background(items, box, rtb.BackColor);
-                TextLayout.AddText(items, text, rtb.Font, rtb.ForeColor, rtb.SelectionAlignment, VerticalTextAlignment.Top, box, true, !rtb.CanGrow);
+                items.AddRange(lines.FindAll(i => i.Bounds.Bottom <= box.Bottom + 0.01f));
                 Borders(items, box, c.Border);
                 return h;
             }

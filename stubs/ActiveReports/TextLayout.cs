@@ -34,12 +34,17 @@ namespace DataDynamics.ActiveReports
             {
                 float h = LineHeight(font);
                 if (string.IsNullOrEmpty(text)) return new SizeF(0, h);
-                SizeF s = G.MeasureString(text, font, PointF.Empty, StringFormat.GenericTypographic);
+                SizeF s = G.MeasureString(text, font, PointF.Empty, MeasureFormat);
                 return new SizeF(s.Width / G.DpiX, h);
             }
         }
 
         public static float LineHeight(Font font) { return font.GetHeight(96f) / 96f; }
+
+        private static readonly StringFormat MeasureFormat = new StringFormat(StringFormat.GenericTypographic)
+        {
+            FormatFlags = StringFormatFlags.MeasureTrailingSpaces | StringFormatFlags.NoClip
+        };
 
         /// <summary>Splits text into lines that fit the width (inches); newlines always break.</summary>
         public static List<string> Wrap(string text, Font font, float width, bool wordWrap)
