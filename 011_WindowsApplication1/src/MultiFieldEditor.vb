@@ -23,9 +23,9 @@ Public Class MappingInfoDataTable
     ' ====================
     '   Specialized Properties
     ' ====================
-    Public ReadOnly Property MappingInfoRows() As Collections.ObjectModel.Collection(Of MappingInfoRow)
+    Public ReadOnly Property MappingInfoRows() As System.Collections.ObjectModel.Collection(Of MappingInfoRow)
         Get
-            Static mappingInfoRowsType As New Collections.ObjectModel.Collection(Of MappingInfoRow)(Rows)
+            Static mappingInfoRowsType As New System.Collections.ObjectModel.Collection(Of MappingInfoRow)(Rows)
             Return mappingInfoRowsType
         End Get
     End Property
@@ -300,7 +300,7 @@ Public Class MultiFieldEditor
         Set(ByVal value As Integer)
             ' Values below -1 are clamped; -1 means the label column auto-sizes, e.g. 120 fixes it
             ' at 120 pixels.
-            _DividerPos = Math.Max(value, -1)
+            _DividerPos = System.Math.Max(value, -1)
             With LabelColumnStyle
                 If (_DividerPos = -1) Then
                     .SizeType = SizeType.AutoSize

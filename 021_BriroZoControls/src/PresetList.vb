@@ -6,6 +6,11 @@ Public Class PresetList
         Ignore
         AddInline
         UseTextbox
+        ' Other names the designers use (008, 014, 035): AddToList adds to the list, the others
+        ' keep non-preset entries in the textbox, whose caption they set.
+        AddToList = AddInline
+        Combine = UseTextbox
+        AllowStandard = UseTextbox
     End Enum
     Public Property TextboxCaption() As String
         Get

@@ -74,18 +74,18 @@ Public Class ImageViewer
             ' Fill is tested before Fit.
             Select Case True
                 Case CBool(Me.ImageScaleMethod And ImageScaleMethodEnum.Fill)
-                    PrefferredMagnification = Math.Max(XRatio, YRatio)
+                    PrefferredMagnification = System.Math.Max(XRatio, YRatio)
                 Case CBool(Me.ImageScaleMethod And ImageScaleMethodEnum.Fit)
-                    PrefferredMagnification = Math.Min(XRatio, YRatio)
+                    PrefferredMagnification = System.Math.Min(XRatio, YRatio)
             End Select
 
             ' GrowOnly never lets the image shrink below 1, and ShrinkOnly never lets it
             ' enlarge above 1.
             Select Case True
                 Case CBool(Me.ImageScaleMethod And GrowOnly)
-                    PrefferredMagnification = Math.Max(1, PrefferredMagnification)
+                    PrefferredMagnification = System.Math.Max(1, PrefferredMagnification)
                 Case CBool(Me.ImageScaleMethod And ShrinkOnly)
-                    PrefferredMagnification = Math.Min(1, PrefferredMagnification)
+                    PrefferredMagnification = System.Math.Min(1, PrefferredMagnification)
             End Select
 
             ImageBounds.Width = Me.Image.Width * PrefferredMagnification
@@ -93,8 +93,8 @@ Public Class ImageViewer
             ' Centred while smaller than the client area, otherwise pinned at the margin. With
             ' a client width of 500, a 300 wide image gives X = 100 and an 800 wide one gives
             ' 16.
-            ImageBounds.X = Math.Max((Me.ClientRectangle.Width - ImageBounds.Width) / 2, Me.AutoScrollMargin.Width)
-            ImageBounds.Y = Math.Max((Me.ClientRectangle.Height - ImageBounds.Height) / 2, Me.AutoScrollMargin.Height)
+            ImageBounds.X = System.Math.Max((Me.ClientRectangle.Width - ImageBounds.Width) / 2, Me.AutoScrollMargin.Width)
+            ImageBounds.Y = System.Math.Max((Me.ClientRectangle.Height - ImageBounds.Height) / 2, Me.AutoScrollMargin.Height)
             pbMain.Bounds = ImageBounds
         End If
         ' Bounds are computed from the top-left origin, so the scroll position is reset to

@@ -9,11 +9,20 @@ Public Class SmartGrid
         NotInitialized
         EmptyData
         DataPresent
+        ' Other names the lists use (025 SmartList) for the same states.
+        NoData = EmptyData
+        HasData = DataPresent
     End Enum
     Public Enum RowOrderModeEnum
         None
         Sort
         Manual
+        ' Other names the lists' designers use (025, 032) for the same modes.
+        NotAllowed = None
+        Disabled = None
+        Alphabetical = Sort
+        SortOrder = Manual
+        RowOrderMove = Manual
     End Enum
     Public Enum MoveRowDirectionType
         MoveUpByRow

@@ -302,6 +302,8 @@ namespace DataDynamics.ActiveReports
                 if (gh != null && gh.GroupKeepTogether != GroupKeepTogether.None && _detail != null && _detail.Visible && !_continuous
                     && _y > _top + Eps && h + _detail.Height > _bottom - _y + Eps && h + _detail.Height <= _bottom - _top)
                     _breakPending = true;
+                GroupFooter gf = s as GroupFooter;
+                if (gf != null && gf.PrintAtBottom && !_continuous && !_breakPending && _y + h <= _bottom + Eps) _y = _bottom - h;
                 Place(s, items, h);
             }
             s.RaiseAfterPrint();

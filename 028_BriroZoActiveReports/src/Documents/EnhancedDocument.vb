@@ -38,7 +38,11 @@ Namespace Documents
 				  MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes
 			End If
 			If Open Then
-				Process.Start(FileName)
+				Try
+					Process.Start(FileName)
+				Catch ex As System.ComponentModel.Win32Exception
+					' No program here opens PDF files; the file stays saved.
+				End Try
 			End If
 			Return FileName
 		End Function

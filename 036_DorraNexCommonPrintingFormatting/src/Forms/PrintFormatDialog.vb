@@ -111,7 +111,7 @@ Public Class PrintFormatDialog
             Case Sender Is btnSaveAs
                 CreatePreset()
             Case Sender Is btnDelete
-                ConfirmDeleteDialog.Prompt(Presets.CurrentRow, "Name", ParentForm)
+                DorraNex.Common.Forms.ConfirmDeleteDialog.Prompt(Presets.CurrentRow, "Name", ParentForm)
             Case Sender Is btnClose
                 DialogResult = DialogResult.Cancel
                 Me.Close()
