@@ -46,7 +46,8 @@ Public Class InspectionHistory
         ' Export the selected inspections
         Dim desktopTransport As New Transport.TransportDesktop
         ' The backup file is written only when the export succeeds.
-        If desktopTransport.ExportHistory(histFilterData) Then
+        result = desktopTransport.ExportHistory(histFilterData)
+        If result Then
             desktopTransport.SaveHistoryToFile(exportFilePath)
         End If
         desktopTransport = Nothing

@@ -3,6 +3,7 @@ Imports BriroZo
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1FlexGrid.Util
 Imports ActiveBarLibrary
+Imports Windows = System.Windows
 
 Public Class AnnotatedPictureList
     Inherits System.Windows.Forms.UserControl
@@ -151,7 +152,7 @@ Public Class AnnotatedPictureList
         m_SupressRowChange = True
         With flexMain
             If _Pictures IsNot Nothing Then
-                .DataSource = _Pictures.DataTable()
+                .DataSource = _Pictures.DataTable
                 ' The designer defines only the hidden Key and Name columns. A third column is
                 ' added once to hold the drawn thumbnail, and the count check keeps a rebind from
                 ' adding another.
@@ -265,7 +266,7 @@ Public Class AnnotatedPictureList
         End Select
 
         ' MoveRow returns the index the row actually ended at, and that index is the one selected.
-        NewRowIndex = BriroZo.Data.MoveRow(_Pictures.DataTable(), CurrentRowIndex, NewRowIndex, True)
+        NewRowIndex = BriroZo.Data.MoveRow(_Pictures.DataTable, CurrentRowIndex, NewRowIndex, True)
 
         SavePicturesCollection()
         With Me.flexMain

@@ -90,7 +90,7 @@ Partial Class AnnotationEditor
         Me.picviewMain.AutoScroll = True
         Me.picviewMain.AutoScrollMargin = New System.Drawing.Size(16, 16)
         Me.picviewMain.BackColor = System.Drawing.SystemColors.AppWorkspace
-        Me.picviewMain.ImageScaleMethod = BriroZo.Controls.ImageViewer.ImageScaleMethodEnum.ScaleIfLarger
+        Me.picviewMain.ImageScaleMethod = BriroZo.Controls.ImageViewer.ImageScaleMethodEnum.FitShrinkOnly
         Me.picviewMain.Location = New System.Drawing.Point(8, 13)
         Me.picviewMain.Name = "picviewMain"
         Me.picviewMain.Size = New System.Drawing.Size(811, 561)

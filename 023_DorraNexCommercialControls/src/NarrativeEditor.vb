@@ -8,6 +8,7 @@ Imports BriroZo.Objects
 Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports DorraNex.Common.Events
+Imports BriroZo.Enums
 
 Public Class NarrativeEditor
 
@@ -131,7 +132,7 @@ Public Class NarrativeEditor
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call
         If Utils.IsRunTime() Then
-            lcNarrativeType.LookupList = Lookups.NarrativeTypes()
+            lcNarrativeType.LookupList = Common.Lookups.NarrativeTypes()
         End If
 
         SetEditMode(EditModeEnum.None)

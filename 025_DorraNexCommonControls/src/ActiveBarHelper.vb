@@ -82,9 +82,9 @@ Public Class ActiveBarHelper
     End Property
 
     ''' <summary>
-    ''' Default property, so helper(key) returns a band by index or key.
+    ''' A band by index or key.
     ''' </summary>
-    Default ReadOnly Property Bands(ByVal IndexKey As Object) As ActiveBarLibrary.Band
+    ReadOnly Property Bands(ByVal IndexKey As Object) As ActiveBarLibrary.Band
         Get
             Return HelpedActiveBar.Bands.Item(IndexKey)
         End Get
@@ -107,16 +107,22 @@ Public Class ActiveBarHelper
     End Class
 
     ''' <summary>
-    ''' The tool is stored and a message is posted, so ToolClicked is raised from this control's
-    ''' WndProc on its own thread instead of inside the ActiveBar callback.
+    ''' The tool is stored and the raise is posted to this control's thread (BeginInvoke), so
+    ''' ToolClicked is raised from its message loop instead of inside the ActiveBar callback.
     ''' </summary>
     Private Sub HelpedActiveBar_ClickEvent(ByVal sender As Object, ByVal e As AxActiveBarLibrary.IActiveBarEvents_ClickEvent) Handles _HelpedActiveBar.ClickEvent
         'because event was raised using DOE from another thread
         m_EventArgs = New ABHelperClickEventArgs(e.tool)
 
-        ' PostMessage returns immediately. The event is raised only when this control's
-        ' message loop handles the message.
-        user32.PostMessageA(Handle.ToInt32, UM_TOOLCLICKED, 0, 0)
+        ' BeginInvoke returns immediately. The event is raised only when this control's
+        ' message loop runs the posted call.
+        ' The helper is not placed on a form, so its own handle is made here, as reading Handle did.
+        If Not IsHandleCreated Then CreateHandle()
+        BeginInvoke(New MethodInvoker(AddressOf RaiseToolClicked))
+    End Sub
+
+    Private Sub RaiseToolClicked()
+        RaiseEvent ToolClicked(Me, m_EventArgs)
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)

@@ -11,7 +11,7 @@ Public Class LookupListEditorDialog
 	''' </summary>
 	Public Shared Function Display(ByVal LookupList As LookupList, Optional ByVal ParentForm As Form = Nothing, Optional ByVal PreSelectedItem As String = Nothing) As String
 		Dim Dialog As LookupListEditorDialog = New LookupListEditorDialog(LookupList, PreSelectedItem)
-		If Forms.Display(Dialog, ParentForm) = DialogResult.OK Then
+		If BriroZo.Forms.Display(Dialog, ParentForm) = DialogResult.OK Then
 			Return Dialog.SelectedItem
 		Else
 			Return Nothing

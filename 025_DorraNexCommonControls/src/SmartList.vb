@@ -94,7 +94,7 @@ Imports DorraNex.Common.Enums
         Public Sub New(ByVal SmartList As SmartList)
             With SmartList
                 Me.SelectedItem = .SelectedItem
-                If Not Me.SelectedItem Is Nothing Then Me.SelectedDataRow = Me.SelectedItem.DataRow()
+                If Not Me.SelectedItem Is Nothing Then Me.SelectedDataRow = Me.SelectedItem.DataRow
                 Me.SelectedDataRowIndex = .SelectedDataRowIndex
             End With
         End Sub
@@ -219,9 +219,9 @@ Imports DorraNex.Common.Enums
         End Set
     End Property
 
-    <ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden), _
-    ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Always), _
-    ComponentModel.Browsable(False)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+    System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), _
+    System.ComponentModel.Browsable(False)> _
     Public Property Items() As DorraNex.Common.Objects.IVBaseItemsCollection
         Get
             Return _Items
@@ -287,7 +287,7 @@ Imports DorraNex.Common.Enums
             Else
                 ' An item only belongs here if its directory's parent matches the collection's
                 ' directory.
-                If Not IO.CheckDirsAreEqual(Value.Directory.Parent, _Items.Directory) Then
+                If Not BriroZo.IO.CheckDirsAreEqual(Value.Directory.Parent, _Items.Directory) Then
                     Throw New InvalidCastException("You have specified an incompatible item type for this SmartList")
                 End If
 
@@ -328,8 +328,8 @@ Imports DorraNex.Common.Enums
         End Get
     End Property
 
-    <ComponentModel.BrowsableAttribute(False), _
-    ComponentModel.DesignerSerializationVisibilityAttribute(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    <System.ComponentModel.BrowsableAttribute(False), _
+    System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     Public Property SuspendEvents() As Boolean
         Get
             Return Me.sgMain.SuspendEvents()
@@ -339,9 +339,9 @@ Imports DorraNex.Common.Enums
         End Set
     End Property
 
-    <ComponentModel.DesignerSerializationVisibilityAttribute(ComponentModel.DesignerSerializationVisibility.Visible), _
-    ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Always), _
-    ComponentModel.BrowsableAttribute(True)> _
+    <System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Visible), _
+    System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Always), _
+    System.ComponentModel.BrowsableAttribute(True)> _
     Public Overrides Property Text() As String
         Get
             Return lblHeading.Text
@@ -392,7 +392,7 @@ Imports DorraNex.Common.Enums
 
 #Region "Events (Toolbar Events)"
 
-    Private Sub _ActiveBarHelper_ToolClicked(ByVal sender As Object, ByVal e As BriroZo.ActiveBarHelper.ABHelperClickEventArgs) Handles _ActiveBarHelper.ToolClicked
+    Private Sub _ActiveBarHelper_ToolClicked(ByVal sender As Object, ByVal e As ActiveBarHelper.ABHelperClickEventArgs) Handles _ActiveBarHelper.ToolClicked
         Dim EventArgs As New ToolClickedEventArgs(e.Tool)
         RaiseEvent ToolClicked(Me, EventArgs)
         ' A handled click also skips returning the focus to the grid.
@@ -408,9 +408,9 @@ Imports DorraNex.Common.Enums
             Case "toolMoveCopy"
                 RaiseEvent MoveCopyRequested(Me, New IVBaseItemEventArgs(Me))
             Case "toolMoveUp"
-                Me.sgMain.MoveSelectedDataRow(SmartGrid.MoveRowDirectionType.LastRowWraps)
+                Me.sgMain.MoveSelectedDataRow(SmartGrid.MoveRowDirectionType.MoveUpByRow)
             Case "toolMoveDown"
-                Me.sgMain.MoveSelectedDataRow(SmartGrid.MoveRowDirectionType.FirstRowWraps)
+                Me.sgMain.MoveSelectedDataRow(SmartGrid.MoveRowDirectionType.MoveDownByRow)
             Case "toolExpand"
                 SmartListDialog.Display(Me)
         End Select

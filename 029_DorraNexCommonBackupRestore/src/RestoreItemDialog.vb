@@ -62,8 +62,8 @@ Public Class RestoreItemDialog
   Private m_singleTypeName As String
   Private m_pluralTypeName As String
 
-  Private m_inputFile As IO.FileInfo
-  Private m_tempFolder As IO.DirectoryInfo 'common to all zips
+  Private m_inputFile As System.IO.FileInfo
+  Private m_tempFolder As System.IO.DirectoryInfo 'common to all zips
 
   Private m_manifest As DataSet
   ''' <summary>
@@ -123,7 +123,7 @@ Public Class RestoreItemDialog
       .ValidateNames = True
 
       If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-        Me.m_inputFile = New IO.FileInfo(.FileName)
+        Me.m_inputFile = New System.IO.FileInfo(.FileName)
 
         Me.lblArchive.Text = Me.m_inputFile.Name
         isSelected = True
@@ -138,14 +138,14 @@ Public Class RestoreItemDialog
     'Inputs: None.
     'Returns: Nothing.
     'clean out path reference to ensure no trailing slash
-    Dim OSTemp As String = IO.Path.GetTempPath
+    Dim OSTemp As String = System.IO.Path.GetTempPath
     ' Strip the trailing separator because c_TEMP_PACK_PATH adds its own, e.g. "C:\Temp\" becomes
     ' "C:\Temp", giving "C:\Temp\DorraNex.Backup".
-    If OSTemp.EndsWith(IO.Path.DirectorySeparatorChar) Then
+    If OSTemp.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
       OSTemp = OSTemp.Remove(OSTemp.Length - 1, 1)
     End If
 
-    Me.m_tempFolder = New IO.DirectoryInfo(String.Format(c_TEMP_PACK_PATH, _
+    Me.m_tempFolder = New System.IO.DirectoryInfo(String.Format(c_TEMP_PACK_PATH, _
                                                          OSTemp, _
                                                          c_TEMP_FOLDER))
     ' The folder name is fixed, so anything left from an earlier run is deleted recursively first.
@@ -243,7 +243,7 @@ Public Class RestoreItemDialog
     If Me.m_currentIndex > Me.m_maxIndex Then Exit Sub
 
     Dim currentRow As DataRow = CType(Me.m_selections.Item(m_currentIndex), DataRow)
-    Dim output_dir As IO.DirectoryInfo
+    Dim output_dir As System.IO.DirectoryInfo
     Dim newKey As String
     Dim itemPath As String
 

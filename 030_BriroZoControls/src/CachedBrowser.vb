@@ -22,6 +22,31 @@ Public Class CachedBrowser
         End Get
     End Property
 
+    ''' <summary>
+    ''' The remote page and the file caching it, set one after the other (032 InspectionList): once
+    ''' both are set, the cached copy is shown and refreshed from the remote page.
+    ''' </summary>
+    Private _URL, _CacheFileName As String
+    Public Property URL() As String
+        Get
+            Return _URL
+        End Get
+        Set(ByVal Value As String)
+            _URL = Value
+            If Not String.IsNullOrEmpty(_URL) AndAlso Not String.IsNullOrEmpty(_CacheFileName) Then Navigate(_URL, _CacheFileName)
+        End Set
+    End Property
+
+    Public Property CacheFileName() As String
+        Get
+            Return _CacheFileName
+        End Get
+        Set(ByVal Value As String)
+            _CacheFileName = Value
+            If Not String.IsNullOrEmpty(_URL) AndAlso Not String.IsNullOrEmpty(_CacheFileName) Then Navigate(_URL, _CacheFileName)
+        End Set
+    End Property
+
     Private Sub RefreshCache()
         Me.Manager.Download(_RemoteFile.AbsoluteUri, Path.GetDirectoryName(_CachedFile.LocalPath))
     End Sub

@@ -14,6 +14,7 @@ Imports BriroZo.Data
 
 Imports DorraNex.Commercial.Objects
 Imports DorraNex.Common.Printing
+Imports Windows = System.Windows
 
 Module Main
 

@@ -14,6 +14,7 @@ Imports BriroZo.Objects
 Imports BriroZo.Enums
 Imports BriroZo.Win32API
 Imports BriroZo.WinInet
+Imports Windows = System.Windows
 
 
 Public Class MainForm

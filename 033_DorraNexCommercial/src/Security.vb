@@ -1,6 +1,7 @@
 Option Compare Text
 Imports DorraNex.Common
 Imports System.IO
+Imports IO = System.IO
 
 Public Class Security
     Const c_PADCHAR As Char = "|"c

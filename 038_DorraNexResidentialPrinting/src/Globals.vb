@@ -57,6 +57,22 @@ Public Module Globals
 	End Sub
 
     ''' <summary>
+    ''' The residential database, as the program's DAL hands it to this part's settings.
+    ''' </summary>
+    Public ReadOnly Property MainConnectionString() As String
+        Get
+            Return My.Settings.MainConnectionString
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Adds a "DataRow" column in which each row holds itself, for the reports' hidden DataRow fields.
+    ''' </summary>
+    Public Sub AppendSelfReferencingColumn(ByVal Table As DataTable)
+        BriroZo.Utils.Data.AppendSelfReferencingColumn(Table)
+    End Sub
+
+    ''' <summary>
     ''' Types without a friendly name fall back to the enum member name. An integer that matches no
     ''' member makes Enum.GetName return Nothing.
     ''' </summary>

@@ -2,6 +2,7 @@ Imports DorraNex.Common
 Imports DorraNex.Common.Imports
 Imports DorraNex.Residential.DAL
 Imports BriroZo
+Imports IO = System.IO
 
 ''' <summary>
 ''' Imports an R4 library into R5, in this order: the library row, documents from the Narratives

@@ -43,7 +43,7 @@ Public Class PaymentTrackingEditor
         dtpPaidOn.ForeColor = IIf(chkMain.Checked, SystemColors.ControlText, SystemColors.ControlDark)
     End Sub
 
-    Public Sub LoadFrom(ByVal PaymentInfo As Objects.PaymentInfo)
+    Public Sub LoadFrom(ByVal PaymentInfo As DorraNex.Common.Objects.PaymentInfo)
         If PaymentInfo Is Nothing Then Exit Sub
         ' Dirty tracking is off while fields are filled, so loading a record never flags it as
         ' modified.
@@ -62,7 +62,7 @@ Public Class PaymentTrackingEditor
 
         DirtyStateManager.Enabled = True
     End Sub
-    Public Sub SaveTo(ByVal PaymentInfo As Objects.PaymentInfo)
+    Public Sub SaveTo(ByVal PaymentInfo As DorraNex.Common.Objects.PaymentInfo)
         If PaymentInfo Is Nothing Then Exit Sub
         With PaymentInfo
             ' When unchecked, both values are cleared, so the next load shows the box unchecked.

@@ -53,7 +53,7 @@ Partial Class InvoiceAccess
             If Row.RowState = DataRowState.Deleted Then Continue For
             UpdateCalculations(Row)
          Next
-         TableAdapter.Update(_DataTable)
+         Return TableAdapter.Update(_DataTable)
       End Function
 
       Public Overrides Function Save(ByVal Row As System.Data.DataRow) As Integer

@@ -105,7 +105,7 @@ Partial Public Class InspectionEditor
         ' All menu items share one handler, and Select Case True matches the sender by reference.
         Select Case True
             Case sender Is GeneralInfoMenuItem
-                InspectionInfoDialog.Display(Inspection, , ParentForm)
+                InspectionInfoDialog.Display(Inspection, Common.Forms.BaseForms.ItemEditDialogBase.DialogButtonMode.OkCancel, ParentForm)
             Case sender Is ExitAppMenuItem
                 Application.Exit()
             Case sender Is AboutMenuItem

@@ -2,6 +2,7 @@ Imports DorraNex.Commercial.Printing
 Imports DorraNex.Common.Enums
 Imports DorraNex.Commercial.Objects
 Imports DorraNex.Common.Objects.IVNoteBasedItem
+Imports BriroZo.Enums
 
 Namespace Forms
 

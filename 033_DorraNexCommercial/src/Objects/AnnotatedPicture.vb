@@ -74,9 +74,9 @@ Namespace Objects
          ' At first the original and the composite are the same 640 by 640 resize of the source,
          ' and the composite can later be replaced through UpdateImageFile. No annotations file is
          ' written here.
-         SaveImageToDisk(BriroZo.GDI.ResizeImage(Source, 640, 640), ImageFileType.Original)
-         SaveImageToDisk(BriroZo.GDI.ResizeImage(Source, 640, 640), ImageFileType.Composite)
-         SaveImageToDisk(BriroZo.GDI.ResizeImage(Source, AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE), ImageFileType.Thumbnail)
+         SaveImageToDisk(CType(BriroZo.GDI.ResizeImage(Source, 640, 640), Image), ImageFileType.Original)
+         SaveImageToDisk(CType(BriroZo.GDI.ResizeImage(Source, 640, 640), Image), ImageFileType.Composite)
+         SaveImageToDisk(CType(BriroZo.GDI.ResizeImage(Source, AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE), Image), ImageFileType.Thumbnail)
       End Sub  ' CreateImageFile
 
       '===============================================================================
@@ -91,7 +91,7 @@ Namespace Objects
          If (FileType = ImageFileType.Thumbnail) Then
             Size = New Size(AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE)
          End If
-         SaveImageToDisk(BriroZo.GDI.ResizeImage(Picture, Size), FileType)
+         SaveImageToDisk(CType(BriroZo.GDI.ResizeImage(Picture, Size), Image), FileType)
       End Sub  ' UpdateImageFile
 #End Region
 
@@ -104,6 +104,8 @@ Namespace Objects
          Composite
          Original
          Thumbnail
+         ' The picture's web-sized copy, kept in the composite file.
+         WebFull = Composite
       End Enum
 #End Region
 
@@ -188,7 +190,7 @@ Namespace Objects
       '               the instance
       '------------------------------------------------------------------------
       Public Shadows Function ContainingCollection() As AnnotatedPicturesCollection
-         Return DirectCast(MyBase.ContainingCollection(), AnnotatedPicturesCollection)
+         Return DirectCast(MyBase.ContainingCollection, AnnotatedPicturesCollection)
       End Function
 
       '------------------------------------------------------------------------

@@ -32,7 +32,7 @@ Namespace Objects
       '
       ' DESCRIPTION:	Get the name of this type for displaying to the user
       '=======================================================================
-      Public Overrides Function IVTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = 2) As String
+      Public Overrides Function IVTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
          Return SharedTypeName(Format)
       End Function
 
@@ -41,10 +41,10 @@ Namespace Objects
       '
       ' DESCRIPTION:	Get the name of this type for displaying to the user
       '=======================================================================
-      Public Shared Function SharedTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = 2) As String
+      Public Shared Function SharedTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
          ' Choose is 1-based: 1 gives "Picture", 2 (the default) "Pictures", 3 "Picture's" and 4
          ' "AnnotatedPictures". Values outside 1 to 4 make Choose return Nothing.
-         Return CStr(Choose(CInt(Format), "Picture", "Pictures", "Picture's", "AnnotatedPictures"))
+         Return CStr(Choose(TypeNamePosition(Format), "Picture", "Pictures", "Picture's", "AnnotatedPictures"))
       End Function
 
       '=======================================================================

@@ -67,7 +67,7 @@ Namespace Objects
       '               the instance
       '------------------------------------------------------------------------
       Public Shadows Function ContainingCollection() As BuildingsCollection
-         Return DirectCast(MyBase.ContainingCollection(), BuildingsCollection)
+         Return DirectCast(MyBase.ContainingCollection, BuildingsCollection)
       End Function
 
 

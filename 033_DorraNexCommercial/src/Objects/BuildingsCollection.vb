@@ -32,7 +32,7 @@ Namespace Objects
       '
       ' DESCRIPTION:	Get the name of this type for displaying to the user
       '=======================================================================
-      Public Overrides Function IVTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = 2) As String
+      Public Overrides Function IVTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
          Return SharedTypeName(Format)
       End Function
 
@@ -41,11 +41,11 @@ Namespace Objects
       '
       ' DESCRIPTION:	Get the name of this type for displaying to the user
       '=======================================================================
-      Public Shared Function SharedTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = 2) As String
+      Public Shared Function SharedTypeName(Optional ByVal Format As Common.Enums.IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
          ' Choose is 1-based: Format 1 gives "Building", 2 (the default) "Buildings", 3
          ' "Building's" and 4 "Buildings". Any value outside 1 to 4 makes Choose return Nothing,
          ' so no name comes back.
-         Return CStr(Choose(CInt(Format), "Building", "Buildings", "Building's", "Buildings"))
+         Return CStr(Choose(TypeNamePosition(Format), "Building", "Buildings", "Building's", "Buildings"))
       End Function
 
       '=======================================================================

@@ -11,14 +11,14 @@ Public Class CategoriesCollection
         MyBase.New(ParentItem, New DataSets.CategoriesDataSet, Nothing)
     End Sub
 
-    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         Return SharedTypeName(Format)
     End Function
 
-    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         ' Choose is 1-based: a format value of 1 gives "Category", 2 gives "Categories". Values
         ' outside 1 to 4 return Nothing.
-        Return CStr(Choose(CDbl(Format), "Category", "Categories", "Category's", "Categories"))
+        Return CStr(Choose(TypeNamePosition(Format), "Category", "Categories", "Category's", "Categories"))
     End Function
 
     Public Shadows Function Add(ByVal CategoryName As String, Optional ByVal Position As Integer = -1) As Category

@@ -12,14 +12,14 @@ Public Class ComponentsCollection
         MyBase.New(ParentItem, New DataSets.ComponentsDataSet, Nothing)
     End Sub
 
-    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         Return SharedTypeName(Format)
     End Function
 
-    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         ' Choose is 1-based: a format value of 1 gives "Component", 2 gives "Components". Values
         ' outside 1 to 4 return Nothing.
-        Return CStr(Choose(CDbl(Format), "Component", "Components", "Component's", "Components"))
+        Return CStr(Choose(TypeNamePosition(Format), "Component", "Components", "Component's", "Components"))
     End Function
 
     Public Shadows Function Add(ByVal ComponentName As String, Optional ByVal Position As Integer = -1) As Component

@@ -13,12 +13,12 @@ Public Class ContractsCollection
         MyBase.New(ParentItem, New DataSets.ContractsDataSet, "Contracts")
     End Sub
 
-    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         Return SharedTypeName(Format)
     End Function
 
-    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
-        Return CStr(Choose(CDbl(Format), "Contract", "Contracts", "Contract's", "Contracts"))
+    Public Shared Function SharedTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
+        Return CStr(Choose(TypeNamePosition(Format), "Contract", "Contracts", "Contract's", "Contracts"))
     End Function
 
     ''' <summary>

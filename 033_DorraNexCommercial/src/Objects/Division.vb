@@ -17,14 +17,14 @@ Public Class DivisionsCollection
             )
     End Sub
 
-    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         Return SharedTypeName(Format)
     End Function
 
-    Public Shared Function SharedTypeName(Optional ByVal IVTypeNameFormat As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Normal) As String
+    Public Shared Function SharedTypeName(Optional ByVal IVTypeNameFormat As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
         ' Choose is 1-based, so the format's numeric value picks the word: 1 gives "Division", 4
         ' the last entry. Values outside 1 to 4 return Nothing.
-        Return CStr(Choose(CDbl(IVTypeNameFormat), "Division", "Divisions", "Division's", "Divisions"))
+        Return CStr(Choose(TypeNamePosition(IVTypeNameFormat), "Division", "Divisions", "Division's", "Divisions"))
     End Function
 
     Public Shadows Function Add(ByVal DivisionName As String, Optional ByVal Position As Integer = -1) As Division

@@ -8,6 +8,7 @@ Imports DorraNex.Common.Utilities
 Imports BriroZo.IO
 
 Imports System.Xml
+Imports IO = System.IO
 
 Namespace Objects
 

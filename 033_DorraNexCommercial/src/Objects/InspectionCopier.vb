@@ -11,6 +11,7 @@ Imports DorraNex.Common.Enums
 Imports DorraNex.Commercial.Objects.InspectionsCollection
 
 Imports System.IO
+Imports IO = System.IO
 
 Namespace Objects
 
@@ -247,7 +248,7 @@ Namespace Objects
             Dim CompLoop As Component
 
             '//loop for narrative selections
-            Dim CompNarratives As Narratives
+            Dim CompNarratives As NarrativesCollection
             Dim NarrativeDT As DataTable
             Dim DR As DataRow
             ' The walk runs on the target after the files are copied, so it clears selections in

@@ -6,6 +6,7 @@ Imports DorraNex.Common.Enums
 Imports DorraNex.Common.Objects
 Imports DorraNex.Commercial.DataSets
 Imports DorraNex.Common.Utilities
+Imports IO = System.IO
 
 Namespace Objects
 
@@ -63,17 +64,17 @@ Namespace Objects
 #Region " Methods "
 
         Public Overrides Function IVTypeName( _
-                            Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.NormalCaps _
+                            Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural _
                             ) As String
             Return SharedTypeName(Format)
         End Function
 
         Public Shared Function SharedTypeName( _
-                    Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.NormalCaps _
+                    Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural _
                     ) As String
             ' Choose picks by 1-based position, so the format enum values must map 1 to 4 onto
             ' these strings in this order.
-            Return CStr(Choose(Format, _
+            Return CStr(Choose(TypeNamePosition(Format), _
                         "Inspection", _
                         "Inspections", _
                         "Inspection's", _

@@ -117,11 +117,11 @@ Namespace Objects
             _SupportedAddMode = SupportedAddMode.MultipleNames
         End Sub
 
-        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             Return SharedTypeName(Format)
         End Function
-        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
-            Return Choose(Format, "Library", "Libraries", "Library's", "Libraries")
+        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
+            Return Choose(TypeNamePosition(Format), "Library", "Libraries", "Library's", "Libraries")
         End Function
 
         Public Overloads Function Add(ByVal LibraryName As String, Optional ByVal Position As Integer = -1, Optional ByVal LibraryToCopy As Library = Nothing) As Library
@@ -151,7 +151,7 @@ Namespace Objects
                 Return MyBase.Item(Index)
             End Get
         End Property
-        Default Public Overloads ReadOnly Property Item(ByVal Key As String) As Objects.Library
+        Default Public Shadows ReadOnly Property Item(ByVal Key As String) As Objects.Library
             Get
                 Return ItemWorker(Key)
             End Get

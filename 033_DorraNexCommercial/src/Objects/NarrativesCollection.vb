@@ -7,11 +7,11 @@ Namespace Objects
             MyBase.New(ParentItem, New DataSets.NarrativesDataSet, Nothing)
             _SupportedAddMode = SupportedAddMode.MultipleNames
         End Sub
-        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             Return SharedTypeName(Format)
         End Function
-        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
-            Return Choose(Format, "Narrative", "Narratives", "Narrative's", "Narratives")
+        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
+            Return Choose(TypeNamePosition(Format), "Narrative", "Narratives", "Narrative's", "Narratives")
         End Function
 
         Public Overloads Function Add(ByVal Summary As String, Optional ByVal Position As Integer = -1) As Narrative
@@ -46,7 +46,7 @@ Namespace Objects
                 Return MyBase.Item(Index)
             End Get
         End Property
-        Default Public Overloads ReadOnly Property Item(ByVal Key As String) As Objects.Narrative
+        Default Public Shadows ReadOnly Property Item(ByVal Key As String) As Objects.Narrative
             Get
                 Return ItemWorker(Key)
             End Get

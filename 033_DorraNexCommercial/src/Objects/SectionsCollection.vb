@@ -6,13 +6,13 @@ Namespace Objects
         Friend Sub New(ByVal ParentItem As Division)
             MyBase.New(ParentItem, New DataSets.SectionsDataSet, Nothing)
         End Sub
-        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             Return SharedTypeName(Format)
         End Function
-        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             ' Choose is 1-based and returns Nothing when Format falls outside 1 to 4, so the enum
             ' order must match these four strings.
-            Return Choose(Format, "Section", "Sections", "Section's", "Sections")
+            Return Choose(TypeNamePosition(Format), "Section", "Sections", "Section's", "Sections")
         End Function
 
         Public Overloads Function Add(ByVal SectionName As String, Optional ByVal Position As Integer = -1) As Section
@@ -25,7 +25,7 @@ Namespace Objects
                 Return MyBase.Item(Index)
             End Get
         End Property
-        Default Public Overloads ReadOnly Property Item(ByVal Key As String) As Objects.Section
+        Default Public Shadows ReadOnly Property Item(ByVal Key As String) As Objects.Section
             Get
                 Return ItemWorker(Key)
             End Get

@@ -10,12 +10,12 @@ Namespace Objects
             _SupportedAddMode = SupportedAddMode.MultipleNames
         End Sub
 
-        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             Return SharedTypeName(Format)
         End Function
-        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             ' The backslash is part of the display text, not a path separator.
-            Return Choose(Format, "Unit\Area", "Units\Areas", "Unit\Area's", "Units")
+            Return Choose(TypeNamePosition(Format), "Unit\Area", "Units\Areas", "Unit\Area's", "Units")
         End Function
 
         Public Overloads Function Add(ByVal UnitName As String, Optional ByVal Position As Integer = -1) As Unit
@@ -28,7 +28,7 @@ Namespace Objects
                 Return MyBase.Item(Index)
             End Get
         End Property
-        Default Public Overloads ReadOnly Property Item(ByVal Key As String) As Objects.Unit
+        Default Public Shadows ReadOnly Property Item(ByVal Key As String) As Objects.Unit
             Get
                 Return ItemWorker(Key)
             End Get

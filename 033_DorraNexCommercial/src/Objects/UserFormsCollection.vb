@@ -9,14 +9,14 @@ Namespace Objects
         Friend Sub New(ByVal Parent As IVBaseItem)
             MyBase.New(Parent, New DataSets.UserFormsDataSet, "Forms")
         End Sub
-        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overrides Function IVTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             Return SharedTypeName(Format)
         End Function
-        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.LongYYYPlural) As String
+        Public Overloads Shared Function SharedTypeName(Optional ByVal Format As IVTypeNameFormatEnum = IVTypeNameFormatEnum.Plural) As String
             ' Choose is 1-based and returns Nothing when Format falls outside 1 to 4, so the enum
             ' values must keep the order of these four strings: singular, plural, possessive, then
             ' the last one.
-            Return Choose(Format, "User Form", "User Forms", "User Form's", "Forms")
+            Return Choose(TypeNamePosition(Format), "User Form", "User Forms", "User Form's", "Forms")
         End Function
 
         Public Overloads Function Add(ByVal FormName As String, Optional ByVal Position As Integer = -1, Optional ByVal Content As String = Nothing) As UserForm
@@ -33,7 +33,7 @@ Namespace Objects
                 Return MyBase.Item(Index)
             End Get
         End Property
-        Default Public Overloads ReadOnly Property Item(ByVal Key As String) As Objects.UserForm
+        Default Public Shadows ReadOnly Property Item(ByVal Key As String) As Objects.UserForm
             Get
                 Return ItemWorker(Key)
             End Get

@@ -5,6 +5,8 @@ Imports DorraNex.Commercial.Printing.DataSets
 Imports DorraNex.Commercial.Objects
 Imports DorraNex.Commercial.Printing.Objects
 Imports DorraNex.Common.Printing.Enums
+Imports Windows = System.Windows
+Imports IO = System.IO
 
 Namespace Forms
 Public Class PrintOptionsDialog

@@ -2,7 +2,7 @@ Imports System.IO
 Imports DorraNex.Common
 Imports DorraNex.Common.Options
 Imports BriroZo
-Imports BriroZo.Text
+Imports BriroZo.Utils.Text
 
 Namespace Overlays
 Public Class CompanyInfoHeader

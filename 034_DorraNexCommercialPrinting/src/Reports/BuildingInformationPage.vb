@@ -10,7 +10,7 @@ Imports DorraNex.Commercial.DataSets.BuildingsDataSet
 Imports DorraNex.Commercial.Objects
 Imports BriroZo.ActiveReports.Reports
 Imports BriroZo.Enums
-Imports BriroZo.Text
+Imports BriroZo.Utils.Text
 Imports IO = System.IO
 
 Namespace Reports

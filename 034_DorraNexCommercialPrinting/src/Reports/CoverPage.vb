@@ -11,6 +11,7 @@ Imports DorraNex.Common.Objects
 Imports DorraNex.Commercial.Objects
 Imports DorraNex.Commercial.Interfaces
 Imports DorraNex.Commercial.Printing.Overlays
+Imports IO = System.IO
 
 Namespace Reports
 

@@ -2,6 +2,7 @@ Imports System.IO, System.Text, BriroZo.Text
 Imports BriroZo.GDI
 Imports BriroZo.Text.Extensions.SystemDotString
 Imports BriroZo.ActiveReports.Utilities
+Imports BriroZo.Utils.Text
 
 Namespace Reports
 Partial Public Class GeneralInformationPage

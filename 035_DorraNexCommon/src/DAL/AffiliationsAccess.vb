@@ -21,7 +21,7 @@ Partial Class AffiliationsAccess
     End Sub
 
     ''' <summary>
-    ''' Adds one affiliation per picture file, at the end of the list, captioned with the file's
+    ''' Adds one affiliation per picture file, placed after the current one, captioned with the file's
     ''' name, with its image and an 80 by 80 thumbnail, and saves them.
     ''' </summary>
     Public Sub ImportPictures(ByVal FileNames As String())

@@ -18,6 +18,8 @@ Namespace Forms
             ClientSize = New Size(640, 460)
             StartPosition = FormStartPosition.CenterParent
             Selector.Dock = DockStyle.Fill
+            ' One contact is chosen: the highlighted row.
+            Selector.AllowMultipleSelections = False
             Dim Buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .Height = 36}
             btnCancel.Text = "Cancel"
             btnCancel.DialogResult = DialogResult.Cancel

@@ -22,6 +22,18 @@ Namespace Enums
         AddendumPictures
         AffilAndCert
         Exhibits
+        ' The names the section list (Globals) and the summary dialog use for the same values.
+        BlankCoverPage = BinderCoverPage
+        CoverPage = ReportCoverPage
+        TOC = TableOfContents
+        Summary = SummaryReport
+        General = GeneralInformation
+        Narrative = Narratives
+        Form = Forms
+        Contract = Contracts
+        Letter = Letters
+        FillIn = AffilAndCert
+        [Property] = Exhibits
     End Enum
 
     ''' <summary>

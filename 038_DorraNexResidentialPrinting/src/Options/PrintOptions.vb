@@ -327,6 +327,20 @@ Namespace Options
 
 #End Region
 
+        ''' <summary>
+        ''' A picture size offered for a row of pictures; ToString shows e.g. "Medium (3 per row)".
+        ''' </summary>
+        Public Class ImageSize
+            Public ReadOnly Text As String
+            Public ReadOnly ImagesPerRow As Integer
+            Public Sub New(ByVal Text As String, ByVal ImagesPerRow As Integer)
+                Me.Text = Text
+                Me.ImagesPerRow = ImagesPerRow
+            End Sub
+            Public Overrides Function ToString() As String
+                Return String.Format("{0} ({1} per row)", Text, ImagesPerRow)
+            End Function
+        End Class
 
     End Class
 

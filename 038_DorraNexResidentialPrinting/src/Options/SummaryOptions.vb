@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Reflection.MethodBase
 Imports BriroZo.Persistence
 Imports DorraNex.Common.Invoicing
 
@@ -13,10 +14,10 @@ Public Class SummaryOptions
     <DefaultValue("Report Summary")> _
     Public Property Title() As String
         Get
-            Return GetValueStr()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As String)
-            SetValueStr(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 
@@ -24,40 +25,40 @@ Public Class SummaryOptions
         Get
             ' The resource text goes to GetValueStr instead of a DefaultValue attribute, because
             ' attribute arguments must be constants.
-            Return GetValueStr(My.Resources.RTF_Disclaimer_Summary)
+            Return Me.Value(GetCurrentMethod, My.Resources.RTF_Disclaimer_Summary)
         End Get
         Set(ByVal Value As String)
-            SetValueStr(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 
     <System.ComponentModel.DefaultValue(True)> _
     Public Property PrintInlineImages() As Boolean
         Get
-            Return GetValueBoo()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As Boolean)
-            SetValueBoo(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 
     <System.ComponentModel.DefaultValue(True)> _
     Public Property PrintCoverPage() As Boolean
         Get
-            Return GetValueBoo()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As Boolean)
-            SetValueBoo(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 
     <System.ComponentModel.DefaultValue(True)> _
     Public Property PrintTableOfContents() As Boolean
         Get
-            Return GetValueBoo()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As Boolean)
-            SetValueBoo(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 

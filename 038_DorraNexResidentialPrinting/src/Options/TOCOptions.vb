@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Reflection.MethodBase
 Imports BriroZo.Persistence
 Imports DorraNex.Common.Invoicing
 
@@ -9,10 +10,10 @@ Public Class TOCOptions
     <DefaultValue("Table of Contents")> _
      Public Property Title() As String
         Get
-            Return GetValueStr()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As String)
-            SetValueStr(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 
@@ -23,10 +24,10 @@ Public Class TOCOptions
     <DefaultValue(GetType(NarrativesTocDepthEnum), "Component")> _
     Public Property NarrativesTOCDepth() As NarrativesTocDepthEnum
         Get
-            Return GetValueI32()
+            Return Me.Value(GetCurrentMethod)
         End Get
         Set(ByVal Value As NarrativesTocDepthEnum)
-            SetValueI32(Value)
+            Me.Value(GetCurrentMethod) = Value
         End Set
     End Property
 

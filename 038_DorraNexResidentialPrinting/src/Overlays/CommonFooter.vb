@@ -66,7 +66,7 @@ Partial Public Class CommonFooter
     ''' tbPageNo is hidden in the designer, so it is exposed here as the page-number stamp template
     ''' rather than printing itself.
     ''' </summary>
-    Public Overrides ReadOnly Property DefaultStampTemplate() As TextBox
+    Public Overrides ReadOnly Property DefaultStampTemplate() As DataDynamics.ActiveReports.TextBox
         Get
             Return tbPageNo
         End Get

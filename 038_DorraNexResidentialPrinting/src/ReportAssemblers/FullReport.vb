@@ -73,53 +73,53 @@ Namespace ReportAssemblers
             For Each iDataRowView As DataRowView In PrintOptions.PrintItems.SelectedItems
                 Dim PrintItem As Common.Printing.DAL.PrintItemsRow = iDataRowView.Row
                 Select Case PrintItem.PrintSection.Type
-                    Case GenericListing.PrintableItems.BinderCover
+                    Case Enums.PrintSectionTypeEnum.BinderCoverPage
                         ExecAndAddReport(PreTOCMembersDocument, New Reports.CoverPageReport(PrintOptions, CompanyInfoHeader, CommonFooter, CoverPageReport.ReportVariation.BinderCover))
-                    Case GenericListing.PrintableItems.CoverPage
+                    Case Enums.PrintSectionTypeEnum.ReportCoverPage
                         ExecAndAddReport(TOCMemberDocument, New Reports.CoverPageReport(PrintOptions, CompanyInfoHeader, CommonFooter, CoverPageReport.ReportVariation.ReportCover))
-                    Case GenericListing.PrintableItems.TOC
+                    Case Enums.PrintSectionTypeEnum.TableOfContents
                         ' This only marks that a table of contents is wanted. Nothing is added to
                         ' the document here.
                         HasTOC = True
-                    Case GenericListing.PrintableItems.InspectionSummary
+                    Case Enums.PrintSectionTypeEnum.SummaryReport
                         ' The flag is true only while the summary report is built and run, so the
                         ' shared narrative options can tell summary output from the full
                         ' narratives.
                         PrintOptions.NarrativeOptions.SummaryIsRunning = True
                         ExecAndAddReport(TOCMemberDocument, New Reports.SummaryReport(PrintOptions, CommonHeader, CommonFooter, _NarrativesData))
                         PrintOptions.NarrativeOptions.SummaryIsRunning = False
-                    Case GenericListing.PrintableItems.GeneralInformation
+                    Case Enums.PrintSectionTypeEnum.GeneralInformation
                         ExecAndAddReport(TOCMemberDocument, New Reports.GeneralInfoReport(PrintOptions, CommonHeader, CommonFooter))
-                    Case GenericListing.PrintableItems.InspectionNarratives
+                    Case Enums.PrintSectionTypeEnum.Narratives
                         ExecAndAddReport(TOCMemberDocument, New Reports.NarrativesReport(PrintOptions, CommonHeader, CommonFooter, _NarrativesData))
-                    Case GenericListing.PrintableItems.LibraryDocument
+                    Case Enums.PrintSectionTypeEnum.Forms
                         ExecAndAddReport(TOCMemberDocument, _
                           New Reports.DocumentReport( _
                             PrintOptions, _
                             CommonHeader, CommonFooter, _
                             PrintItem.PrintItem, _
                             True, False, False, False))
-                    Case GenericListing.PrintableItems.InspectionNarrativesAndLibraries
+                    Case Enums.PrintSectionTypeEnum.Contracts
                         ExecAndAddReport(TOCMemberDocument, _
                           New Reports.DocumentReport( _
                             PrintOptions, _
                             CompanyInfoHeader, CommonFooter, _
                             PrintItem.PrintItem, _
                             False, True, True, True))
-                    Case GenericListing.PrintableItems.InspectionSupportDocument
+                    Case Enums.PrintSectionTypeEnum.Letters
                         ExecAndAddReport(TOCMemberDocument, _
                           New Reports.DocumentReport( _
                             PrintOptions, _
                             CompanyInfoHeader, CommonFooter, _
                             PrintItem.PrintItem, _
                             False, True, False, False))
-                    Case GenericListing.PrintableItems.NarrativePictures
+                    Case Enums.PrintSectionTypeEnum.AddendumPictures
                         ExecAndAddReport(TOCMemberDocument, _
                           New Reports.NarrativePicturesReport( _
                             PrintOptions, _
                             CommonHeader, CommonFooter, _
                             _NarrativesData))
-                    Case GenericListing.PrintableItems.AffiliationsSidecars
+                    Case Enums.PrintSectionTypeEnum.AffilAndCert
                         ExecAndAddReport(TOCMemberDocument, _
                           New Reports.AffilCertReport( _
                             PrintOptions, _
@@ -141,11 +141,11 @@ Namespace ReportAssemblers
         End Function
 
         Protected Overrides Function GetTocFooterOverlay() As OverlayReport
-            Return CommonHeader
+            Return CommonFooter
         End Function
 
         Protected Overrides Function GetTocHeaderOverlay() As OverlayReport
-            Return CommonFooter
+            Return CommonHeader
         End Function
 
         Protected Overrides Sub ApplyPageNumbers()

@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports BriroZo
+Imports Windows = System.Windows
 Imports DorraNex.Common.DAL
 Imports DorraNex.Common.DAL.Collections
 Imports DorraNex.Residential.DAL

@@ -144,7 +144,7 @@ Public Class CopyInspectionDialog
             Globals.MainInspectionsCollection.TableAdapter.Copy(Me.SourceInspection.ID, Me.NewInspection.ID, CopyHeaderInfo, CopyNarrativesAndPictures)
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
-        Catch dex As DataException
+        Catch dex As Exception When TypeOf dex Is System.Data.DataException OrElse TypeOf dex Is System.Data.SqlClient.SqlException
             'Remove the New inspection from the collection...
             Globals.MainInspectionsCollection.DataTable.Rows.Remove(Me.NewInspection)
             ' Cleared so that a row that failed to save is never returned by Prompt.

@@ -141,10 +141,10 @@ Class CreateLibraryDialog
             Common.DAL.Collections.IVCollectionBase.SaveItem(NewLibrary)
             DialogResult = DialogResult.OK
             Me.Close()
-        Catch hpcEx As Data.DataException
+        Catch hpcEx As Exception When TypeOf hpcEx Is System.Data.DataException OrElse TypeOf hpcEx Is System.Data.SqlClient.SqlException
             ' AddLibrariesRow has already put the row in the shared table. It must come out on
             ' failure, or a retry would trip the uniqueness check on its own leftover row.
-            CType(MainLibrariesCollection.DataTable, Data.DataTable).Rows.Remove(NewLibrary)
+            CType(MainLibrariesCollection.DataTable, System.Data.DataTable).Rows.Remove(NewLibrary)
             NewLibrary = Nothing
             Dim ErrorTitle As String
             ' The match is on the exact runtime type name, so subclasses of DataException get the

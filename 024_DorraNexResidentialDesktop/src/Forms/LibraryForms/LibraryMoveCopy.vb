@@ -6,6 +6,7 @@ Imports DorraNex.Residential.DAL
 Imports DorraNex.Residential.DAL.Enums
 Imports DorraNex.Residential.DAL.LibraryAccess
 Imports BriroZo
+Imports Windows = System.Windows
 Imports BriroZo.Enums
 Imports BriroZo.Persistence
 Imports DorraNex.Common.Enums

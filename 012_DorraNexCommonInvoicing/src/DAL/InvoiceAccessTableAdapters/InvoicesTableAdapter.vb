@@ -1,0 +1,23 @@
+Option Compare Text
+Option Strict Off
+Option Explicit On
+
+Namespace DAL.InvoiceAccessTableAdapters
+
+    ''' <summary>
+    ''' The Invoices table; reading and saving rows (their VirtualColumnsXML included) is
+    ''' DorraNex.Common's TableAdapterBase.
+    ''' </summary>
+    Public Class InvoicesTableAdapter
+        Inherits DorraNex.Common.DAL.TableAdapterBase(Of InvoiceAccess.InvoicesDataTable)
+        Public Sub New()
+            MyBase.New("Invoices")
+        End Sub
+
+        ''' <summary>The invoice with that ID (no row when it no longer exists).</summary>
+        Public Function GetDataByID(ByVal ID As Integer) As InvoiceAccess.InvoicesDataTable
+            Return Fill(SelectSQL("[ID] = @p0"), ID)
+        End Function
+    End Class
+
+End Namespace
