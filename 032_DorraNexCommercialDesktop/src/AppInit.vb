@@ -95,7 +95,7 @@ Public Class AppInit
 
     Private Sub BuildManifest()
         'Get the type name used for the manifest and schema file names
-        Dim IVTypeName As String = MainLibrariesCollection.IVTypeName(Enums.IVTypeNameFormatEnum.NoSpacePlural)
+        Dim IVTypeName As String = MainLibrariesCollection.IVTypeName(Common.Enums.IVTypeNameFormatEnum.NoSpacePlural)
 
         ' Grab the schema file from the proper directory
         Dim schemaFilename As String = String.Format(c_SCHEMA_FILE, IVTypeName)
@@ -198,6 +198,9 @@ Public Class AppInit
     End Sub
 
     Private Sub m_Restore_Cancel(ByVal source As Object, ByVal args As BriroZo.Zip.CancelEventArgs) Handles m_Restore.Cancel
+        ' The restore stopped (cancelled or failed): nothing more is restored, and the dialog closes.
+        Cleanup()
+        m_Progress.Close()
     End Sub
 
     Private Sub m_Restore_Update(ByVal source As Object, ByVal args As BriroZo.Zip.UpdateEventArgs) Handles m_Restore.Update

@@ -248,4 +248,12 @@ Partial Public Class LibraryEditor
     Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
         RestoreItemDialog.Display(MainLibrariesCollection, MainForm.SingleInstance())
     End Sub
+
+    Private Sub DisableControl(ByVal C As Control)
+        C.Enabled = False
+    End Sub
+
+    Private Sub EnableControl(ByVal C As Control)
+        C.Enabled = True
+    End Sub
 End Class

@@ -60,7 +60,7 @@ Public Class MainForm
                 If Not _ActivePanel Is Nothing Then
                     ' The cast only succeeds when the active panel is an InspectionEditor. This
                     ' relies on PanelActivated enabling this item only in that case.
-                    Functions.PrintInspection(CType(_ActivePanel, InspectionEditor).Inspection)
+                    Printing.Functions.PrintInspection(CType(_ActivePanel, InspectionEditor).Inspection)
                 End If
             Case sender Is mcmdCloseItem
                 If Not _ActivePanel Is Nothing Then
@@ -69,7 +69,7 @@ Public Class MainForm
             Case sender Is mcmdExit
                 Application.Exit()
             Case sender Is mcmdEditCompanyInfo
-                CompanyInfoDialog.Display(Globals.MainCompanyInfo, MainForm.SingleInstance)
+                CompanyInfoDialog.Display(Common.Globals.MainCompanyInfo, MainForm.SingleInstance)
             Case sender Is mcmdActivateSoftware
                 Me.ActivateSoftware()
             Case sender Is mnuOptions
@@ -123,11 +123,11 @@ Public Class MainForm
 
         If AppInfo.DemoMode Then
             Me.pnlRegisteredTo.Text = "Registered To: Demo Not Registered"
-            Me.pnlVersion.Text = Globals.AppInfo.VersionFull + " - DEMO MODE"
+            Me.pnlVersion.Text = Common.Globals.AppInfo.VersionFull + " - DEMO MODE"
         Else
             Me.pnlRegisteredTo.Text = "Registered to: " + MainCompanyInfo.RegisteredContact
             ' Gives singular only for exactly 1, for example "Licensed for 3 Inspectors".
-            Me.pnlVersion.Text = String.Format("{0} - Licensed for {1} {2}", Globals.AppInfo.VersionFull, MainCompanyInfo.LicensedInspectorCount, IIf(MainCompanyInfo.LicensedInspectorCount = 1, "Inspector", "Inspectors"))
+            Me.pnlVersion.Text = String.Format("{0} - Licensed for {1} {2}", Common.Globals.AppInfo.VersionFull, MainCompanyInfo.LicensedInspectorCount, IIf(MainCompanyInfo.LicensedInspectorCount = 1, "Inspector", "Inspectors"))
         End If
     End Sub
 
@@ -144,8 +144,8 @@ Public Class MainForm
                 MsgBox("Your registration information was successfully updated.", MsgBoxStyle.Information, "Registration Updated")
             Else
                 MsgBox("You have succesfully activated your software." + ControlChars.CrLf + "You will now need to fill in your company information to continue.", MsgBoxStyle.Information, "Activation Successful")
-                Globals.MainCompanyInfo.ClearAll()
-                CompanyInfoDialog.Display(Globals.MainCompanyInfo, MainForm.SingleInstance)
+                Common.Globals.MainCompanyInfo.ClearAll()
+                CompanyInfoDialog.Display(Common.Globals.MainCompanyInfo, MainForm.SingleInstance)
             End If
             Me.UpdateStatusBar()
             UpdateActivateSoftwareMenu()
@@ -220,19 +220,19 @@ Public Class MainForm
                     If NewVersion IsNot Nothing Then
                         With NewVersion
                             Select Case True
-                                Case Globals.AppInfo.VersionMajor > .Major
+                                Case Common.Globals.AppInfo.VersionMajor > .Major
                                     Result = TrueFalseUnknownEnum.True
-                                Case Globals.AppInfo.VersionMajor < .Major
+                                Case Common.Globals.AppInfo.VersionMajor < .Major
                                     Result = TrueFalseUnknownEnum.False
-                                Case Globals.AppInfo.VersionMinor > .Minor
+                                Case Common.Globals.AppInfo.VersionMinor > .Minor
                                     Result = TrueFalseUnknownEnum.True
-                                Case Globals.AppInfo.VersionMinor < .Minor
+                                Case Common.Globals.AppInfo.VersionMinor < .Minor
                                     Result = TrueFalseUnknownEnum.False
-                                Case Globals.AppInfo.VersionBuild > .Build
+                                Case Common.Globals.AppInfo.VersionBuild > .Build
                                     Result = TrueFalseUnknownEnum.True
-                                Case Globals.AppInfo.VersionBuild < .Build
+                                Case Common.Globals.AppInfo.VersionBuild < .Build
                                     Result = TrueFalseUnknownEnum.False
-                                Case Globals.AppInfo.VersionRevision >= .Revision
+                                Case Common.Globals.AppInfo.VersionRevision >= .Revision
                                     Result = TrueFalseUnknownEnum.True
                                 Case Else
                                     Result = TrueFalseUnknownEnum.False
@@ -250,7 +250,7 @@ Public Class MainForm
                             With NewVersion
                                 strNewVersionNumba = String.Format("{0}.{1}.{2}.{3}", .Major, .Minor, .Build, .Revision)
                             End With
-                            If MessageBox.Show(String.Format("A newer version of {0} is available." + ControlChars.CrLf + ControlChars.CrLf + "Your Version:" + ControlChars.Tab + "{1}" + ControlChars.CrLf + "Available Version:" + ControlChars.Tab + "{2}" + ControlChars.CrLf + ControlChars.CrLf + "Would you like to go to the download page now?", Globals.AppInfo.ProductName, Globals.AppInfo.VersionFull, strNewVersionNumba), "Product Update Available", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+                            If MessageBox.Show(String.Format("A newer version of {0} is available." + ControlChars.CrLf + ControlChars.CrLf + "Your Version:" + ControlChars.Tab + "{1}" + ControlChars.CrLf + "Available Version:" + ControlChars.Tab + "{2}" + ControlChars.CrLf + ControlChars.CrLf + "Would you like to go to the download page now?", Common.Globals.AppInfo.ProductName, Common.Globals.AppInfo.VersionFull, strNewVersionNumba), "Product Update Available", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                                 Me.ActivePanel = BrowserPanel.GetInstance("Software Updates", NewVersion.DownloadURL, True, Me.ActivePanel)
                             End If
                         End If

@@ -71,9 +71,10 @@ Partial Public Class ProgressDialog
 
     ''' <summary>
     ''' Activated fires every time the form regains focus. The Static flag is kept per instance, so
-    ''' DialogLaunch is raised only on the first activation.
+    ''' DialogLaunch is raised only on the first activation. Shown covers a screen with no window
+    ''' manager, where a form is never activated.
     ''' </summary>
-    Private Sub Dialog_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub Dialog_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
 
         Static ScreenSeenAlready As Boolean = False
 

@@ -72,6 +72,17 @@ Public Module Globals
             Return info
         End Get
     End Property
+
+    ''' <summary>
+    ''' The Commercial program's company info, kept in the database through Objects.CompanyInfo;
+    ''' loaded once.
+    ''' </summary>
+    Public ReadOnly Property MainCompanyInfo() As Objects.CompanyInfo
+        Get
+            Static info As New Objects.CompanyInfo()
+            Return info
+        End Get
+    End Property
 #End Region
 
 #Region " Basic Collections "

@@ -34,7 +34,7 @@ Public Class InspectionBranchIDs
 End Class
 
 Public Module Globals
-    Private Sub AssignConnectionString(ByVal MySettings As Configuration.ApplicationSettingsBase)
+    Private Sub AssignConnectionString(ByVal MySettings As ApplicationSettingsBase)
         Dim SqlConnStrBuilder As SqlConnectionStringBuilder = BriroZo.Utils.MySettings.GetCommonConnectionStringBuilder()
         ' With Windows authentication the connection string is stored unchanged; the fixed login
         ' is added only for SQL authentication.

@@ -561,7 +561,7 @@ Partial Public Class InspectionAccess
             End Get
         End Property
 
-        Public ReadOnly Property Client() As DorraNex.Common.DAL.InspectionAccess.InspectionContactsRow
+        Public ReadOnly Property Client() As DorraNex.Common.DAL.InspectionAccess.InspectionContactsRow Implements IInspection.Client
             Get
                 ' Queries the database on every read and uses only the first row returned.
                 Dim R As DorraNex.Common.DAL.InspectionAccess.InspectionContactsRow = Me.GetFirstRow(InspectionContactsAdapter.GetClient(ID))
@@ -572,7 +572,7 @@ Partial Public Class InspectionAccess
             End Get
         End Property
 
-        Public ReadOnly Property ClientRepresentative() As DorraNex.Common.DAL.InspectionAccess.InspectionContactsRow
+        Public ReadOnly Property ClientRepresentative() As DorraNex.Common.DAL.InspectionAccess.InspectionContactsRow Implements IInspection.ClientRepresentative
             Get
                 ' Same rules as Client: a fresh query on each read, the first row only, and an
                 ' empty contact is treated as absent.
@@ -619,7 +619,7 @@ Partial Public Class InspectionAccess
             Return T.Rows(0)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IRowBasedItem.ToString
             ' The row's text form is its Name column alone.
             Return Me.Name
         End Function
@@ -686,7 +686,7 @@ Partial Public Class InspectionAccess
         ''' <summary>
         ''' Same save path that SetLastOpenedTime uses.
         ''' </summary>
-        Public Sub Save() Implements Common.Interfaces.IVCollectionItem.Save
+        Public Sub Save() Implements IRowBasedItem.Save
             Common.DAL.Collections.IVCollectionBase.SaveItem(Me)
         End Sub
 

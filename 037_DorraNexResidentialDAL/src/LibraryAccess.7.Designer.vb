@@ -213,7 +213,7 @@ Partial Public Class LibraryAccess
             Me(Me.tableLibraries.NotesColumn) = Global.System.Convert.DBNull
         End Sub
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements Common.Interfaces.IRowBasedItem.ToString
             Return Name
         End Function
 

@@ -40,19 +40,19 @@ Public Module Globals
     ''' </summary>
     Private Sub ResidentialPrintSectionsLoader(ByVal T As Common.Printing.DAL.PrintSectionsDataTable)
 		With T
-			.AddRow(Enums.PrintSectionTypeEnum.BlankCoverPage, , -2, "This page is used for the plastic cover of binders.  It is identical to the cover page except without the legal text or page numbers.  It does not appear in the table of contents.  It cannot be moved.")
-			.AddRow(Enums.PrintSectionTypeEnum.CoverPage, , -1, "This is the cover page for the report.  It has page numbers and appears in the table of contents.  It cannot be moved.")
-			.AddRow(Enums.PrintSectionTypeEnum.TOC, , 0, "This is the Table of Contents for the entire report.")
-            .AddRow(Enums.PrintSectionTypeEnum.Summary, , 0, "This is the summary report.  It shows only the items marked for the summary.")
-            .AddRow(Enums.PrintSectionTypeEnum.General, , 0, "This page contains building address, general construction information, weather information and general notes.")
-            .AddRow(Enums.PrintSectionTypeEnum.Narrative, , 0, "These are the narrative observations for the report including inline pictures if selected.")
+			.AddRow(Enums.PrintSectionTypeEnum.BlankCoverPage, Nothing, -2, "This page is used for the plastic cover of binders.  It is identical to the cover page except without the legal text or page numbers.  It does not appear in the table of contents.  It cannot be moved.")
+			.AddRow(Enums.PrintSectionTypeEnum.CoverPage, Nothing, -1, "This is the cover page for the report.  It has page numbers and appears in the table of contents.  It cannot be moved.")
+			.AddRow(Enums.PrintSectionTypeEnum.TOC, Nothing, 0, "This is the Table of Contents for the entire report.")
+            .AddRow(Enums.PrintSectionTypeEnum.Summary, Nothing, 0, "This is the summary report.  It shows only the items marked for the summary.")
+            .AddRow(Enums.PrintSectionTypeEnum.General, Nothing, 0, "This page contains building address, general construction information, weather information and general notes.")
+            .AddRow(Enums.PrintSectionTypeEnum.Narrative, Nothing, 0, "These are the narrative observations for the report including inline pictures if selected.")
             ' Form, Contract and Letter are the only rows that pass False as the second argument.
-            ' The other rows leave it at its default.
+            ' The other rows pass Nothing, so they are no nodes.
             .AddRow(Enums.PrintSectionTypeEnum.Form, False, 0, "These are the user-defined forms in the system.  They can be printed anywhere inside a report.")
             .AddRow(Enums.PrintSectionTypeEnum.Contract, False, 0, "These are the user-defined contracts in the system.  They can be printed anywhere inside a report.")
             .AddRow(Enums.PrintSectionTypeEnum.Letter, False, 0, "These are the user-defined letters in the system.  They can be printed anywhere inside a report.")
-            .AddRow(Enums.PrintSectionTypeEnum.AddendumPictures, , 0, "These are the pictures for individual narratives all grouped together on their own pages.")
-            .AddRow(Enums.PrintSectionTypeEnum.FillIn, , 0, "This page lists the affiliations and certifications of an inspector.")
+            .AddRow(Enums.PrintSectionTypeEnum.AddendumPictures, Nothing, 0, "These are the pictures for individual narratives all grouped together on their own pages.")
+            .AddRow(Enums.PrintSectionTypeEnum.FillIn, Nothing, 0, "This page lists the affiliations and certifications of an inspector.")
         End With
 	End Sub
 

@@ -61,7 +61,7 @@ Public Class SelectRestoresDialog
     Public Shared Function Display(ByVal impType As ImportTypeEnum, ByVal restoreFileName As String, ByVal suppressConfirmation As Boolean) As DialogResult
         Dim form As New SelectRestoresDialog(impType, restoreFileName, suppressConfirmation)
 
-        Return Utils.UI.Forms.Display(form)
+        Return BriroZo.Utils.UI.Forms.Display(form)
     End Function
 
     Protected Overloads Overrides Sub OnLoad(ByVal e As System.EventArgs)

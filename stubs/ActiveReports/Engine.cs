@@ -88,6 +88,7 @@ namespace DataDynamics.ActiveReports
                     if (row >= binder.Count) { _r.RaiseFetchData(true); break; }
                     foreach (string c in binder.Columns) _r.Fields[c].Value = binder.GetValue(row, c);
                     _r.RaiseFetchData(false);
+                    if (_detail != null) Bind(_detail);
                 }
                 else if (_r.HasFetchDataHandler)
                 {
@@ -238,6 +239,7 @@ namespace DataDynamics.ActiveReports
             if (_ph != null) PlaceFixed(_ph, _top, true);
             for (int i = 0; i < _activeGroups && i < _gh.Count; i++)
                 if (_gh[i].RepeatStyle != RepeatStyle.None && _doc.Pages.Count > 1) PlaceFixed(_gh[i], _y, true);
+            _top = _y;
         }
 
         private void EndPage()

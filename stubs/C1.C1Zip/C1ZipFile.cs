@@ -136,7 +136,7 @@ namespace C1.C1Zip
         }
 
         /// <summary>Adds a file under the given entry name.</summary>
-        public void Add(string fileName, string entryName)
+        private void Add(string fileName, string entryName)
         {
             var zip = _owner.BeginUpdate();
             try

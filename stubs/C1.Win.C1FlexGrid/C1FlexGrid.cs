@@ -47,7 +47,7 @@ namespace C1.Win.C1FlexGrid
             AllowEditing = true; AutoGenerateColumns = true; AutoResize = true; ShowSort = true; ExtendLastCol = false;
             AllowDragging = AllowDraggingEnum.Columns; AllowResizing = AllowResizingEnum.Columns; AllowSorting = AllowSortingEnum.SingleColumn;
             HighLight = HighLightEnum.Always; FocusRect = FocusRectEnum.Light; KeyActionEnter = KeyActionEnum.MoveDown;
-            BackColor = SystemColors.Window;
+            BackColor = SystemColors.Window; ForeColor = SystemColors.WindowText; // own colours, not the parent's
             _vs.Visible = _hs.Visible = false;
             _vs.TabStop = _hs.TabStop = false;
             _vs.Scroll += (s, e) => { _scrollY = _vs.Value; EndEdit(true); Invalidate(); };
@@ -55,6 +55,8 @@ namespace C1.Win.C1FlexGrid
             Controls.Add(_vs); Controls.Add(_hs);
             _rows.Count = 50; _cols.Count = 10;
         }
+
+        protected override Size DefaultSize { get { return new Size(150, 150); } }
 
         #region events
         public event BeforeMouseDownEventHandler BeforeMouseDown;
@@ -171,12 +173,6 @@ namespace C1.Win.C1FlexGrid
             set { SetSelection(_row, _col, value, _colSel); }
         }
 
-        public int ColSel
-        {
-            get { return _colSel; }
-            set { SetSelection(_row, _col, _rowSel, value); }
-        }
-
         /// <summary>First scrollable row in view (Rows.Fixed when the grid is not scrolled).</summary>
         public int TopRow
         {
@@ -213,17 +209,6 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
-        public int RightCol
-        {
-            get
-            {
-                var L = ComputeLayout();
-                int last = -1;
-                for (int c = _cols.Fixed; c < _cols.Count; c++)
-                    if (L.ColW[c] > 0 && L.ColLeft[c] - _scrollX < L.View.Width) last = c;
-                return last;
-            }
-        }
         #endregion
 
         #region data binding
@@ -293,6 +278,7 @@ namespace C1.Win.C1FlexGrid
         internal void RebuildBoundRows()
         {
             EndEdit(false);
+            Row cursor = _row >= 0 && _row < _rows.Count ? _rows[_row] : null;
             var old = new Dictionary<DataRow, Row>();
             foreach (Row r in _rows._list) if (r._dataRow != null && !old.ContainsKey(r._dataRow.Row)) old[r._dataRow.Row] = r;
             var list = new List<Row>();
@@ -304,7 +290,10 @@ namespace C1.Win.C1FlexGrid
                 r._dataRow = drv;
                 list.Add(r);
             }
+            // the cursor stays on the data row it was on when the rows move or the header rows change
+            int keep = cursor != null && cursor._dataRow != null ? list.IndexOf(cursor) : -1;
             _rows.Reset(list);
+            if (keep >= 0 && keep != _row) SetSelection(keep, _col, keep, _colSel);
         }
         #endregion
 
@@ -336,9 +325,9 @@ namespace C1.Win.C1FlexGrid
             return null;
         }
 
-        public bool SetData(int row, string colName, object value) { return SetData(row, ColIndex(colName), value); }
+        internal bool SetData(int row, string colName, object value) { return SetData(row, ColIndex(colName), value); }
 
-        public bool SetData(int row, int col, object value)
+        internal bool SetData(int row, int col, object value)
         {
             Row r = _rows[row]; Column c = _cols[col];
             if (r._dataRow != null && c._dataIndex >= 0)
@@ -362,7 +351,7 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>The text a cell shows: its data formatted by the cell's style.</summary>
-        public string GetDataDisplay(int row, int col)
+        internal string GetDataDisplay(int row, int col)
         {
             object v = GetData(row, col);
             if (v == null || v == DBNull.Value || v is bool) return "";
@@ -414,7 +403,7 @@ namespace C1.Win.C1FlexGrid
             Repaint();
         }
 
-        public CellStyle GetCellStyle(int row, int col)
+        internal CellStyle GetCellStyle(int row, int col)
         {
             CellData d = _rows[row].Cell(_cols[col], false);
             return d != null ? d.Style : null;
@@ -429,7 +418,7 @@ namespace C1.Win.C1FlexGrid
         public void SetCellStyle(int row, int col, string styleName) { SetCellStyle(row, col, _styles[styleName]); }
 
         /// <summary>The style a cell is drawn with: its own, else its row's, else its column's, else Normal/Fixed.</summary>
-        public CellStyle GetCellStyleResolved(int row, int col)
+        internal CellStyle GetCellStyleResolved(int row, int col)
         {
             bool isFixed = row < _rows.Fixed || col < _cols.Fixed;
             CellStyle s = GetCellStyle(row, col);
@@ -442,8 +431,6 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>Adds a row whose cells take the tab-separated parts of text, from column 0.</summary>
-        public Row AddItem(string item) { return AddItem(item, _rows.Count); }
-
         public Row AddItem(string item, int index)
         {
             Row r = _rows.Insert(index);
@@ -451,8 +438,6 @@ namespace C1.Win.C1FlexGrid
             for (int i = 0; i < parts.Length && i < _cols.Count; i++) SetData(index, i, parts[i]);
             return r;
         }
-
-        public void RemoveItem(int index) { _rows.Remove(index); }
         #endregion
 
         #region selection
@@ -466,7 +451,7 @@ namespace C1.Win.C1FlexGrid
 
         public void Select(int row, int col, bool show) { Select(row, col, row, col, show); }
 
-        public void Select(int row, int col, int rowSel, int colSel, bool show)
+        private void Select(int row, int col, int rowSel, int colSel, bool show)
         {
             SetSelection(row, col, rowSel, colSel);
             if (show && _row >= 0) ShowCell(_row, Math.Max(_col, 0));
@@ -642,7 +627,7 @@ namespace C1.Win.C1FlexGrid
 
         protected override void OnResize(EventArgs e) { base.OnResize(e); UpdateScrollBars(); }
 
-        public Rectangle GetCellRect(int row, int col) { return CellRect(ComputeLayout(), row, col); }
+        internal Rectangle GetCellRect(int row, int col) { return CellRect(ComputeLayout(), row, col); }
 
         private Rectangle CellRect(Layout L, int row, int col)
         {
@@ -652,8 +637,6 @@ namespace C1.Win.C1FlexGrid
         }
 
         public HitTestInfo HitTest() { Point p = PointToClient(MousePosition); return HitTest(p.X, p.Y); }
-
-        public HitTestInfo HitTest(Point pt) { return HitTest(pt.X, pt.Y); }
 
         public HitTestInfo HitTest(int x, int y)
         {
@@ -698,7 +681,7 @@ namespace C1.Win.C1FlexGrid
                         type = HitTestTypeEnum.Checkbox;
                 }
             }
-            return new HitTestInfo(row, col, type, x, y);
+            return new HitTestInfo(row, col, type);
         }
         #endregion
 
@@ -898,11 +881,12 @@ namespace C1.Win.C1FlexGrid
             for (int r = 0; r < _rows.Count; r++) AutoSizeRow(r);
         }
 
-        public void AutoSizeRow(int row)
+        private void AutoSizeRow(int row)
         {
             var L = ComputeLayout();
             int h = 0;
-            using (Graphics g = CreateGraphics())
+            using (var bmp = new Bitmap(1, 1))
+            using (Graphics g = Graphics.FromImage(bmp)) // measuring draws nothing on screen
                 for (int c = 0; c < _cols.Count; c++)
                 {
                     if (L.ColW[c] == 0) continue;
@@ -916,13 +900,12 @@ namespace C1.Win.C1FlexGrid
         private void AutoSizeCol(int col, int extra)
         {
             int w = 0;
-            using (Graphics g = CreateGraphics())
+            using (var bmp = new Bitmap(1, 1))
+            using (Graphics g = Graphics.FromImage(bmp)) // measuring draws nothing on screen
                 for (int r = 0; r < _rows.Count; r++)
                     if (_rows[r].Visible) w = Math.Max(w, MeasureCell(g, r, col, 0).Width);
             _cols[col].Width = w + extra;
         }
-
-        public void AutoSizeCols() { AutoSizeCols(0); }
 
         /// <summary>Sizes every visible column to its content plus extraSpace pixels.</summary>
         public void AutoSizeCols(int extraSpace)
@@ -962,7 +945,7 @@ namespace C1.Win.C1FlexGrid
 
         #region sorting
         /// <summary>Sorts the data rows by a column: a bound grid sorts its DataView.</summary>
-        public void Sort(SortFlags order, int col)
+        private void Sort(SortFlags order, int col)
         {
             if (col < 0 || col >= _cols.Count) return;
             _sortCol = col; _sortOrder = order;
@@ -1199,8 +1182,6 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>Opens a text box over the cursor cell; Enter or leaving it keeps the text, Escape drops it.</summary>
-        public bool StartEditing() { return StartEdit(null); }
-
         private bool StartEdit(string initial)
         {
             if (_row < 0 || _col < 0 || !CanEdit(_row, _col)) return false;

@@ -31,10 +31,6 @@ namespace C1.Win.C1FlexGrid
     {
         public int r1, c1, r2, c2;
         public CellRange(int row1, int col1, int row2, int col2) { r1 = row1; c1 = col1; r2 = row2; c2 = col2; }
-        public int TopRow { get { return Math.Min(r1, r2); } }
-        public int BottomRow { get { return Math.Max(r1, r2); } }
-        public int LeftCol { get { return Math.Min(c1, c2); } }
-        public int RightCol { get { return Math.Max(c1, c2); } }
     }
 
     public class RangeEventArgs : EventArgs
@@ -105,11 +101,9 @@ namespace C1.Win.C1FlexGrid
 
     public class HitTestInfo
     {
-        internal HitTestInfo(int row, int col, HitTestTypeEnum type, int x, int y) { Row = row; Column = col; Type = type; X = x; Y = y; }
+        internal HitTestInfo(int row, int col, HitTestTypeEnum type) { Row = row; Column = col; Type = type; }
         public int Row { get; private set; }
         public int Column { get; private set; }
-        public HitTestTypeEnum Type { get; private set; }
-        public int X { get; private set; }
-        public int Y { get; private set; }
+        internal HitTestTypeEnum Type { get; private set; }
     }
 }

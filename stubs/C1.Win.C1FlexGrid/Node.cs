@@ -18,7 +18,7 @@ namespace C1.Win.C1FlexGrid
         public int Column { get { return _column; } set { _column = value; _grid.Repaint(); } }
         public int Indent { get { return _indent; } set { _indent = value; _grid.Repaint(); } }
         public TreeStyleFlags Style { get { return _style; } set { _style = value; _grid.Repaint(); } }
-        public Color LineColor { get; set; }
+        internal Color LineColor { get; set; }
     }
 
     public class Node
@@ -55,7 +55,7 @@ namespace C1.Win.C1FlexGrid
 
         public bool Expanded { get { return !_row._collapsed; } set { Collapsed = !value; } }
 
-        public bool Collapsed
+        internal bool Collapsed
         {
             get { return _row._collapsed; }
             set
@@ -67,7 +67,7 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>Number of direct children.</summary>
-        public int Children
+        internal int Children
         {
             get
             {
@@ -135,7 +135,7 @@ namespace C1.Win.C1FlexGrid
 
         public Node AddNode(NodeTypeEnum position, object data) { return AddNode(position, data, null, null); }
 
-        public Node AddNode(NodeTypeEnum position, object data, object key, Image img)
+        internal Node AddNode(NodeTypeEnum position, object data, object key, Image img)
         {
             int index, level;
             switch (position)
@@ -152,12 +152,6 @@ namespace C1.Win.C1FlexGrid
             n.Key = key;
             if (img != null) n.Image = img;
             return n;
-        }
-
-        /// <summary>Removes the node with its subtree.</summary>
-        public void RemoveNode()
-        {
-            Grid.Rows.RemoveRange(_row.Index, LastDescendantIndex - _row.Index + 1);
         }
 
         /// <summary>Moves the node with its subtree among its siblings, or in and out a level.</summary>
@@ -194,14 +188,6 @@ namespace C1.Win.C1FlexGrid
             Grid.Rows.Renumber();
             if (selected) Grid.Row = insertAt + offset;
             return true;
-        }
-
-        public void Select() { Grid.Row = _row.Index; }
-
-        public void EnsureVisible()
-        {
-            for (Node p = Parent; p != null; p = p.Parent) p.Expanded = true;
-            Grid.ShowCell(_row.Index, Math.Max(0, Grid.TreeColumnIndex));
         }
     }
 }

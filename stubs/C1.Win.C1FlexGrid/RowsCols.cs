@@ -23,8 +23,6 @@ namespace C1.Win.C1FlexGrid
         private CellStyle _style;
 
         public int Index { get { return _index; } }
-        public object UserData { get; set; }
-        public C1FlexGrid Grid { get { return _grid; } }
 
         public bool Visible
         {
@@ -56,11 +54,7 @@ namespace C1.Win.C1FlexGrid
         /// <summary>The DataRowView shown by a bound row; Nothing for unbound rows.</summary>
         public object DataSource { get { return _dataRow; } }
 
-        public int Height { get { return _height; } set { _height = value; _grid.LayoutChanged(); } }
-        public int HeightDisplay
-        {
-            get { return _grid.IsRowShown(this) ? (_height >= 0 ? _height : _grid.Rows.DefaultSize) : 0; }
-        }
+        internal int Height { get { return _height; } set { _height = value; _grid.LayoutChanged(); } }
 
         public bool IsNode { get { return _level >= 0; } }
         public Node Node { get { return IsNode ? (_node ?? (_node = new Node(this))) : null; } }
@@ -89,28 +83,26 @@ namespace C1.Win.C1FlexGrid
         public string Caption { get { return _caption ?? _name ?? ""; } set { _caption = value; _grid.Repaint(); } }
         public int Width { get { return _width; } set { _width = value; _grid.LayoutChanged(); } }
         public int WidthDisplay { get { return Visible ? (_width >= 0 ? _width : _grid.Cols.DefaultSize) : 0; } }
-        public bool AllowEditing { get; set; }
-        public bool AllowSorting { get; set; }
-        public bool AllowResizing { get; set; }
-        public bool AllowDragging { get; set; }
-        public Type DataType { get { return Style.DataType; } set { Style.DataType = value; } }
-        public string Format { get { return Style.Format; } set { Style.Format = value; } }
+        internal bool AllowEditing { get; set; }
+        internal bool AllowSorting { get; set; }
+        internal bool AllowResizing { get; set; }
+        internal bool AllowDragging { get; set; }
+        internal Type DataType { get { return Style.DataType; } set { Style.DataType = value; } }
+        internal string Format { get { return Style.Format; } set { Style.Format = value; } }
 
         /// <summary>Index of the bound DataTable column, or -1 for an unbound column.</summary>
         public int DataIndex { get { return _dataIndex; } }
 
         public TextAlignEnum TextAlign { get { return Style.TextAlign; } set { Style.TextAlign = value; } }
         public TextAlignEnum TextAlignFixed { get { return StyleFixed.TextAlign; } set { StyleFixed.TextAlign = value; } }
-        public TextAlignEnum ImageAlign { get { return Style.ImageAlign; } set { Style.ImageAlign = value; } }
+        internal TextAlignEnum ImageAlign { get { return Style.ImageAlign; } set { Style.ImageAlign = value; } }
 
         /// <summary>Style of this column's cells in the fixed rows.</summary>
-        public CellStyle StyleFixed
+        internal CellStyle StyleFixed
         {
             get { return _styleFixed ?? (_styleFixed = new CellStyle(_grid, null, _grid.Styles.Fixed)); }
         }
         internal CellStyle StyleFixedOrNull { get { return _styleFixed; } }
-
-        public object this[int row] { get { return _grid.GetData(row, _index); } set { _grid.SetData(row, _index, value); } }
 
         /// <summary>Reads one column entry of ColumnInfo.</summary>
         internal void Parse(string text)
@@ -195,12 +187,6 @@ namespace C1.Win.C1FlexGrid
             return r;
         }
 
-        public void Remove(int index) { _list.RemoveAt(index); Renumber(); }
-
-        public void RemoveRange(int index, int count) { _list.RemoveRange(index, count); Renumber(); }
-
-        public Node AddNode(int level) { return InsertNode(_list.Count, level); }
-
         /// <summary>Inserts a tree node row; a negative level makes a top-level node.</summary>
         public Node InsertNode(int index, int level)
         {
@@ -261,15 +247,13 @@ namespace C1.Win.C1FlexGrid
 
         public Column Add() { return Insert(_list.Count); }
 
-        public Column Insert(int index)
+        internal Column Insert(int index)
         {
             var c = new Column(_grid);
             _list.Insert(index, c);
             Renumber();
             return c;
         }
-
-        public void Remove(int index) { _list.RemoveAt(index); Renumber(); }
 
         internal void Renumber()
         {

@@ -58,7 +58,7 @@ namespace C1.Win.C1FlexGrid
             _grid = grid; Name = name; BasedOn = basedOn; _border = new CellBorder(this);
         }
 
-        public string Name { get; private set; }
+        internal string Name { get; private set; }
         internal CellStyle BasedOn { get; set; }
 
         internal void Changed() { if (_grid != null) _grid.Repaint(); }
@@ -70,13 +70,13 @@ namespace C1.Win.C1FlexGrid
             get { return _font ?? (BasedOn != null ? BasedOn.Font : (_grid != null ? _grid.Font : Control.DefaultFont)); }
             set { _font = value; Changed(); }
         }
-        public TextAlignEnum TextAlign { get { return _align ?? (BasedOn != null ? BasedOn.TextAlign : TextAlignEnum.GeneralCenter); } set { _align = value; Changed(); } }
-        public TextAlignEnum ImageAlign { get { return _imageAlign ?? (BasedOn != null ? BasedOn.ImageAlign : TextAlignEnum.LeftCenter); } set { _imageAlign = value; Changed(); } }
-        public string Format { get { return _format ?? (BasedOn != null ? BasedOn.Format : null); } set { _format = value; Changed(); } }
-        public Type DataType { get { return _dataType ?? (BasedOn != null ? BasedOn.DataType : null); } set { _dataType = value; } }
-        public bool WordWrap { get { return _wordWrap ?? (BasedOn != null && BasedOn.WordWrap); } set { _wordWrap = value; Changed(); } }
-        public DisplayEnum Display { get { return _display ?? (BasedOn != null ? BasedOn.Display : DisplayEnum.Overlay); } set { _display = value; Changed(); } }
-        public Padding Margins { get { return _margins ?? (BasedOn != null ? BasedOn.Margins : new Padding(1)); } set { _margins = value; Changed(); } }
+        internal TextAlignEnum TextAlign { get { return _align ?? (BasedOn != null ? BasedOn.TextAlign : TextAlignEnum.GeneralCenter); } set { _align = value; Changed(); } }
+        internal TextAlignEnum ImageAlign { get { return _imageAlign ?? (BasedOn != null ? BasedOn.ImageAlign : TextAlignEnum.LeftCenter); } set { _imageAlign = value; Changed(); } }
+        internal string Format { get { return _format ?? (BasedOn != null ? BasedOn.Format : null); } set { _format = value; Changed(); } }
+        internal Type DataType { get { return _dataType ?? (BasedOn != null ? BasedOn.DataType : null); } set { _dataType = value; } }
+        internal bool WordWrap { get { return _wordWrap ?? (BasedOn != null && BasedOn.WordWrap); } set { _wordWrap = value; Changed(); } }
+        internal DisplayEnum Display { get { return _display ?? (BasedOn != null ? BasedOn.Display : DisplayEnum.Overlay); } set { _display = value; Changed(); } }
+        internal Padding Margins { get { return _margins ?? (BasedOn != null ? BasedOn.Margins : new Padding(1)); } set { _margins = value; Changed(); } }
         public CellBorder Border { get { return _border; } }
 
         /// <summary>Reads "Prop:Value;Prop:Value;" as written by the designer.</summary>
@@ -145,23 +145,18 @@ namespace C1.Win.C1FlexGrid
         }
 
         public CellStyle Normal { get { return _styles["Normal"]; } }
-        public CellStyle Alternate { get { return _styles["Alternate"]; } }
-        public CellStyle Fixed { get { return _styles["Fixed"]; } }
-        public CellStyle Highlight { get { return _styles["Highlight"]; } }
-        public CellStyle Focus { get { return _styles["Focus"]; } }
-        public CellStyle Search { get { return _styles["Search"]; } }
+        internal CellStyle Fixed { get { return _styles["Fixed"]; } }
+        internal CellStyle Highlight { get { return _styles["Highlight"]; } }
         public CellStyle EmptyArea { get { return _styles["EmptyArea"]; } }
 
-        public CellStyle this[string name] { get { CellStyle s; return _styles.TryGetValue(name, out s) ? s : null; } }
-
-        public bool Contains(string name) { return _styles.ContainsKey(name); }
+        internal CellStyle this[string name] { get { CellStyle s; return _styles.TryGetValue(name, out s) ? s : null; } }
 
         /// <summary>Adds (or returns) a style based on Normal.</summary>
         public CellStyle Add(string name) { return Add(name, Normal); }
 
         public CellStyle Add(string name, string basedOn) { return Add(name, this[basedOn] ?? Normal); }
 
-        public CellStyle Add(string name, CellStyle basedOn)
+        internal CellStyle Add(string name, CellStyle basedOn)
         {
             CellStyle s;
             if (_styles.TryGetValue(name, out s)) return s;

@@ -119,13 +119,9 @@ namespace Keyoti.RapidSpell
             _box = box; _settings = settings;
             _timer.Tick += (s, e) => { _timer.Stop(); Recheck(); };
             box.TextChanged += (s, e) => { if (Checker != null) { _timer.Stop(); _timer.Start(); } };
-            box.MouseUp += Box_MouseUp;
             Words.Changed += Recheck;
             box.Disposed += (s, e) => { Words.Changed -= Recheck; _timer.Dispose(); };
         }
-
-        /// <summary>Start and length of the words now underlined.</summary>
-        public KeyValuePair<int, int>[] Errors { get { return _errors.ToArray(); } }
 
         internal void Recheck()
         {
@@ -176,20 +172,20 @@ namespace Keyoti.RapidSpell
             }
         }
 
-        private void Box_MouseUp(object sender, MouseEventArgs e)
+        /// <summary>Shows the menu for a right click at a point of the box (client coordinates).</summary>
+        internal void ShowMenu(Point at)
         {
-            if (e.Button != MouseButtons.Right) return;
             if (_settings.GetFocusOnContextMenu) _box.Focus();
-            int index = _box.GetCharIndexFromPosition(e.Location);
+            int index = _box.GetCharIndexFromPosition(at);
             foreach (var w in _errors)
             {
                 if (index < w.Key || index >= w.Key + w.Value || w.Key + w.Value > _box.Text.Length) continue;
-                SpellingMenu(w).Show(_box, e.Location);
+                SpellingMenu(w).Show(_box, at);
                 return;
             }
-            if (_settings.ContextMenuStripDefault != null) _settings.ContextMenuStripDefault.Show(_box, e.Location);
-            else if (_settings.ContextMenuDefault != null) _settings.ContextMenuDefault.Show(_box, e.Location);
-            else if (_settings.ShowCutCopyPasteContextMenu) EditMenu().Show(_box, e.Location);
+            if (_settings.ContextMenuStripDefault != null) _settings.ContextMenuStripDefault.Show(_box, at);
+            else if (_settings.ContextMenuDefault != null) _settings.ContextMenuDefault.Show(_box, at);
+            else if (_settings.ShowCutCopyPasteContextMenu) EditMenu().Show(_box, at);
         }
 
         private ContextMenuStrip SpellingMenu(KeyValuePair<int, int> w)
@@ -233,7 +229,7 @@ namespace Keyoti.RapidSpell
     public class AYTTextBox : TextBox, IAYTTextBox, IAYTBoxSettings
     {
         private readonly TextBoxUnderliner _tbu;
-        private const int WM_PAINT = 0x000F;
+        private const int WM_PAINT = 0x000F, WM_CONTEXTMENU = 0x007B;
 
         public AYTTextBox() { _tbu = new TextBoxUnderliner(this, this); ShowCutCopyPasteContextMenu = true; }
 
@@ -249,6 +245,7 @@ namespace Keyoti.RapidSpell
 
         protected override void WndProc(ref Message m)
         {
+            if (m.Msg == WM_CONTEXTMENU) { _tbu.ShowMenu(PointToClient(MousePosition)); return; }
             base.WndProc(ref m);
             if (m.Msg == WM_PAINT) _tbu.Paint();
         }
@@ -258,7 +255,7 @@ namespace Keyoti.RapidSpell
     public class AYTRichTextBox : RichTextBox, IAYTTextBox, IAYTBoxSettings
     {
         private readonly TextBoxUnderliner _tbu;
-        private const int WM_PAINT = 0x000F;
+        private const int WM_PAINT = 0x000F, WM_CONTEXTMENU = 0x007B;
 
         public AYTRichTextBox() { _tbu = new TextBoxUnderliner(this, this); ShowCutCopyPasteContextMenu = true; }
 
@@ -274,6 +271,7 @@ namespace Keyoti.RapidSpell
 
         protected override void WndProc(ref Message m)
         {
+            if (m.Msg == WM_CONTEXTMENU) { _tbu.ShowMenu(PointToClient(MousePosition)); return; }
             base.WndProc(ref m);
             if (m.Msg == WM_PAINT) _tbu.Paint();
         }

@@ -59,7 +59,7 @@ namespace System.Data.SqlServerCe
     {
         internal readonly List<SqliteParameter> Items = new List<SqliteParameter>();
 
-        public SqliteParameter AddWithValue(string name, object value)
+        public DbParameter AddWithValue(string name, object value)
         {
             var p = new SqliteParameter(name, value ?? DBNull.Value);
             Items.Add(p);
@@ -379,7 +379,6 @@ namespace System.Data.SqlServerCe
             _rs = rs; Values = new object[rs.FieldCount]; IsSet = new bool[rs.FieldCount];
         }
 
-        public int FieldCount { get { return Values.Length; } }
         public int GetOrdinal(string name) { return _rs.GetOrdinal(name); }
         public void SetValue(int ordinal, object value) { Values[ordinal] = value; IsSet[ordinal] = true; }
         public object GetValue(int ordinal) { return Values[ordinal] ?? DBNull.Value; }

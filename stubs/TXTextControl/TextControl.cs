@@ -120,9 +120,6 @@ namespace TXTextControl
 
         private Run First { get { var l = _tc.SelectedRuns(); return l.Count > 0 ? l[0] : (_tc._runs.Count > 0 ? _tc._runs[0] : new Run()); } }
 
-        public int Start { get { return _tc._selStart; } set { _tc._selStart = value; } }
-        public int Length { get { return _tc._selLength; } set { _tc._selLength = value; } }
-
         public string FontName { get { return First.Font; } set { foreach (Run r in _tc.SelectedRuns()) r.Font = value; } }
         public int FontSize { get { return First.HalfPoints * 10; } set { foreach (Run r in _tc.SelectedRuns()) r.HalfPoints = Math.Max(1, (int)Math.Round(value / 10.0)); } }
         public bool Bold { get { return First.Bold; } set { foreach (Run r in _tc.SelectedRuns()) r.Bold = value; } }
@@ -312,7 +309,15 @@ namespace TXTextControl
             sb.Append("}\r\n");
             int para = 0;
             StartParagraph(sb, tc, para);
+            var runs = new List<Run>();
             foreach (Run r in tc._runs)
+            {
+                Run last = runs.Count > 0 ? runs[runs.Count - 1] : null;
+                if (last != null && last.Font == r.Font && last.HalfPoints == r.HalfPoints && last.Bold == r.Bold && last.Italic == r.Italic && last.Underline == r.Underline)
+                    runs[runs.Count - 1] = last.Copy(last.Text + r.Text);
+                else runs.Add(r);
+            }
+            foreach (Run r in runs)
             {
                 sb.Append("\\f").Append(fonts.IndexOf(r.Font)).Append("\\fs").Append(r.HalfPoints)
                   .Append(r.Bold ? "\\b" : "\\b0").Append(r.Italic ? "\\i" : "\\i0")

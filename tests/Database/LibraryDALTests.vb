@@ -1,6 +1,7 @@
 Imports NUnit.Framework
 Imports DorraNex.Common.Enums
 Imports DorraNex.Residential.DAL
+Imports DorraNex.Residential.DAL.Enums
 Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 
 Namespace Database
@@ -21,6 +22,10 @@ Namespace Database
             Return ID.Value
         End Function
 
+        Private Shared Function Names(ByVal Table As DataTable) As String()
+            Return Table.Rows.Cast(Of DataRow)().Select(Function(R) CStr(R("Name"))).ToArray()
+        End Function
+
         ''' <summary>CreateLibraryDialog: a library saved with a source library starts with that library's items.</summary>
         <Test()> Public Sub LibraryCreatedFromAnotherGetsItsItems()
             Dim SourceID As Integer = NewLibrary("Source")
@@ -33,9 +38,9 @@ Namespace Database
             DorraNex.Common.DAL.Collections.IVCollectionBase.SaveItem(NewLib)
 
             Dim Sections As New LibraryAccess.LibrarySectionsCollection(NewLib.ID, IDTypeEnum.Parent)
-            Assert.AreEqual(New String() {"Roof"}, Sections.DataTable.Select().Select(Function(R) R("Name")).ToArray())
-            Dim Branch As LibraryAccess.LibraryItemBranchRow = LibraryAccess.GetItemBranch(HeirarchyLevelEnum.Category, _
-                New LibraryCategoriesTableAdapter().GetData(CInt(Sections.DataTable.Rows(0)("ID")), IDTypeEnum.Parent)(0).ID)
+            Assert.AreEqual(New String() {"Roof"}, Names(Sections.DataTable))
+            Dim Categories As LibraryAccess.LibraryCategoriesDataTable = New LibraryCategoriesTableAdapter().GetData(CInt(Sections.DataTable.Rows(0)("ID")), IDTypeEnum.Parent)
+            Dim Branch As LibraryAccess.LibraryItemBranchRow = LibraryAccess.GetItemBranch(HeirarchyLevelEnum.Category, CInt(Categories.Rows(0)("ID")))
             Assert.AreEqual(NewLib.Name, Branch.Library_Name)
             Assert.AreEqual("Flashing", Branch.LibraryCategory_Name)
         End Sub
@@ -51,7 +56,7 @@ Namespace Database
 
             Sections.Copy(SectionID.Value, LibID, NewID, "Roof 2", DroppedID.ToString(), Nothing, Nothing)
 
-            Assert.AreEqual(New String() {"Covering"}, Categories.GetData(NewID, IDTypeEnum.Parent).Select(Function(R) R.Name).ToArray())
+            Assert.AreEqual(New String() {"Covering"}, Names(Categories.GetData(NewID, IDTypeEnum.Parent)))
             Assert.AreEqual(2, Sections.GetData(LibID, IDTypeEnum.Parent).FindByID(NewID.Value).Sort)
         End Sub
 

@@ -253,7 +253,7 @@ Partial Public Class InspectionHistoryBase
 
         ' The printout uses the dates and rows from the last successful ApplyFilter, so it matches
         ' the grid rather than the date pickers' current values.
-        HistoryReportViewer.Display(HistoryDocument.Instance(_startDate, _endDate, _historyColl.DataTable), Nothing)
+        Common.Printing.Forms.ReportViewer.Display(HistoryDocument.Instance(_startDate, _endDate, _historyColl.DataTable), Nothing)
 
     End Sub
 

@@ -1214,7 +1214,7 @@ Partial Class InspectionHistoryBase
         'MainLinkBanner
         '
         Me.MainLinkBanner.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(52, Byte), Integer), CType(CType(102, Byte), Integer))
-        Me.MainLinkBanner.BannerImage = CType(resources.GetObject("MainLinkBanner.BannerImage"), System.Drawing.Image)
+        Me.MainLinkBanner.BackgroundImage = CType(resources.GetObject("MainLinkBanner.BannerImage"), System.Drawing.Image)
         Me.MainLinkBanner.Dock = System.Windows.Forms.DockStyle.Top
         Me.MainLinkBanner.Location = New System.Drawing.Point(0, 24)
         Me.MainLinkBanner.Margin = New System.Windows.Forms.Padding(0)

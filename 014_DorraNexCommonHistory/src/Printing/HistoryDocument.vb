@@ -33,6 +33,13 @@ Namespace Printing
             Cursor.Current = oldCur
         End Sub
 
+        ''' <summary>
+        ''' The history document of these rows and dates, built at once.
+        ''' </summary>
+        Public Shared Function Instance(ByVal startDate As Nullable(Of Date), ByVal endDate As Nullable(Of Date), ByVal ht As InspectionHistoryAccess.InspectionHistoryDataTable) As HistoryDocument
+            Return New HistoryDocument(startDate, endDate, ht)
+        End Function
+
         Public ReadOnly Property prop_StartDate() As Nullable(Of Date)
             Get
                 Return _startDate

@@ -199,7 +199,7 @@ Partial Public Class InspectionEditor
             Case "toolEdit"
                 ItemWithNotesDialog.Display(e.SmartList.Items, EditModeEnum.Edit, ParentForm)
             Case "toolDelete"
-                ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Name", ParentForm)
+                Common.Forms.ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Name", ParentForm)
             Case "toolCopy"
                 MoveCopyItem(e.SmartList.Items, MoveCopyModeEnum.Copy)
             Case "toolMove"
@@ -223,7 +223,7 @@ Partial Public Class InspectionEditor
             Case "toolEdit"
                 PopupNarrativeEditor(e.SmartList.Items.CurrentRow)
             Case "toolDelete"
-                ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Summary", ParentForm)
+                Common.Forms.ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Summary", ParentForm)
             Case "toolMove"
                 MoveCopyItem(e.SmartList.Items, MoveCopyModeEnum.Move)
             Case "toolCopy"
@@ -250,7 +250,7 @@ Partial Public Class InspectionEditor
                 End If
 
             Case "toolDelete"
-                ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Caption", ParentForm)
+                Common.Forms.ConfirmDeleteDialog.Prompt(e.SmartList.Items, "Caption", ParentForm)
             Case Else
                 e.Handled = False
         End Select
@@ -570,20 +570,20 @@ Partial Public Class InspectionEditor
                 ' OR-ing in Visited keeps any other state flags already set on the row. Current
                 ' rows must exist for the section, category and component, because each one is
                 ' dereferenced.
-                .ItemState = .ItemState Or ItemStateEnum.Visited
+                .ItemState = .ItemState Or ItemState.Visited
             End With
 
             .Save()
         End With
         With cxCategories
             With .CurrentRow
-                .ItemState = .ItemState Or ItemStateEnum.Visited
+                .ItemState = .ItemState Or ItemState.Visited
             End With
             .Save()
         End With
         With cxComponents
             With .CurrentRow
-                .ItemState = .ItemState Or ItemStateEnum.Visited
+                .ItemState = .ItemState Or ItemState.Visited
             End With
             .Save()
         End With

@@ -15,6 +15,7 @@ Imports DorraNex.Common.Printing
 Imports DorraNex.Commercial
 Imports DorraNex.Commercial.Controls
 Imports DorraNex.Commercial.Objects
+Imports IO = System.IO
 
 Namespace Forms
 

@@ -50,9 +50,9 @@ Namespace Forms
         Private Sub InitControls()
 
             ' Initialize lookup lists
-            addrSite.Enabled = Not Globals.AppInfo.DemoMode
-            ceditClient.Enabled = Not Globals.AppInfo.DemoMode
-            ceditRepresentedBy.Enabled = Not Globals.AppInfo.DemoMode
+            addrSite.Enabled = Not Common.Globals.AppInfo.DemoMode
+            ceditClient.Enabled = Not Common.Globals.AppInfo.DemoMode
+            ceditRepresentedBy.Enabled = Not Common.Globals.AppInfo.DemoMode
 
             clbexPresentAtInspection.ItemStringCollection = Lookups.PresentAtInspection
 
@@ -175,7 +175,7 @@ Namespace Forms
                 .Notes = Me.ertbInspectionNotes.Rtf
 
                 ' Reset the inspection info when running in demo mode
-                If Globals.AppInfo.DemoMode Then
+                If Common.Globals.AppInfo.DemoMode Then
                     ' Runs after all fields are written but before Save, so in demo mode the reset
                     ' state is what gets saved.
                     Me.Inspection.ResetForDemo()

@@ -167,7 +167,7 @@ Public Class InspectionMoveCopyDialog
         End Get
     End Property
     Private SourceChildItems As IVBaseItemsCollection
-    Private TargetParentList As SmartList
+    Private TargetParentList As Common.Controls.SmartList
 
     Private ReversedSourceHierarchy As New Collection
     Private SelectedChildItems As New Collection

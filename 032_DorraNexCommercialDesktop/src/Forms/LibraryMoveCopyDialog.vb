@@ -79,11 +79,11 @@ Namespace Forms
             End Select
 
             ' Re-format labels to include the type names of the items we are moving
-            Me.Text = String.Format(Me.Text, _Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular))
-            lblStep1.Text = String.Format(lblStep1.Text, _Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular))
-            grpOriginalLocation.Text = String.Format(grpOriginalLocation.Text, _Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular))
-            lblStep2.Text = String.Format(lblStep2.Text, _ChildItems.IVTypeName(Enums.IVTypeNameFormatEnum.Plural))
-            lblStep3.Text = String.Format(lblStep3.Text, _Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular))
+            Me.Text = String.Format(Me.Text, _Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular))
+            lblStep1.Text = String.Format(lblStep1.Text, _Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular))
+            grpOriginalLocation.Text = String.Format(grpOriginalLocation.Text, _Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular))
+            lblStep2.Text = String.Format(lblStep2.Text, _ChildItems.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Plural))
+            lblStep3.Text = String.Format(lblStep3.Text, _Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular))
 
             '' Display original location
             Dim ChildItem As IVBaseItem = _Item.Parent
@@ -95,7 +95,7 @@ Namespace Forms
                 While ChildItem IsNot Nothing
                     ' Each ancestor is inserted at the top row, so the library ends up first and
                     ' the immediate parent last.
-                    .AddItem(ChildItem.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) & ":" & vbTab & ChildItem.ToString, .Rows.Fixed)
+                    .AddItem(ChildItem.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) & ":" & vbTab & ChildItem.ToString, .Rows.Fixed)
                     ' Inserting before position 1 reverses the upward walk. For a Category the
                     ' order becomes Library, Division, Section.
                     Me.m_cxHeirarchy.Add(ChildItem, , 1)
@@ -381,14 +381,14 @@ Namespace Forms
                     Message = String.Format( _
                         "You cannot copy the selected {0} to the same {1} where it already exist." & vbCrLf & vbCrLf & _
                         "Please rename the {0}, or specify a new {1} as the destination.", _
-                        Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                        Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                        Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                        Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                     )
                     MsgBox( _
                         Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, _
                         String.Format("Can't Copy {0} to Same {1}!", _
-                            Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                            Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                            Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                            Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                         ) _
                     )
                     Exit Sub
@@ -400,12 +400,12 @@ Namespace Forms
                     vbCrLf & _
                     "Note: This will overwrite any existing {0} in the selected {1} that has the same name." & vbCrLf & _
                     "Is this what you want to do?", _
-                    Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                    Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                    Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                    Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                 )
                 If MsgBox( _
                     Message, MsgBoxStyle.YesNo + MsgBoxStyle.Question, _
-                    String.Format("Copy {0}?", Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular)) _
+                    String.Format("Copy {0}?", Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular)) _
                 ) = MsgBoxResult.Yes Then
                 Else
                     Exit Sub
@@ -428,14 +428,14 @@ Namespace Forms
                 Message = String.Format( _
                     "You cannot move the selected {0} to the same {1} where it already exist." & vbCrLf & vbCrLf & _
                     "Please specify a new {1} as the destination.", _
-                    Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                    Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                    Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                    Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                 )
                 MsgBox( _
                     Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, _
                     String.Format("Can't Move {0} to Same {1}!", _
-                        Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                        Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                        Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                        Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                     ) _
                 )
                 Exit Sub
@@ -448,13 +448,13 @@ Namespace Forms
                 "Note: This will overwrite any existing {0} in the selected {1} that has the same name." & _
                     "It will then remove the {0} from its original location." & vbCrLf & _
                 "Is this what you want to do?", _
-                Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular), _
-                Me._Item.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular), _
+                Me._Item.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
             )
             ' The work goes ahead only on Yes; No leaves the dialog open.
             If MsgBox( _
                 Message, MsgBoxStyle.YesNo + MsgBoxStyle.Question, _
-                String.Format("Move {0}?", Me._Item.IVTypeName(Enums.IVTypeNameFormatEnum.Singular)) _
+                String.Format("Move {0}?", Me._Item.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular)) _
             ) = MsgBoxResult.Yes Then
             Else
                 Exit Sub
@@ -490,7 +490,7 @@ Namespace Forms
                 Dim Message As String = String.Format( _
                     "You have not yet selected a {0} as a destination." & vbCrLf & vbCrLf & _
                     "Please try again.", _
-                    _ChildItems.Parent.IVTypeName(Enums.IVTypeNameFormatEnum.Singular) _
+                    _ChildItems.Parent.IVTypeName(Common.Enums.IVTypeNameFormatEnum.Singular) _
                 )
                 MsgBox(Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Destination Not Selected")
                 Return False

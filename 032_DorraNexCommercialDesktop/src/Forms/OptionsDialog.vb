@@ -31,7 +31,7 @@ Public Class OptionsDialog
     Protected Overloads Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
 
-        With Globals.UserOptions()
+        With Common.Globals.UserOptions()
             Me.chkPromptToUpdateLibrary.Checked = .PromptToUpdateLibrary
         End With
     End Sub

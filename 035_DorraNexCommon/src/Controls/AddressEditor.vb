@@ -269,6 +269,59 @@ Public Class AddressEditor
 		End With
 	End Sub
 
+	''' <summary>
+	''' The same, for an Objects.Address (the Commercial program's items): CacheUpdates is forced
+	''' on while the four fields are set, then restored before the one save.
+	''' </summary>
+	Public Sub InitFromAddress(ByVal Address As Objects.Address)
+		If Address Is Nothing Then
+			Clear()
+		Else
+			With Address
+				Street = .Street
+				City = .City
+				State = .State
+				Zip = .Zip
+			End With
+		End If
+	End Sub
+
+	Public Sub WriteToAddress(ByVal Address As Objects.Address)
+		With Address
+			Dim CacheUpdates As Boolean = .ParentItem.CacheUpdates
+			.ParentItem.CacheUpdates = True
+			.Street = Street
+			.City = City
+			.State = State
+			.Zip = Zip
+			.ParentItem.CacheUpdates = CacheUpdates
+			.ParentItem.Save(False)
+		End With
+	End Sub
+
+	''' <summary>
+	''' The Commercial program's names for Street and Zip.
+	''' </summary>
+	<Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+	Public Property StreetAddress() As String
+		Get
+			Return Street
+		End Get
+		Set(ByVal Value As String)
+			Street = Value
+		End Set
+	End Property
+
+	<Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
+	Public Property ZipCode() As String
+		Get
+			Return Zip
+		End Get
+		Set(ByVal Value As String)
+			Zip = Value
+		End Set
+	End Property
+
 #End Region
 
 #Region " Event Handlers "
@@ -278,6 +331,8 @@ Public Class AddressEditor
 	''' </summary>
 	Private Sub TextChangedHandler(ByVal sender As Object, ByVal e As System.EventArgs) Handles lcCity.TextChanged, tbStreet.TextChanged, lcZip.TextChanged, lcState.TextChanged
 		DirtyStateManager.IsDirty = True
+		' The control's own TextChanged reports edits in any of the four inputs.
+		OnTextChanged(e)
 	End Sub
 
 #End Region

@@ -1,6 +1,6 @@
 Namespace Controls
 Partial Class CloseButtonBanner
-  Inherits BriroZo.Controls.Banner
+  Inherits Banner
 
   Friend WithEvents CloseButton As BriroZo.Controls.HoverButton
   Friend WithEvents PrintButton As BriroZo.Controls.HoverButton

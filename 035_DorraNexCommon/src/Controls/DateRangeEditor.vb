@@ -92,6 +92,45 @@ Public Class DateRangeEditor
         End With
     End Sub
 
+    ''' <summary>
+    ''' The same, for a DateRange (the Commercial program's inspection dates).
+    ''' </summary>
+    Public Sub InitFrom(ByVal DateRange As Objects.DateRange)
+        If DateRange Is Nothing Then
+            Clear()
+        Else
+            With DateRange
+                chkCompleted.Checked = .IsCompleted
+                If .UseTime Then
+                    optDateTime.Checked = True
+                Else
+                    optDateOnly.Checked = True
+                End If
+                dtpDateStarted.Value = .DateStarted
+                dtpTimeStarted.Value = .DateStarted
+                dtpDateCompleted.Value = .DateCompleted
+                dtpTimeCompleted.Value = .DateCompleted
+            End With
+        End If
+        UpdateUI()
+    End Sub
+
+    ''' <summary>
+    ''' CacheUpdates is forced on while the four values are set, then restored before the one save.
+    ''' </summary>
+    Public Sub WriteTo(ByVal DateRange As Objects.DateRange)
+        With DateRange
+            Dim CacheUpdates As Boolean = .ParentItem.CacheUpdates
+            .ParentItem.CacheUpdates = True
+            .UseTime = optDateTime.Checked
+            .IsCompleted = chkCompleted.Checked
+            .DateStarted = dtpDateStarted.Value.Date.Add(dtpTimeStarted.Value.TimeOfDay)
+            .DateCompleted = dtpDateCompleted.Value.Date.Add(dtpTimeCompleted.Value.TimeOfDay)
+            .ParentItem.CacheUpdates = CacheUpdates
+            .ParentItem.Save(False)
+        End With
+    End Sub
+
     Private Sub TimeDateOptionClicked(sender As Object, e As EventArgs) Handles optDateOnly.Click, optDateTime.Click
         UpdateUI()
         OnSetDirty(EventArgs.Empty)

@@ -12,7 +12,7 @@ Partial Class LookupCombo
         MyBase.Dispose(disposing)
     End Sub
     Friend WithEvents cbtnMain As BriroZo.Controls.ComboButton
-    Friend WithEvents cbMain As System.Windows.Forms.ComboBox
+    Public WithEvents cbMain As System.Windows.Forms.ComboBox
     Friend WithEvents pnlMain As System.Windows.Forms.Panel
 
     'Required by the Windows Form Designer

@@ -149,6 +149,21 @@ Public Class LookupCombo
         End Get
     End Property
 
+    Private _LookupList As Objects.LookupList
+    ''' <summary>
+    ''' A file-based list (the Commercial program's lookups) used in place of a lookup collection:
+    ''' it fills the items and takes the values AutoAdd adds.
+    ''' </summary>
+    <Browsable(False), DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public Property LookupList() As Objects.LookupList
+        Get
+            Return _LookupList
+        End Get
+        Set(ByVal Value As Objects.LookupList)
+            _LookupList = Value
+        End Set
+    End Property
+
     <Browsable(False)> _
     Public ReadOnly Property ListAttached() As Boolean
         Get
@@ -176,10 +191,11 @@ Public Class LookupCombo
 
     Private _AutoAddEnabled As Boolean = m_AutoAddEnabledDefault
     ''' <summary>
-    ''' The region is read from the current culture once, when the control is constructed, so later
-    ''' culture changes do not affect ExtractNumber.
+    ''' The current region is read once, when the control is constructed, so later culture changes
+    ''' do not affect ExtractNumber. (A RegionInfo made from the culture's LCID throws under the
+    ''' invariant culture, as on a machine with no locale set.)
     ''' </summary>
-    Private _myRegion As New System.Globalization.RegionInfo(System.Threading.Thread.CurrentThread.CurrentCulture.LCID)
+    Private _myRegion As System.Globalization.RegionInfo = System.Globalization.RegionInfo.CurrentRegion
     Private _Numeric As Boolean = False
 
     <DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible), _
@@ -221,6 +237,12 @@ Public Class LookupCombo
 
         'skip method body if LookupColl is undefined
         If LookupColl Is Nothing Then
+            If _LookupList IsNot Nothing Then
+                cbMain.Items.Clear()
+                For Each Value As String In _LookupList
+                    cbMain.Items.Add(Value)
+                Next
+            End If
             Exit Sub
         End If
 
@@ -248,6 +270,15 @@ Public Class LookupCombo
     '''AutoAdd: If AutoAddEnabled is True, and the current text is not null, and the current text
     ''' is not present in table, then add it to table selected in LookupRecordName combo
     Function AutoAdd() As Boolean
+
+        ' A file-based list takes the trimmed text once.
+        If LookupColl Is Nothing AndAlso _LookupList IsNot Nothing AndAlso Text.Length > 0 Then
+            If _LookupList.IndexOf(Text) = -1 Then
+                _LookupList.Add(Text)
+                _LookupList.Save()
+            End If
+            Return True
+        End If
 
         'Checking if no lookup is attached or the current string is null or empty; if so exit without error
         If LookupColl Is Nothing OrElse Text.Trim.Length = 0 Then

@@ -126,4 +126,17 @@ Namespace Forms
             Controls.Add(Buttons)
         End Sub
     End Class
+
+    ''' <summary>
+    ''' Referral marketing (024 InspectionList's menu item, shown only with the Debug menu): the
+    ''' contact directory, opened to be browsed.
+    ''' </summary>
+    Public Class ContactMarketingDialog
+        Public Shared Function Display(ByVal ParentForm As Form) As DialogResult
+            Using dlg As New ContactSelectorDialog(BaseForms.ItemEditDialogBase.DialogButtonMode.Continue)
+                dlg.Text = " Referral Marketing"
+                Return BriroZo.Utils.UI.Forms.Display(dlg, ParentForm)
+            End Using
+        End Function
+    End Class
 End Namespace

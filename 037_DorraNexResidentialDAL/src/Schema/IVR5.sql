@@ -155,7 +155,6 @@ CREATE TABLE [InspectionSections] (
     [Sort] int NOT NULL DEFAULT 0,
     [ItemState] int NOT NULL DEFAULT 0,
     [SyncLibrary] bit NOT NULL DEFAULT 0,
-    [ChildrenLoaded] bit NOT NULL DEFAULT 0,
     [VirtualColumnsXML] xml NULL,
     FOREIGN KEY ([Parent_ID]) REFERENCES [Inspections] ([ID]) ON DELETE CASCADE,
     UNIQUE ([Parent_ID], [Name])
@@ -169,7 +168,6 @@ CREATE TABLE [InspectionCategories] (
     [Sort] int NOT NULL DEFAULT 0,
     [ItemState] int NOT NULL DEFAULT 0,
     [SyncLibrary] bit NOT NULL DEFAULT 0,
-    [ChildrenLoaded] bit NOT NULL DEFAULT 0,
     [VirtualColumnsXML] xml NULL,
     FOREIGN KEY ([Parent_ID]) REFERENCES [InspectionSections] ([ID]) ON DELETE CASCADE,
     UNIQUE ([Parent_ID], [Name])
@@ -183,7 +181,6 @@ CREATE TABLE [InspectionComponents] (
     [Sort] int NOT NULL DEFAULT 0,
     [ItemState] int NOT NULL DEFAULT 0,
     [SyncLibrary] bit NOT NULL DEFAULT 0,
-    [ChildrenLoaded] bit NOT NULL DEFAULT 0,
     [VirtualColumnsXML] xml NULL,
     FOREIGN KEY ([Parent_ID]) REFERENCES [InspectionCategories] ([ID]) ON DELETE CASCADE,
     UNIQUE ([Parent_ID], [Name])
@@ -199,7 +196,6 @@ CREATE TABLE [InspectionNarratives] (
     [NarrativeType] nvarchar(64) NOT NULL,
     [Selected] bit NOT NULL DEFAULT 0,
     [SyncLibrary] bit NOT NULL DEFAULT 0,
-    [ChildrenLoaded] bit NOT NULL DEFAULT 0,
     [VirtualColumnsXML] xml NULL,
     FOREIGN KEY ([Parent_ID]) REFERENCES [InspectionComponents] ([ID]) ON DELETE CASCADE
 )
@@ -463,7 +459,60 @@ INSERT INTO [LookupTypes] ([Key], [Name]) VALUES ('Foundation', 'Foundation')
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Slab', 1)
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Crawl Space', 2)
 INSERT INTO [LookupValues] ([LookupType_Key], [Value], [Sort]) VALUES ('Foundation', 'Basement', 3)
-INSERT INTO [PrintFormatPresets] ([Name]) VALUES ('Default')
+-- The factory preset (036 PrintFormatPresetsDataTable.FactoryPresetID = 0) and the format groups of 038's reports.
+SET IDENTITY_INSERT [PrintFormatPresets] ON;
+INSERT INTO [PrintFormatPresets] ([ID], [Name]) VALUES (0, 'Factory Settings');
+SET IDENTITY_INSERT [PrintFormatPresets] OFF;
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Cover', 'Cover Page', 1)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('GeneralInformation', 'General Information', 2)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Summary', 'Summary', 3)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Narratives', 'Narratives', 4)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Images', 'Images', 5)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Contacts', 'Contacts', 6)
+INSERT INTO [PrintFormatGroups] ([Name], [DisplayName], [Sort]) VALUES ('Document', 'Documents', 7)
+-- The factory preset's print format objects (FormatMask 0: each report keeps its designer text).
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'Title', 'Title', 0, 1, 0, 'Arial', 16, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'PreparedFor', 'Prepared For', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'PreparedForLabel', 'Prepared For Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'Address', 'Address', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'AddressLabel', 'Address Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'InspectionDate', 'Inspection Date', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'InspectionDateLabel', 'Inspection Date Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'RepresentedByName', 'Represented By Name', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'RepresentedByCompany', 'Represented By Company', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Cover', 'RepresentedByLabel', 'Represented By Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'Title', 'Title', 0, 1, 0, 'Arial', 16, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'Address', 'Address', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'AddressLabel', 'Address Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'DetailsLabel', 'Details Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'PictureLabel', 'Picture Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'ContactsLabel', 'Contacts Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'ConstructionLabel', 'Construction Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'StructuralLabel', 'Structural Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'WeatherLabel', 'Weather Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'CommentsLabel', 'Comments Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'DetailItemName', 'Detail Item Name', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'GeneralInformation', 'DetailItemValue', 'Detail Item Value', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'Section', 'Section', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'Category', 'Category', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'Component', 'Component', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'SeeFigureSetText', 'See Figure Set Text', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'NarrativeType', 'Narrative Type', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Narratives', 'NoDataLabel', 'No Data Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Images', 'Title', 'Title', 0, 1, 0, 'Arial', 16, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Images', 'FigureSetName', 'Figure Set Name', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Images', 'FigureSetDesc', 'Figure Set Desc', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Images', 'ImageCaption', 'Image Caption', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Images', 'NoDataLabel', 'No Data Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Summary', 'Title', 'Title', 0, 1, 0, 'Arial', 16, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Document', 'Title', 'Title', 0, 1, 0, 'Arial', 16, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Document', 'ClientInfo', 'Client Info', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Document', 'ClientInfoLabel', 'Client Info Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Document', 'Address', 'Address', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Document', 'AddressLabel', 'Address Label', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Contacts', 'ContactType', 'Contact Type', 0, 1, 0, 'Arial', 10, 1, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Contacts', 'ContactName', 'Contact Name', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
+INSERT INTO [PrintFormatObjects] ([Preset_ID], [GroupName], [Name], [DisplayName], [FormatMask], [Visible], [Alignment], [FontName], [FontSize], [FontStyle], [ForeColorString], [BackColorString], [PaddingBefore], [PaddingAfter]) VALUES (0, 'Contacts', 'ContactInfo', 'Contact Info', 0, 1, 0, 'Arial', 10, 0, 'Black', 'Transparent', 0, 0)
 GO
 
 CREATE PROCEDURE [spLibraries_UpdateFromTransport]
@@ -837,7 +886,6 @@ BEGIN
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
         [ItemState] = @ItemState,
-        [ChildrenLoaded] = @ChildrenLoaded,
         [VirtualColumnsXML] = @VirtualColumnsXML
     WHERE [ID] = @ID
 END
@@ -858,8 +906,8 @@ BEGIN
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibrarySections] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionSections] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionSections] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [ChildrenLoaded], [VirtualColumnsXML])
-    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @ChildrenLoaded, @VirtualColumnsXML)
+    INSERT INTO [InspectionSections] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [VirtualColumnsXML])
+    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @VirtualColumnsXML)
 END
 GO
 CREATE PROCEDURE [spInspectionCategories_UpdateFromTransport]
@@ -883,7 +931,6 @@ BEGIN
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
         [ItemState] = @ItemState,
-        [ChildrenLoaded] = @ChildrenLoaded,
         [VirtualColumnsXML] = @VirtualColumnsXML
     WHERE [ID] = @ID
 END
@@ -904,8 +951,8 @@ BEGIN
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryCategories] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionCategories] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionCategories] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [ChildrenLoaded], [VirtualColumnsXML])
-    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @ChildrenLoaded, @VirtualColumnsXML)
+    INSERT INTO [InspectionCategories] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [VirtualColumnsXML])
+    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @VirtualColumnsXML)
 END
 GO
 CREATE PROCEDURE [spInspectionComponents_UpdateFromTransport]
@@ -929,7 +976,6 @@ BEGIN
         [Name] = @Name,
         [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
         [ItemState] = @ItemState,
-        [ChildrenLoaded] = @ChildrenLoaded,
         [VirtualColumnsXML] = @VirtualColumnsXML
     WHERE [ID] = @ID
 END
@@ -950,8 +996,8 @@ BEGIN
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryComponents] WHERE [ID] = @LibraryItem_ID AND [Name] = @LibraryItem_Name)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionComponents] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionComponents] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [ChildrenLoaded], [VirtualColumnsXML])
-    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @ChildrenLoaded, @VirtualColumnsXML)
+    INSERT INTO [InspectionComponents] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [ItemState], [VirtualColumnsXML])
+    VALUES (@Parent_ID, @LibraryItem_ID, @Name, @Sort, @ItemState, @VirtualColumnsXML)
 END
 GO
 CREATE PROCEDURE [spInspectionNarratives_UpdateFromTransport]
@@ -979,7 +1025,6 @@ BEGIN
         [FullText] = @FullText,
         [NarrativeType] = @NarrativeType,
         [Selected] = @Selected,
-        [ChildrenLoaded] = @ChildrenLoaded,
         [VirtualColumnsXML] = @VirtualColumnsXML
     WHERE [ID] = @ID
 END
@@ -1002,8 +1047,8 @@ BEGIN
     SET @LibraryItem_ID = (SELECT [ID] FROM [LibraryNarratives] WHERE [ID] = @LibraryItem_ID AND [Summary] = @LibraryItem_Summary)
     IF @RecalcSort = 1
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarratives] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionNarratives] ([Parent_ID], [LibraryItem_ID], [Summary], [Sort], [FullText], [NarrativeType], [Selected], [ChildrenLoaded], [VirtualColumnsXML])
-    VALUES (@Parent_ID, @LibraryItem_ID, @Summary, @Sort, @FullText, @NarrativeType, @Selected, @ChildrenLoaded, @VirtualColumnsXML)
+    INSERT INTO [InspectionNarratives] ([Parent_ID], [LibraryItem_ID], [Summary], [Sort], [FullText], [NarrativeType], [Selected], [VirtualColumnsXML])
+    VALUES (@Parent_ID, @LibraryItem_ID, @Summary, @Sort, @FullText, @NarrativeType, @Selected, @VirtualColumnsXML)
 END
 GO
 CREATE PROCEDURE [spInspectionNarrativePictures_UpdateFromTransport]
@@ -1451,10 +1496,10 @@ AS
 BEGIN
     SET NOCOUNT ON;
     SELECT i.[ID], i.[Name], i.[Library_ID], i.[Invoice_ID], i.[CoverImageData], i.[CoverImageThumbnailData], i.[ChildSectionsLoaded], i.[ChildDocumentsLoaded], i.[ChildGeneralCommentsLoaded], i.[Sort], i.[PrintOptionsXML], i.[VirtualColumnsXML], l.[Name] AS [Library_Name] FROM [Inspections] i LEFT JOIN [Libraries] l ON l.[ID] = i.[Library_ID] WHERE (@ID IS NULL OR i.[ID] = @ID)
-    SELECT t0.[ID], t0.[Parent_ID], t0.[LibraryItem_ID], t0.[Name], t0.[Sort], t0.[ItemState], t0.[ChildrenLoaded], t0.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionSections] t0 INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibrarySections] li ON li.[ID] = t0.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t0.[Sort]
-    SELECT t1.[ID], t1.[Parent_ID], t1.[LibraryItem_ID], t1.[Name], t1.[Sort], t1.[ItemState], t1.[ChildrenLoaded], t1.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionCategories] t1 INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryCategories] li ON li.[ID] = t1.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t1.[Sort]
-    SELECT t2.[ID], t2.[Parent_ID], t2.[LibraryItem_ID], t2.[Name], t2.[Sort], t2.[ItemState], t2.[ChildrenLoaded], t2.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionComponents] t2 INNER JOIN [InspectionCategories] t1 ON t1.[ID] = t2.[Parent_ID] INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryComponents] li ON li.[ID] = t2.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t2.[Sort]
-    SELECT t3.[ID], t3.[Parent_ID], t3.[LibraryItem_ID], t3.[Summary], t3.[Sort], t3.[FullText], t3.[NarrativeType], t3.[Selected], t3.[ChildrenLoaded], t3.[VirtualColumnsXML], li.[Summary] AS [LibraryItem_Summary] FROM [InspectionNarratives] t3 INNER JOIN [InspectionComponents] t2 ON t2.[ID] = t3.[Parent_ID] INNER JOIN [InspectionCategories] t1 ON t1.[ID] = t2.[Parent_ID] INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryNarratives] li ON li.[ID] = t3.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t3.[Sort]
+    SELECT t0.[ID], t0.[Parent_ID], t0.[LibraryItem_ID], t0.[Name], t0.[Sort], t0.[ItemState], t0.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name], CAST(1 AS bit) AS [ChildrenLoaded] FROM [InspectionSections] t0 INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibrarySections] li ON li.[ID] = t0.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t0.[Sort]
+    SELECT t1.[ID], t1.[Parent_ID], t1.[LibraryItem_ID], t1.[Name], t1.[Sort], t1.[ItemState], t1.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name], CAST(1 AS bit) AS [ChildrenLoaded] FROM [InspectionCategories] t1 INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryCategories] li ON li.[ID] = t1.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t1.[Sort]
+    SELECT t2.[ID], t2.[Parent_ID], t2.[LibraryItem_ID], t2.[Name], t2.[Sort], t2.[ItemState], t2.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name], CAST(1 AS bit) AS [ChildrenLoaded] FROM [InspectionComponents] t2 INNER JOIN [InspectionCategories] t1 ON t1.[ID] = t2.[Parent_ID] INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryComponents] li ON li.[ID] = t2.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t2.[Sort]
+    SELECT t3.[ID], t3.[Parent_ID], t3.[LibraryItem_ID], t3.[Summary], t3.[Sort], t3.[FullText], t3.[NarrativeType], t3.[Selected], t3.[VirtualColumnsXML], li.[Summary] AS [LibraryItem_Summary], CAST(1 AS bit) AS [ChildrenLoaded] FROM [InspectionNarratives] t3 INNER JOIN [InspectionComponents] t2 ON t2.[ID] = t3.[Parent_ID] INNER JOIN [InspectionCategories] t1 ON t1.[ID] = t2.[Parent_ID] INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryNarratives] li ON li.[ID] = t3.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t3.[Sort]
     SELECT t4.[ID], t4.[Parent_ID], t4.[LibraryItem_ID], t4.[Caption], t4.[Sort], t4.[OriginalImageData], t4.[AnnotationData], t4.[CompositeImageData], t4.[CompositeThumbnailData], t4.[VirtualColumnsXML], li.[Caption] AS [LibraryItem_Caption] FROM [InspectionNarrativePictures] t4 INNER JOIN [InspectionNarratives] t3 ON t3.[ID] = t4.[Parent_ID] INNER JOIN [InspectionComponents] t2 ON t2.[ID] = t3.[Parent_ID] INNER JOIN [InspectionCategories] t1 ON t1.[ID] = t2.[Parent_ID] INNER JOIN [InspectionSections] t0 ON t0.[ID] = t1.[Parent_ID] INNER JOIN [Inspections] i ON i.[ID] = t0.[Parent_ID] LEFT JOIN [LibraryNarrativePictures] li ON li.[ID] = t4.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY t4.[Sort]
     SELECT d.[ID], d.[Parent_ID], d.[DocumentType_ID], d.[ContentType_ID], d.[LibraryItem_ID], d.[Name], d.[Content], d.[Sort], d.[VirtualColumnsXML], li.[Name] AS [LibraryItem_Name] FROM [InspectionDocuments] d INNER JOIN [Inspections] i ON i.[ID] = d.[Parent_ID] LEFT JOIN [LibraryDocuments] li ON li.[ID] = d.[LibraryItem_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY d.[Sort]
     SELECT d.[ID], d.[Inspection_ID], d.[ContactType], d.[Name], d.[Company], d.[PhotoData], d.[IsClientRepresentative], d.[Sort], d.[VirtualColumnsXML] FROM [InspectionContacts] d INNER JOIN [Inspections] i ON i.[ID] = d.[Inspection_ID] WHERE (@ID IS NULL OR i.[ID] = @ID) ORDER BY d.[Sort]
@@ -1703,8 +1748,8 @@ BEGIN
     SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionNarratives] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionNarratives] ([Parent_ID], [Summary], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [FullText], [NarrativeType], [Selected], [SyncLibrary], [ChildrenLoaded])
-    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Summary]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [FullText], [NarrativeType], [Selected], [SyncLibrary], [ChildrenLoaded] FROM [InspectionNarratives] WHERE [ID] = @ID
+    INSERT INTO [InspectionNarratives] ([Parent_ID], [Summary], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [FullText], [NarrativeType], [Selected], [SyncLibrary])
+    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Summary]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [FullText], [NarrativeType], [Selected], [SyncLibrary] FROM [InspectionNarratives] WHERE [ID] = @ID
     SET @NewID = SCOPE_IDENTITY()
     INSERT INTO [InspectionNarrativePictures] ([Parent_ID], [LibraryItem_ID], [Caption], [Sort], [OriginalImageData], [AnnotationData], [CompositeImageData], [CompositeThumbnailData], [SyncLibrary], [VirtualColumnsXML])
     SELECT @NewID, [LibraryItem_ID], [Caption], [Sort], [OriginalImageData], [AnnotationData], [CompositeImageData], [CompositeThumbnailData], [SyncLibrary], [VirtualColumnsXML] FROM [InspectionNarrativePictures] WHERE [Parent_ID] = @ID ORDER BY [Sort]
@@ -1727,8 +1772,8 @@ BEGIN
     SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionComponents] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionComponents] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
-    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded] FROM [InspectionComponents] WHERE [ID] = @ID
+    INSERT INTO [InspectionComponents] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary])
+    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary] FROM [InspectionComponents] WHERE [ID] = @ID
     SET @NewID = SCOPE_IDENTITY()
     IF @CopyNarratives = 0 RETURN
     DECLARE @ChildID int, @ChildSort int, @NewChildID int
@@ -1758,8 +1803,8 @@ BEGIN
     SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionCategories] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionCategories] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
-    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded] FROM [InspectionCategories] WHERE [ID] = @ID
+    INSERT INTO [InspectionCategories] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary])
+    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary] FROM [InspectionCategories] WHERE [ID] = @ID
     SET @NewID = SCOPE_IDENTITY()
     DECLARE @ChildID int, @ChildSort int, @NewChildID int
     SET @ChildID = (SELECT MIN([ID]) FROM [InspectionComponents] WHERE [Parent_ID] = @ID AND (@ExcludedChildIDs IS NULL OR ',' + REPLACE(@ExcludedChildIDs, ' ', '') + ',' NOT LIKE '%,' + CAST([ID] AS nvarchar(12)) + ',%'))
@@ -1788,8 +1833,8 @@ BEGIN
     SET NOCOUNT ON;
     IF @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [InspectionSections] WHERE [Parent_ID] = @Parent_ID)
-    INSERT INTO [InspectionSections] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded])
-    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary], [ChildrenLoaded] FROM [InspectionSections] WHERE [ID] = @ID
+    INSERT INTO [InspectionSections] ([Parent_ID], [Name], [Sort], [VirtualColumnsXML], [LibraryItem_ID], [ItemState], [SyncLibrary])
+    SELECT @Parent_ID, ISNULL(NULLIF(@NewName, ''), [Name]), @Sort, ISNULL(@VirtualColumnsXML, [VirtualColumnsXML]), [LibraryItem_ID], [ItemState], [SyncLibrary] FROM [InspectionSections] WHERE [ID] = @ID
     SET @NewID = SCOPE_IDENTITY()
     DECLARE @ChildID int, @ChildSort int, @NewChildID int
     SET @ChildID = (SELECT MIN([ID]) FROM [InspectionCategories] WHERE [Parent_ID] = @ID AND (@ExcludedChildIDs IS NULL OR ',' + REPLACE(@ExcludedChildIDs, ' ', '') + ',' NOT LIKE '%,' + CAST([ID] AS nvarchar(12)) + ',%'))

@@ -212,7 +212,7 @@ Namespace Options
                             Else
                                 'A Null numbered section is ignored
                             End If
-                        Case PrintItemRowType.Header
+                        Case PrintItemRowType.Node
                             'Headers don't exist on the PrintItems data table
                         Case PrintItemRowType.Item
                             If .PrintOrder IsNot Nothing Then

@@ -16,7 +16,7 @@ Namespace Overlays
             PageSettings.Margins = New DataDynamics.ActiveReports.Document.Margins(0.75, 0, 0, 0)
             Dim Header As New PageHeader() With {.Height = 6}
             Dim Stamp As New TextBox() With {.Text = StampText, .Top = 4.5!, .Height = 1, .Width = 7}
-            Stamp.Style = "font-family: Arial; font-size: 32pt; font-weight: bold; text-align: center; "
+            Stamp.Style = "font-family: Arial; font-size: 28pt; font-weight: bold; text-align: center; "
             Stamp.ForeColor = Color.FromArgb(110, Color.Gray)
             Header.Controls.Add(Stamp)
             Sections.Add(Header)

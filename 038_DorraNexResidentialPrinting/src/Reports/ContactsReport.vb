@@ -38,7 +38,7 @@ Namespace Reports
             Dim Row As InspectionContactsRow = DirectCast(lblDataRow.Value, InspectionContactsRow)
             With Row.Contact
                 tbContactName.Text = .Name.Trim
-                tbContactInfo.Text = .Format(ContactInfo.Formatoptions.amp_nl_delim).Trim
+                tbContactInfo.Text = .Format(ContactInfo.Formatoptions.AllButName).Trim
             End With
             ' An empty name hides the whole entry and skips the layout steps.
             If tbContactName.Text.Length = 0 Then

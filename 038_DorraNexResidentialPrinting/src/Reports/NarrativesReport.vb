@@ -108,7 +108,7 @@ Public Class NarrativesReport
         For Each CurNarr As NarrativesRow In Me.ReportData.Narratives
             ' The 10000-inch width keeps a label on one line, so only its true width is measured.
             ' This loop covers every row in the table, not only the rows in the view.
-            With Utils.Text.CalcReqTextSize(CurNarr.Narrative_Label, Me.tbNarrativeLineLabel.Font, 10000, GraphicsUnit.Inch)
+            With BriroZo.Utils.Text.CalcReqTextSize(CurNarr.Narrative_Label, Me.tbNarrativeLineLabel.Font, 10000, GraphicsUnit.Inch)
                 LineNumberWidth = .Width
             End With
 

@@ -72,6 +72,12 @@ Public Class Text
         ' Set on every call because the shared Graphics keeps the unit the last caller used.
         ComputationGraphic.PageUnit = Units
         ' Width is the wrapping limit, rounded to an Integer. The height grows as the text wraps.
+        If Units = Drawing.GraphicsUnit.Inch Then
+            ' Mono's MeasureString measures in pixels whatever the PageUnit, so inches are measured as pixels.
+            ComputationGraphic.PageUnit = Drawing.GraphicsUnit.Pixel
+            Dim Size As SizeF = ComputationGraphic.MeasureString(Text, Font, CInt(CInt(Width) * ComputationGraphic.DpiX))
+            Return New SizeF(Size.Width / ComputationGraphic.DpiX, Size.Height / ComputationGraphic.DpiY)
+        End If
         Return ComputationGraphic.MeasureString(Text, Font, CInt(Width))
     End Function
 

@@ -22,7 +22,7 @@ Public Class NewInspectionDialog
         MyBase.OnLoad(e)
 
         ' At design time there is no data to load.
-        If Not Utils.Development.IsRunTime Then Exit Sub
+        If Not BriroZo.Utils.Development.IsRunTime Then Exit Sub
 
         For Each Current As DataRowView In MainLibrariesCollection()
             lstLibraries.Items.Add(Current.Row)
@@ -131,9 +131,9 @@ Public Class NewInspectionDialog
         ByVal E As System.EventArgs _
     ) Handles lstLibraries.SelectedIndexChanged
 
-        If MainLibrariesCollection.CurrentRow IsNot Nothing _
+        If SelectedLibrary IsNot Nothing _
         Then
-            Dim library As LibrariesRow = MainLibrariesCollection.CurrentRow
+            Dim library As LibrariesRow = SelectedLibrary
             Try
                 ' Library notes may be stored as RTF or as plain text. Assigning non-RTF text to
                 ' Rtf throws, so it is shown as plain text instead.

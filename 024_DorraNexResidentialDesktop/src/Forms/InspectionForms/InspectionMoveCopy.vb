@@ -189,7 +189,7 @@ Namespace Forms.InspectionForms
                     If Me.SourceLevel > HeirarchyLevelEnum.Category Then cxCategories.LoadByID(.InspectionCategory_ID, True)
                     If Me.SourceLevel > HeirarchyLevelEnum.Component Then cxComponents.LoadByID(.InspectionComponent_ID, True)
                 End With
-                cgChildren.CheckItems()
+                cgChildren.CheckItems(BriroZo.Enums.CheckModeEnum.ParentFilter)
             End If
         End Sub
 

@@ -37,7 +37,7 @@ Public Class LibraryMoveCopy
     ''' </summary>
     Public Shared Function Display(ByVal Items As IVCollectionBase, ByVal Mode As MoveCopyModeEnum, Optional ByVal ParentForm As Form = Nothing) As DialogRetType
         Dim f As New LibraryMoveCopy(Items, Mode)
-        If Utils.UI.Forms.Display(f, ParentForm) = DialogResult.OK Then
+        If BriroZo.Utils.UI.Forms.Display(f, ParentForm) = DialogResult.OK Then
             Return New DialogRetType(f.ReturnedItemID, f.SourceLevel)
         Else
             Return Nothing
@@ -97,7 +97,7 @@ Public Class LibraryMoveCopy
         InitUI()
         'Init the window State Manager
         FormKey = "LibraryMoveCopy" & CInt(SourceLevel)
-        Utils.UI.Forms.WindowStateManager.PositionForm(Me, FormKey, PositionTypeEnum.NormalCentered, True)
+        BriroZo.Utils.UI.Forms.WindowStateManager.PositionForm(Me, FormKey, PositionTypeEnum.NormalCentered, True)
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
@@ -181,7 +181,7 @@ Public Class LibraryMoveCopy
                     .DataSource = ChildItems
                 End With
                 ' Only needed when step 2 is shown beside step 1.
-                Utils.UI.TableLayoutPanels.MakeRowsEqual(MainLayoutPanel)
+                BriroZo.Utils.UI.TableLayoutPanels.MakeRowsEqual(MainLayoutPanel)
             End If
         End If
         txtItemName.Text = SourceItem(DisplayColName)
@@ -297,7 +297,7 @@ Public Class LibraryMoveCopy
                 Me.UseWaitCursor = False
                 MsgBox(ErrorMessage, MsgBoxStyle.Exclamation, Title)
             Else
-                Exceptions.RaiseGenericException(ex)
+                BriroZo.Exceptions.RaiseGenericException(ex)
             End If
         Finally
             Me.UseWaitCursor = False
@@ -343,7 +343,7 @@ Public Class LibraryMoveCopy
                 Me.UseWaitCursor = False
                 MsgBox(ErrorMessage, MsgBoxStyle.Exclamation, Title)
             Else
-                Exceptions.RaiseGenericException(ex)
+                BriroZo.Exceptions.RaiseGenericException(ex)
             End If
 
         Finally
@@ -462,7 +462,7 @@ Public Class LibraryMoveCopy
     End Function
 
     Private Sub LibraryMoveCopy_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        Utils.UI.Forms.WindowStateManager.SavePosition(Me, FormKey)
+        BriroZo.Utils.UI.Forms.WindowStateManager.SavePosition(Me, FormKey)
     End Sub
 
     ''' <summary>
@@ -477,7 +477,7 @@ Public Class LibraryMoveCopy
         'if it's on the targetcollection - make sure it would pass else display proper error message
         Dim FailMsg As String = CheckForErrors()
         If FailMsg IsNot Nothing Then
-            MsgBox(FailMsg, MsgBoxStyle.Exclamation, Utils.Enums.GetName(Mode) & " Failed")
+            MsgBox(FailMsg, MsgBoxStyle.Exclamation, BriroZo.Utils.Enums.GetName(Mode) & " Failed")
             Exit Sub
         End If
         DoOperation()

@@ -1,0 +1,151 @@
+Imports System.IO
+Imports System.Data.SqlClient
+Imports NUnit.Framework
+Imports DataDynamics.ActiveReports.Document
+Imports DorraNex.Residential.DAL
+Imports DorraNex.Residential.Printing.Enums
+Imports DorraNex.Residential.Printing.Options
+Imports DorraNex.Residential.Printing.Overlays
+Imports DorraNex.Residential.Printing.ReportAssemblers
+
+Namespace ResidentialPrinting
+    ''' <summary>
+    ''' Printing an inspection (R10 full report, R11 summary) through the print options and the
+    ''' report assembly, against the SQL Server stand-in with 037's IVR5 schema. No licence is
+    ''' stored, so the program runs in demo mode and stamps its pages.
+    ''' </summary>
+    <TestFixture()> Public Class FullReportTests
+
+        Private Conn As String
+        Private InspectionID As Integer
+
+        ''' <summary>Options holding no licence, as on a machine never activated.</summary>
+        Private Class UnlicensedOptions
+            Inherits DorraNex.Common.Options.ProgramOptionsBase
+            Private Sub New(ByVal OptionsFile As FileInfo)
+                MyBase.New(OptionsFile)
+            End Sub
+            ''' <summary>Only when the program's options were not loaded yet by another test.</summary>
+            Public Shared Sub Use()
+                If s_SingleInstance Is Nothing Then
+                    s_SingleInstance = New UnlicensedOptions(New FileInfo(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".options")))
+                End If
+            End Sub
+        End Class
+
+        Private Function Insert(ByVal SQL As String, ByVal ParamArray NamesAndValues() As Object) As Integer
+            Using Connection As New SqlConnection(Conn), Command As New SqlCommand(SQL & "; SELECT CAST(SCOPE_IDENTITY() AS int)", Connection)
+                For i As Integer = 0 To NamesAndValues.Length - 1 Step 2
+                    Command.Parameters.AddWithValue(CStr(NamesAndValues(i)), NamesAndValues(i + 1))
+                Next
+                Connection.Open()
+                Return CInt(Command.ExecuteScalar())
+            End Using
+        End Function
+
+        ''' <summary>An inspection with one section, two selected narratives (one with a picture) and an unselected one.</summary>
+        <OneTimeSetUp()> Public Sub MakeInspection()
+            Conn = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+            Dim C As String = Conn
+            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = C
+            UnlicensedOptions.Use()
+            DorraNex.Residential.Printing.Globals.InitializePrinting()
+
+            Dim LibraryID As Integer = Insert("INSERT INTO [Libraries] ([Name]) VALUES (@Name)", "@Name", "Print " & Guid.NewGuid().ToString("N"))
+            InspectionID = Insert("INSERT INTO [Inspections] ([Name], [Library_ID]) VALUES (@Name, @L)", "@Name", "Print " & Guid.NewGuid().ToString("N"), "@L", LibraryID)
+            Dim SectionID As Integer = Insert("INSERT INTO [InspectionSections] ([Parent_ID], [Name], [Sort]) VALUES (@P, 'Roof', 1)", "@P", InspectionID)
+            Dim CategoryID As Integer = Insert("INSERT INTO [InspectionCategories] ([Parent_ID], [Name], [Sort]) VALUES (@P, 'Flashing', 1)", "@P", SectionID)
+            Dim ComponentID As Integer = Insert("INSERT INTO [InspectionComponents] ([Parent_ID], [Name], [Sort]) VALUES (@P, 'Chimney', 1)", "@P", CategoryID)
+            Const NarrativeSQL As String = "INSERT INTO [InspectionNarratives] ([Parent_ID], [Summary], [Sort], [FullText], [NarrativeType], [Selected]) VALUES (@P, @Summary, @Sort, @Text, @Type, @Selected)"
+            Dim Defect As Integer = Insert(NarrativeSQL, "@P", ComponentID, "@Summary", "Loose flashing", "@Sort", 1, "@Text", Rtf("The chimney flashing is loose."), "@Type", "Defective", "@Selected", True)
+            Insert(NarrativeSQL, "@P", ComponentID, "@Summary", "Brick chimney", "@Sort", 2, "@Text", Rtf("The chimney is built of brick."), "@Type", "Informational", "@Selected", True)
+            Insert(NarrativeSQL, "@P", ComponentID, "@Summary", "Not chosen", "@Sort", 3, "@Text", Rtf("This narrative was not chosen."), "@Type", "Defective", "@Selected", False)
+            Using Bmp As New Bitmap(20, 20), Stream As New MemoryStream()
+                Bmp.Save(Stream, Imaging.ImageFormat.Png)
+                Insert("INSERT INTO [InspectionNarrativePictures] ([Parent_ID], [Caption], [Sort], [OriginalImageData], [CompositeThumbnailData]) VALUES (@P, 'Gap at the flashing', 1, @Img, @Img)", _
+                       "@P", Defect, "@Img", Stream.ToArray())
+            End Using
+        End Sub
+
+        ''' <summary>Narrative text as the narrative editor stores it.</summary>
+        Private Shared Function Rtf(ByVal Text As String) As String
+            Return "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & vbCrLf & "\viewkind4\uc1\pard\f0\fs20 " & Text & "\par" & vbCrLf & "}"
+        End Function
+
+        Private Function LoadInspection() As InspectionAccess.InspectionsRow
+            Dim Inspections As New InspectionAccess.InspectionsCollection(True)
+            Return CType(Inspections.DataTable.Select("ID = " & InspectionID)(0), InspectionAccess.InspectionsRow)
+        End Function
+
+        ''' <summary>Selects the sections of these types, in this order, as the print options dialog does.</summary>
+        Private Shared Sub SelectSections(ByVal Options As PrintOptions, ByVal ParamArray Types() As PrintSectionTypeEnum)
+            For Each Row As DorraNex.Common.Printing.DAL.PrintItemsRow In Options.PrintItems.Rows
+                Row.Selected = False
+            Next
+            For Each T As PrintSectionTypeEnum In Types
+                For Each Row As DorraNex.Common.Printing.DAL.PrintItemsRow In Options.PrintItems.Rows
+                    If Row.PrintSection.Type = T Then Row.Selected = True
+                Next
+            Next
+        End Sub
+
+        Private Shared Function PageText(ByVal P As Page) As String
+            Return String.Join(" ", P.DrawItems.OfType(Of TextItem)().Select(Function(t) t.Text))
+        End Function
+
+        ''' <summary>R10: contents, cover, narratives and addendum pictures, numbered, listed, stamped, and exported to PDF.</summary>
+        <Test()> Public Sub FullReportPrintsTheChosenSections()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.TableOfContents, PrintSectionTypeEnum.Narratives, PrintSectionTypeEnum.AddendumPictures)
+            Using Report As New FullReport(Options)
+                Dim Texts As String() = Report.Pages.Cast(Of Page)().Select(AddressOf PageText).ToArray()
+                Dim All As String = String.Join(" ", Texts)
+                StringAssert.Contains("The chimney flashing is loose.", All)
+                StringAssert.Contains("The chimney is built of brick.", All)
+                StringAssert.DoesNotContain("This narrative was not chosen.", All)
+                StringAssert.Contains("Figure Set 1", All)
+                ' Only a binder cover goes before the table of contents, which lists the cover and the narratives.
+                StringAssert.StartsWith(Options.TOCOptions.Title, Texts(0))
+                StringAssert.Contains("Report Cover Page", Texts(0))
+                StringAssert.Contains(Options.NarrativeOptions.Title, Texts(0))
+                StringAssert.Contains(String.Format("Page {0} of {0}", Texts.Length), Texts(Texts.Length - 1))
+                For Each T As String In Texts
+                    StringAssert.Contains(SampleStamp.StampText, T)
+                Next
+
+                Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+                Try
+                    BriroZo.ActiveReports.Exporters.PDFExporter.Export(Report, FileName)
+                    Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                        Assert.AreEqual(Texts.Length, Pdf.PageCount)
+                    End Using
+                Finally
+                    File.Delete(FileName)
+                End Try
+            End Using
+        End Sub
+
+        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary.</summary>
+        <Test()> Public Sub SummaryLeavesOutTypesNotMarkedForIt()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.SummaryReport)
+            Using Report As New FullReport(Options)
+                Dim All As String = String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText))
+                StringAssert.Contains(Options.SummaryOptions.Title, All)
+                StringAssert.Contains("The chimney flashing is loose.", All)
+                StringAssert.DoesNotContain("The chimney is built of brick.", All)
+            End Using
+        End Sub
+
+        ''' <summary>R10: the chosen sections and their order are kept with the inspection.</summary>
+        <Test()> Public Sub SavedPrintOrderIsReadBack()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.AddendumPictures, PrintSectionTypeEnum.Narratives)
+            Options.Save(False)
+
+            Dim Reloaded As New PrintOptions(LoadInspection())
+            Dim Order As String() = Reloaded.PrintItems.SelectedItems.Cast(Of DataRowView)().Select(Function(V) CStr(V("DisplayName"))).ToArray()
+            Assert.AreEqual(New String() {"Addendum Pictures", "Narratives"}, Order)
+        End Sub
+    End Class
+End Namespace
