@@ -12,7 +12,7 @@ Public Class R4ImportProgressDialog
     '''   Displays the R4 Import Progress dialog and starts the import process
     ''' </summary>
     Public Shared Function Display(ByVal Library As R4Library) As DialogResult
-        Return Forms.Display(New R4ImportProgressDialog(Library))
+        Return BriroZo.Utils.UI.Forms.Display(New R4ImportProgressDialog(Library))
     End Function
 
 

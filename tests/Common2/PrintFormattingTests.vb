@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports DorraNex.Common.Printing.Formatting.DAL
 
 Namespace Common2
-    ''' <summary>Rules of a print format item (036): its colour and font are kept in their stored parts.</summary>
+    ''' <summary>Print formats (036): an item's colour and font rules, and presets saved from the editor.</summary>
     <TestFixture()> Public Class PrintFormattingTests
 
         Private Shared Function NewItem() As PrintFormattingAccess.PrintFormatObjectsRow
@@ -30,6 +30,40 @@ Namespace Common2
             Assert.AreEqual(CInt(FontStyle.Bold), Row.FontStyle)
             Assert.IsTrue(Row.Font.Bold)
             Assert.AreEqual(12.0F, Row.Font.Size, 0.001F)
+        End Sub
+
+        ''' <summary>
+        ''' PrintFormatDialog's Save As (R10 print options): a new preset gets the items of the preset
+        ''' shown, as they are edited.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub SaveAsGivesTheNewPresetTheItemsShown()
+            Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+            Dim Presets As PrintFormattingAccess.PrintFormatPresetsCollection = DorraNex.Common.Printing.Formatting.Globals.MainPrintFormatPresetsCollection
+            Dim Factory As PrintFormattingAccess.PrintFormatPresetsRow = Presets.DataTable.FindByID(0)
+            Using Host As New Form, Editor As New DorraNex.Common.Printing.Formatting.Controls.PrintFormatEditor
+                Host.Controls.Add(Editor)
+                Host.Show()
+                ' Shown again, as the preset list's selection does, the editor holds the item selected.
+                Editor.ReadFrom(Factory)
+                Editor.ReadFrom(Factory)
+
+                Dim Preset As PrintFormattingAccess.PrintFormatPresetsRow = Presets.CreateNewRow()
+                Preset.Name = "Copy " & Guid.NewGuid().ToString("N")
+                Presets.Save(Preset)
+                Editor.WriteTo(Preset)
+                Editor.SaveOptions()
+
+                Dim Copied As PrintFormattingAccess.PrintFormatObjectsDataTable = PrintFormattingAccess.PrintFormatPresetsCollection.GetPrintFormatObjects(Preset.Name)
+                Dim Original As PrintFormattingAccess.PrintFormatObjectsDataTable = PrintFormattingAccess.PrintFormatPresetsCollection.GetPrintFormatObjects(Factory.ID)
+                Assert.That(Copied.Rows.Count, Iz.GreaterThan(0))
+                Assert.AreEqual(Original.Rows.Count, Copied.Rows.Count)
+                Dim Item As PrintFormattingAccess.PrintFormatObjectsRow = Original.Rows(Original.Rows.Count - 1)
+                Dim Copy As PrintFormattingAccess.PrintFormatObjectsRow = Copied.FindByNameGroupName(Item.Name, Item.GroupName)
+                Assert.AreEqual(Item.FontName, Copy.FontName)
+                Assert.AreEqual(Item.FontSize, Copy.FontSize)
+                Assert.AreEqual(Item.ForeColorString, Copy.ForeColorString)
+            End Using
         End Sub
 
     End Class

@@ -91,8 +91,28 @@ Public Class PrintFormatEditor
         Me.DirtyStateManager.Enabled = True
         Me.DirtyStateManager.IsDirty = False
     End Sub
+    ''' <summary>
+    ''' Save As: written to another preset, the items shown are copied to that preset (over its
+    ''' own items of the same name), for SaveOptions to store. Written to the preset shown, there
+    ''' is nothing to copy.
+    ''' </summary>
     Public Function WriteTo(ByVal TargetRow As System.Data.DataRow) As Boolean Implements _
         BriroZo.Interfaces.IReadWriteRowValues.WriteTo
+        Dim Target As PrintFormatPresetsRow = TryCast(TargetRow, PrintFormatPresetsRow)
+        If Target Is Nothing OrElse _Preset Is Nothing OrElse Target.ID = _Preset.ID Then Return True
+        _Options.Merge(PrintFormatPresetsCollection.GetPrintFormatObjects(Target.ID))
+        For Each Source As PrintFormatObjectsRow In _Options.Select(String.Format("Preset_ID = {0}", _Preset.ID))
+            Dim Copy As PrintFormatObjectsRow = _Options.FindByPreset_IDNameGroupName(Target.ID, Source.Name, Source.GroupName)
+            Dim IsNew As Boolean = Copy Is Nothing
+            If IsNew Then
+                Copy = _Options.NewPrintFormatObjectsRow()
+                Copy.Preset_ID = Target.ID
+            End If
+            For Each Column As DataColumn In _Options.Columns
+                If Not Column.ReadOnly Then Copy(Column) = Source(Column)
+            Next
+            If IsNew Then _Options.AddPrintFormatObjectsRow(Copy)
+        Next
         Return True
     End Function
     Public Sub SaveOptions()

@@ -43,5 +43,14 @@ Public Enum R4SectionFoldersPositionsEnum
     LastR4Folder = 23
 End Enum
 
+''' <summary>
+''' The library document kinds the R4 Narratives folder's files go in as (R4LibraryImporter.
+''' ProcessDocuments): the same values as DorraNex.Common.Enums.DocumentType, tips as forms.
+''' </summary>
+Public Enum eDocType
+    Tips = DorraNex.Common.Enums.DocumentType.Form
+    Contract = DorraNex.Common.Enums.DocumentType.Contract
+    Letter = DorraNex.Common.Enums.DocumentType.Letter
+End Enum
 
 End Namespace
