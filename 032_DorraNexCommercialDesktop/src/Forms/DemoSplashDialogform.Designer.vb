@@ -155,13 +155,14 @@ Partial Class DemoSplashDialog
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(702, 474)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.EvbenorBanner1)
         Me.Controls.Add(Me.btnActivate)
         Me.Controls.Add(Me.lblVersion)
         Me.Controls.Add(Me.lblCopyright)
         Me.Controls.Add(Me.btnDemo)
         Me.Controls.Add(Me.btnClose)
+        ' Added after the buttons, so the buttons stay in front of the panel that fills the form.
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.EvbenorBanner1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "DemoSplashDialog"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

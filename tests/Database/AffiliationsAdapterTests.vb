@@ -1,0 +1,34 @@
+Imports NUnit.Framework
+Imports DorraNex.Common.DAL
+Imports DorraNex.Common.DAL.AffiliationsAccessTableAdapters
+
+Namespace Database
+    ''' <summary>
+    ''' Company info's affiliations (R13) through 035's own AffiliationsTableAdapter and Mono's SqlClient,
+    ''' against the SQL Server stand-in (IVR5_CONNECTION, or the stand-in's default port).
+    ''' </summary>
+    <TestFixture()> Public Class AffiliationsAdapterTests
+
+        <OneTimeSetUp()> Public Sub UseStandIn()
+            Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+        End Sub
+
+        <Test()> Public Sub AffiliationIsInsertedReadUpdatedAndDeleted()
+            Dim Adapter As New AffiliationsTableAdapter()
+            Dim Caption As String = "ASHI " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Assert.AreEqual(1, Adapter.Insert(Caption, 5, New Byte() {1, 2, 3}, New Byte() {4}, True, Nothing))
+
+            Dim Row As AffiliationsAccess.AffiliationsRow = Adapter.GetSelected().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Single(Function(R) R.Caption = Caption)
+            CollectionAssert.AreEqual(New Byte() {1, 2, 3}, Row.ImageData)
+
+            Row.Selected = False
+            Assert.AreEqual(1, Adapter.Update(Row))
+            Assert.IsFalse(Adapter.GetSelected().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Any(Function(R) R.Caption = Caption))
+
+            Assert.AreEqual(1, Adapter.Delete(Row.ID, Caption, 5, False))
+            Assert.IsFalse(Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Any(Function(R) R.Caption = Caption))
+        End Sub
+
+    End Class
+End Namespace
