@@ -27,6 +27,7 @@ Module Main
     Public Sub Main(ByVal CmdArgs() As String)
 
         Common.Globals.AppInfo.DebugMode = Arrays.IndexOfString(CmdArgs, "/debug") <> -1
+        BriroZo.Utils.MySettings.AssignConnectionString = AddressOf AssignConnectionString
 
         ' A Nothing mutex means another instance holds it. This instance keeps its mutex until the
         ' Finally block, so a new copy can start only after this one exits.
@@ -117,6 +118,14 @@ Module Main
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' The settings of DorraNex.Common (the company info's database) take their connection string
+    ''' from the MainConnectionString appSetting.
+    ''' </summary>
+    Private Sub AssignConnectionString(ByVal MySettings As System.Configuration.ApplicationSettingsBase)
+        MySettings.Item("MainConnectionString") = BriroZo.Utils.MySettings.GetCommonConnectionStringBuilder().ToString()
     End Sub
 
     Private Sub InitSpellChecker()
