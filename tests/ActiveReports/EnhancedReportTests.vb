@@ -79,6 +79,23 @@ Namespace Reporting
             End Try
         End Sub
 
+        ''' <summary>Printing goes through System.Drawing.Printing; the printer queue (CUPS, see .ci/run) writes it to a file.</summary>
+        <Test()> Public Sub DocumentPrintsToAFile()
+            Dim R As EnhancedReport = ListReport(3, Nothing, Nothing)
+            R.Run(True)
+            Dim D As New EnhancedDocument("Report")
+            D.AppendDocument(R.Document)
+            Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ps")
+            Try
+                D.Printer.PrintToFile = True
+                D.Printer.PrintFileName = FileName
+                Assert.IsTrue(D.Print(False, False))
+                StringAssert.StartsWith("%!PS", File.ReadAllText(FileName))
+            Finally
+                File.Delete(FileName)
+            End Try
+        End Sub
+
         <Test()> Public Sub FirstPageOverlayOnlyOnPageOneAndTheHeaderOverlayAfter()
             Dim R As EnhancedReport = ListReport(120, New TextOverlay("First page band"), New TextOverlay("Every page band"))
             R.Run(True)
