@@ -266,7 +266,7 @@ Public Class AnnotatedPictureList
         End Select
 
         ' MoveRow returns the index the row actually ended at, and that index is the one selected.
-        NewRowIndex = BriroZo.Data.MoveRow(_Pictures.DataTable, CurrentRowIndex, NewRowIndex, True)
+        NewRowIndex = BriroZo.Utils.Data.MoveRow(_Pictures.DataTable, CurrentRowIndex, NewRowIndex, True)
 
         SavePicturesCollection()
         With Me.flexMain
@@ -368,7 +368,7 @@ Public Class AnnotatedPictureList
                     ' Moves the row under the pointer into the dragged row's previous position, so
                     ' the dragged row ends up under the pointer. Dragging down from data row 2 to
                     ' 3 moves row 3 to index 2, and the dragged picture is now at 3.
-                    BriroZo.Data.MoveRow(flexMain.DataSource, .DataRowIndex, LastCell.DataRowIndex, True)
+                    BriroZo.Utils.Data.MoveRow(flexMain.DataSource, .DataRowIndex, LastCell.DataRowIndex, True)
                     flexMain.Select(.Row, .Column, True)
                     LastDataRowIndex = .DataRowIndex
                     UpdateToolbar()

@@ -34,7 +34,7 @@ Public Class AnnotationEditor
         _AnnotatedPicture = Nothing
         ' The new picture is held at most 640x480, and the caption defaults to the file name
         ' without its extension.
-        _OriginalImage = BriroZo.GDI.ResizeImage(FileName, 640, 480)
+        _OriginalImage = BriroZo.Utils.GDI.ResizeImage(FileName, 640, 480)
         m_IsNew = True
         tbPictureName.Text = Path.GetFileNameWithoutExtension(FileName)
 
@@ -52,7 +52,7 @@ Public Class AnnotationEditor
         m_Items = Nothing
 
         _AnnotatedPicture = pict
-        _OriginalImage = BriroZo.GDI.CacheImageFileInMemory(_AnnotatedPicture.OriginalFileName)
+        _OriginalImage = BriroZo.Utils.GDI.CacheImageFileInMemory(_AnnotatedPicture.OriginalFileName)
         m_IsNew = False
         tbPictureName.Text = _AnnotatedPicture.Name
     End Sub
@@ -89,8 +89,8 @@ Public Class AnnotationEditor
         With _AnnotatedPicture
             ' The web copy is bounded to 640x480 and the thumbnail to 96x96, both taken from the
             ' rotated image.
-            .UpdateImageFile(BriroZo.GDI.ResizeImage(_OriginalImage, 640, 480), Objects.AnnotatedPicture.ImageFileType.WebFull)
-            .UpdateImageFile(BriroZo.GDI.ResizeImage(_OriginalImage, 96, 96), Objects.AnnotatedPicture.ImageFileType.Thumbnail)
+            .UpdateImageFile(BriroZo.Utils.GDI.ResizeImage(_OriginalImage, 640, 480), Objects.AnnotatedPicture.ImageFileType.WebFull)
+            .UpdateImageFile(BriroZo.Utils.GDI.ResizeImage(_OriginalImage, 96, 96), Objects.AnnotatedPicture.ImageFileType.Thumbnail)
         End With
 
         m_IsNew = False
@@ -110,7 +110,7 @@ Public Class AnnotationEditor
 
             .UpdateImageFile(_OriginalImage, Objects.AnnotatedPicture.ImageFileType.Original)
             .UpdateImageFile(bmp, Objects.AnnotatedPicture.ImageFileType.WebFull)
-            .UpdateImageFile(BriroZo.GDI.ResizeImage(bmp, 96, 96), Objects.AnnotatedPicture.ImageFileType.Thumbnail)
+            .UpdateImageFile(BriroZo.Utils.GDI.ResizeImage(bmp, 96, 96), Objects.AnnotatedPicture.ImageFileType.Thumbnail)
 
         End With
 

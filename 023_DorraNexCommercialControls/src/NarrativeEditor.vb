@@ -27,7 +27,7 @@ Public Class NarrativeEditor
     ''' Passing Me lets the manager track this control's edits. Its DirtyChanged event drives
     ''' the Save and Cancel buttons.
     ''' </summary>
-    Private WithEvents _DirtyManager As New DirtyManager(Me)
+    Private WithEvents _DirtyManager As New BriroZo.Components.DirtyStateManager(Me)
     Private _EditMode As EditModeEnum = EditModeEnum.None
     Private _Narrative As Narrative
     Private _NarrativesCollection As NarrativesCollection
@@ -38,7 +38,7 @@ Public Class NarrativeEditor
 #Region "Properties"
 
     <Browsable(False), EditorBrowsable(EditorBrowsableState.Always), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property DirtyManager() As DirtyManager
+    Public ReadOnly Property DirtyManager() As BriroZo.Components.DirtyStateManager
         Get
             DirtyManager = _DirtyManager
         End Get
@@ -302,7 +302,7 @@ Public Class NarrativeEditor
 #End Region
 
 #Region " Events "
-    Private Sub _DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As DirtyManager.DirtyChangedEventArgs) Handles _DirtyManager.DirtyChanged
+    Private Sub _DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Components.DirtyStateManager.IsDirtyChangedEventArgs) Handles _DirtyManager.IsDirtyChanged
         btnSave.Enabled = e.IsDirty
         btnCancel.Enabled = e.IsDirty
     End Sub

@@ -1,5 +1,6 @@
 Imports DorraNex.Common.Objects
 Imports BriroZo
+Imports WindowStateManager = BriroZo.Utils.UI.Forms.WindowStateManager
 
 Public Class LookupListEditorDialog
 

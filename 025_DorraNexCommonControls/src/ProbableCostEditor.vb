@@ -30,7 +30,7 @@ Public Class ProbableCostEditor
 
     End Sub
 
-    Public ReadOnly DirtyManager As New DirtyManager(Me)
+    Public ReadOnly DirtyManager As New BriroZo.Components.DirtyStateManager(Me)
 #End Region
 
     Public Property ProbableCostType() As String

@@ -49,7 +49,7 @@ Imports BriroZo.Objects
 #End Region
 
 
-    Private WithEvents _DirtyManager As DirtyManager
+    Private WithEvents _DirtyManager As BriroZo.Components.DirtyStateManager
 
 
     Public Sub New()
@@ -64,7 +64,7 @@ Imports BriroZo.Objects
 
     End Sub
 
-    Private Sub DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Objects.DirtyManager.DirtyChangedEventArgs) Handles _DirtyManager.DirtyChanged
+    Private Sub DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Components.DirtyStateManager.IsDirtyChangedEventArgs) Handles _DirtyManager.IsDirtyChanged
         ' Save and Cancel are usable only while there are unsaved edits. The designer starts
         ' both disabled to match a clean box.
         Me.btnSave.Enabled = e.IsDirty
@@ -177,7 +177,7 @@ Imports BriroZo.Objects
     <System.ComponentModel.Browsable(False), _
     System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always), _
     System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property DirtyManager() As DirtyManager
+    Public ReadOnly Property DirtyManager() As BriroZo.Components.DirtyStateManager
         Get
             Return Me.ertbMain.DirtyManager
         End Get

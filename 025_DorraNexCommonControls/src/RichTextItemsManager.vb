@@ -5,7 +5,7 @@ Imports BriroZo.Controls
 
 Public Class RichTextItemsManager
 
-  Private WithEvents _DirtyManager As DirtyManager
+  Private WithEvents _DirtyManager As BriroZo.Components.DirtyStateManager
 
 #Region " Constructor "
 
@@ -14,7 +14,7 @@ Public Class RichTextItemsManager
 
     ' Created before InitializeComponent so that any TextChanged raised while the designer sets up
     ' the text boxes finds DirtyManager already assigned.
-    _DirtyManager = New DirtyManager(Me)
+    _DirtyManager = New BriroZo.Components.DirtyStateManager(Me)
 
     'This call is required by the Windows Form Designer.
     InitializeComponent()
@@ -25,7 +25,7 @@ Public Class RichTextItemsManager
 
 #Region " Public Properites "
 
-  Public ReadOnly Property DirtyManager() As DirtyManager
+  Public ReadOnly Property DirtyManager() As BriroZo.Components.DirtyStateManager
     Get
       Return _DirtyManager
     End Get
@@ -79,7 +79,7 @@ Public Class RichTextItemsManager
     LoadFrom(CType(slItems.SelectedItem, RichTextItem))
   End Sub
 
-  Private Sub _DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Objects.DirtyManager.DirtyChangedEventArgs) Handles _DirtyManager.DirtyChanged
+  Private Sub _DirtyManager_DirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Components.DirtyStateManager.IsDirtyChangedEventArgs) Handles _DirtyManager.IsDirtyChanged
     btnSave.Enabled = e.IsDirty
     btnCancel.Enabled = e.IsDirty
   End Sub

@@ -293,7 +293,7 @@ Imports DorraNex.Common.Enums
 
                 ' The row is found by the "Key" column, so the item's Key must match a row already
                 ' in the table.
-                Dim iRow As Integer = Data.FindRowIndexByField(_Items.DataTable, "Key", Value.Key)
+                Dim iRow As Integer = BriroZo.Utils.Data.FindRowIndexByField(_Items.DataTable, "Key", Value.Key)
                 If iRow >= 0 Then
                     sgMain.SelectedDataRowIndex = iRow
                 Else

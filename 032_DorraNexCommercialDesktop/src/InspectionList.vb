@@ -129,7 +129,7 @@ Public Class InspectionList
         With SelectedInspection
             ' Exceptions are swallowed, so a failed edit shows no message.
             Try
-                Dim s As String = BriroZo.InputBoxEx.Display("Add/Edit Comment", "Enter the comment for the selected inspection:", .Comment)
+                Dim s As String = BriroZo.Forms.InputBoxEx.Display("Add/Edit Comment", "Enter the comment for the selected inspection:", .Comment, True)
                 .Comment = s
             Catch ex As Exception
 

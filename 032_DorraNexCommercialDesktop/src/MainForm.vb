@@ -10,6 +10,7 @@ Imports DorraNex.Commercial.Printing
 Imports DorraNex.Panels
 
 Imports BriroZo
+Imports WindowStateManager = BriroZo.Utils.UI.Forms.WindowStateManager
 Imports BriroZo.Objects
 Imports BriroZo.Enums
 Imports BriroZo.Win32API

@@ -97,7 +97,7 @@ Public Class Functions
 
          If strName.Length = 0 Then Return Nothing
 
-         If Data.FindRowIndexByField(Items.DataTable, "Name", strName) = -1 Then
+         If BriroZo.Utils.Data.FindRowIndexByField(Items.DataTable, "Name", strName) = -1 Then
             Exit Do
          Else
             MsgBox("The name '" & strName & "' is already in use by another " & Items.IVTypeName(IVTypeNameFormatEnum.Singular) & "." & vbCrLf & _

@@ -2,7 +2,7 @@ Option Compare Text
 
 Imports System.IO
 Imports BriroZo
-Imports BriroZo.Data
+Imports BriroZo.Utils.Data
 Imports DorraNex.Common.DataSets
 
 Public Class Options

@@ -1,6 +1,7 @@
 Imports System.Data
 
-' See DataSet.vb: the old class Data is a module of the namespace BriroZo.Data.
+' The old class Data's ExtendedPropertiesManager, a module of the namespace BriroZo.Data (the class clashed
+' with that namespace); its row helpers (DataSet.vb) are out of the build, joined into Utils.Data.
 Namespace Data
 Public Module DataExtendedProperties
 

@@ -39,7 +39,7 @@ Public Class EnhancedRichTextBox
     End Property
 
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property DirtyManager() As BriroZo.Objects.DirtyManager
+    Public ReadOnly Property DirtyManager() As BriroZo.Components.DirtyStateManager
         Get
             Return rtbMain.DirtyManager
         End Get

@@ -12,7 +12,7 @@ Public Class RichTextBoxEx
         Me.InitializeComponent()
         ' DirtyManager is ReadOnly, so the constructor is the only place it can be assigned, and
         ' it is given the control only after InitializeComponent has run.
-        DirtyManager = New BriroZo.Objects.DirtyManager(Me)
+        DirtyManager = New BriroZo.Components.DirtyStateManager(Me)
     End Sub
 
     Private Sub RichTextBoxEx_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -36,7 +36,7 @@ Public Class RichTextBoxEx
 
     ' Properties
 #Region " Properties "
-    Public ReadOnly DirtyManager As BriroZo.Objects.DirtyManager
+    Public ReadOnly DirtyManager As BriroZo.Components.DirtyStateManager
     ''' <summary>
     ''' Hidden and not browsable because the value depends on the current selection at run time, so
     ''' the designer must neither show nor serialize it.

@@ -518,7 +518,7 @@ Public Class SmartGrid
             ' Events stay suspended while the row moves and the selection follows it, so Select
             ' raises no SelectedDataRowChanged for each step.
             Me.SuspendEvents = True
-            Data.MoveRow(Me.DataTable, .DataRowIndex, Me.LastCell.DataRowIndex, True)
+            Utils.Data.MoveRow(Me.DataTable, .DataRowIndex, Me.LastCell.DataRowIndex, True)
 
             'Reposition cursor
             Me.flexMain.Select(.Row, .Column, True)
@@ -629,7 +629,7 @@ Public Class SmartGrid
             Me.SuspendEvents = True
             ' The index returned by Data.MoveRow decides where the cursor and the event arguments
             ' point.
-            intNewIndex = Data.MoveRow(Me.DataTable, intOldIndex, intNewIndex, True)
+            intNewIndex = Utils.Data.MoveRow(Me.DataTable, intOldIndex, intNewIndex, True)
 
             'Reposition cursor
             .Select(intNewIndex + .Rows.Fixed, .LeftCol, True)
@@ -669,7 +669,7 @@ Public Class SmartGrid
     Public Function MoveRow(ByVal RowIndex As Integer, ByVal Direction As Integer) As Integer
         Dim intNewIndex As Integer = TargetRowIndex(RowIndex, Direction)
 
-        intNewIndex = Data.MoveRow(Me.DataTable, RowIndex, intNewIndex, True)
+        intNewIndex = Utils.Data.MoveRow(Me.DataTable, RowIndex, intNewIndex, True)
         Me.LastDataRowIndex = intNewIndex
         RaiseEvent RowOrderChanged(Me, New SmartGrid.DataRowEventArgs(Me.SelectedDataRow, Me.SelectedDataRowIndex))
         Return intNewIndex

@@ -3,8 +3,9 @@ Imports NUnit.Framework
 
 Namespace BriroZoFramework
     ''' <summary>
-    ''' BriroZo.Data (the old top-level class, now a module of that namespace) moves rows in the lists of
-    ''' 023, 032, 034 and 042 and fills the one-row option tables of 034 and 035.
+    ''' BriroZo.Utils.Data (with the members of the old top-level class Data) moves rows in the lists of
+    ''' 023, 034 and 042, finds rows by key or name for 025, 033 and 035 and fills the one-row option
+    ''' tables of 034 and 035.
     ''' </summary>
     <TestFixture()> Public Class DataRowsTests
 
@@ -27,7 +28,7 @@ Namespace BriroZoFramework
             T.Columns.Add("Copies", GetType(Integer)).DefaultValue = 1
             T.Columns.Add("Title", GetType(String)).DefaultValue = "Report"
 
-            Dim Row As DataRow = BriroZo.Data.InitFirstRow(T)
+            Dim Row As DataRow = BriroZo.Utils.Data.InitFirstRow(T)
 
             Assert.AreEqual(1, T.Rows.Count)
             Assert.AreSame(T.Rows(0), Row)
@@ -41,7 +42,7 @@ Namespace BriroZoFramework
             T.Columns.Add("Title", GetType(String)).DefaultValue = "Report"
             T.Rows.Add(3, DBNull.Value)
 
-            Dim Row As DataRow = BriroZo.Data.InitFirstRow(T)
+            Dim Row As DataRow = BriroZo.Utils.Data.InitFirstRow(T)
 
             Assert.AreEqual(1, T.Rows.Count)
             Assert.AreEqual(3, Row("Copies"))
@@ -51,7 +52,7 @@ Namespace BriroZoFramework
         <Test()> Public Sub MoveRowPutsTheRowAtThePositionInTheShortenedTable()
             Dim T As DataTable = Table("a", "b", "c", "d", "e")
 
-            Dim NewPos As Integer = BriroZo.Data.MoveRow(T, 1, 3)
+            Dim NewPos As Integer = BriroZo.Utils.Data.MoveRow(T, 1, 3)
 
             Assert.AreEqual(3, NewPos)
             Assert.AreEqual("a,c,d,b,e", NamesOf(T))
@@ -62,22 +63,17 @@ Namespace BriroZoFramework
             Dim T As DataTable = Table("a", "b", "c")
             T.Rows(0)("Name") = "A"
 
-            BriroZo.Data.MoveRow(T, 0, 2, False)
+            BriroZo.Utils.Data.MoveRow(T, 0, 2, False)
 
             Assert.AreEqual("b,c,A", NamesOf(T))
         End Sub
 
-        <Test()> Public Sub SwapRowsExchangesTwoRowsInEitherOrder()
-            Dim T As DataTable = Table("a", "b", "c", "d", "e")
-            BriroZo.Data.SwapRows(T, 3, 1)
-            Assert.AreEqual("a,d,c,b,e", NamesOf(T))
-        End Sub
-
         <Test()> Public Sub FindRowIndexByFieldGivesMinusOneWhenNothingMatches()
             Dim T As DataTable = Table("a", "b")
-            Assert.AreEqual(1, BriroZo.Data.FindRowIndexByField(T, "Name", "b"))
-            Assert.AreEqual(-1, BriroZo.Data.FindRowIndexByField(T, "Name", "z"))
-            Assert.IsNull(BriroZo.Data.FindRowByField(T, "Name", "z"))
+            Assert.AreEqual(1, BriroZo.Utils.Data.FindRowIndexByField(T, "Name", "b"))
+            Assert.AreEqual(-1, BriroZo.Utils.Data.FindRowIndexByField(T, "Name", "z"))
+            Assert.AreEqual(-1, BriroZo.Utils.Data.FindRowIndexByField(T, "Name", "B"), "names match case-sensitively")
+            Assert.IsNull(BriroZo.Utils.Data.FindRowByField(T, "Name", "z"))
         End Sub
 
     End Class

@@ -51,5 +51,18 @@ Namespace BriroZoFramework
             CollectionAssert.AreEqual({True, False}, Raised)
         End Sub
 
+        <Test()> Public Sub AManagerMadeForAControlReportsEverySwitchAsClean()
+            Dim Manager As New DirtyStateManager(New TextBox())
+            Dim Raised As New List(Of Boolean)
+            AddHandler Manager.IsDirtyChanged, Sub(s, e) Raised.Add(e.IsDirty)
+            Manager.IsDirty = True
+
+            Manager.Enabled = False
+            Manager.Enabled = True
+
+            Assert.IsTrue(Manager.IsClean)
+            CollectionAssert.AreEqual({True, False, False}, Raised)
+        End Sub
+
     End Class
 End Namespace

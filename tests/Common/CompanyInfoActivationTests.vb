@@ -62,7 +62,7 @@ Namespace Common
         <Test()> Public Sub TheAddressEditorShowsAndWritesBackTheCompanyAddress()
             Dim Info As New Objects.CompanyInfo()
             Info.Address.Street = "9 Elm St"
-            Using Editor As New Controls.AddressEditor()
+            Using Editor As New Global.DorraNex.Common.Controls.AddressEditor()
                 Editor.InitFromAddress(Info.Address)
                 Assert.AreEqual("9 Elm St", Editor.StreetAddress)
                 Editor.City = "Shelbyville"
@@ -75,7 +75,7 @@ Namespace Common
         <Test()> Public Sub ALookupComboAddsANewValueToItsFileListOnce()
             Dim File As String = Path.Combine(Path.GetTempPath(), "Floors_" & Guid.NewGuid().ToString("N") & ".lookup")
             Try
-                Using Combo As New Controls.LookupCombo()
+                Using Combo As New Global.DorraNex.Common.Controls.LookupCombo()
                     Combo.LookupList = Objects.LookupList.GetInstance(File, "Floors")
                     Combo.Text = " Basement "
                     Assert.IsTrue(Combo.AutoAdd())

@@ -32,9 +32,9 @@ Public Class CloseButton
 		Dim assembly As System.Reflection.Assembly
 		assembly = System.Reflection.Assembly.GetExecutingAssembly
 		' Get the image resources from the DLL
-		close_lg_normal = BriroZo.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_normal.png")
-		close_lg_up = BriroZo.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_up.png")
-		close_lg_down = BriroZo.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_down.png")
+		close_lg_normal = BriroZo.Utils.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_normal.png")
+		close_lg_up = BriroZo.Utils.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_up.png")
+		close_lg_down = BriroZo.Utils.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_down.png")
 	End Sub
 	Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
 		' Only the left button presses it. Other buttons neither set IsPressed nor draw Down.

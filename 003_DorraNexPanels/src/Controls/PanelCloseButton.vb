@@ -40,9 +40,9 @@ Public Class PanelCloseButton
 		' The images must be embedded in the same assembly as this control.
 		assembly = System.Reflection.Assembly.GetExecutingAssembly
 		' Get the image resources from the DLL
-		close_lg_normal = BriroZo.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_normal")
-		close_lg_up = BriroZo.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_up")
-		close_lg_down = BriroZo.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_down")
+		close_lg_normal = BriroZo.Utils.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_normal")
+		close_lg_up = BriroZo.Utils.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_up")
+		close_lg_down = BriroZo.Utils.GDI.GetAssemblyImageResource(assembly, "DorraNex.Panels.close_lg_down")
 	End Sub
 	Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
 		IsPressed = True

@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports BriroZo
+Imports WindowStateManager = BriroZo.Utils.UI.Forms.WindowStateManager
 Imports BriroZo.Forms
 Imports DorraNex.Common
 Imports DorraNex.Common.Objects

@@ -26,7 +26,7 @@ Partial Class CreateLibraryDialog
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        BriroZo.WindowStateManager.Load(Me, BriroZo.WindowStateManager.WindowStateSaveType.SizeAndPosition, True)
+        BriroZo.Utils.UI.Forms.WindowStateManager.Load(Me, BriroZo.Utils.UI.Forms.WindowStateManager.WindowStateSaveType.SizeAndPosition, True)
         ' These are set after the saved size is restored, so a restored size outside 350x250 to
         ' 780x500 is brought back within these limits.
         Me.MaximumSize = New Size(780, 500)
@@ -130,7 +130,7 @@ Partial Class CreateLibraryDialog
     End Sub
 
     Private Sub CreateLibraryDialog_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        BriroZo.WindowStateManager.Save(Me)
+        BriroZo.Utils.UI.Forms.WindowStateManager.Save(Me)
     End Sub
 
 End Class

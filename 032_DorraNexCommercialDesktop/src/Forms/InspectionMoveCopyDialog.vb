@@ -33,7 +33,7 @@ Public Class InspectionMoveCopyDialog
     Private Sub New(ByVal SourceItem As IVBaseItem)
         Me.InitializeComponent()
         ' Window state saved on Closed is restored here, before labels and lists are filled.
-        BriroZo.WindowStateManager.Load(Me, BriroZo.WindowStateManager.WindowStateSaveType.Recursive, True)
+        BriroZo.Utils.UI.Forms.WindowStateManager.Load(Me, BriroZo.Utils.UI.Forms.WindowStateManager.WindowStateSaveType.Recursive, True)
         Me.SourceItem = SourceItem
         ' Narratives keep their display text in the summary column instead of name. This value is
         ' matched against lowercased column names in ProcessItems.
@@ -622,7 +622,7 @@ Public Class InspectionMoveCopyDialog
     End Sub
 
     Private Sub LibraryMoveCopy_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        BriroZo.WindowStateManager.Save(Me)
+        BriroZo.Utils.UI.Forms.WindowStateManager.Save(Me)
     End Sub
 #End Region
 

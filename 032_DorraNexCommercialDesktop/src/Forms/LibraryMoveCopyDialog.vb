@@ -55,7 +55,7 @@ Namespace Forms
             InitializeComponent()
 
             'Add any initialization after the InitializeComponent() call
-            BriroZo.WindowStateManager.Load(Me, BriroZo.WindowStateManager.WindowStateSaveType.PositionAndSize, True)
+            BriroZo.Utils.UI.Forms.WindowStateManager.Load(Me, BriroZo.Utils.UI.Forms.WindowStateManager.WindowStateSaveType.PositionAndSize, True)
 
             ' Init class object variables
             _Item = Item
@@ -592,7 +592,7 @@ Namespace Forms
         ''' Stores the position and size restored in the constructor.
         ''' </summary>
         Private Sub LibraryMoveCopyDialog_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-            BriroZo.WindowStateManager.Save(Me)
+            BriroZo.Utils.UI.Forms.WindowStateManager.Save(Me)
         End Sub
 
         ''' <summary>

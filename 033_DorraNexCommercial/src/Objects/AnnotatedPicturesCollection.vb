@@ -81,7 +81,7 @@ Namespace Objects
          If (Not File.Exists) Then
             Throw New FileNotFoundException
          End If
-         Return Add(PictureName, CType(BriroZo.GDI.CacheImageFileInMemory(PictureFileName), Image), Position)
+         Return Add(PictureName, CType(BriroZo.Utils.GDI.CacheImageFileInMemory(PictureFileName), Image), Position)
       End Function
 
       '=======================================================================

@@ -60,7 +60,7 @@ Namespace Objects
         Public Overrides Function FindIndexByName(ByVal Summary As String) As Integer
             ' Narratives have no separate name column and Name maps to Summary, so name lookups
             ' search Summary.
-            Return BriroZo.Data.FindRowIndexByField(DataTable, "Summary", Summary)
+            Return BriroZo.Utils.Data.FindRowIndexByField(DataTable, "Summary", Summary)
         End Function
         Protected Overrides ReadOnly Property LibraryOrderFile() As String
             Get

@@ -391,7 +391,7 @@ Public Class PrintOptionsDialog
             End Select
 
             ' Move thisSection to position in the Dataset
-            BriroZo.Data.MoveRow(ThisSection, Ndx, False)
+            BriroZo.Utils.Data.MoveRow(ThisSection, Ndx, False)
             Ndx += 1
 
             ThisNode = ThisNode.GetNode(NodeTypeEnum.NextSibling)
@@ -416,7 +416,7 @@ Public Class PrintOptionsDialog
 
             ' Move thisSection to position in the Dataset
             If Not Building.DataRow.Table.Rows(Ndx) Is Building.DataRow Then
-                BriroZo.Data.MoveRow(Building.DataRow, Ndx, False)
+                BriroZo.Utils.Data.MoveRow(Building.DataRow, Ndx, False)
             End If
 
             Ndx += 1
@@ -438,7 +438,7 @@ Public Class PrintOptionsDialog
             Form.Selected = GetBooleanCheckedState(ThisNode.Row.Index)
 
             ' Move thisSection to position in the Dataset
-            BriroZo.Data.MoveRow(Form.DataRow, Ndx, False)
+            BriroZo.Utils.Data.MoveRow(Form.DataRow, Ndx, False)
 
             Ndx += 1
             ThisNode = ThisNode.GetNode(NodeTypeEnum.NextSibling)
@@ -460,7 +460,7 @@ Public Class PrintOptionsDialog
             Contract.Selected = GetBooleanCheckedState(ThisNode.Row.Index)
 
             ' Move thisSection to position in the Dataset
-            BriroZo.Data.MoveRow(Contract.DataRow, Ndx, False)
+            BriroZo.Utils.Data.MoveRow(Contract.DataRow, Ndx, False)
 
             Ndx += 1
             ThisNode = ThisNode.GetNode(NodeTypeEnum.NextSibling)

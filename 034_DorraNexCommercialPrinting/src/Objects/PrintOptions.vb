@@ -1,5 +1,5 @@
 Imports System.IO
-Imports BriroZo.Data
+Imports BriroZo.Utils.Data
 Imports DorraNex.Common.Settings
 Imports DorraNex.Common.Objects
 Imports DorraNex.Commercial.Objects

@@ -44,7 +44,7 @@ Public Class CompanyInfoHeader
 
         ' A missing logo file hides the logo group rather than leaving its space blank.
         If logoFile.Exists Then
-            Me.picCompanyLogo.Image = GDI.CacheImageFileInMemory(logoFile.FullName)
+            Me.picCompanyLogo.Image = BriroZo.Utils.GDI.CacheImageFileInMemory(logoFile.FullName)
         Else
             'Remove the logo if we don't have one so it won't display
             Me.grpLogo.Visible = False

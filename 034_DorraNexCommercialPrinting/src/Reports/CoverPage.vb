@@ -577,7 +577,7 @@ Namespace Reports
             If fi.Exists Then
                 Dim img As Image
 
-                img = GDI.CacheImageFileInMemory(fi.FullName)
+                img = BriroZo.Utils.GDI.CacheImageFileInMemory(fi.FullName)
                 With picCoverPicture
                     .Image = img
                     ' Height follows the image's aspect ratio at the fixed 4.5 inch width, so a

@@ -1,5 +1,5 @@
 Imports System.IO, System.Text, BriroZo.Text
-Imports BriroZo.GDI
+Imports BriroZo.Utils.GDI
 Imports BriroZo.Text.Extensions.SystemDotString
 Imports BriroZo.ActiveReports.Utilities
 Imports BriroZo.Utils.Text

@@ -1,7 +1,7 @@
 Option Compare Text
 
 Imports System, System.IO, System.Threading
-Imports BriroZo.Data, BriroZo.Objects, BriroZo.Utils.IO
+Imports BriroZo.Data, BriroZo.Utils.Data, BriroZo.Objects, BriroZo.Utils.IO
 Imports DorraNex.Common.Enums
 Imports DorraNex.Common.Exceptions, DorraNex.Common
 
@@ -328,7 +328,7 @@ Namespace Objects
         <Diagnostics.DebuggerHidden()> _
         Friend Function GetItemDataRow(ByVal Key As String) As DataRow
 
-            Dim oDataRow As DataRow = BriroZo.Data.FindRowByField(Me.DataTable, "Key", Key)
+            Dim oDataRow As DataRow = BriroZo.Utils.Data.FindRowByField(Me.DataTable, "Key", Key)
 
             If oDataRow Is Nothing Then 'Program setup error - should almost never happen
 
@@ -458,7 +458,7 @@ Namespace Objects
 
         Public Function FindRowByField(ByVal FieldName As String, ByVal Value As String) As DataRow
 
-            Return BriroZo.Data.FindRowByField(Me.DataTable, FieldName, Value)
+            Return BriroZo.Utils.Data.FindRowByField(Me.DataTable, FieldName, Value)
 
         End Function
 

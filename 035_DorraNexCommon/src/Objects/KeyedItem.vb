@@ -1,5 +1,5 @@
 Imports DorraNex.Common.Interfaces, DorraNex.Common.Objects
-Imports BriroZo.Data
+Imports BriroZo.Utils.Data
 
 Namespace Objects
 

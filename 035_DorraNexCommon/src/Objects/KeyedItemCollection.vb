@@ -1,5 +1,5 @@
 Imports System.IO, System.Reflection
-Imports BriroZo.Data, BriroZo.Objects, BriroZo.Text
+Imports BriroZo.Utils.Data, BriroZo.Objects, BriroZo.Text
 Imports DorraNex.Common.Enums
 Imports DorraNex.Common.Interfaces, DorraNex.Common.Exceptions
 

@@ -19,6 +19,19 @@ Namespace Components
     ''' -----------------------------------------------------------------------------
     <DefaultEvent("IsDirtyChanged")> Public Class DirtyStateManager : Inherits Component
 
+        ' Set when the manager is made for a control, as the old Objects.DirtyManager (out of the
+        ' build) was by its callers in 023, 025 and 042: every switch of Enabled then reports a clean
+        ' state, so their Save and Cancel buttons are turned off after each reload.
+        Private ReadOnly _ReportEnabledChanges As Boolean
+
+        Public Sub New()
+        End Sub
+
+        ''' <param name="OwnerControl">The control whose edits this manager tracks.</param>
+        Public Sub New(ByVal OwnerControl As Control)
+            _ReportEnabledChanges = True
+        End Sub
+
         ''' -----------------------------------------------------------------------------
         ''' <summary>
         ''' IsDirtyChanged Event.  Use this event to update your UI.
@@ -167,6 +180,9 @@ Namespace Components
                 Return _Enabled
             End Get
             Set(ByVal value As Boolean)
+                ' A dirty manager reports its clean state through IsDirty below; a clean one made
+                ' for a control reports it after the switch.
+                Dim Report As Boolean = _ReportEnabledChanges AndAlso value <> _Enabled AndAlso Not _IsDirty
                 ' Must run before _Enabled is cleared, because the IsDirty setter ignores
                 ' assignments while disabled. This clears the flag, resets both buttons and raises
                 ' the event. Enabling again leaves the flag False.
@@ -176,7 +192,17 @@ Namespace Components
                     IsDirty = False ' this resets OKButton.Enabled and CancelButton.Text properties
                 End If
                 _Enabled = value
+                If Report Then OnIsDirtyChanged(New IsDirtyChangedEventArgs(False))
             End Set
+        End Property
+
+        ''' <summary>
+        ''' Not IsDirty, the old DirtyManager's name that 025's ProbableCostEditor reads.
+        ''' </summary>
+        <Browsable(False)> Public ReadOnly Property IsClean() As Boolean
+            Get
+                Return Not IsDirty
+            End Get
         End Property
     End Class
 End Namespace

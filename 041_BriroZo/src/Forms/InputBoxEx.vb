@@ -5,7 +5,9 @@ Public Class InputBoxEx
 
 #Region "Public Members"
 
-    Public Shared Function Display(ByVal Title As String, ByVal Prompt As String, ByVal DefaultValue As String) As String
+    ''' <param name="ThrowOnCancel">True raises an Exception on Cancel instead of returning Nothing, as the
+    ''' old top-level InputBoxEx (out of the build) did for its callers.</param>
+    Public Shared Function Display(ByVal Title As String, ByVal Prompt As String, ByVal DefaultValue As String, Optional ByVal ThrowOnCancel As Boolean = False) As String
         Dim I As New InputBoxEx
         With I
             .Text = Title
@@ -15,6 +17,7 @@ Public Class InputBoxEx
         ' Cancel returns Nothing, while OK with a blank box returns an empty string, so callers
         ' can tell them apart. OK text is trimmed.
         If I.ShowDialog(Form.ActiveForm) = DialogResult.Cancel Then
+            If ThrowOnCancel Then Throw New Exception("Dialog was cancelled")
             Return Nothing
         Else
             Return I.tbValue.Text.Trim

@@ -85,6 +85,9 @@ Public Class AlsazoCommandArgs
 
 End Class
 
+' Out of the build: Components.DirtyStateManager is the one copy that builds; it took this class's
+' IsClean and its report of every Enabled switch (made with a control: New DirtyStateManager(Me)).
+#If OLD_DIRTYMANAGER Then
 Public Class DirtyManager
 
     Public Class DirtyChangedEventArgs
@@ -164,6 +167,7 @@ Public Class DirtyManager
     End Property
 
 End Class
+#End If
 
 Public Class AppInfoBase
     'Abstract Base Class that provicdes a base for all info

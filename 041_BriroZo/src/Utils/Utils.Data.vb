@@ -36,6 +36,48 @@ Public Class Data
         End With
     End Sub
 
+    ' MoveRow with AcceptChanges and FindRow(Index)ByField come from the old top-level class Data
+    ' (DataSet.vb, out of the build), for its callers in 023, 025, 033, 034, 035 and 042.
+
+    ''' <summary>
+    ''' Positions are zero-based and are converted with CInt, so values beyond the Integer range
+    ''' throw. Returns the target position.
+    ''' </summary>
+    Public Shared Function MoveRow(ByVal Table As DataTable, ByVal FromRowPos As Long, ByVal ToRowPos As Long, Optional ByVal AcceptChanges As Boolean = True) As Integer
+        If FromRowPos = ToRowPos Then Return CInt(ToRowPos)
+        Return MoveRow(Table.Rows(CInt(FromRowPos)), ToRowPos, AcceptChanges)
+    End Function
+
+    ''' <summary>
+    ''' ToRowPos refers to the table after the removal. Example: moving row 1 to position 3 in a
+    ''' five-row table inserts into four rows, and the row ends at index 3. Without AcceptChanges
+    ''' the reinserted row keeps the Added state.
+    ''' </summary>
+    Public Shared Function MoveRow(ByVal RowToMove As DataRow, ByVal ToRowPos As Long, Optional ByVal AcceptChanges As Boolean = True) As Integer
+        Dim Table As DataTable = RowToMove.Table
+        RemoveRow(RowToMove, True)
+        Table.Rows.InsertAt(RowToMove, CInt(ToRowPos))
+        If AcceptChanges Then Table.AcceptChanges()
+        Return CInt(ToRowPos)
+    End Function
+
+    ''' <summary>
+    ''' Returns the first matching index, or -1 when nothing matches. Values are compared as under
+    ''' Option Compare Binary, as the old Data did: keys and names match case-sensitively.
+    ''' </summary>
+    Public Shared Function FindRowIndexByField(ByVal DataTable As DataTable, ByVal FieldName As String, ByVal Value As String) As Integer
+        For Idx As Integer = 0 To DataTable.Rows.Count - 1
+            If Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(DataTable.Rows(Idx)(FieldName), Value, False) Then Return Idx
+        Next
+        Return -1
+    End Function
+
+    Public Shared Function FindRowByField(ByVal DataTable As DataTable, ByVal FieldName As String, ByVal Value As String) As DataRow
+        Dim RowPos As Integer = FindRowIndexByField(DataTable, FieldName, Value)
+        If RowPos > -1 Then Return DataTable.Rows(RowPos)
+        Return Nothing
+    End Function
+
     Public Shared Sub RemoveRow(ByVal Row As DataRow)
         RemoveRow(Row, True)
     End Sub

@@ -33,6 +33,16 @@ Public NotInheritable Class GDI
 
     End Function
 
+    ' The old top-level GDI's names (that class is out of the build), kept for its callers in 023,
+    ' 033 and 034.
+    Public Shared Function CacheImageFileInMemory(ByVal Path As String) As Bitmap
+        Return CacheLoadImageFile(Path)
+    End Function
+
+    Public Shared Function ResizeImage(ByVal Path As String, ByVal TargWidth As Integer, ByVal TargHeight As Integer) As Image
+        Return LoadImageResized(Path, TargWidth, TargHeight)
+    End Function
+
     Public Shared Function LoadImageResized(ByVal ImagePath As String, _
                                             ByVal TargWidth As Integer, ByVal TargHeight As Integer, _
                                             Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions, _
@@ -139,6 +149,22 @@ Public NotInheritable Class GDI
         End If
     End Function
 
+
+    ''' <summary>
+    ''' Returns Nothing when no resource has that name. The bitmap is copied so the stream can be
+    ''' closed while the image stays usable. (From the old top-level GDI, out of the build.)
+    ''' </summary>
+    Public Shared Function GetAssemblyImageResource(ByVal ResourceAssembly As System.Reflection.Assembly, ByVal ImageResourcePath As String) As Image
+        Dim tmpImage As Image = Nothing
+        Dim tmpStream As Stream = ResourceAssembly.GetManifestResourceStream(ImageResourcePath)
+        If tmpStream IsNot Nothing Then
+            Dim tmpBMP As New Bitmap(tmpStream)
+            tmpImage = New Bitmap(tmpBMP)
+            tmpBMP.Dispose()
+            tmpStream.Close()
+        End If
+        Return tmpImage
+    End Function
 
     ''' <summary>
     ''' Callers must check for Nothing, because any conversion failure is swallowed.

@@ -2,7 +2,7 @@ using System.Drawing;
 using System.IO;
 using System.Windows.Forms;
 using NUnit.Framework;
-using BriroZo;
+using WindowStateManager = BriroZo.Utils.UI.Forms.WindowStateManager;
 
 namespace CSharp.Tests.BriroZo
 {

@@ -122,10 +122,21 @@ Namespace Utils.UI
 
             Private Shared DAL As New DAL.WindowStateManagerDataSet
 
+            Private Shared _DataFile As New System.IO.FileInfo(System.Windows.Forms.Application.ExecutablePath & ".WindowState")
+
             ''' <summary>
-            ''' For App.exe the file is App.exe.WindowState.
+            ''' For App.exe the file is App.exe.WindowState. Setting another file (032 keeps its states
+            ''' in its settings folder) loads the states in it beside those already read.
             ''' </summary>
-            Public Shared ReadOnly DataFile As New System.IO.FileInfo(System.Windows.Forms.Application.ExecutablePath & ".WindowState")
+            Public Shared Property DataFile() As System.IO.FileInfo
+                Get
+                    Return _DataFile
+                End Get
+                Set(ByVal Value As System.IO.FileInfo)
+                    _DataFile = Value
+                    Reload()
+                End Set
+            End Property
 
             Shared Sub New()
 
@@ -258,6 +269,49 @@ Namespace Utils.UI
 
                 End With
 
+            End Sub
+
+            ' Load, Save, WindowStateSaveType and CenterFormOnMainScreen: the entry points of 043's C#
+            ' WindowStateManager (out of the build), for its callers in 025 and 032.
+
+            Public Enum WindowStateSaveType
+                Size = 1
+                Location = 2
+                SizeAndLocation = 3
+                SizeAndPosition = SizeAndLocation
+                PositionAndSize = SizeAndLocation
+                SizeAndLocationOnly = SizeAndLocation
+                Recursive = SizeAndLocation Or 4
+            End Enum
+
+            Public Shared Function Load(ByVal FormToPosition As Form) As Boolean
+                Return Load(FormToPosition, WindowStateSaveType.SizeAndLocation, True)
+            End Function
+
+            ''' <summary>
+            ''' The saved window state is always applied, whatever SaveType asks for.
+            ''' </summary>
+            Public Shared Function Load(ByVal FormToPosition As Form, ByVal SaveType As WindowStateSaveType, ByVal RestoreIfMinimized As Boolean) As Boolean
+                Dim PositionType As BriroZo.Enums.PositionTypeEnum = BriroZo.Enums.PositionTypeEnum.WindowState
+                If (SaveType And WindowStateSaveType.Location) <> 0 Then PositionType = PositionType Or BriroZo.Enums.PositionTypeEnum.Location
+                If (SaveType And WindowStateSaveType.Size) <> 0 Then PositionType = PositionType Or BriroZo.Enums.PositionTypeEnum.Size
+                Return PositionForm(FormToPosition, PositionType, RestoreIfMinimized)
+            End Function
+
+            Public Shared Sub Save(ByVal FormToSave As Form)
+                SavePosition(FormToSave)
+            End Sub
+
+            ''' <summary>
+            ''' Centres the form on the main screen's working area at the given size, capped at that
+            ''' area. The state is set last, so a maximized window keeps the centred bounds to restore to.
+            ''' </summary>
+            Public Shared Sub CenterFormOnMainScreen(ByVal F As Form, ByVal Width As Integer, ByVal Height As Integer, ByVal WindowState As FormWindowState)
+                Dim BoundsOfDisplay As Rectangle = SystemInformation.WorkingArea
+                F.Size = New Size(System.Math.Min(BoundsOfDisplay.Width, Width), System.Math.Min(BoundsOfDisplay.Height, Height))
+                F.StartPosition = FormStartPosition.Manual
+                F.Location = New Point((BoundsOfDisplay.Width - F.Width) \ 2 + BoundsOfDisplay.Left, (BoundsOfDisplay.Height - F.Height) \ 2 + BoundsOfDisplay.Top)
+                F.WindowState = WindowState
             End Sub
 
 
