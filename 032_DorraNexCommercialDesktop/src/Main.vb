@@ -26,7 +26,7 @@ Module Main
     <STAThread()> _
     Public Sub Main(ByVal CmdArgs() As String)
 
-        Common.Globals.AppInfo.DebugMode = Utils.Arrays.IndexOfString(CmdArgs, "/debug") <> -1
+        Common.Globals.AppInfo.DebugMode = BriroZo.Utils.Arrays.IndexOfString(CmdArgs, "/debug") <> -1
         BriroZo.Utils.MySettings.AssignConnectionString = AddressOf AssignConnectionString
 
         ' A Nothing mutex means another instance holds it. This instance keeps its mutex until the

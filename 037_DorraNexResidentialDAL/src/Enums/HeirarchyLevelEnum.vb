@@ -10,5 +10,11 @@ Public Enum HeirarchyLevelEnum
     Category = 3
     Component = 4
     Narrative = 5
+    ' The names 008 SelectedNarrativesDialog and 024 LibraryMoveCopy use for the same levels.
+    Section_2 = Section
+    Category_3 = Category
+    Component_4 = Component
+    Narrative_5 = Narrative
+    ComponentLevel = Component
 End Enum
 End Namespace
