@@ -12,7 +12,7 @@ Namespace BriroZoFramework
         <Test()> Public Sub CancelGivesNothingOrThrowsWhenAsked()
             Using T As New Timer With {.Interval = 100}
                 AddHandler T.Tick, Sub()
-                                       For Each F As Form In Application.OpenForms
+                                       For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                            If TypeOf F Is InputBoxEx Then F.DialogResult = DialogResult.Cancel
                                        Next
                                    End Sub

@@ -13,6 +13,8 @@ Namespace Residential
         <OneTimeSetUp()> Public Sub UseStandIn()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
             BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+            ' As Globals.InitializeResidential does at the start: the dialog reads the last library used from the options.
+            DorraNex.Residential.Options.ProgramOptions.Initialize(New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), "ProgramOptions_" & Guid.NewGuid().ToString("N") & ".xml")))
         End Sub
 
         Private Shared Function NewLibrary(ByVal Notes As String) As LibraryAccess.LibrariesRow
@@ -36,7 +38,7 @@ Namespace Residential
                 Assert.AreEqual("Notes of the chosen library", Dlg.Controls.Find("rtbNotes", True)(0).Text.Trim())
 
                 Dim Name As String = "Inspection " & Guid.NewGuid().ToString("N")
-                Dlg.Controls.Find("txtName", True)(0).Text = Name
+                CType(Dlg.Controls.Find("txtName", True)(0), DorraNex.Common.Controls.SpellCheckTextBox).Text = Name
                 CType(Dlg.Controls.Find("btnSelect", True)(0), Button).PerformClick()
 
                 Assert.AreEqual(DialogResult.OK, Dlg.DialogResult)
