@@ -78,6 +78,8 @@ Public Module EntryPoint
             ' A foreground thread keeps the process alive until printing finishes, even after the
             ' window closes.
             .IsBackground = False
+            ' The print thread shows the viewer and the print and save dialogs.
+            .SetApartmentState(ApartmentState.STA)
             .Start()
         End With
 

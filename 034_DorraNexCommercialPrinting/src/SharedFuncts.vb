@@ -22,7 +22,7 @@ Public NotInheritable Class Functions
     Private Sub New()
     End Sub
 
-    Public Shared Sub PrintInspection(ByVal I As Objects.Inspection)
+    Public Shared Sub PrintInspection(ByVal I As Commercial.Objects.Inspection)
         Dim Action As Common.Printing.Enums.PreviewPrintActionEnum = PrintOptionsDialog.Display(I)
         If Action = Common.Printing.Enums.PreviewPrintActionEnum.Cancel Then Exit Sub
         ' Resolved once on the first call; later calls reuse the same helper path.
@@ -33,7 +33,7 @@ Public NotInheritable Class Functions
         Shell(Cmd, AppWinStyle.NormalFocus)
     End Sub
 
-    Public Shared Sub PrintInspection(ByVal I As Objects.Inspection, ByVal Action As Common.Printing.Enums.PreviewPrintActionEnum)
+    Public Shared Sub PrintInspection(ByVal I As Commercial.Objects.Inspection, ByVal Action As Common.Printing.Enums.PreviewPrintActionEnum)
         If Action = Common.Printing.Enums.PreviewPrintActionEnum.Cancel Then
             MsgBox("Action cannot be 'Cancel'", MsgBoxStyle.Exclamation, "Invalid Action")
             Exit Sub
@@ -53,7 +53,7 @@ Public NotInheritable Class Functions
         Globals.Status.Close()
         Select Case Action
             Case Common.Printing.Enums.PreviewPrintActionEnum.Preview
-                ReportViewerDialog.Display(R, Form.ActiveForm)
+                Common.Printing.Forms.ReportViewer.Display(R, Form.ActiveForm)
             Case Common.Printing.Enums.PreviewPrintActionEnum.ExportToPDF
                 R.ExportToPDF(Form.ActiveForm, BriroZo.Enums.TrueFalsePromptEnum.True)
             Case Common.Printing.Enums.PreviewPrintActionEnum.Print

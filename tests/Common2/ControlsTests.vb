@@ -3,7 +3,7 @@ Imports DorraNex.Common.Controls
 
 Namespace Common2
     ''' <summary>
-    ''' The Commercial lists' toolbar (025 ActiveBarHelper, as SmartList, LookupListEditor and
+    ''' The Commercial lists' toolbar (025 ActiveBarHelper, as LookupListEditor and
     ''' AnnotatedPictureList use it): the common tools come from the helper's layout and a click
     ''' comes back as ToolClicked.
     ''' </summary>

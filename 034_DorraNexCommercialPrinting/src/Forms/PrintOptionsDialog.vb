@@ -19,7 +19,8 @@ Public Class PrintOptionsDialog
 
     Public Shared Function Display(ByVal Inspection As Inspection, ByVal ParentForm As Form) As PreviewPrintActionEnum
         Dim Dialog As New PrintOptionsDialog(Inspection)
-        Return BriroZo.Forms.Display(Dialog, ParentForm)
+        BriroZo.Forms.Display(Dialog, ParentForm)
+        Return Dialog.DisplayResult
     End Function
 
 #Region "Member Variables"
@@ -563,7 +564,7 @@ Public Class PrintOptionsDialog
             Case sender Is btnPrint
                 DisplayResult = PreviewPrintActionEnum.Print
             Case sender Is btnSaveAsPDF
-                DisplayResult = PreviewPrintActionEnum.SaveAs
+                DisplayResult = PreviewPrintActionEnum.ExportToPDF
             Case sender Is btnUpload
                 DisplayResult = PreviewPrintActionEnum.Upload
             ' This branch leaves DisplayResult and DialogResult unset, so the dialog stays open

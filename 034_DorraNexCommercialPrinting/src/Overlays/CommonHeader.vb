@@ -26,9 +26,9 @@ Namespace Overlays
 
             Me.Inspection = Inspection
             With Inspection
-                Me.tbAddress.Text = .SiteAddress.FormattedAddress()
+                Me.tbAddress.Text = .SiteAddress.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
                 Me.tbAddressLabel.Visible = False
-                Me.tbDateReported.Text = .DateRange.FormattedString
+                Me.tbDateReported.Text = .DateRange.FormattedString(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
             End With
 
             ' This replaces the margins set in InitializeComponent, so it has to stay after that

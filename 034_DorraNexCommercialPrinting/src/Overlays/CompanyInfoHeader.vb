@@ -36,11 +36,11 @@ Public Class CompanyInfoHeader
         _RequiredHeight = 0
 
         'Based on the common options, set the max height to use for the logo
-        Me.picCompanyLogo.Height = CommonOptions.CompanyLogoPrintHeight
+        Me.picCompanyLogo.Height = Options.CommonOptions.CompanyLogoPrintHeight
     End Sub
 
     Private Sub grpLogo_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpLogo.Format
-        Dim logoFile As New FileInfo(Globals.MainCompanyInfo().LogoFileName)
+        Dim logoFile As New FileInfo(Common.Globals.MainCompanyInfo().LogoFileName)
 
         ' A missing logo file hides the logo group rather than leaving its space blank.
         If logoFile.Exists Then
@@ -53,7 +53,7 @@ Public Class CompanyInfoHeader
 
     Private Sub grpCompanyName_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpCompanyName.Format
         'Remove the Company name if we don't have a name so that line won't display
-        Dim companyName As String = Globals.MainCompanyInfo().CompanyName.Trim
+        Dim companyName As String = Common.Globals.MainCompanyInfo().CompanyName.Trim
 
         ' Length converts to True when nonzero, so a name that is empty or only whitespace hides
         ' the whole line.
@@ -66,7 +66,7 @@ Public Class CompanyInfoHeader
 
     Private Sub grpTagline_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpTagline.Format
         'Remove the Company tagline if we don't have a tagline so that line won't display
-        Dim TagLine As String = Globals.MainCompanyInfo().TagLine.Trim
+        Dim TagLine As String = Common.Globals.MainCompanyInfo().TagLine.Trim
 
         ' Same rule as the company name: a blank or whitespace-only tagline hides the line.
         If TagLine.Length Then
@@ -81,8 +81,8 @@ Public Class CompanyInfoHeader
     ''' </summary>
     Private Sub grpCompanyInfo_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpCompanyInfo.Format
         'Combine the address and phone numbers into a single comma separated string
-        Me.tbCompanyInfo.Text = StringStacker.Stack(Globals.MainCompanyInfo.Address.FormattedAddress(, ", "), _
-                                                    Globals.MainCompanyInfo.PhoneNumbers.FormattedPhoneNumbers(, ", "))
+        Me.tbCompanyInfo.Text = StringStacker.Stack(Common.Globals.MainCompanyInfo.Address.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine, ", "), _
+                                                    Common.Globals.MainCompanyInfo.PhoneNumbers.FormattedPhoneNumbers(BriroZo.Enums.LineFormatStyleEnum.MultiLine, ", "))
 
         'Remove the Company info if we don't have address/phone so that line won't display
         Me.grpCompanyInfo.Visible = (Me.tbCompanyInfo.Text.Length > 0)

@@ -4,6 +4,7 @@ Imports BriroZo.ActiveReports
 Imports BriroZo.ActiveReports.Reports
 Imports DorraNex.Common.Printing
 Imports DorraNex.Common.Printing.Overlays
+Imports DorraNex.Residential.Printing.Overlays
 
 Namespace Overlays
 

@@ -541,7 +541,7 @@ Public Class BuildingEstimatesReport
     End Sub
 
     Public Sub New(ByVal PrintOptions As PrintOptions, ByVal CommonHeader As CommonHeader, ByVal CommonFooter As CommonFooter, ByVal BuildingName As String, ByVal ReportData As DataTable)
-        MyBase.New(CommonHeader, CommonFooter)
+        MyBase.New(CStr(Nothing), CommonHeader, CommonFooter)
 
         Dim ReportView As DataView
 

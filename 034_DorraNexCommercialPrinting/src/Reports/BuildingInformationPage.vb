@@ -11,6 +11,7 @@ Imports DorraNex.Commercial.Objects
 Imports BriroZo.ActiveReports.Reports
 Imports BriroZo.Enums
 Imports BriroZo.Utils.Text
+Imports DorraNex.Residential.Printing.Reports
 Imports IO = System.IO
 
 Namespace Reports

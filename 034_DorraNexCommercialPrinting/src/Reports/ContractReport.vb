@@ -39,7 +39,7 @@ Public Class ContractReport
         SpanControls(tbName, rtbContent)
         ExtendControls(tbDate, tbClientInfo, tbInspectionInfo)
 
-        tbDate.Text = Contract.Inspection.DateRange.FormattedString
+        tbDate.Text = Contract.Inspection.DateRange.FormattedString(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
 
         If Client Is Nothing Then
             Me.ClientInfoGroup.Visible = False
@@ -47,10 +47,10 @@ Public Class ContractReport
             tbClientInfo.Text = Client.Name.Trim.ToUpper
             ' The address line is added only when the default format is non-blank, but the
             ' comma-separated format is what gets printed.
-            If Client.Address.FormattedAddress().Trim.Length > 0 Then tbClientInfo.Text &= ControlChars.NewLine & Client.Address.FormattedAddress(, ", ")
+            If Client.Address.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine).Trim.Length > 0 Then tbClientInfo.Text &= ControlChars.NewLine & Client.Address.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine, ", ")
         End If
 
-        tbInspectionInfo.Text = Contract.Inspection.SiteAddress.FormattedAddress(, ", ")
+        tbInspectionInfo.Text = Contract.Inspection.SiteAddress.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine, ", ")
         ' A blank site address hides the whole section, label included.
         If tbInspectionInfo.Text.Length = 0 Then Me.InspectionInfoGroup.Visible = False
 

@@ -528,7 +528,7 @@ Namespace Reports
         Private Sub grpInspectionAddress_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpInspectionAddress.Format
             Dim s As String
 
-            s = Inspection.SiteAddress.FormattedAddress
+            s = Inspection.SiteAddress.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
             ' An empty address hides the group, so the label never prints without a value.
             If s.Length = 0 Then
                 grpInspectionAddress.Visible = False
@@ -540,7 +540,7 @@ Namespace Reports
         Private Sub grpInspectionDate_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpInspectionDate.Format
             Dim s As String
 
-            s = Inspection.DateRange.FormattedString
+            s = Inspection.DateRange.FormattedString(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
             ' An empty date string hides the date group and its label.
             If s.Length = 0 Then
                 grpInspectionDate.Visible = False

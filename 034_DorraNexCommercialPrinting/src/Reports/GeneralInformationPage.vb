@@ -10,17 +10,17 @@ Partial Public Class GeneralInformationPage
 
   ' An exposed member that allows child forms to build forms
   ' ancillary to this one.
-  Public ReadOnly Inspection As Objects.Inspection
+  Public ReadOnly Inspection As Commercial.Objects.Inspection
 
   '-----
-  Public Sub New(ByVal Inspection As Objects.Inspection)
+  Public Sub New(ByVal Inspection As Commercial.Objects.Inspection)
     Me.New(Nothing, Nothing, Inspection)
   End Sub
 
   '-----
   Public Sub New(ByVal HeaderOverlay As BriroZo.ActiveReports.Reports.OverlayReport, _
                  ByVal FooterOverlay As BriroZo.ActiveReports.Reports.OverlayReport, _
-                 ByVal Inspection As Objects.Inspection)
+                 ByVal Inspection As Commercial.Objects.Inspection)
     MyBase.New("General Information")
 
     ' This call is required by the ActiveReports Designer.
@@ -41,7 +41,7 @@ Partial Public Class GeneralInformationPage
   Protected Overrides Sub OnReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
     MyBase.OnReportStart(sender, e)
 
-    Dim i As Objects.Inspection = Me.Inspection
+    Dim i As Commercial.Objects.Inspection = Me.Inspection
 
     ' Set up the title.
     Me.SpanControls(Me.tbReportTitle)
@@ -80,12 +80,12 @@ Partial Public Class GeneralInformationPage
 
     '-----
     ' Set up the address
-    Me.tbInspectionAddress.Text = i.SiteAddress.FormattedAddress()
+    Me.tbInspectionAddress.Text = i.SiteAddress.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
     Me.grpInspectionAddress.Visible = (Me.tbInspectionAddress.Text.Length > 0)
 
     '-----
     ' Set up the date range.
-    Me.tbInspectionDate.Text = i.DateRange.FormattedString()
+    Me.tbInspectionDate.Text = i.DateRange.FormattedString(BriroZo.Enums.LineFormatStyleEnum.MultiLine)
     Me.grpInspectionDate.Visible = (Me.tbInspectionDate.Text.Length > 0)
 
     '-----
@@ -107,8 +107,8 @@ Partial Public Class GeneralInformationPage
       With i.Client
 
         _line.AddString(.Name)
-        _line.AddString(.Address.FormattedAddress)
-        _line.AddString(.PhoneNumbers.FormattedPhoneNumbers)
+        _line.AddString(.Address.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine))
+        _line.AddString(.PhoneNumbers.FormattedPhoneNumbers(BriroZo.Enums.LineFormatStyleEnum.MultiLine))
 
         Me.tbClient.Text = _line.ToString()
 
@@ -133,8 +133,8 @@ Partial Public Class GeneralInformationPage
 
         _line.AddString(.Name)
         _line.AddString(.Company)
-        _line.AddString(.Address.FormattedAddress)
-        _line.AddString(.PhoneNumbers.FormattedPhoneNumbers)
+        _line.AddString(.Address.FormattedAddress(BriroZo.Enums.LineFormatStyleEnum.MultiLine))
+        _line.AddString(.PhoneNumbers.FormattedPhoneNumbers(BriroZo.Enums.LineFormatStyleEnum.MultiLine))
 
         Me.tbRepresentedBy.Text = _line.ToString
 

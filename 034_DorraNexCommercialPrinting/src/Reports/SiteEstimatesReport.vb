@@ -372,7 +372,7 @@ Public Class SiteEstimatesReport
     End Sub
 
     Public Sub New(ByVal CommonHeader As CommonHeader, ByVal CommonFooter As CommonFooter, ByVal ReportData As DataSets.BuildingReportDataSet.EstimatesByUnitDataTable)
-        MyBase.New(CommonHeader, CommonFooter)
+        MyBase.New(CStr(Nothing), CommonHeader, CommonFooter)
 
         ReportName = "Summary of Estimates"
         Me.Name = ReportName

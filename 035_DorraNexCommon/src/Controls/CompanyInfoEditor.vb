@@ -41,13 +41,13 @@ Partial Public Class CompanyInfoEditor
       ' unhook any old events, if necessary
       If Me.slInspectors.Items IsNot Nothing Then
         ' Unhook first, so a replaced collection can no longer mark this editor dirty.
-        RemoveHandler Me.slInspectors.Items.DataChanged, AddressOf InspectorsCollection_DataChanged
+        RemoveHandler Me.Inspectors.DataChanged, AddressOf InspectorsCollection_DataChanged
       End If
       ' set the list
       Me.slInspectors.Items = Value
       ' hook into the collection data changed event
       If Me.slInspectors.Items IsNot Nothing Then
-        AddHandler Me.slInspectors.Items.DataChanged, AddressOf InspectorsCollection_DataChanged
+        AddHandler Me.Inspectors.DataChanged, AddressOf InspectorsCollection_DataChanged
       End If
     End Set
 

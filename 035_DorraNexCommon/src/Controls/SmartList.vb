@@ -71,7 +71,7 @@ Public Class SmartList
             Me.SmartList = SmartList
             ' CurrentRow is read when the args are built, so a later change of row does not alter
             ' it.
-            Me.CurrentRow = SmartList.Items.CurrentRow
+            Me.CurrentRow = SmartList.CurrentDataRow()
         End Sub
 
     End Class
@@ -88,7 +88,7 @@ Public Class SmartList
 
         Public Sub New(ByVal SmartList As SmartList, ByVal ColumnIndex As Integer)
             Me.SmartList = SmartList
-            Me.DataRow = SmartList.Items.CurrentRow
+            Me.DataRow = SmartList.CurrentDataRow()
             Me.DataGridViewColumn = SmartList.DataGridView.Columns(ColumnIndex)
         End Sub
 
@@ -215,20 +215,34 @@ Public Class SmartList
     End Property
 
     Private WithEvents _Items As DAL.Collections.IVCollectionBase = Nothing
+    ' The Commercial lists (032, 025's RichTextItemsManager) show a file-based collection instead.
+    Private _ItemsCollection As Objects.IVBaseItemsCollection = Nothing
 
+    ''' <summary>
+    ''' A DAL.Collections.IVCollectionBase (Residential), or an Objects.IVBaseItemsCollection
+    ''' (Commercial, file-based): the grid then shows its DataTable and the tools go through the
+    ''' Request methods.
+    ''' </summary>
     <System.ComponentModel.Browsable(False), _
     System.ComponentModel.EditorBrowsable(CType(-1, System.ComponentModel.EditorBrowsableState)), _
     System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public Property Items() As DAL.Collections.IVCollectionBase
+    Public Property Items() As Object
         Get
-            Return _Items
+            Return If(_Items, CObj(_ItemsCollection))
         End Get
-        Set(ByVal Value As DAL.Collections.IVCollectionBase)
+        Set(ByVal Value As Object)
             ' Assigning the same collection again neither rebinds the grid nor refreshes the
             ' toolbar.
-            If _Items Is Value Then Exit Property
-            _Items = Value
-            Me.DataGridView.DataSource = _Items
+            If Items Is Value Then Exit Property
+            _Items = TryCast(Value, DAL.Collections.IVCollectionBase)
+            _ItemsCollection = TryCast(Value, Objects.IVBaseItemsCollection)
+            If _ItemsCollection Is Nothing Then
+                Me.DataGridView.DataSource = _Items
+            Else
+                Me.DataGridView.DataSource = _ItemsCollection.DataTable
+                If _ItemsCollection.Count > 0 Then SelectedDataRowIndex = 0
+            End If
+            CheckSelectedItemChanged()
             UpdateUI()
         End Set
     End Property
@@ -516,19 +530,21 @@ Public Class SmartList
 
 #Region " Manual UI Workings "
     Private Sub UpdateUI()
-        Dim HasDataSource As Boolean = _Items IsNot Nothing AndAlso _Items.HasDataSource
+        Dim HasDataSource As Boolean = (_Items IsNot Nothing AndAlso _Items.HasDataSource) OrElse _ItemsCollection IsNot Nothing
+        Dim Position As Integer = If(_Items IsNot Nothing, _Items.Position, SelectedDataRowIndex)
+        Dim Count As Integer = If(_Items IsNot Nothing, _Items.Count, If(_ItemsCollection Is Nothing, 0, CInt(_ItemsCollection.Count)))
         ' A Position of -1 means no current item, which disables Edit, Delete, Move/Copy and both
         ' reorder buttons.
-        Dim HasCurrentItem As Boolean = HasDataSource AndAlso _Items.Position >= 0
+        Dim HasCurrentItem As Boolean = HasDataSource AndAlso Position >= 0
         toolExpand.Enabled = HasDataSource
         toolNew.Enabled = HasDataSource
         toolEdit.Enabled = HasCurrentItem
         toolDelete.Enabled = HasCurrentItem
         toolMoveCopy.Enabled = HasCurrentItem
-        toolMoveUp.Enabled = HasCurrentItem AndAlso _Items.Position > 0
+        toolMoveUp.Enabled = HasCurrentItem AndAlso Position > 0
         ' Up is disabled at the first row and Down at the last. For example, with Count 5 the
         ' positions run 0 to 4, so Down is disabled at 4.
-        toolMoveDown.Enabled = HasCurrentItem AndAlso _Items.Position < _Items.Count - 1
+        toolMoveDown.Enabled = HasCurrentItem AndAlso Position < Count - 1
         ' The grid shows BackColorWhenEmpty only when no data source is bound, not when a bound
         ' list has zero rows.
         DataGridView.BackgroundColor = IIf(HasDataSource, SystemColors.Window, _BackColorWhenEmpty)
@@ -581,6 +597,11 @@ Public Class SmartList
             Case ToolArgs.Tool Is tslText
                 If toolExpand.Visible Then Forms.SmartListDialog.Display(Me)
 
+            ' A file-based collection is asked by tool name, so tools handed on from the expanded
+            ' list's copy act here too.
+            Case _ItemsCollection IsNot Nothing
+                HandleFileTool(ToolArgs.Tool.Name)
+
             Case ToolArgs.Tool Is toolMoveUp
                 _Items.MoveCurrentRow(BriroZo.Enums.MoveRowDirectionEnum.Up, True)
 
@@ -591,6 +612,372 @@ Public Class SmartList
                 BriroZo.Utils.Development.NotYetActive(ToolArgs.Tool.Text)
         End Select
         UpdateUI()
+    End Sub
+
+#End Region
+
+#Region " File-based Collections (Commercial lists) "
+    ' The Commercial side (032, 025's RichTextItemsManager) hands in an Objects.IVBaseItemsCollection
+    ' and works with the selected IVBaseItem: these members serve it.
+
+    Public Class IVBaseItemEventArgs
+        Inherits EventArgs
+        Public ReadOnly SelectedDataRow As DataRow
+        Public ReadOnly SelectedDataRowIndex As Integer
+        Public ReadOnly SelectedItem As Objects.IVBaseItem
+
+        ''' <summary>
+        ''' Captures the current selection; SelectedDataRow stays Nothing when no item is selected.
+        ''' </summary>
+        Public Sub New(ByVal SmartList As SmartList)
+            With SmartList
+                Me.SelectedItem = .SelectedItem
+                If Not Me.SelectedItem Is Nothing Then Me.SelectedDataRow = Me.SelectedItem.DataRow
+                Me.SelectedDataRowIndex = .SelectedDataRowIndex
+            End With
+        End Sub
+    End Class
+
+    Public Event SelectedItemChanged(ByVal Sender As Object, ByVal e As IVBaseItemEventArgs)
+    Public Event MoveCopyRequested(ByVal sender As Object, ByVal e As IVBaseItemEventArgs)
+    Public Event AddRequested(ByVal ItemsCollection As Objects.IVBaseItemsCollection, ByVal Position As Integer)
+    Public Event EditRequested(ByVal Item As Objects.IVBaseItem)
+    Public Event RenameRequested(ByVal Item As Objects.IVBaseItem)
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property AllowEdits() As Boolean
+        Get
+            Return Me.AllowEdit
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.AllowEdit = Value
+        End Set
+    End Property
+
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property AllowExpand() As Boolean
+        Get
+            Return Me.ShowExpand
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.ShowExpand = Value
+        End Set
+    End Property
+
+    Private _RowOrderMode As BriroZo.Controls.SmartGrid.RowOrderModeEnum = BriroZo.Controls.SmartGrid.RowOrderModeEnum.SortOrder
+    ''' <summary>
+    ''' The move up and move down buttons only show in SortOrder mode.
+    ''' </summary>
+    Public Property RowOrderMode() As BriroZo.Controls.SmartGrid.RowOrderModeEnum
+        Get
+            Return _RowOrderMode
+        End Get
+        Set(ByVal Value As BriroZo.Controls.SmartGrid.RowOrderModeEnum)
+            _RowOrderMode = Value
+            Me.AllowReorder = (Value = BriroZo.Controls.SmartGrid.RowOrderModeEnum.SortOrder)
+        End Set
+    End Property
+
+    Public Property ShowColHeaders() As Boolean
+        Get
+            Return Me.DataGridView.ColumnHeadersVisible
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.DataGridView.ColumnHeadersVisible = Value
+        End Set
+    End Property
+
+    Private _SpringColName As String = Nothing
+    ''' <summary>
+    ''' The column bound to this name takes the width left over; with none, the last column does
+    ''' while ExtendLastCol is on.
+    ''' </summary>
+    <System.ComponentModel.DefaultValue("")> _
+    Public Property SpringColName() As String
+        Get
+            Return _SpringColName
+        End Get
+        Set(ByVal Value As String)
+            _SpringColName = Value
+            FitColumns()
+        End Set
+    End Property
+
+    Private _ExtendLastCol As Boolean = True
+    <System.ComponentModel.DefaultValue(True)> _
+    Public Property ExtendLastCol() As Boolean
+        Get
+            Return _ExtendLastCol
+        End Get
+        Set(ByVal Value As Boolean)
+            _ExtendLastCol = Value
+            FitColumns()
+        End Set
+    End Property
+
+    Private Sub FitColumns()
+        For Each Col As DataGridViewColumn In DataGridView.Columns
+            Dim Spring As Boolean = If(String.IsNullOrEmpty(_SpringColName), _ExtendLastCol AndAlso Col.Index = DataGridView.Columns.Count - 1, Col.DataPropertyName = _SpringColName)
+            Col.AutoSizeMode = If(Spring, DataGridViewAutoSizeColumnMode.Fill, DataGridViewAutoSizeColumnMode.NotSet)
+        Next
+    End Sub
+
+    Private _EmptyDataMessage As String = String.Empty
+    ''' <summary>
+    ''' Shown over the grid while the collection has no items.
+    ''' </summary>
+    Public Property EmptyDataMessage() As String
+        Get
+            Return _EmptyDataMessage
+        End Get
+        Set(ByVal value As String)
+            ' Nothing is stored as an empty string and other values are trimmed, so the getter
+            ' never returns Nothing.
+            _EmptyDataMessage = If(value Is Nothing, String.Empty, value.Trim)
+        End Set
+    End Property
+
+    Private _NotInitializedMessage As String = String.Empty
+    ''' <summary>
+    ''' Shown over the grid while the list has no collection.
+    ''' </summary>
+    Public Property NotInitializedMessage() As String
+        Get
+            Return _NotInitializedMessage
+        End Get
+        Set(ByVal value As String)
+            _NotInitializedMessage = If(value Is Nothing, String.Empty, value.Trim)
+        End Set
+    End Property
+
+    Private Sub _DataGridView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles _DataGridView.Paint
+        Dim Message As String
+        If Items Is Nothing Then
+            Message = _NotInitializedMessage
+        ElseIf _ItemsCollection IsNot Nothing AndAlso CInt(_ItemsCollection.Count) = 0 Then
+            Message = _EmptyDataMessage
+        Else
+            Exit Sub
+        End If
+        If Message.Length = 0 Then Exit Sub
+        Using MessageFont As New Font("Arial", 9.75!, FontStyle.Bold Or FontStyle.Italic)
+            TextRenderer.DrawText(e.Graphics, Message, MessageFont, DataGridView.ClientRectangle, Color.Red, _
+                TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The selected item of a file-based collection. Any failure, such as no collection or no
+    ''' selected row, returns Nothing instead of throwing.
+    ''' </summary>
+    <System.ComponentModel.Browsable(False), _
+    System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public Property SelectedItem() As Objects.IVBaseItem
+        Get
+            Try
+                Return _ItemsCollection(SelectedDataRowIndex)
+            Catch
+                Return Nothing
+            End Try
+        End Get
+        Set(ByVal Value As Objects.IVBaseItem)
+            ' Nothing clears the selection instead of throwing.
+            If Value Is Nothing Then
+                SelectedDataRowIndex = -1
+            Else
+                ' An item only belongs here if its directory's parent matches the collection's
+                ' directory.
+                If Not BriroZo.IO.CheckDirsAreEqual(Value.Directory.Parent, _ItemsCollection.Directory) Then
+                    Throw New InvalidCastException("You have specified an incompatible item type for this SmartList")
+                End If
+
+                ' The row is found by the "Key" column, so the item's Key must match a row already
+                ' in the table.
+                Dim iRow As Integer = BriroZo.Utils.Data.FindRowIndexByField(_ItemsCollection.DataTable, "Key", Value.Key)
+                If iRow >= 0 Then
+                    SelectedDataRowIndex = iRow
+                Else
+                    Throw New Exception("The item you attempted to select is not in the list.")
+                End If
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Index in the file-based collection's DataTable (the item's index) of the selected row;
+    ''' -1 for none.
+    ''' </summary>
+    <System.ComponentModel.Browsable(False), _
+    System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public Property SelectedDataRowIndex() As Integer
+        Get
+            Dim Row As DataRow = CurrentDataRow()
+            If Row Is Nothing OrElse _ItemsCollection Is Nothing Then Return -1
+            Return _ItemsCollection.DataTable.Rows.IndexOf(Row)
+        End Get
+        Set(ByVal Value As Integer)
+            Dim Target As DataGridViewCell = Nothing
+            If Value >= 0 AndAlso _ItemsCollection IsNot Nothing Then
+                Dim Row As DataRow = _ItemsCollection.DataTable.Rows(Value)
+                For Each GridRow As DataGridViewRow In DataGridView.Rows
+                    Dim View As DataRowView = TryCast(GridRow.DataBoundItem, DataRowView)
+                    If View Is Nothing OrElse View.Row IsNot Row Then Continue For
+                    For Each Cell As DataGridViewCell In GridRow.Cells
+                        If Cell.Visible Then Target = Cell : Exit For
+                    Next
+                    Exit For
+                Next
+            End If
+            DataGridView.CurrentCell = Target
+            CheckSelectedItemChanged()
+        End Set
+    End Property
+
+    Private Function CurrentDataRow() As DataRow
+        If _Items IsNot Nothing Then Return _Items.CurrentRow
+        If DataGridView.CurrentRow Is Nothing Then Return Nothing
+        Dim View As DataRowView = TryCast(DataGridView.CurrentRow.DataBoundItem, DataRowView)
+        Return If(View Is Nothing, Nothing, View.Row)
+    End Function
+
+    Private _LastSelectedRow As DataRow = Nothing
+    Private _MovingRow As Boolean = False
+
+    ''' <summary>
+    ''' Raises SelectedItemChanged when the selected row of a file-based list changes, also to none
+    ''' when its collection is taken away.
+    ''' </summary>
+    Private Sub CheckSelectedItemChanged() Handles _DataGridView.CurrentCellChanged
+        If _MovingRow Then Exit Sub
+        Dim Row As DataRow = If(_ItemsCollection Is Nothing, Nothing, CurrentDataRow())
+        If Row Is _LastSelectedRow Then Exit Sub
+        _LastSelectedRow = Row
+        UpdateUI()
+        RaiseEvent SelectedItemChanged(Me, New IVBaseItemEventArgs(Me))
+    End Sub
+
+    Private Sub HandleFileTool(ByVal ToolName As String)
+        Select Case ToolName
+            Case "toolNew"
+                RequestAdd()
+            Case "toolEdit"
+                RequestEdit()
+            Case "toolDelete"
+                RequestDelete()
+            Case "toolMove", "toolCopy"
+                RaiseEvent MoveCopyRequested(Me, New IVBaseItemEventArgs(Me))
+            Case "toolMoveUp"
+                MoveSelectedRow(-1)
+            Case "toolMoveDown"
+                MoveSelectedRow(1)
+        End Select
+        ' Return the focus to the grid.
+        DataGridView.Select()
+    End Sub
+
+    Private Sub MoveSelectedRow(ByVal Offset As Integer)
+        Dim Index As Integer = SelectedDataRowIndex
+        If Index < 0 Then Exit Sub
+        Dim Target As Integer = Math.Max(0, Math.Min(Index + Offset, CInt(_ItemsCollection.Count) - 1))
+        ' The row stays selected, so the grid's passing moves are not reported as selection changes.
+        _MovingRow = True
+        Try
+            Index = BriroZo.Utils.Data.MoveRow(_ItemsCollection.DataTable, Index, Target, True)
+            ' The new order is saved at once.
+            _ItemsCollection.Save()
+            SelectedDataRowIndex = Index
+        Finally
+            _MovingRow = False
+        End Try
+    End Sub
+
+    Private Sub _DataGridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _DataGridView.KeyDown
+        If _ItemsCollection Is Nothing Then Exit Sub
+        ' Keys are marked handled up front and released in Case Else, so keys not used here still
+        ' reach the grid.
+        e.Handled = True
+        Select Case e.KeyData
+            Case Keys.Insert
+                RequestAdd()
+            Case Keys.F2
+                RequestRename()
+            ' KeyData must equal Alt+Enter exactly; with Ctrl or Shift also held this case does
+            ' not match.
+            Case Keys.Enter + Keys.Alt
+                RequestEdit()
+            Case Keys.Delete
+                RequestDelete()
+            Case Else
+                e.Handled = False
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' A collection that adds by name prompts for it here; any other add mode is asked of the
+    ''' list's owner through AddRequested.
+    ''' </summary>
+    Public Sub RequestAdd()
+        If _ItemsCollection Is Nothing Then Exit Sub
+
+        ' The new item goes just after the selected row; with no selection the index is -1 and
+        ' the position is 0.
+        Dim NewPos As Integer = SelectedDataRowIndex + 1
+
+        Select Case _ItemsCollection.SupportedAddMode
+            Case Enums.SupportedAddMode.AddSimpleByName
+                Dim NewItemKey As String = Functions.SimpleAdd(_ItemsCollection, NewPos)
+                ' The new item is selected only when SimpleAdd returns a key.
+                If NewItemKey IsNot Nothing Then Me.SelectedItem = _ItemsCollection(NewItemKey)
+
+            Case Else
+                RaiseEvent AddRequested(_ItemsCollection, NewPos)
+        End Select
+    End Sub
+
+    Public Sub RequestEdit()
+        Dim Item As Objects.IVBaseItem = Me.SelectedItem
+        If Item Is Nothing Then Exit Sub
+
+        Select Case Item.SupportedEditMode
+            ' In Rename edit mode the request goes through RequestRename, so the item's rename
+            ' mode then decides what happens.
+            Case Enums.SupportedEditMode.Rename
+                RequestRename()
+
+            Case Else
+                RaiseEvent EditRequested(Item)
+        End Select
+    End Sub
+
+    Public Sub RequestRename()
+        Dim Item As Objects.IVBaseItem = Me.SelectedItem
+        If Item Is Nothing Then Exit Sub
+
+        Select Case Item.SupportedRenameMode
+            Case Enums.SupportedRenameMode.RenameSimple
+                Functions.SimpleRename(Item)
+
+            Case Enums.SupportedRenameMode.RequestRename
+                RaiseEvent RenameRequested(Item)
+        End Select
+    End Sub
+
+    Public Sub RequestDelete()
+        Dim Item As Objects.IVBaseItem = Me.SelectedItem
+        If Item Is Nothing Then Exit Sub
+
+        Dim bSuccess As Boolean = False
+        Select Case Item.SupportedDeleteMode
+            Case Enums.SupportedDeleteMode.DeleteSimple
+                bSuccess = Functions.SimpleDelete(Item)
+
+            Case Else
+                bSuccess = Functions.ConfirmDelete(ParentForm, Item)
+        End Select
+
+        ' Listeners are told again after a successful delete so they can read the selection once
+        ' the row is gone.
+        If bSuccess Then RaiseEvent SelectedItemChanged(Me, New IVBaseItemEventArgs(Me))
     End Sub
 
 #End Region
@@ -699,14 +1086,15 @@ Public Class SmartList
             End Get
         End Property
         Private Sub DataGridView_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView.CellMouseDown
-            If Not Me.Enabled Then Exit Sub
+            ' Drag reordering needs a DAL collection; file-based lists move rows with the tools.
+            If Not Me.Enabled OrElse SmartList._Items Is Nothing Then Exit Sub
             If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
             ' A press outside the rows, where RowIndex is negative, leaves _DataRow unset, so no
             ' drag begins. DragStart is still raised, carrying that negative index.
             If e.RowIndex >= 0 Then
                 FirstRowPos = e.RowIndex
                 MouseDownX = e.X
-                _DataRow = SmartList.Items(FirstRowPos)
+                _DataRow = SmartList._Items(FirstRowPos)
             End If
             LastRowPos = e.RowIndex
             OnDragStart(New SmartListDragEventArgs(LastRowPos))
@@ -729,14 +1117,14 @@ Public Class SmartList
                         ' This is called on every mouse move. MoveRow returns the row's new
                         ' position, which is compared below so that DragMoving fires only on a
                         ' change.
-                        NewPos = SmartList.Items.MoveRow(_DataRow, HitTestInfo.RowIndex, False)
+                        NewPos = SmartList._Items.MoveRow(_DataRow, HitTestInfo.RowIndex, False)
                     ' The pointer is outside every row. If it is above the bottom of the first
                     ' visible cell, the row moves up one, otherwise down one, so holding the
                     ' pointer past either edge keeps stepping the row.
                     Case e.Y < DataGridView.GetCellDisplayRectangle(DataGridView.FirstDisplayedCell.ColumnIndex, DataGridView.FirstDisplayedCell.RowIndex, False).Bottom
-                        NewPos = SmartList.Items.MoveRow(_DataRow, BriroZo.Enums.MoveRowDirectionEnum.Up, False)
+                        NewPos = SmartList._Items.MoveRow(_DataRow, BriroZo.Enums.MoveRowDirectionEnum.Up, False)
                     Case Else
-                        NewPos = SmartList.Items.MoveRow(_DataRow, BriroZo.Enums.MoveRowDirectionEnum.Down, False)
+                        NewPos = SmartList._Items.MoveRow(_DataRow, BriroZo.Enums.MoveRowDirectionEnum.Down, False)
                 End Select
                 ' LastRowPos can be Nothing or a negative index from the press, so the first move
                 ' onto a row always raises DragMoving.
@@ -756,8 +1144,8 @@ Public Class SmartList
             ' A drag saves the list at most once, here on release, and only when the dragged row
             ' ended at a position other than where the press began. A press and release on the
             ' same row writes nothing.
-            If Not FirstRowPos.Equals(SmartList.Items.GetRowPosition(_DataRow)) Then
-                SmartList.Items.Save()
+            If Not FirstRowPos.Equals(SmartList._Items.GetRowPosition(_DataRow)) Then
+                SmartList._Items.Save()
             End If
             OnDragComplete(New SmartListDragEventArgs(LastRowPos))
             ' Clearing _DataRow is what ends the drag, because IsDragging tests it. FirstRowPos is

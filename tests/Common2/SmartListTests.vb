@@ -1,0 +1,103 @@
+Imports System.IO
+Imports NUnit.Framework
+Imports DorraNex.Common.Controls
+Imports DorraNex.Common.Objects
+
+Namespace Common2
+    ''' <summary>
+    ''' The one SmartList (035) showing a file-based collection, as the Commercial lists (032) use it.
+    ''' </summary>
+    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class SmartListTests
+
+        ''' <summary>
+        ''' A file-based collection built as 033's are (a DataSet over a folder) whose owner adds its
+        ''' items; 033 itself is not referenced by the tests.
+        ''' </summary>
+        Private Class OwnerAddedItems
+            Inherits IVBaseItemsCollection
+
+            Public Sub New(ByVal Dir As DirectoryInfo)
+                MyBase.New(Dir, NewDataSet())
+                _SupportedAddMode = DorraNex.Common.Enums.SupportedAddMode.RequestAdd
+            End Sub
+
+            Private Shared Function NewDataSet() As DataSet
+                Dim Data As New DataSet("Rooms")
+                With Data.Tables.Add("items").Columns
+                    .Add("Key")
+                    .Add("Name")
+                End With
+                Return Data
+            End Function
+
+            Protected Overrides Function ItemWorker(ByVal Key As String) As IVBaseItem
+                Return Nothing
+            End Function
+
+            Public Overrides Function IVTypeName(Optional ByVal Format As DorraNex.Common.Enums.IVTypeNameFormatEnum = DorraNex.Common.Enums.IVTypeNameFormatEnum.Plural) As String
+                Return "Rooms"
+            End Function
+        End Class
+
+        Private Shared Function TwoRooms(ByVal Dir As DirectoryInfo) As OwnerAddedItems
+            Dim Rooms As New OwnerAddedItems(Dir)
+            Rooms.DataTable.Rows.Add("001", "Hall")
+            Rooms.DataTable.Rows.Add("002", "Kitchen")
+            Return Rooms
+        End Function
+
+        <Test()> Public Sub ToolNewAsksTheOwnerToAddAfterTheSelectedRow()
+            Dim Dir As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+            Try
+                Using Host As New Form, List As New SmartList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    Dim Rooms As OwnerAddedItems = TwoRooms(Dir)
+                    List.Items = Rooms
+                    List.SelectedDataRowIndex = 1
+                    Dim Requested As IVBaseItemsCollection = Nothing, Position As Integer = -1
+                    AddHandler List.AddRequested, Sub(Items, Pos)
+                                                      Requested = Items
+                                                      Position = Pos
+                                                  End Sub
+
+                    ' A mouse click on a tool reaches the list as the strip's ItemClicked (Mono's
+                    ' PerformClick raises only the item's own Click).
+                    Dim Strip As ToolStrip = CType(List.Controls.Find("MainToolStrip", True)(0), ToolStrip)
+                    GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                        .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items("toolNew"))})
+
+                    Assert.AreSame(Rooms, Requested)
+                    Assert.AreEqual(2, Position)
+                End Using
+            Finally
+                Dir.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' The Commercial editors clear the lists below a list through its SelectedItemChanged, so
+        ''' taking its collection away must report that nothing is selected.
+        ''' </summary>
+        <Test()> Public Sub SelectionChangesAreReportedUpToTheCollectionGoing()
+            Dim Dir As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+            Try
+                Using Host As New Form, List As New SmartList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = TwoRooms(Dir)
+                    Dim Reported As New List(Of Integer)
+                    AddHandler List.SelectedItemChanged, Sub(Sender, E) Reported.Add(E.SelectedDataRowIndex)
+
+                    List.SelectedDataRowIndex = 1
+                    List.Items = Nothing
+
+                    Assert.AreEqual(New Integer() {1, -1}, Reported.ToArray())
+                End Using
+            Finally
+                Dir.Delete(True)
+            End Try
+        End Sub
+
+    End Class
+End Namespace
