@@ -43,6 +43,7 @@ Public Module EntryPoint
     Public Sub Main(ByVal CmdArgs() As String)
 
         DorraNex.Common.Globals.AppInfo.Mode = Security.ApplicationMode
+        BriroZo.Utils.MySettings.AssignConnectionString = AddressOf AssignConnectionString
 
         If CmdArgs.Length >= 1 Then
             Dim InspectionKey As String = CmdArgs(ArgType.InspectionKey)
@@ -99,6 +100,14 @@ Public Module EntryPoint
 
         Application.Exit()
 
+    End Sub
+
+    ''' <summary>
+    ''' The report's company header reads the company info from the database named by the
+    ''' MainConnectionString appSetting, as the desktop program does.
+    ''' </summary>
+    Private Sub AssignConnectionString(ByVal MySettings As System.Configuration.ApplicationSettingsBase)
+        MySettings.Item("MainConnectionString") = BriroZo.Utils.MySettings.GetCommonConnectionStringBuilder().ToString()
     End Sub
 
     Private Sub BombOut(ByVal Message As String)

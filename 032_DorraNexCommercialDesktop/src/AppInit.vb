@@ -120,8 +120,10 @@ Public Class AppInit
     End Sub
 
     Private Sub RestoreNextItem()
-        'If the row index is beyond the maximum index, bail
+        'If the row index is beyond the maximum index (a manifest with no rows), bail and close the dialog
         If m_CurrentIndex > m_MaxIndex Then
+            Cleanup()
+            m_Progress.Close()
             Exit Sub
         End If
 

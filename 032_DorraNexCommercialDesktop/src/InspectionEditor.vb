@@ -73,8 +73,9 @@ Public Class InspectionEditor
         ' Without a linked library there is nothing to update, so the user is not asked.
         If (Inspection.Library Is Nothing) Then Return
 
-        If MsgBox(String.Format("Do you also want to update this item in the library '{0}'?", Inspection.Library.Name), _
-            vbYesNo Or vbQuestion, "Update Library?") = MsgBoxResult.No Then
+        ' Asked through the common prompt, which honours the PromptToUpdateLibrary option.
+        If Common.Forms.UpdateLibraryDialog.Prompt(Inspection.Library.Name, ItemToCreate.Name, Me.ParentForm) = _
+            Common.Forms.UpdateLibraryDialog.PromptResultEnum.DoNotUpdateLibrary Then
             Return
         End If
 

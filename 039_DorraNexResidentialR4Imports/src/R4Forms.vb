@@ -104,7 +104,7 @@ Public Class R4SelectRealtorsDialog
 
         ' OnLoad appends file names straight onto ImportPath, so it relies on the trailing
         ' backslash.
-        Me.SetR4ImportPath("\Northwind Labs\DorraNex R4\Master\Realtor\")
+        Me.SetR4ImportPath("\SydeLia\DorraNex R4\Master\Realtor\")
         Me.Text = "Select R4 Contacts"
 
 

@@ -18,6 +18,8 @@ namespace TdsServer
             db.CreateFunction("getutcdate", 0, a => Date(DateTime.UtcNow));
             db.CreateFunction("newid", 0, a => Guid.NewGuid().ToString("D").ToUpperInvariant());
             db.CreateFunction("__todate", 1, a => a[0] == null ? null : (object)Date(Values.ToDate(a[0])));
+            // CAST(x AS date): the day, without its time.
+            db.CreateFunction("__todateonly", 1, a => a[0] == null ? null : (object)Date(Values.ToDate(a[0]).Date));
             db.CreateFunction("__len", 1, a => a[0] == null ? null : (object)(long)Values.ToText(a[0]).TrimEnd(' ').Length);
             db.CreateFunction("__left", 2, a => a[0] == null || a[1] == null ? null : Left(Values.ToText(a[0]), (int)Values.ToLong(a[1])));
             db.CreateFunction("__right", 2, a =>

@@ -352,7 +352,8 @@ namespace TdsServer
         static string CastExpr(string expr, string type)
         {
             var bt = BaseType(type);
-            if (bt == "datetime" || bt == "smalldatetime" || bt == "date" || bt == "datetime2") return "__todate(" + expr + ")";
+            if (bt == "date") return "__todateonly(" + expr + ")";
+            if (bt == "datetime" || bt == "smalldatetime" || bt == "datetime2") return "__todate(" + expr + ")";
             if (bt == "bit") return "(CASE WHEN (" + expr + ") IS NULL THEN NULL WHEN CAST((" + expr + ") AS REAL) <> 0 OR upper(" + expr + ")='TRUE' THEN 1 ELSE 0 END)";
             if (bt == "uniqueidentifier") return "upper(CAST(" + expr + " AS TEXT))";
             return "CAST(" + expr + " AS " + CastType(type) + ")";

@@ -46,8 +46,8 @@ Partial Public Class BuildingInfoDialog
     End Function
 
     ''' <summary>
-    ''' Starts with no building and returns whatever _Building holds once the dialog closes. The
-    ''' constructor sets it to Nothing.
+    ''' Starts with no building; Save creates it in the inspection. Returns the new building, or
+    ''' Nothing when the dialog was cancelled.
     ''' </summary>
     Public Shared Function Create(ByVal ParentForm As Form, ByVal Inspection As Inspection, Optional ByVal SaveButtonText As String = "Create") _
             As Building
@@ -117,7 +117,10 @@ Partial Public Class BuildingInfoDialog
 
     Private Sub CreateBuilding()
         If Not ValidateForm() Then Return
-
+        ' The new building takes the entered name at the requested position; SaveChanges then
+        ' writes the other fields to it.
+        _Building = _Inspection.Buildings.Add(tbBuildingName.Text.Trim, _Position)
+        SaveChanges()
     End Sub
 
     Private Function ValidateForm() As Boolean
@@ -150,6 +153,8 @@ Partial Public Class BuildingInfoDialog
     End Function
 
     Private Sub Reload()
+        ' A building being created starts from an empty form.
+        If _Building Is Nothing Then Return
         With _Building
             tbBuildingName.Text = .Name
             addrBuilding.InitFromAddress(.Address)
@@ -215,7 +220,11 @@ Partial Public Class BuildingInfoDialog
     End Sub
 
     Private Sub hbtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hbtnSave.Click
-        SaveChanges()
+        If _Building Is Nothing Then
+            CreateBuilding()
+        Else
+            SaveChanges()
+        End If
     End Sub
 
 End Class

@@ -44,8 +44,9 @@ Public Class CreateInspectionDialog
                 .Items.Add([lib])
             Next
             ' Setting the index raises SelectedIndexChanged, so EnableControls runs here and
-            ' Create starts disabled until a name is typed.
-            .SelectedIndex = 0
+            ' Create starts disabled until a name is typed. With no library installed nothing is
+            ' selected.
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
 
     End Sub

@@ -93,6 +93,7 @@ Public Class Contract
     End Sub
 
     Shadows Function ContainingCollection() As ContractsCollection
+        Return MyBase.ContainingCollection
     End Function
 
 

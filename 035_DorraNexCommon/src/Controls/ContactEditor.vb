@@ -29,12 +29,18 @@ Public Class ContactEditor
 #End Region
 
 #Region "Public Properties"
+    ''' <summary>
+    ''' Kept apart from grpTypes.Visible, which reads False until the editor is on screen, so that
+    ''' ContactEditorDialog's LoadFrom before showing and SaveTo after closing carry the types.
+    ''' </summary>
+    Private _ShowTypes As Boolean = True
     <DefaultValue(True)> _
     Public Property ShowTypes() As Boolean
         Get
-            Return grpTypes.Visible
+            Return _ShowTypes
         End Get
         Set(ByVal value As Boolean)
+            _ShowTypes = value
             grpTypes.Visible = value
         End Set
     End Property

@@ -137,7 +137,7 @@ CREATE TABLE [Inspections] (
     [Name] nvarchar(128) NOT NULL UNIQUE,
     [Library_ID] int NULL,
     [Invoice_ID] int NULL,
-    [Sort] int NULL,
+    [Sort] int NULL DEFAULT 0,
     [CoverImageData] varbinary(max) NULL,
     [CoverImageThumbnailData] varbinary(max) NULL,
     [PrintOptionsXML] nvarchar(max) NULL,
@@ -224,7 +224,7 @@ CREATE TABLE [InspectionDocuments] (
     [Name] nvarchar(128) NOT NULL,
     [Content] nvarchar(max) NOT NULL,
     [Sort] int NOT NULL DEFAULT 0,
-    [SyncLibrary] bit NOT NULL DEFAULT 0,
+    [SyncLibrary] bit NULL DEFAULT 0,
     [VirtualColumnsXML] xml NULL,
     FOREIGN KEY ([Parent_ID]) REFERENCES [Inspections] ([ID]) ON DELETE CASCADE
 )
@@ -833,7 +833,7 @@ BEGIN
         [ChildSectionsLoaded] = @ChildSectionsLoaded,
         [ChildDocumentsLoaded] = @ChildDocumentsLoaded,
         [ChildGeneralCommentsLoaded] = @ChildGeneralCommentsLoaded,
-        [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE @Sort END,
+        [Sort] = CASE WHEN @IgnoreSort = 1 THEN [Sort] ELSE ISNULL(@Sort, [Sort]) END,
         [PrintOptionsXML] = @PrintOptionsXML,
         [VirtualColumnsXML] = @VirtualColumnsXML
     WHERE [ID] = @ID
@@ -859,7 +859,8 @@ BEGIN
     SET @Library_ID = (SELECT [ID] FROM [Libraries] WHERE [Name] = @Library_Name)
     -- The invoice is restored after its inspection and links itself (spInvoices_InsertFromTransport).
     SET @Invoice_ID = NULL
-    IF @RecalcSort = 1
+    -- Without a Sort the inspection goes last: the inspection list numbers a new inspection from its neighbour's Sort.
+    IF @RecalcSort = 1 OR @Sort IS NULL
         SET @Sort = (SELECT ISNULL(MAX([Sort]), 0) + 1 FROM [Inspections] WHERE 1 = 1)
     INSERT INTO [Inspections] ([Name], [Library_ID], [Invoice_ID], [CoverImageData], [CoverImageThumbnailData], [ChildSectionsLoaded], [ChildDocumentsLoaded], [ChildGeneralCommentsLoaded], [Sort], [PrintOptionsXML], [VirtualColumnsXML])
     VALUES (@Name, @Library_ID, @Invoice_ID, @CoverImageData, @CoverImageThumbnailData, @ChildSectionsLoaded, @ChildDocumentsLoaded, @ChildGeneralCommentsLoaded, @Sort, @PrintOptionsXML, @VirtualColumnsXML)
@@ -1520,8 +1521,8 @@ BEGIN
 END
 GO
 -- The inspection history rows that pass the history panel's filters (Nothing or empty leaves a filter out). City, state,
--- zip and inspectors are kept in VirtualColumnsXML and are matched in its text; the dates are checked by the caller's
--- panel after restore, so they are accepted here but do not narrow the set.
+-- zip, inspectors and the date of inspection are kept in VirtualColumnsXML: the texts are matched in it, and a row whose
+-- date of inspection falls outside @StartDate..@EndDate (days) is left out; a row without one is kept.
 CREATE PROCEDURE [spBackup_InspectionHistory]
     @InspectionName nvarchar(128) = NULL,
     @InspectionAddressCity nvarchar(64) = NULL,
@@ -1543,6 +1544,8 @@ BEGIN
       AND (@InspectionAddressState IS NULL OR @InspectionAddressState = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="addressstate" type="System.String">' + @InspectionAddressState + '</field>%')
       AND (@InspectionAddressZip IS NULL OR @InspectionAddressZip = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="addresszip" type="System.String">' + @InspectionAddressZip + '</field>%')
       AND (@Inspectors IS NULL OR @Inspectors = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="inspectors" type="System.String">%' + @Inspectors + '%</field>%')
+      AND (@StartDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), @StartDate) >= CAST(@StartDate AS date))
+      AND (@EndDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), @EndDate) <= CAST(@EndDate AS date))
 END
 GO
 -- The ID of the history row with this name and virtual fields, or NULL (TransportDesktop.FindHistoryID).

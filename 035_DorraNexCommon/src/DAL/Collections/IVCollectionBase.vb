@@ -435,7 +435,9 @@ Namespace DAL.Collections
         ''' </summary>
         Public Property CurrentID() As Integer?
             Get
-                If Current Is Nothing Then Return Nothing
+                ' Mono's CurrencyManager reports a new list's position as -1 while it still binds,
+                ' and Current then throws rather than giving Nothing.
+                If Position < 0 OrElse Current Is Nothing Then Return Nothing
 
                 ' Requires an "ID" column in the table.
                 Dim id As Object = Current.Row("ID")
