@@ -156,7 +156,7 @@ Public Class SelectExportOptions
             ' Headers follow the same quoting rules as text columns.
             For i As Integer = 0 To chklbColumns.CheckedItems.Count - 1
                 colData = chklbColumns.CheckedItems.Item(i)
-                If _textQualifier.CompareTo(vbNullChar) = 0 Then
+                If _textQualifier.CompareTo(ControlChars.NullChar) = 0 Then
                     If Me.rbAlwaysWrapUnqualifiedText.Checked Then
                         colData = WrapIfContainsEmbeddedCharacters(colData)
                     End If
@@ -201,7 +201,7 @@ Public Class SelectExportOptions
                         If cbConvertRTF.Checked AndAlso _rtfColNames.Contains(colName) Then
                             colData = BriroZo.RTF.RTFProcessor.ConvertRTFToText(colData)
                         End If
-                        If _textQualifier.CompareTo(vbNullChar) = 0 Then
+                        If _textQualifier.CompareTo(ControlChars.NullChar) = 0 Then
                             If Me.rbAlwaysWrapUnqualifiedText.Checked Then
                                 colData = WrapIfContainsEmbeddedCharacters(colData)
                             End If

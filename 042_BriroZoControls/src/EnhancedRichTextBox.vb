@@ -51,7 +51,7 @@ Public Class EnhancedRichTextBox
             Return rtbMain.Rtf
         End Get
         Set(ByVal Value As String)
-            rtbMain.Rtf = Value
+            rtbMain.Rtf = If(Value, "")
         End Set
     End Property
 

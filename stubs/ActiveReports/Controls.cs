@@ -219,10 +219,10 @@ namespace DataDynamics.ActiveReports
         public Color SelectionBackColor { get; set; }
         public Font SelectionFont { get; set; }
         public bool SelectionBullet { get; set; }
-        public int SelectionCharOffset { get; set; }
-        public int SelectionHangingIndent { get; set; }
-        public int SelectionIndent { get; set; }
-        public int SelectionRightIndent { get; set; }
+        public float SelectionCharOffset { get; set; }
+        public float SelectionHangingIndent { get; set; }
+        public float SelectionIndent { get; set; }
+        public float SelectionRightIndent { get; set; }
         public string SelectedText { get; set; }
     }
 

@@ -1,19 +1,35 @@
 Namespace CommonJobs
     ''' <summary>
     ''' Answers a dialog that the code under test opens modally: Act runs on the first visible form
-    ''' of type T once the dialog's own message loop is running.
+    ''' that fits once the dialog's own message loop is running. A dialog that Act opens in turn is
+    ''' answered by a WhenShown set up in Act before it.
     ''' </summary>
     Friend Module Modal
         Public Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))
+            WhenShown(Function(F) TypeOf F Is T, Sub(F) Act(DirectCast(F, T)))
+        End Sub
+
+        ''' <summary>Mono's own dialogs (file dialogs, message boxes) by their form's type name.</summary>
+        Public Sub WhenShown(ByVal TypeName As String, ByVal Act As Action(Of Form))
+            WhenShown(Function(F) F.GetType().Name = TypeName, Act)
+        End Sub
+
+        Private Sub WhenShown(ByVal Fits As Func(Of Form, Boolean), ByVal Act As Action(Of Form))
             Dim Tick As New Timer With {.Interval = 50}
             AddHandler Tick.Tick, Sub()
-                                      Dim Dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
+                                      Dim Dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.Visible AndAlso Fits(F))
                                       If Dlg Is Nothing Then Return
                                       Tick.Stop()
                                       Tick.Dispose()
                                       Act(Dlg)
                                   End Sub
             Tick.Start()
+        End Sub
+
+        ''' <summary>Mono's file dialog: the file name typed in its name box, then Save/Open.</summary>
+        Public Sub ChooseFile(ByVal Dialog As Form, ByVal FileName As String)
+            Dialog.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+            Dialog.AcceptButton.PerformClick()
         End Sub
 
         Public Function Find(Of T As Control)(ByVal Parent As Control, ByVal Name As String) As T

@@ -8,7 +8,7 @@ Partial Public Class InspectionHistoryBase
 
 #Region " Private Members "
 
-    Private _historyColl As New InspectionHistoryCollection(True)
+    Protected _historyColl As New InspectionHistoryCollection(True)
 
 #End Region
 

@@ -424,13 +424,13 @@ Partial Class BuildingNarrativesReport
         Me.rtbFullText.SelectionAlignment = DataDynamics.ActiveReports.TextAlignment.Left
         Me.rtbFullText.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.rtbFullText.SelectionBullet = False
-        Me.rtbFullText.SelectionCharOffset = 0
+        Me.rtbFullText.SelectionCharOffset = 0.0!
         Me.rtbFullText.SelectionColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.rtbFullText.SelectionFont = New System.Drawing.Font("Arial", 10.0!)
-        Me.rtbFullText.SelectionHangingIndent = 0
-        Me.rtbFullText.SelectionIndent = 0
+        Me.rtbFullText.SelectionHangingIndent = 0.0!
+        Me.rtbFullText.SelectionIndent = 0.0!
         Me.rtbFullText.SelectionLength = 0
-        Me.rtbFullText.SelectionRightIndent = 0
+        Me.rtbFullText.SelectionRightIndent = 0.0!
         Me.rtbFullText.SelectionStart = 0
         Me.rtbFullText.Size = CType(resources.GetObject("rtbFullText.Size"), System.Drawing.SizeF)
         '

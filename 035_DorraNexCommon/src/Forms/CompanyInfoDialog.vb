@@ -27,6 +27,8 @@ Public Class CompanyInfoDialog
         ' We want to NOT allow saves if the MainCompanyInfoEditor is in an invalid state
 
         Me.DirtyStateManager.Link(MainCompanyInfoEditor.DirtyStateManager)
+        AddHandler MainCompanyInfoEditor.tbName.TextChanged, AddressOf RequiredText_Changed
+        AddHandler MainCompanyInfoEditor.tbCompany.TextChanged, AddressOf RequiredText_Changed
 
         'Setup the MainCompanyInfoEditor to display all of the inspectors that are
         'in the MainInstpectorsCollection and allow only MaximumInspectorCount to
@@ -83,9 +85,13 @@ Public Class CompanyInfoDialog
     Private Sub DirtyStateManager_IsDirtyChanged(ByVal sender As Object, ByVal e As BriroZo.Components.DirtyStateManager.IsDirtyChangedEventArgs) Handles DirtyStateManager.IsDirtyChanged
 
         ' OK is enabled only when there are changes and the editor is valid. It is checked again
-        ' only when the dirty state changes.
+        ' when the dirty state changes and when a required field (Contact, Company) changes.
         Me.btnOK.Enabled = (Me.MainCompanyInfoEditor.IsValid AndAlso e.IsDirty)
 
+    End Sub
+
+    Private Sub RequiredText_Changed(ByVal sender As Object, ByVal e As EventArgs)
+        Me.btnOK.Enabled = (Me.MainCompanyInfoEditor.IsValid AndAlso Me.DirtyStateManager.IsDirty)
     End Sub
 
 #End Region

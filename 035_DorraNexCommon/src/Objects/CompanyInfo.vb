@@ -358,9 +358,9 @@ Namespace Objects
                 .State = "NJ"
                 .Zip = "00000"
             End With
+            ' A demo is licensed for no inspectors (033 Security.InspectorCount), so it keeps none.
             With Inspectors
                 .Clear()
-                .Add("Sample Inspector")
                 .Save()
             End With
             CacheUpdates = False

@@ -1544,8 +1544,8 @@ BEGIN
       AND (@InspectionAddressState IS NULL OR @InspectionAddressState = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="addressstate" type="System.String">' + @InspectionAddressState + '</field>%')
       AND (@InspectionAddressZip IS NULL OR @InspectionAddressZip = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="addresszip" type="System.String">' + @InspectionAddressZip + '</field>%')
       AND (@Inspectors IS NULL OR @Inspectors = '' OR CAST([VirtualColumnsXML] AS nvarchar(max)) LIKE '%<field name="inspectors" type="System.String">%' + @Inspectors + '%</field>%')
-      AND (@StartDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), @StartDate) >= CAST(@StartDate AS date))
-      AND (@EndDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), @EndDate) <= CAST(@EndDate AS date))
+      AND (@StartDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), CAST(@StartDate AS date)) >= CAST(@StartDate AS date))
+      AND (@EndDate IS NULL OR ISNULL(CAST([VirtualColumnsXML].value('(/xml/field[@name="dateofinspection"])[1]', 'datetime') AS date), CAST(@EndDate AS date)) <= CAST(@EndDate AS date))
 END
 GO
 -- The ID of the history row with this name and virtual fields, or NULL (TransportDesktop.FindHistoryID).

@@ -587,14 +587,14 @@ Namespace DAL.Collections
         ''' <summary>
         ''' Loads the given item.
         ''' </summary>
-        Public Overridable Sub LoadByID(ByVal ID As Integer)
+        Public Overridable Sub LoadByID(ByVal ID As Integer?)
             Throw New InvalidOperationException("This version of LoadByID is not supported for this object.  Did you forget to specify an ID type?")
         End Sub
         ''' <summary>
         ''' Loads the given item.
         ''' </summary>
         ''' <param name="ID">ID of a parent or sibling record (depending on the collection), or Nothing to unload the all data without clearing the parent.</param>
-        Public Overridable Sub LoadByID(ByVal ID As Integer, ByVal SuppressCurrentIDChangedEvent As Boolean)
+        Public Overridable Sub LoadByID(ByVal ID As Integer?, ByVal SuppressCurrentIDChangedEvent As Boolean)
             Throw New InvalidOperationException("This version of LoadByID is not supported by this object.  Did you forget to specify an ID type?")
         End Sub
         ''' <summary>

@@ -40,10 +40,10 @@ Namespace DAL.Collections
         ''' <summary>
         ''' The overloads that take only an ID treat it as a parent ID.
         ''' </summary>
-        Public Overrides Sub LoadByID(ByVal ID As Integer)
+        Public Overrides Sub LoadByID(ByVal ID As Integer?)
             LoadByID(ID, IDTypeEnum.Parent, False)
         End Sub
-        Public Overrides Sub LoadByID(ByVal ID As Integer, ByVal SuppressCurrentIDChangedOnce As Boolean)
+        Public Overrides Sub LoadByID(ByVal ID As Integer?, ByVal SuppressCurrentIDChangedOnce As Boolean)
             LoadByID(ID, IDTypeEnum.Parent, SuppressCurrentIDChangedOnce)
         End Sub
         Public Overrides Sub LoadByID(ByVal ID As Integer?, ByVal IDType As IDTypeEnum)

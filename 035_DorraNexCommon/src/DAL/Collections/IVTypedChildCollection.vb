@@ -79,11 +79,11 @@ Namespace DAL.Collections
 
         End Sub
 
-        Public Overrides Sub LoadByID(ByVal ID As Integer)
+        Public Overrides Sub LoadByID(ByVal ID As Integer?)
             Me.LoadByID(ID, IDTypeEnum.Parent, False)
         End Sub
 
-        Public Overrides Sub LoadByID(ByVal ID As Integer, ByVal SuppressCurrentIDChangedOnce As Boolean)
+        Public Overrides Sub LoadByID(ByVal ID As Integer?, ByVal SuppressCurrentIDChangedOnce As Boolean)
             Me.LoadByID(ID, IDTypeEnum.Parent, SuppressCurrentIDChangedOnce)
         End Sub
 

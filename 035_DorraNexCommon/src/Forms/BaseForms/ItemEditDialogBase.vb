@@ -45,11 +45,12 @@ Namespace Forms.BaseForms
 
         ''' <summary>
         ''' In Continue mode the OK button reads "Continue", Close is hidden, and every close of the
-        ''' form runs Save.
+        ''' form runs Save. AllButtons shows OK and Cancel, as OkCancel does.
         ''' </summary>
         Public Enum DialogButtonMode
             OkCancel
             [Continue]
+            AllButtons
         End Enum
 
         Private ReadOnly ButtonMode As DialogButtonMode
