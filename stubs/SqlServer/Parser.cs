@@ -75,8 +75,9 @@ namespace TdsServer
                 if (k.K != TK.Word) continue;
                 var u = k.Up;
                 if (kind == "INSERT" && u == "VALUES") { sawValues = true; continue; }
-                // SET NOCOUNT ON WITH cte AS (...) SELECT ...: an option ends before a following WITH.
-                if (kind == "SET" && u == "WITH" && i > from) return i;
+                // SET NOCOUNT ON WITH cte AS (...) SELECT ... (or SET @v = 1 WITH ...): an option or an
+                // expression ends before a following WITH.
+                if ((kind == "SET" || kind == "EXPR") && u == "WITH" && i > from) return i;
                 if (u == "CASE") { caseDepth++; continue; }
                 if (caseDepth > 0 && u == "END") { caseDepth--; continue; }
                 if (caseDepth > 0 && (u == "ELSE")) continue;

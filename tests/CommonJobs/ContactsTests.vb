@@ -43,5 +43,42 @@ Namespace CommonJobs
             Assert.IsEmpty(New ContactsAccessTableAdapters.ContactsTableAdapter().GetFilteredData(Name, Nothing, Nothing, "Agent").Rows)
         End Sub
 
+
+        ''' <summary>
+        ''' InspectionList's contact export: the columns chosen are written to the file picked, a
+        ''' field holding the delimiter quoted, the notes as plain text.
+        ''' </summary>
+        <Test()> Public Sub ContactsAreExportedToTheFileChosen()
+            Dim Contacts As New ContactsAccessTableAdapters.ContactsTableAdapter
+            Dim Table As ContactsAccess.ContactsDataTable = Contacts.GetData()
+            Dim Name As String = "Doe, Jo " & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Dim Row As ContactsAccess.ContactsRow = Table.NewContactsRow()
+            Row.Name = Name
+            Row.Company = "Acme"
+            Table.AddContactsRow(Row)
+            Dim Contact As New Objects.ContactInfo(Row)
+            Contact.Notes = "{\rtf1\ansi Call first\par}"
+            Contacts.Update(Row)
+            Table = Contacts.GetData()
+
+            Dim File As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Contacts_" & Guid.NewGuid().ToString("N") & ".csv")
+            Try
+                Modal.WhenShown(Of SelectExportOptions)(Sub(D)
+                                                            Modal.WhenShown("DialogForm", Sub(F) Modal.ChooseFile(F, File))
+                                                            Modal.WhenShown("MessageBoxForm", Sub(M) M.BeginInvoke(New MethodInvoker(AddressOf M.Close)))
+                                                            Modal.Find(Of CheckBox)(D, "cbConvertRTF").Checked = True
+                                                            Modal.Find(Of Button)(D, "btnExport").PerformClick()
+                                                        End Sub)
+                SelectExportOptions.Display(Table, New String() {"ID", "VirtualColumnsXML", "PhotoData"}, New String() {"Notes"})
+
+                ' Empty job title, address, phones and e-mails lie between the company and the notes.
+                Dim Text As String = System.IO.File.ReadAllText(File)
+                StringAssert.Contains(String.Format("""{0}"",Acme{1}""Call first", Name, New String(","c, 13)), Text)
+                StringAssert.DoesNotContain("\rtf", Text)
+            Finally
+                System.IO.File.Delete(File)
+            End Try
+        End Sub
+
     End Class
 End Namespace

@@ -90,8 +90,9 @@ Public Class CompanyInfoDialog
 
     End Sub
 
+    ''' <summary>An edit of Contact or Company is a change: OK follows the editor's validity.</summary>
     Private Sub RequiredText_Changed(ByVal sender As Object, ByVal e As EventArgs)
-        Me.btnOK.Enabled = (Me.MainCompanyInfoEditor.IsValid AndAlso Me.DirtyStateManager.IsDirty)
+        Me.btnOK.Enabled = Me.MainCompanyInfoEditor.IsValid
     End Sub
 
 #End Region
