@@ -36,9 +36,10 @@ Namespace CommonJobs
             Return DirectCast(Parent.Controls.Find(Name, True)(0), T)
         End Function
 
+        Public ReadOnly Connection As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+
         Public Sub UseStandIn()
-            Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
-            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Connection
         End Sub
 
         ''' <summary>The editors' text boxes need the mouse menus, which the program sets up at its start.</summary>

@@ -111,5 +111,22 @@ Namespace Database2
             Assert.AreEqual(0, New InspectionNarrativesTableAdapter().GetData(Component.ID, IDTypeEnum.Parent).Rows.Count)
         End Sub
 
+        ''' <summary>SelectedNarrativesDialog: only the selected narratives of the inspection, with the names of their branch.</summary>
+        <Test()> Public Sub SelectedNarrativesListOnlyTheChosenOnes()
+            Dim InspectionID As Integer = NewInspection(New InspectionsCollection(True), "Selected").ID
+            Dim ComponentID As Integer = AddItem(New InspectionComponentsCollection(), AddItem(New InspectionCategoriesCollection(), AddItem(New InspectionSectionsCollection(), InspectionID, "Roof"), "Flashing"), "Chimney")
+            AddNarrative(ComponentID, "Loose flashing")
+            Dim Unchosen As New InspectionNarrativesTableAdapter()
+            Dim Narratives As InspectionNarrativesDataTable = Unchosen.GetData(ComponentID, IDTypeEnum.Parent)
+            Narratives.AddInspectionNarrativesRow(ComponentID, Nothing, "Not chosen", 2, "{\rtf1 x}", "Defect", False, Nothing, False, Nothing)
+            Unchosen.Update(Narratives)
+
+            Dim Selected As SelectedNarrativesDataTable = New SelectedNarrativesTableAdapter().GetDataByInspectionID(InspectionID)
+            Assert.AreEqual(1, Selected.Rows.Count)
+            Assert.AreEqual("Roof", Selected(0).Section_Name)
+            Assert.AreEqual("Chimney", Selected(0).Component_Name)
+            Assert.AreEqual("Loose flashing", Selected(0).Narrative_Summary)
+        End Sub
+
     End Class
 End Namespace

@@ -22,6 +22,11 @@ Public MustInherit Class ResidentialTableAdapterBase(Of TTable As {DataTable, Ne
         MyBase.New(TableName)
     End Sub
 
+    ''' <summary>The connection comes from this assembly's own setting.</summary>
+    Protected Overrides Function NewConnection() As SqlConnection
+        Return New SqlConnection(My.Settings.MainConnectionString)
+    End Function
+
     Protected Shared Function P(ByVal Name As String, ByVal Value As Object) As SqlParameter
         Return New SqlParameter(Name, If(Value Is Nothing, CObj(DBNull.Value), Value))
     End Function

@@ -25,7 +25,7 @@ Namespace DAL
             Me.KeyColumns = KeyColumns.Split(","c).Select(Function(c) c.Trim()).ToArray()
         End Sub
 
-        Protected Function NewConnection() As SqlConnection
+        Protected Overridable Function NewConnection() As SqlConnection
             Return New SqlConnection(My.MySettings.Default.MainConnectionString)
         End Function
 

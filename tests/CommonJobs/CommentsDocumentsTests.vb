@@ -1,0 +1,111 @@
+Imports System.Data.SqlClient
+Imports NUnit.Framework
+Imports DorraNex.Common
+Imports DorraNex.Common.DAL.InspectionAccess
+
+Namespace CommonJobs
+    ''' <summary>
+    ''' An inspection's general comments (R3) and documents (R6), edited through 035's list
+    ''' controls and dialogs as the inspection editors host them, on the IVR5 database.
+    ''' </summary>
+    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class CommentsDocumentsTests
+
+        <OneTimeSetUp()> Public Sub SetUp()
+            Modal.UseStandIn()
+            Modal.UseDynamicMenus()
+        End Sub
+
+        Private Shared Function NewInspection() As Integer
+            Dim Name As String = "Comments " & Guid.NewGuid().ToString("N")
+            Using Conn As New SqlConnection(Modal.Connection)
+                Conn.Open()
+                Dim Cmd As New SqlCommand("INSERT INTO [Inspections] ([Name]) VALUES (@Name)", Conn)
+                Cmd.Parameters.AddWithValue("@Name", Name)
+                Cmd.ExecuteNonQuery()
+                Cmd.CommandText = "SELECT [ID] FROM [Inspections] WHERE [Name] = @Name"
+                Return CInt(Cmd.ExecuteScalar())
+            End Using
+        End Function
+
+        ''' <summary>A tool of a SmartList, clicked as the mouse does (the strip's ItemClicked).</summary>
+        Private Shared Sub ClickTool(ByVal Owner As Control, ByVal List As String, ByVal Tool As String)
+            Dim Strip As ToolStrip = Modal.Find(Of ToolStrip)(Modal.Find(Of Controls.SmartList)(Owner, List), "MainToolStrip")
+            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(Tool))})
+        End Sub
+
+        Private Shared Function Comment(ByVal ID As Integer) As InspectionGeneralCommentsRow
+            Return New InspectionGeneralCommentsCollection(ID).DataTable.Rows.Cast(Of InspectionGeneralCommentsRow)().Single()
+        End Function
+
+        <Test()> Public Sub AGeneralCommentIsAddedEditedAndDeleted()
+            Dim ID As Integer = NewInspection()
+            Using Host As New Form, List As New Controls.GeneralCommentsList
+                Host.Controls.Add(List)
+                Host.Show()
+                List.Items = New InspectionGeneralCommentsCollection(ID)
+
+                Modal.WhenShown(Of Forms.GeneralCommentEditDialog)(Sub(D)
+                                                                       D.Summary = " Roof is old "
+                                                                       Modal.Find(Of Button)(D, "btnSave").PerformClick()
+                                                                   End Sub)
+                ClickTool(List, "slComments", "toolNew")
+                Dim Saved As InspectionGeneralCommentsRow = Comment(ID)
+                Assert.AreEqual("Roof is old", Saved.Summary)
+                ' With no full text, the summary stands as the comment's text.
+                StringAssert.Contains("Roof is old", Saved.FullText)
+                Assert.IsTrue(Saved.Selected)
+
+                Modal.WhenShown(Of Forms.GeneralCommentEditDialog)(Sub(D)
+                                                                       D.Summary = "Roof is worn"
+                                                                       Modal.Find(Of Button)(D, "btnSave").PerformClick()
+                                                                   End Sub)
+                ClickTool(List, "slComments", "toolEdit")
+                Assert.AreEqual("Roof is worn", Comment(ID).Summary)
+
+                Modal.WhenShown(Of Forms.ConfirmDeleteDialog)(Sub(D) Modal.Find(Of Button)(D, "btnDelete").PerformClick())
+                ClickTool(List, "slComments", "toolDelete")
+                Assert.IsEmpty(New InspectionGeneralCommentsCollection(ID).DataTable.Rows)
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' The editor's letters: a new document named in NewDocumentDialog is written in the
+        ''' document editor and saved with the inspection.
+        ''' </summary>
+        <Test()> Public Sub ANewLetterIsWrittenAndSaved()
+            Dim ID As Integer = NewInspection()
+            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Using Host As New Form, Manager As New Controls.DocumentCollectionManager
+                Host.Controls.Add(Manager)
+                Manager.Items = Letters
+                Host.Show()
+                Letters.LoadByID(ID)
+
+                Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
+                                                                Console.WriteLine("DOC DIALOG")
+                                                                Modal.Find(Of Control)(D, "tbName").Text = "Thank You"
+                                                                Modal.WhenShown("MessageBoxForm", Sub(M)
+                                                                    Console.WriteLine("MSG " & String.Join("|", M.Controls.Cast(Of Control).Select(Function(C) C.Text)))
+                                                                    M.Close()
+                                                                End Sub)
+                                                                Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                            End Sub)
+                ClickTool(Manager, "slMain", "toolNew")
+                Console.WriteLine("ROWS " & Letters.Count & " cur=" & (Letters.CurrentRow Is Nothing))
+                Assert.AreEqual("Thank You", CStr(Letters.CurrentRow("Name")))
+
+                Modal.Find(Of Controls.EditBox)(Manager, "ebMain").PlainText = "Thank you for choosing us."
+                Modal.Find(Of Button)(Manager, "btnSave").PerformClick()
+            End Using
+
+            Dim Stored As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Stored.LoadByID(ID)
+            Dim Letter As DataRow = Stored.DataTable.Rows.Cast(Of DataRow)().Single()
+            Assert.AreEqual("Thank You", Letter("Name"))
+            Assert.AreEqual(CInt(Enums.ContentType.RawRTF), CInt(Letter("ContentType_ID")))
+            StringAssert.Contains("Thank you for choosing us.", CStr(Letter("Content")))
+        End Sub
+
+    End Class
+End Namespace
