@@ -14,6 +14,9 @@ Namespace InspectionHistoryAccessTableAdapters
         Public Sub New()
             MyBase.New("InspectionHistory")
         End Sub
+        Protected Overrides Function NewConnection() As System.Data.SqlClient.SqlConnection
+            Return New System.Data.SqlClient.SqlConnection(My.MySettings.Default.MainConnectionString)
+        End Function
 
         ''' <summary>Fill always starts from an empty table.</summary>
         Public Property ClearBeforeFill() As Boolean = True

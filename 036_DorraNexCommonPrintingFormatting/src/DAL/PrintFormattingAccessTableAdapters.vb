@@ -12,6 +12,9 @@ Namespace DAL.PrintFormattingAccessTableAdapters
         Public Sub New()
             MyBase.New("PrintFormatPresets")
         End Sub
+        Protected Overrides Function NewConnection() As System.Data.SqlClient.SqlConnection
+            Return New System.Data.SqlClient.SqlConnection(My.Settings.MainConnectionString)
+        End Function
     End Class
 
     Public Class PrintFormatGroupsTableAdapter
@@ -19,6 +22,9 @@ Namespace DAL.PrintFormattingAccessTableAdapters
         Public Sub New()
             MyBase.New("PrintFormatGroups", "Name")
         End Sub
+        Protected Overrides Function NewConnection() As System.Data.SqlClient.SqlConnection
+            Return New System.Data.SqlClient.SqlConnection(My.Settings.MainConnectionString)
+        End Function
     End Class
 
     Public Class PrintFormatObjectsTableAdapter
@@ -26,6 +32,9 @@ Namespace DAL.PrintFormattingAccessTableAdapters
         Public Sub New()
             MyBase.New("PrintFormatObjects", "Preset_ID, GroupName, Name")
         End Sub
+        Protected Overrides Function NewConnection() As System.Data.SqlClient.SqlConnection
+            Return New System.Data.SqlClient.SqlConnection(My.Settings.MainConnectionString)
+        End Function
 
         ''' <summary>The items of one preset.</summary>
         Public Overloads Function GetData(ByVal PresetID As Integer) As PrintFormattingAccess.PrintFormatObjectsDataTable

@@ -13,6 +13,9 @@ Namespace DAL.InvoiceAccessTableAdapters
         Public Sub New()
             MyBase.New("Invoices")
         End Sub
+        Protected Overrides Function NewConnection() As System.Data.SqlClient.SqlConnection
+            Return New System.Data.SqlClient.SqlConnection(My.Settings.MainConnectionString)
+        End Function
 
         ''' <summary>The invoice with that ID (no row when it no longer exists).</summary>
         Public Function GetDataByID(ByVal ID As Integer) As InvoiceAccess.InvoicesDataTable
