@@ -18,6 +18,23 @@ Namespace InspectionHistoryAccessTableAdapters
             Return New System.Data.SqlClient.SqlConnection(My.MySettings.Default.MainConnectionString)
         End Function
 
+        ''' <summary>
+        ''' The panel edits and deletes only "History" entries; an entry whose inspection is still
+        ''' in the database is "Current" (EditHistory, DeleteHistory).
+        ''' </summary>
+        Private Const StatusSQL As String = "SELECT h.[ID], h.[Inspection_ID], h.[Name], h.[ClientName], h.[Contacts], " & _
+            "CASE WHEN EXISTS (SELECT 1 FROM [Inspections] i WHERE i.[ID] = h.[Inspection_ID]) THEN 'Current' ELSE 'History' END AS [Status], " & _
+            "h.[VirtualColumnsXML] FROM [InspectionHistory] h"
+
+        Public Overrides Function GetData() As InspectionHistoryAccess.InspectionHistoryDataTable
+            Return Fill(StatusSQL)
+        End Function
+
+        Public Overrides Function Fill(ByVal Table As InspectionHistoryAccess.InspectionHistoryDataTable) As Integer
+            Table.Clear()
+            Return Fill(Table, StatusSQL)
+        End Function
+
         ''' <summary>Fill always starts from an empty table.</summary>
         Public Property ClearBeforeFill() As Boolean = True
 

@@ -231,7 +231,8 @@ namespace DataDynamics.ActiveReports.Document
             Font s;
             if (!_fonts.TryGetValue(f, out s))
             {
-                s = new Font(f.FontFamily, Math.Max(f.SizeInPoints * K / Dpi, 0.5f), f.Style, GraphicsUnit.Point);
+                // In pixels of g: Mono's printing surface turns a size in points into its units at 96 to the inch.
+                s = new Font(f.FontFamily, Math.Max(f.SizeInPoints * K / 72f, 0.5f), f.Style, GraphicsUnit.Pixel);
                 _fonts[f] = s;
             }
             return s;

@@ -83,16 +83,11 @@ Namespace CommonJobs
                 Letters.LoadByID(ID)
 
                 Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
-                                                                Console.WriteLine("DOC DIALOG")
-                                                                Modal.Find(Of Control)(D, "tbName").Text = "Thank You"
-                                                                Modal.WhenShown("MessageBoxForm", Sub(M)
-                                                                    Console.WriteLine("MSG " & String.Join("|", M.Controls.Cast(Of Control).Select(Function(C) C.Text)))
-                                                                    M.Close()
-                                                                End Sub)
+                                                                Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Thank You"
+                                                                Modal.Find(Of RadioButton)(D, "rbInternal").Checked = True
                                                                 Modal.Find(Of Button)(D, "btnOK").PerformClick()
                                                             End Sub)
                 ClickTool(Manager, "slMain", "toolNew")
-                Console.WriteLine("ROWS " & Letters.Count & " cur=" & (Letters.CurrentRow Is Nothing))
                 Assert.AreEqual("Thank You", CStr(Letters.CurrentRow("Name")))
 
                 Modal.Find(Of Controls.EditBox)(Manager, "ebMain").PlainText = "Thank you for choosing us."

@@ -14,7 +14,8 @@ Namespace CommonJobs
             WhenShown(Function(F) F.GetType().Name = TypeName, Act)
         End Sub
 
-        Private Sub WhenShown(ByVal Fits As Func(Of Form, Boolean), ByVal Act As Action(Of Form))
+        Public Sub WhenShown(ByVal Fits As Func(Of Form, Boolean), ByVal Act As Action(Of Form))
+            StartWatchdog()
             Dim Tick As New Timer With {.Interval = 50}
             AddHandler Tick.Tick, Sub()
                                       Dim Dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.Visible AndAlso Fits(F))
@@ -24,6 +25,27 @@ Namespace CommonJobs
                                       Act(Dlg)
                                   End Sub
             Tick.Start()
+        End Sub
+
+        <ThreadStatic()> Private Watchdog As Timer
+        <ThreadStatic()> Private Seen As Form()
+
+        ''' <summary>
+        ''' A dialog nobody answers (an unexpected message box) would hold the test run: one still
+        ''' open at two checks 15 seconds apart is closed, and the test goes on to fail.
+        ''' </summary>
+        Private Sub StartWatchdog()
+            If Watchdog IsNot Nothing Then Return
+            Watchdog = New Timer With {.Interval = 15000}
+            Seen = New Form() {}
+            AddHandler Watchdog.Tick, Sub()
+                                          Dim Open As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Visible AndAlso F.Modal).ToArray()
+                                          For Each F As Form In Open.Intersect(Seen).ToArray()
+                                              F.Close()
+                                          Next
+                                          Seen = Open
+                                      End Sub
+            Watchdog.Start()
         End Sub
 
         ''' <summary>Mono's file dialog: the file name typed in its name box, then Save/Open.</summary>

@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports C1.Win.C1FlexGrid
 Imports BriroZo.Controls
 
-Namespace Controls
+Namespace BriroZoControlsTests
     ''' <summary>FlexTree holds the print sections and formats (C6): checks pass down and up the tree.</summary>
     <TestFixture()> Public Class FlexTreeTests
 

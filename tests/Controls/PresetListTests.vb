@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 Imports BriroZo.Controls
 
-Namespace Controls
+Namespace BriroZoControlsTests
     ''' <summary>PresetList picks the inspectors, persons present (R3) and contact types (R14).</summary>
     <TestFixture()> Public Class PresetListTests
 

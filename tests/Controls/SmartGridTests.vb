@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 Imports BriroZo.Controls
 
-Namespace Controls
+Namespace BriroZoControlsTests
     ''' <summary>SmartGrid shows the lists of the editors (C4, C5) and moves their rows in place.</summary>
     <TestFixture()> Public Class SmartGridTests
 

@@ -313,6 +313,8 @@ Namespace DataSets
                 Columns.Add(Me.columnKey)
                 Me.columnName = New System.Data.DataColumn("Name", GetType(System.String), Nothing, System.Data.MappingType.Element)
                 Columns.Add(Me.columnName)
+                ' The items' read-only flag, as in LibrariesDataSet (the pictures' view hides it).
+                Columns.Add("ReadOnly", GetType(System.Boolean)).DefaultValue = False
                 ' True makes Key the table's primary key, which Rows.Find needs. UniqueName only
                 ' adds uniqueness.
                 Constraints.Add(New System.Data.UniqueConstraint("PrimaryKey", New System.Data.DataColumn() {Me.columnKey}, True))

@@ -146,7 +146,7 @@ Namespace Objects
          Get
             ' For a Directory of "...\P1" this gives "...\P1\Annotated.mdp". The other three file
             ' names follow the same pattern.
-            Return Me.Directory.FullName & AnnotatedPicture.ANNOT_NAME
+            Return System.IO.Path.Combine(Me.Directory.FullName, AnnotatedPicture.ANNOT_NAME.TrimStart("\"c))
          End Get
       End Property
 
@@ -157,7 +157,7 @@ Namespace Objects
       '===============================================================================
       Public ReadOnly Property CompositeFileName() As String
          Get
-            Return Me.Directory.FullName & AnnotatedPicture.COMPS_NAME
+            Return System.IO.Path.Combine(Me.Directory.FullName, AnnotatedPicture.COMPS_NAME.TrimStart("\"c))
          End Get
       End Property
 
@@ -168,7 +168,7 @@ Namespace Objects
       '===============================================================================
       Public ReadOnly Property OriginalFileName() As String
          Get
-            Return Me.Directory.FullName & AnnotatedPicture.ORIGL_NAME
+            Return System.IO.Path.Combine(Me.Directory.FullName, AnnotatedPicture.ORIGL_NAME.TrimStart("\"c))
          End Get
       End Property
 
@@ -179,7 +179,7 @@ Namespace Objects
       '===============================================================================
       Public ReadOnly Property ThumbnailFileName() As String
          Get
-            Return Me.Directory.FullName & AnnotatedPicture.THUMB_NAME
+            Return System.IO.Path.Combine(Me.Directory.FullName, AnnotatedPicture.THUMB_NAME.TrimStart("\"c))
          End Get
       End Property
 

@@ -103,6 +103,7 @@ Partial Class PrintOptionsDialog
         Me.ftSections.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ftSections.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ftSections.ColumnInfo = "2,0,0,0,0,85,Columns:0{Width:261;AllowSorting:False;Name:""Node"";AllowDragging:Fa" & _
             "lse;AllowResizing:False;Style:""TextAlign:LeftCenter;"";StyleFixed:""TextAlign:Lef" & _
             "tCenter;"";}" & Global.Microsoft.VisualBasic.ChrW(9) & "1{Width:20;AllowSorting:False;Name:""Icon"";Visible:False;AllowDragging:F" & _

@@ -12,7 +12,7 @@ Public Class NarrativeEditDialog
        Optional ByVal ParentForm As Form = Nothing _
        ) As DialogResult
 
-        Return New NarrativeEditDialog(Narrative).Display(ParentForm)
+        Return BriroZo.Utils.UI.Forms.Display(New NarrativeEditDialog(Narrative), ParentForm)
 
     End Function
 

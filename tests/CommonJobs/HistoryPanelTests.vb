@@ -1,0 +1,88 @@
+Imports NUnit.Framework
+Imports DorraNex.Common
+Imports DorraNex.Common.History
+
+Namespace CommonJobs
+    ''' <summary>
+    ''' The inspection history panel (R9) as the Residential program derives it: an entry is
+    ''' created, marked paid and deleted from its tool buttons, and the totals follow.
+    ''' </summary>
+    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class HistoryPanelTests
+
+        Private Class HistoryPanel
+            Inherits MDIPanels.InspectionHistoryBase
+        End Class
+
+        <OneTimeSetUp()> Public Sub SetUp()
+            Modal.UseStandIn()
+            Modal.UseDynamicMenus()
+        End Sub
+
+        Private Shared Sub Click(ByVal Panel As Control, ByVal Button As String)
+            For Each Strip As ToolStrip In All(Of ToolStrip)(Panel)
+                If Strip.Items.ContainsKey(Button) Then
+                    Strip.Items(Button).PerformClick()
+                    Return
+                End If
+            Next
+            Assert.Fail("No tool " & Button)
+        End Sub
+
+        Private Shared Function All(Of T As Control)(ByVal Parent As Control) As IEnumerable(Of T)
+            Return Parent.Controls.OfType(Of T)().Concat(Parent.Controls.Cast(Of Control)().SelectMany(Function(C) All(Of T)(C)))
+        End Function
+
+        Private Shared Function Total(ByVal Panel As Control, ByVal Box As String) As String
+            Return Modal.Find(Of TextBox)(Panel, Box).Text
+        End Function
+
+        <Test()> Public Sub AnEntryIsCreatedPaidAndDeletedWithTheTotals()
+            Dim Client As String = "Client " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, Panel As New HistoryPanel
+                Panel.Dock = DockStyle.Fill
+                Host.Controls.Add(Panel)
+                Host.Show()
+                ' The panel's client filter keeps this test's entries alone in view.
+                Modal.Find(Of TextBox)(Panel, "tbClientName").Text = Client
+
+                ' The run-time's InputBox is a plain Form.
+                Modal.WhenShown(Function(F) F.GetType() Is GetType(Form), Sub(F)
+                                                  All(Of TextBox)(F).First().Text = "Elm Street"
+                                                  F.AcceptButton.PerformClick()
+                                              End Sub)
+                Modal.WhenShown(Of InspectionHistoryInfoDialog)(Sub(D)
+                                                                   Modal.Find(Of TextBox)(D, "tbClientName").Text = Client
+                                                                   Modal.Find(Of TextBox)(D, "tbTaxedAmount").Text = "100"
+                                                                   Modal.Find(Of TextBox)(D, "tbUntaxedAmount").Text = "20"
+                                                                   Modal.Find(Of TextBox)(D, "tbTaxRate").Text = "0.08"
+                                                                   Modal.Find(Of Controls.DistanceBox)(D, "dbDistance").Distance = 12.0F
+                                                                   Modal.WhenShown("MessageBoxForm", Sub(M) M.Close())
+                                                                   Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                               End Sub)
+                Click(Panel, "tsbtnNewHistory")
+                Assert.AreEqual(FormatCurrency(120D), Total(Panel, "tbTotalFeesOutstanding"))
+                Assert.AreEqual(FormatCurrency(8D), Total(Panel, "tbTotalTaxesOutstanding"))
+                Assert.AreEqual(FormatCurrency(0D), Total(Panel, "tbTotalPaid"))
+                Assert.AreEqual(FormatCurrency(128D), Total(Panel, "tbTotalFeesAndTaxes"))
+                Assert.AreEqual("12.00", Total(Panel, "tbTotalDistance"))
+
+                Modal.WhenShown(Of InspectionHistoryInfoDialog)(Sub(D)
+                                                                   Modal.Find(Of CheckBox)(D, "cbInvoicePaid").Checked = True
+                                                                   Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                               End Sub)
+                Click(Panel, "tsbtnEditHistory")
+                Assert.AreEqual(FormatCurrency(128D), Total(Panel, "tbTotalPaid"))
+                Assert.AreEqual(FormatCurrency(0D), Total(Panel, "tbTotalOutstanding"))
+
+                Modal.WhenShown(Of Forms.ConfirmDeleteDialog)(Sub(D)
+                                                                  Modal.WhenShown("MessageBoxForm", Sub(M) M.Close())
+                                                                  Modal.Find(Of Button)(D, "btnDelete").PerformClick()
+                                                              End Sub)
+                Click(Panel, "tsbtnDeleteHistory")
+                Assert.AreEqual(0, Modal.Find(Of DataGridView)(Panel, "dgvInspectionHistory").Rows.Count)
+                Assert.AreEqual(FormatCurrency(0D), Total(Panel, "tbTotalFeesAndTaxes"))
+            End Using
+        End Sub
+
+    End Class
+End Namespace

@@ -1,0 +1,119 @@
+Imports NUnit.Framework
+Imports DorraNex.Common.Invoicing.DAL
+Imports DorraNex.Residential.DAL
+Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
+
+Namespace Residential
+    ''' <summary>
+    ''' Residential jobs on the IVR5 database (the SQL Server stand-in): the company info check of
+    ''' the start (R1), a library narrative added through its dialog (R7), the printed invoice (R12).
+    ''' </summary>
+    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ResidentialJobsTests
+
+        <OneTimeSetUp()> Public Sub SetUp()
+            Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+            BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+            ' The editors' text boxes need the mouse menus, which the program sets up at its start.
+            Dim Menus As String = Nothing
+            Try
+                BriroZo.DynamicMenus.DynamicMenuData.InitializeDynamicMenus(Function() Menus, Sub(XML As String) Menus = XML)
+            Catch ex As Exception
+                ' Already set by an earlier fixture in this process.
+            End Try
+            ' As Globals.InitializeResidential does at the start: new invoices read the default tax rate from the options.
+            DorraNex.Residential.Options.ProgramOptions.Initialize(New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), "ProgramOptions_" & Guid.NewGuid().ToString("N") & ".xml")))
+        End Sub
+
+        ''' <summary>
+        ''' R1: the start's company info dialog offers Save only once both Contact and Company are
+        ''' filled in, whichever is typed first.
+        ''' </summary>
+        <Test()> Public Sub CompanyInfoCanBeSavedOnceContactAndCompanyAreFilled()
+            Dim States As New List(Of Boolean)
+            WhenShown(Of DorraNex.Common.Forms.CompanyInfoDialog)(
+                Sub(D)
+                    Dim Contact As Control = Find(Of Control)(D, "tbName")
+                    Dim Company As Control = Find(Of Control)(D, "tbCompany")
+                    Dim Save As Button = Find(Of Button)(D, "btnOK")
+                    Contact.Text = String.Empty
+                    Company.Text = String.Empty
+                    States.Add(Save.Enabled)
+                    Contact.Text = "Jane Doe"
+                    States.Add(Save.Enabled)
+                    Company.Text = "Acme Inspect"
+                    States.Add(Save.Enabled)
+                    Find(Of Button)(D, "btnCancel").PerformClick()
+                End Sub)
+            DorraNex.Common.Forms.CompanyInfoDialog.Display(3)
+            Assert.AreEqual(New Boolean() {False, False, True}, States.ToArray())
+        End Sub
+
+        ''' <summary>
+        ''' R7: the library editor's New narrative hands a new row of the component's narratives to
+        ''' NarrativeEditDialog; Save writes the type and summary into it, and a blank full text
+        ''' takes the summary.
+        ''' </summary>
+        <Test()> Public Sub ANewLibraryNarrativeIsWrittenByItsDialog()
+            Dim LibraryID, SectionID, CategoryID, ComponentID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
+            Call New LibraryCategoriesTableAdapter().Insert(CategoryID, SectionID.Value, "Shingles", Nothing, Nothing)
+            Call New LibraryComponentsTableAdapter().Insert(ComponentID, CategoryID.Value, "Condition", Nothing, Nothing)
+            Dim Narratives As New LibraryAccess.LibraryNarrativesCollection
+            Narratives.LoadByID(ComponentID)
+            Dim Row As LibraryAccess.LibraryNarrativesRow = CType(Narratives.CreateNewRow(), LibraryAccess.LibraryNarrativesRow)
+
+            WhenShown(Of DorraNex.Common.Forms.NarrativeEditDialog)(
+                Sub(D)
+                    Dim Editor As DorraNex.Common.Controls.NarrativeEditor = Find(Of DorraNex.Common.Controls.NarrativeEditor)(D, "neMain")
+                    Editor.NarrativeType = "Defective"
+                    Editor.Summary = "Worn shingles"
+                    Find(Of Button)(D, "btnSave").PerformClick()
+                End Sub)
+            Assert.AreEqual(DialogResult.OK, DorraNex.Common.Forms.NarrativeEditDialog.Display(Row, Nothing))
+            Assert.AreEqual("Defective", Row.NarrativeType)
+            Assert.AreEqual("Worn shingles", Row.Summary)
+            Assert.AreEqual(ComponentID.Value, Row.Parent_ID)
+        End Sub
+
+        ''' <summary>
+        ''' R12: the printed invoice lists the selected line items only, each with quantity times
+        ''' cost, under the company header.
+        ''' </summary>
+        <Test()> Public Sub ThePrintedInvoiceListsTheSelectedLineItems()
+            Dim Invoices As New InvoiceAccess.InvoicesCollection(True)
+            Dim Invoice As InvoiceAccess.InvoicesRow = CType(Invoices.CreateNewRow(), InvoiceAccess.InvoicesRow)
+            Invoice.InvoiceNumber = "INV-7"
+            Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 2, "Inspection visit", 150D, True, True, Nothing)
+            Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 1, "Radon test", 50D, False, True, Nothing)
+            Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 3, "Pool check", 20D, True, False, Nothing)
+
+            Dim Header As New DorraNex.Residential.Printing.Overlays.CompanyInfoHeader(Nothing)
+            Dim Report As New DorraNex.Residential.Printing.Reports.InvoiceReport(Nothing, Header, Nothing, Invoice)
+            Report.Run()
+
+            Assert.GreaterOrEqual(Report.Document.Pages.Count, 1)
+            Dim Amounts As Dictionary(Of String, Decimal) = Report.LineItems.Select().ToDictionary(Function(R) CStr(R("Description")), Function(R) CDec(R("Amount")))
+            Assert.AreEqual(300D, Amounts("Inspection visit"))
+            Assert.AreEqual(50D, Amounts("Radon test"))
+            Assert.IsFalse(Amounts.ContainsKey("Pool check"))
+        End Sub
+
+        ''' <summary>Runs Act on the dialog of type T once the code under test shows it modally.</summary>
+        Private Shared Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))
+            Dim Tick As New Timer With {.Interval = 50}
+            AddHandler Tick.Tick, Sub()
+                                      Dim Dlg As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
+                                      If Dlg Is Nothing Then Return
+                                      Tick.Dispose()
+                                      Act(Dlg)
+                                  End Sub
+            Tick.Start()
+        End Sub
+
+        Private Shared Function Find(Of C As Control)(ByVal Parent As Control, ByVal Name As String) As C
+            Return DirectCast(Parent.Controls.Find(Name, True)(0), C)
+        End Function
+
+    End Class
+End Namespace
