@@ -184,10 +184,10 @@ Namespace Forms.InspectionForms
                     ' Levels load top-down with the source's own ancestors, so the lists start on
                     ' the item's current location. Only levels above the source level are loaded,
                     ' matching the lists made visible in InitUI.
-                    cxInspections.LoadByID(.Inspection_ID, True)
-                    If Me.SourceLevel > HeirarchyLevelEnum.Section Then cxSections.LoadByID(.InspectionSection_ID, True)
-                    If Me.SourceLevel > HeirarchyLevelEnum.Category Then cxCategories.LoadByID(.InspectionCategory_ID, True)
-                    If Me.SourceLevel > HeirarchyLevelEnum.Component Then cxComponents.LoadByID(.InspectionComponent_ID, True)
+                    cxInspections.LoadByID(.Inspection_ID, IDTypeEnum.Sibling, True)
+                    If Me.SourceLevel > HeirarchyLevelEnum.Section Then cxSections.LoadByID(.InspectionSection_ID, IDTypeEnum.Sibling, True)
+                    If Me.SourceLevel > HeirarchyLevelEnum.Category Then cxCategories.LoadByID(.InspectionCategory_ID, IDTypeEnum.Sibling, True)
+                    If Me.SourceLevel > HeirarchyLevelEnum.Component Then cxComponents.LoadByID(.InspectionComponent_ID, IDTypeEnum.Sibling, True)
                 End With
                 cgChildren.CheckItems(BriroZo.Enums.CheckModeEnum.ParentFilter)
             End If

@@ -109,10 +109,10 @@ Public Class LibraryMoveCopy
             ' Loads top-down, only as deep as the target level. Each CurrentIDChanged handler
             ' reloads the next level by parent ID, so loading a parent after its child could
             ' replace the child's list.
-            cxLibraries.LoadByID(.Library_ID)
-            If SourceLevel > HeirarchyLevelEnum.Section Then cxSections.LoadByID(.LibrarySection_ID)
-            If SourceLevel > HeirarchyLevelEnum.Category Then cxCategories.LoadByID(.LibraryCategory_ID)
-            If SourceLevel > HeirarchyLevelEnum.ComponentLevel Then cxComponents.LoadByID(.LibraryComponent_ID)
+            cxLibraries.LoadByID(.Library_ID, IDTypeEnum.Sibling)
+            If SourceLevel > HeirarchyLevelEnum.Section Then cxSections.LoadByID(.LibrarySection_ID, IDTypeEnum.Sibling)
+            If SourceLevel > HeirarchyLevelEnum.Category Then cxCategories.LoadByID(.LibraryCategory_ID, IDTypeEnum.Sibling)
+            If SourceLevel > HeirarchyLevelEnum.ComponentLevel Then cxComponents.LoadByID(.LibraryComponent_ID, IDTypeEnum.Sibling)
         End With
         cgChildren.CheckItems(CheckModeEnum.ParentFilter)
     End Sub
