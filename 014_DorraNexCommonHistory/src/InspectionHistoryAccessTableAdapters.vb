@@ -67,12 +67,14 @@ Namespace InspectionHistoryAccessTableAdapters
         ''' within StartDate..EndDate. Returns the number of rows kept.
         ''' </summary>
         Public Function FillByFilter(ByVal Table As InspectionHistoryAccess.InspectionHistoryDataTable, ByVal Name As String, ByVal City As String, ByVal State As String, ByVal Zip As String, ByVal ClientName As String, ByVal Contact As String, ByVal Inspector As String, ByVal StartDate As Date?, ByVal EndDate As Date?) As Integer
-            Fill(Table)
-            For Each Row As InspectionHistoryAccess.InspectionHistoryRow In Table.Select()
-                If Not (IsEqual(Row, "Name", Name) AndAlso IsEqual(Row, "AddressCity", City) AndAlso IsEqual(Row, "AddressState", State) AndAlso IsEqual(Row, "AddressZip", Zip) _
+            ' The entries are chosen from a table of their own: a grid bound to Table (the history
+            ' panel's) sees only the rows kept arrive, not each of the others leave.
+            Table.Clear()
+            For Each Row As InspectionHistoryAccess.InspectionHistoryRow In GetData().Rows
+                If IsEqual(Row, "Name", Name) AndAlso IsEqual(Row, "AddressCity", City) AndAlso IsEqual(Row, "AddressState", State) AndAlso IsEqual(Row, "AddressZip", Zip) _
                         AndAlso Contains(Row, "ClientName", ClientName) AndAlso Contains(Row, "Contacts", Contact) AndAlso Contains(Row, "Inspectors", Inspector) _
-                        AndAlso InRange(Row, StartDate, EndDate)) Then
-                    Table.Rows.Remove(Row)
+                        AndAlso InRange(Row, StartDate, EndDate) Then
+                    Table.ImportRow(Row)
                 End If
             Next
             Return Table.Rows.Count

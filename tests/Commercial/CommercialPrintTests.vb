@@ -1,5 +1,7 @@
 Imports System.IO
 Imports NUnit.Framework
+Imports DataDynamics.ActiveReports.Document
+Imports DorraNex.Commercial.Printing.Objects
 Imports CommercialDataSets = DorraNex.Commercial.DataSets
 
 Namespace Commercial
@@ -14,23 +16,7 @@ Namespace Commercial
         <Test()> Public Sub TheBuildingDataHoldsTheSelectedNarrativesWithTheirCosts()
             Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComPrint_" & Guid.NewGuid().ToString("N")))
             Try
-                ' One unit, one item at each level below it, two narratives.
-                Dim Dir As String = Temp.FullName
-                WriteItems(New CommercialDataSets.UnitsDataSet, Path.Combine(Dir, "units.order"), "Unit A")
-                Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.DivisionsDataSet, Path.Combine(Dir, "Divisions.order"), "Exterior")
-                Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.SectionsDataSet, Path.Combine(Dir, "Sections.order"), "Roofing")
-                Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.CategoriesDataSet, Path.Combine(Dir, "Categories.order"), "Roof")
-                Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.ComponentsDataSet, Path.Combine(Dir, "Components.order"), "Membrane")
-                Dir = Path.Combine(Dir, "001")
-                Dim Narratives As New CommercialDataSets.NarrativesDataSet
-                With Narratives.Tables(0)
-                    .Rows.Add(NewNarrative(.NewRow, "001", "Roof membrane is torn", True, 250.0F, 4))
-                    .Rows.Add(NewNarrative(.NewRow, "002", "Gutters are clean", False, 10.0F, 1))
-                End With
-                Directory.CreateDirectory(Dir)
-                Narratives.WriteXml(Path.Combine(Dir, "Narratives.order"))
-
-                Dim Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Main Building", 2, New FileInfo(Path.Combine(Temp.FullName, "units.order")), 0)
+                Dim Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Main Building", 2, WriteUnit(Temp), 0)
 
                 Assert.AreEqual(1, Data.Narratives.Rows.Count)
                 With Data.Narratives(0)
@@ -45,6 +31,71 @@ Namespace Commercial
                 If Temp.Exists Then Temp.Delete(True)
             End Try
         End Sub
+
+        ''' <summary>
+        ''' C6/F1: as InspectionFullReport assembles it, a building's totals run into the Summary of
+        ''' Estimates, whose pages are numbered by the common footer, each carries the demo stamp, and
+        ''' the document exports to a PDF of as many pages.
+        ''' </summary>
+        <Test()> Public Sub TheSummaryOfEstimatesRunsToNumberedStampedPagesAndAPdf()
+            Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComPrint_" & Guid.NewGuid().ToString("N")))
+            Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+            Try
+                Dim Totals As New Global.DorraNex.Commercial.Printing.DataSets.BuildingReportDataSet
+                Using Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Main Building", 1, WriteUnit(Temp), 0)
+                    Totals.Merge(Data)
+                End Using
+                Dim Footer As New Global.DorraNex.Commercial.Printing.Overlays.CommonFooter()
+                Using Doc As New BriroZo.ActiveReports.Documents.EnhancedDocument(), R As New Global.DorraNex.Commercial.Printing.Reports.SiteEstimatesReport(Nothing, Footer, Totals.EstimatesByUnit)
+                    R.Run(True)
+                    Doc.AppendDocument(R.Document)
+                    Global.DorraNex.Commercial.Printing.Overlays.OverlayHelper.StampPageNos(Footer, Doc, Doc.Pages.Count)
+                    Global.DorraNex.Commercial.Printing.Overlays.OverlayHelper.StampSampleMessage(Doc)
+
+                    Dim Texts As String() = Doc.Pages.Cast(Of Page)().Select(Function(P) String.Join(" ", P.DrawItems.OfType(Of TextItem)().Select(Function(T) T.Text))).ToArray()
+                    StringAssert.Contains("Main Building", Texts(0))
+                    StringAssert.Contains("Unit A", Texts(0))
+                    StringAssert.Contains(String.Format("Page {0} of {0}", Texts.Length), Texts(Texts.Length - 1))
+                    For Each T As String In Texts
+                        StringAssert.Contains(Global.DorraNex.Residential.Printing.Overlays.SampleStamp.StampText, T)
+                    Next
+
+                    BriroZo.ActiveReports.Exporters.PDFExporter.Export(Doc, FileName)
+                    Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                        Assert.AreEqual(Texts.Length, Pdf.PageCount)
+                    End Using
+                End Using
+            Finally
+                If Temp.Exists Then Temp.Delete(True)
+                File.Delete(FileName)
+            End Try
+        End Sub
+
+        ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
+        <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
+            For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))
+                Assert.AreEqual(Name = "BinderCoverPage" OrElse Name = "ReportCoverPage", PrintOptions.GetLockedStatus(Name), Name)
+            Next
+        End Sub
+
+        ''' <summary>One unit, one item at each level below it, two narratives (one selected); returns the units file.</summary>
+        Private Shared Function WriteUnit(ByVal Temp As DirectoryInfo) As FileInfo
+            Dim Dir As String = Temp.FullName
+            WriteItems(New CommercialDataSets.UnitsDataSet, Path.Combine(Dir, "units.order"), "Unit A")
+            Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.DivisionsDataSet, Path.Combine(Dir, "Divisions.order"), "Exterior")
+            Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.SectionsDataSet, Path.Combine(Dir, "Sections.order"), "Roofing")
+            Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.CategoriesDataSet, Path.Combine(Dir, "Categories.order"), "Roof")
+            Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.ComponentsDataSet, Path.Combine(Dir, "Components.order"), "Membrane")
+            Dir = Path.Combine(Dir, "001")
+            Dim Narratives As New CommercialDataSets.NarrativesDataSet
+            With Narratives.Tables(0)
+                .Rows.Add(NewNarrative(.NewRow, "001", "Roof membrane is torn", True, 250.0F, 4))
+                .Rows.Add(NewNarrative(.NewRow, "002", "Gutters are clean", False, 10.0F, 1))
+            End With
+            Directory.CreateDirectory(Dir)
+            Narratives.WriteXml(Path.Combine(Dir, "Narratives.order"))
+            Return New FileInfo(Path.Combine(Temp.FullName, "units.order"))
+        End Function
 
         Private Shared Sub WriteItems(ByVal Items As DataSet, ByVal FileName As String, ByVal Name As String)
             Directory.CreateDirectory(Path.GetDirectoryName(FileName))
