@@ -118,11 +118,12 @@ Public Class VirtualColumnManager
 
     Private Sub Table_RowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
 
-        ' Only newly added rows are synced here. A row without XML gets its XML built from its
-        ' columns; otherwise its columns are filled from the XML it came with.
+        ' Only newly added rows are synced here. A row without XML (null, or blank as a typed
+        ' table's empty default leaves it) gets its XML built from its columns; otherwise its
+        ' columns are filled from the XML it came with.
         If Not e.Action = DataRowAction.Add Then Exit Sub
 
-        If e.Row.Item(Me.XMLDataCol) Is DBNull.Value Then
+        If SafeString(e.Row.Item(Me.XMLDataCol)) Is Nothing Then
 
             Me.UpdateXMLDataCol(e.Row)
 

@@ -988,6 +988,15 @@ Public Class SmartList
         UpdateUI()
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid shows blank cells for a table that the collection takes after it was bound, and
+    ''' for rows added to it later, so the grid is bound to the collection again.
+    ''' </summary>
+    Private Sub _Items_DataSourceChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _Items.DataSourceChanged
+        DataGridView.DataSource = Nothing
+        DataGridView.DataSource = _Items
+    End Sub
+
     Private Sub DataReset(ByVal sender As Object, ByVal e As DAL.Collections.IVCollectionBase.DataChangedEventArgs) Handles _Items.DataChanged
         ' A DataChanged refreshes the toolbar only when it is a Reset or while CurrentIDChanged is
         ' suppressed. Other data changes leave button states as they were.
