@@ -132,10 +132,12 @@ namespace DataDynamics.ActiveReports.Document
                     Page p = _pages[current];
                     GraphicsState st = e.Graphics.Save();
                     e.Graphics.PageUnit = GraphicsUnit.Pixel;
-                    // Mono's PostScript printing surface works in points whatever its unit and resolution say.
+                    // Mono's PostScript printing surface places text in points whatever its unit and resolution say,
+                    // but lines, boxes and pictures in its device pixels (DpiX to the inch): each kind is drawn at its scale.
                     bool mono = Type.GetType("Mono.Runtime") != null;
-                    float k = mono ? 72f : e.Graphics.DpiX;
-                    p.DrawPixels(e.Graphics, k, -e.PageSettings.HardMarginX / 100f * k, -e.PageSettings.HardMarginY / 100f * k, mono ? 72f : e.Graphics.DpiY);
+                    float k = mono ? 72f : e.Graphics.DpiX, kd = e.Graphics.DpiX;
+                    if (mono) p.DrawPixels(e.Graphics, kd, -e.PageSettings.HardMarginX / 100f * kd, -e.PageSettings.HardMarginY / 100f * kd, 72f, false);
+                    p.DrawPixels(e.Graphics, k, -e.PageSettings.HardMarginX / 100f * k, -e.PageSettings.HardMarginY / 100f * k, mono ? 72f : e.Graphics.DpiY, mono ? (bool?)true : null);
                     e.Graphics.Restore(st);
                     current++;
                     e.HasMorePages = current <= to;
@@ -209,11 +211,12 @@ namespace DataDynamics.ActiveReports.Document
         /// <summary>Paints the page with k pixels to the inch, its corner at (x, y).</summary>
         internal void DrawPixels(Graphics g, float k, float x, float y) { DrawPixels(g, k, x, y, g.DpiY); }
 
-        internal void DrawPixels(Graphics g, float k, float x, float y, float dpi)
+        internal void DrawPixels(Graphics g, float k, float x, float y, float dpi, bool? text = null)
         {
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             Scaler sc = new Scaler { K = k, X = x, Y = y, Dpi = dpi, Clip = !g.VisibleClipBounds.IsEmpty };
-            foreach (PageItem item in Items) item.Draw(g, sc);
+            // text: null draws every item, true or false only the text items or only the others.
+            foreach (PageItem item in Items) if (text == null || text == item is TextItem) item.Draw(g, sc);
         }
     }
 

@@ -81,7 +81,7 @@ Namespace Commercial
         ''' <summary>One unit, one item at each level below it, two narratives (one selected); returns the units file.</summary>
         Private Shared Function WriteUnit(ByVal Temp As DirectoryInfo) As FileInfo
             Dim Dir As String = Temp.FullName
-            WriteItems(New CommercialDataSets.UnitsDataSet, Path.Combine(Dir, "units.order"), "Unit A")
+            WriteItems(New CommercialDataSets.UnitsDataSet, Path.Combine(Dir, "Units.order"), "Unit A")
             Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.DivisionsDataSet, Path.Combine(Dir, "Divisions.order"), "Exterior")
             Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.SectionsDataSet, Path.Combine(Dir, "Sections.order"), "Roofing")
             Dir = Path.Combine(Dir, "001") : WriteItems(New CommercialDataSets.CategoriesDataSet, Path.Combine(Dir, "Categories.order"), "Roof")
@@ -94,7 +94,7 @@ Namespace Commercial
             End With
             Directory.CreateDirectory(Dir)
             Narratives.WriteXml(Path.Combine(Dir, "Narratives.order"))
-            Return New FileInfo(Path.Combine(Temp.FullName, "units.order"))
+            Return New FileInfo(Path.Combine(Temp.FullName, "Units.order"))
         End Function
 
         Private Shared Sub WriteItems(ByVal Items As DataSet, ByVal FileName As String, ByVal Name As String)

@@ -43,7 +43,9 @@ Public Class ReportViewer
         toolPrint = New ToolStripButton("Print")
         toolPrint.Enabled = Document.Pages.Count > 0
         toolClose = New ToolStripButton("Close")
-        Dim Tools As New ToolStrip(New ToolStripItem() {toolPrint, toolClose})
+        ' Items handed to Mono's ToolStrip constructor are never drawn; added afterwards they are.
+        Dim Tools As New ToolStrip()
+        Tools.Items.AddRange(New ToolStripItem() {toolPrint, toolClose})
         Tools.Dock = DockStyle.Top
 
         Me.Controls.Add(pnlPages)

@@ -46,7 +46,7 @@ Public Class BuildingsParser
 
     Public Sub New()
         Me.dsItems = New DataSets.BuildingsDataSet
-        ChildOrderFileShortName = "units.order"
+        ChildOrderFileShortName = "Units.order"
     End Sub
 
     Public Overrides Function LoadRows(ByVal DataFile As FileInfo, ByVal TableName As String) As System.Data.DataRowCollection
