@@ -28,6 +28,11 @@ Namespace Commercial
                 Dim LibraryDir As DirectoryInfo = Temp.CreateSubdirectory("Library")
                 Restore(New BriroZo.Zip.Restore(LibraryDir, Path.Combine(Temp.FullName, Key & ".backup")), True)
                 Assert.IsTrue(File.Exists(Path.Combine(LibraryDir.FullName, "Scope.rtf")))
+                ' A library keeps its divisions under Items (Library.Initialize, DivisionsCollection),
+                ' where new inspections copy them from (C2, C4).
+                Dim Divisions As New Global.DorraNex.Commercial.DataSets.DivisionsDataSet
+                Divisions.ReadXml(Path.Combine(LibraryDir.FullName, "Items/Divisions.order"))
+                Assert.AreEqual(2, Divisions.Tables(0).Rows.Count)
             Finally
                 Temp.Delete(True)
             End Try

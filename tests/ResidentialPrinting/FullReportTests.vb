@@ -125,6 +125,50 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>R10: the report goes to the printer (here to a PostScript file), one printed page per page.</summary>
+        <Test()> Public Sub FullReportPrintsEveryPageToAFile()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.Narratives, PrintSectionTypeEnum.AddendumPictures)
+            Using Report As New FullReport(Options)
+                Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ps")
+                Try
+                    Report.Printer.PrintToFile = True
+                    Report.Printer.PrintFileName = FileName
+                    Assert.IsTrue(Report.Print(False, False, False))
+                    Dim PS As String = File.ReadAllText(FileName)
+                    StringAssert.StartsWith("%!PS", PS)
+                    Assert.AreEqual(Report.Pages.Count, System.Text.RegularExpressions.Regex.Matches(PS, "^%%Page: ", System.Text.RegularExpressions.RegexOptions.Multiline).Count)
+                Finally
+                    File.Delete(FileName)
+                End Try
+            End Using
+        End Sub
+
+        ''' <summary>R10 preview: the viewer shows one picture per page, with its Print and Close buttons on its strip (drawn only when the strip owns them).</summary>
+        <Test()> Public Sub PreviewShowsEveryPage()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.Narratives)
+            Using Report As New FullReport(Options)
+                Dim Pictures As Integer = -1, Buttons As String() = Nothing
+                Dim Check As EventHandler = Sub(s, e)
+                                                Dim Viewer As Form = Application.OpenForms.OfType(Of DorraNex.Common.Printing.Forms.ReportViewer)().FirstOrDefault()
+                                                If Viewer Is Nothing OrElse Not Viewer.Visible Then Return
+                                                Pictures = Viewer.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of PictureBox)().Count()
+                                                Dim Strip As ToolStrip = Viewer.Controls.OfType(Of ToolStrip)().Single()
+                                                Buttons = Strip.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Owner Is Strip).Select(Function(i) i.Text).ToArray()
+                                                Viewer.Close()
+                                            End Sub
+                AddHandler Application.Idle, Check
+                Try
+                    DorraNex.Common.Printing.Forms.ReportViewer.Display(Report, Nothing)
+                Finally
+                    RemoveHandler Application.Idle, Check
+                End Try
+                Assert.AreEqual(Report.Pages.Count, Pictures)
+                Assert.AreEqual(New String() {"Print", "Close"}, Buttons)
+            End Using
+        End Sub
+
         ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary.</summary>
         <Test()> Public Sub SummaryLeavesOutTypesNotMarkedForIt()
             Dim Options As New PrintOptions(LoadInspection())

@@ -26,6 +26,9 @@ Public Class ContactSelector
     End Sub
 
     Private Sub Contacts_DataSourceChanged(ByVal Sender As Object, ByVal E As EventArgs) Handles Contacts.DataSourceChanged
+        ' Mono's grid keeps blank cells for a table set after it was bound, so it is bound again.
+        grdContacts.DataSource = Nothing
+        grdContacts.DataSource = Contacts
         ' Update and Delete read SelectedRows(0), so they stay disabled while the list is empty.
         Dim CanModify As Boolean = (Contacts.Count > 0)
         btnUpdate.Enabled = CanModify

@@ -457,7 +457,7 @@ Namespace Controls
         With Me.rtbMain
             ' Disabling the control erases its content rather than just greying it out. Enabling
             ' it again does not bring the text back.
-            If Not Me.Enabled Then
+            If Not Me.Enabled AndAlso (Me.FindForm() Is Nothing OrElse Me.FindForm().Enabled) Then
                 .Text = String.Empty
                 .BackColor = System.Drawing.SystemColors.Control
             Else

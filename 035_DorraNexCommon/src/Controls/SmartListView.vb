@@ -109,15 +109,15 @@ Public Class SmartListView
         ' Configure view
         ' -----------------------
         With slThis.DataGridView
-            ' Rows grow to fit tall or wrapped content but never shrink below the 18 pixel
-            ' template height.
+            ' Rows grow to fit tall or wrapped content but never shrink below the 19 pixel
+            ' template height (Mono draws no text in a bordered first row of 18 pixels).
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
             ' Turned off so that binding a data source adds no columns beyond those set up here
             ' and in subclasses.
             .AutoGenerateColumns = False
             .ColumnHeadersVisible = False
             With .RowTemplate
-                .MinimumHeight = 18
+                .MinimumHeight = 19
                 .DefaultCellStyle.Padding = New Padding(0)
             End With
             With .Columns

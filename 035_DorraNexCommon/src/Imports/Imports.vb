@@ -5,7 +5,7 @@ Namespace [Imports]
     ''' <summary>
     ''' Base of the R3/R4 importers (realtors, libraries). One shared log file and one tally of
     ''' results per run: the select dialog opens the log, runs an importer per checked item, closes
-    ''' the log and reads ImportResults.
+    ''' the log and reads ImportResults; each item an importer reports counts as imported.
     ''' </summary>
     Public MustInherit Class ImporterBase
 
@@ -39,6 +39,7 @@ Namespace [Imports]
         End Sub
 
         Protected Sub RaiseEventItemImported(ByVal Sender As Object, ByVal E As EventArgs)
+            ImportResults.numImported += 1
             RaiseEvent ItemImported(Sender, E)
         End Sub
 

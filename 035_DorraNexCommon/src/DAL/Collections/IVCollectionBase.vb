@@ -140,7 +140,8 @@ Namespace DAL.Collections
         ''' </summary>
         Public Property CurrentRow() As DataRow
             Get
-                If Current Is Nothing Then
+                ' Under Mono the position is still -1 while a new table is being bound.
+                If Position < 0 OrElse Current Is Nothing Then
                     Return Nothing
                 Else
                     ' With a DataTable source, Current is a DataRowView; .Row is resolved
