@@ -66,6 +66,9 @@ Public Class EnhancedRichTextBox
     End Property
 
     Private Sub rtbMain_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rtbMain.TextChanged
+        ' An edit made in the box (typing, pasting, the format buttons) marks it changed; text
+        ' loaded from code does not.
+        If rtbMain.Focused Then rtbMain.DirtyManager.IsDirty = True
         OnTextChanged(e)
     End Sub
 

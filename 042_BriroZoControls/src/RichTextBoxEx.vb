@@ -125,8 +125,9 @@ Public Class RichTextBoxEx
     Protected Overrides Sub OnEnabledChanged(ByVal e As System.EventArgs)
         ' the time when we need to clear the text property
         MyBase.OnEnabledChanged(e)
-        ' Disabling clears the text, and enabling again does not restore it.
-        If Not Enabled Then Me.Text = String.Empty
+        ' Disabling clears the text, and enabling again does not restore it. Mono disables the
+        ' controls of a form while a modal dialog is open: that leaves the text alone.
+        If Not Enabled AndAlso (FindForm() Is Nothing OrElse FindForm().Enabled) Then Me.Text = String.Empty
     End Sub
 #End Region
 

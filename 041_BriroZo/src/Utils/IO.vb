@@ -51,8 +51,8 @@ Public Class [IO]
         If (DI1 Is Nothing) Or (DI2 Is Nothing) Then Return False
 
         ' Lower-cased and given a trailing slash before comparing, so "C:\Data" and "c:\data\"
-        ' count as equal.
-        Return Utils.IO.FixPath(DI1.FullName.ToLower) = Utils.IO.FixPath(DI2.FullName.ToLower)
+        ' count as equal; Mono's "/" ending is dropped first.
+        Return Utils.IO.FixPath(DI1.FullName.ToLower.TrimEnd("/"c)) = Utils.IO.FixPath(DI2.FullName.ToLower.TrimEnd("/"c))
 
     End Function
 
