@@ -99,5 +99,28 @@ Namespace Common2
             End Try
         End Sub
 
+        ''' <summary>
+        ''' Commercial narratives keep their text in a column other than Name: the list shows the
+        ''' columns the table's settings mark as shown (hidden = FALSE).
+        ''' </summary>
+        <Test()> Public Sub ListShowsTheColumnsTheSettingsMarkAsShown()
+            Dim Dir As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+            Try
+                Using Host As New Form, List As New SmartList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    Dim Rooms As OwnerAddedItems = TwoRooms(Dir)
+                    Rooms.DataTable.Columns("Name").ExtendedProperties("hidden") = "True"
+                    Rooms.DataTable.Columns("Key").ExtendedProperties("hidden") = "false"
+                    List.Items = Rooms
+                    Dim Grid As DataGridView = List.DataGridView
+                    Assert.AreEqual(New String() {"Key"}, Grid.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.DataPropertyName).ToArray())
+                    Assert.AreEqual("002", Grid.Rows(1).Cells(0).FormattedValue)
+                End Using
+            Finally
+                Dir.Delete(True)
+            End Try
+        End Sub
+
     End Class
 End Namespace

@@ -334,6 +334,7 @@ Partial Public Class InspectionEditor
         ' The cover image is saved immediately, without going through the dirty-state flow.
         Inspection.CoverImage = img
         IVCollectionBase.SaveItem(Inspection)
+        CoverPicturePreview.Set(Inspection.Name, Inspection.InspectionAddress.ToString, Inspection.CoverImage)
 
     End Sub
 
@@ -498,7 +499,7 @@ Partial Public Class InspectionEditor
             Return
         Else
             Inspection.Notes = ebNotes.RichText
-            Globals.MainInspectionsCollection.Save()
+            IVCollectionBase.SaveItem(Inspection)
         End If
     End Sub
 

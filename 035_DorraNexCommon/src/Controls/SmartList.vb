@@ -239,6 +239,7 @@ Public Class SmartList
             If _ItemsCollection Is Nothing Then
                 Me.DataGridView.DataSource = _Items
             Else
+                ShowVisibleColumns(_ItemsCollection.DataTable)
                 Me.DataGridView.DataSource = _ItemsCollection.DataTable
                 If _ItemsCollection.Count > 0 Then SelectedDataRowIndex = 0
             End If
@@ -246,6 +247,22 @@ Public Class SmartList
             UpdateUI()
         End Set
     End Property
+
+    ''' <summary>
+    ''' A file-based table marks the columns it shows with a "hidden" extended property of FALSE
+    ''' (its column settings, as 042 SmartGrid.FormatFromSchema reads them); those columns replace
+    ''' the view's. A table with no such marks keeps the view's columns.
+    ''' </summary>
+    Private Sub ShowVisibleColumns(ByVal Table As DataTable)
+        Dim Shown As List(Of DataColumn) = Table.Columns.Cast(Of DataColumn)().Where(Function(c) c.ExtendedProperties.ContainsKey("hidden") AndAlso CStr(c.ExtendedProperties("hidden")).ToUpper = "FALSE").ToList()
+        If Shown.Count = 0 Then Exit Sub
+        Me.DataGridView.Columns.Clear()
+        For Each dc As DataColumn In Shown
+            Dim Col As New DataGridViewTextBoxColumn With {.Name = dc.ColumnName, .DataPropertyName = dc.ColumnName, .HeaderText = dc.Caption}
+            If dc.ExtendedProperties.ContainsKey("colwidth") Then Col.Width = CInt(dc.ExtendedProperties("colwidth"))
+            Me.DataGridView.Columns.Add(Col)
+        Next
+    End Sub
 
     <System.ComponentModel.DefaultValue(False)> _
     Public Property AutoGenerateColumns() As Boolean
