@@ -1,0 +1,59 @@
+Imports NUnit.Framework
+Imports DorraNex.Common.Controls
+
+Namespace Residential
+    ''' <summary>
+    ''' R6/R7: the editors' notes boxes (EditBox) and narrative lists (SmartList with a
+    ''' NarrativesSmartListView), as the inspection and library editors hold them, under Xvfb.
+    ''' </summary>
+    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class EditorNotesTests
+
+        <OneTimeSetUp()> Public Sub SetUp()
+            ' The edit boxes need the mouse menus, which the program sets up at its start.
+            Dim Menus As String = Nothing
+            Try
+                BriroZo.DynamicMenus.DynamicMenuData.InitializeDynamicMenus(Function() Menus, Sub(XML As String) Menus = XML)
+            Catch ex As Exception
+                ' Already set by an earlier fixture in this process.
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' A dialog opened over the editor (Mono disables its owner form meanwhile) leaves the
+        ''' notes in place; disabling the box itself still empties it.
+        ''' </summary>
+        <Test()> Public Sub NotesOutliveADialogButNotDisablingTheBox()
+            Using Host As New Form, Box As New EditBox With {.Dock = DockStyle.Fill}
+                Host.Controls.Add(Box)
+                Host.Show()
+                Box.PlainText = "Roof notes"
+                Using Dlg As New Form
+                    AddHandler Dlg.Shown, Sub() Dlg.Close()
+                    Dlg.ShowDialog(Host)
+                End Using
+                Assert.AreEqual("Roof notes", Box.PlainText.Trim())
+                Box.Enabled = False
+                Assert.AreEqual(String.Empty, Box.PlainText)
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' The first narrative row, bordered at its top, is tall enough for Mono to draw its
+        ''' summary (it drew none at 18 pixels).
+        ''' </summary>
+        <Test()> Public Sub FirstNarrativeRowHasRoomForItsSummary()
+            Using Host As New Form, List As New SmartList With {.Dock = DockStyle.Fill}
+                Call New NarrativesSmartListView().InitSmartList(List)
+                Host.Controls.Add(List)
+                Dim Table As New DataTable
+                Table.Columns.Add("Selected", GetType(Boolean))
+                Table.Columns.Add("Summary", GetType(String))
+                Table.Columns.Add("NarrativeType", GetType(String))
+                Table.Rows.Add(False, "Worn shingles", "")
+                List.DataGridView.DataSource = Table
+                Assert.GreaterOrEqual(List.DataGridView.Rows(0).Height, 19)
+            End Using
+        End Sub
+
+    End Class
+End Namespace
