@@ -1934,8 +1934,8 @@ BEGIN
 END
 GO
 -- Copies an inspection's content into the new inspection @TargetID (CopyInspectionDialog): the library, print
--- options, sections, categories and components always, narratives and pictures when @CopyNarrativesAndPictures,
--- documents and general comments; the cover picture and the contacts only with the header (@CopyHeaderInfo).
+-- options, the flags of the children already taken from the library (spInspection*_LoadFromLibrary), sections,
+-- categories and components always, narratives and pictures when @CopyNarrativesAndPictures, documents and general comments; the cover picture and the contacts only with the header (@CopyHeaderInfo).
 CREATE PROCEDURE [spInspections_Copy]
     @SourceID int,
     @TargetID int,
@@ -1945,7 +1945,10 @@ AS
 BEGIN
     SET NOCOUNT ON;
     UPDATE [Inspections] SET [Library_ID] = (SELECT [Library_ID] FROM [Inspections] WHERE [ID] = @SourceID),
-        [PrintOptionsXML] = (SELECT [PrintOptionsXML] FROM [Inspections] WHERE [ID] = @SourceID)
+        [PrintOptionsXML] = (SELECT [PrintOptionsXML] FROM [Inspections] WHERE [ID] = @SourceID),
+        [ChildSectionsLoaded] = (SELECT [ChildSectionsLoaded] FROM [Inspections] WHERE [ID] = @SourceID),
+        [ChildDocumentsLoaded] = (SELECT [ChildDocumentsLoaded] FROM [Inspections] WHERE [ID] = @SourceID),
+        [ChildGeneralCommentsLoaded] = (SELECT [ChildGeneralCommentsLoaded] FROM [Inspections] WHERE [ID] = @SourceID)
     WHERE [ID] = @TargetID
     IF @CopyHeaderInfo = 1
     BEGIN
@@ -1967,5 +1970,63 @@ BEGIN
     SELECT @TargetID, [DocumentType_ID], [ContentType_ID], [LibraryItem_ID], [Name], [Content], [Sort], [SyncLibrary], [VirtualColumnsXML] FROM [InspectionDocuments] WHERE [Parent_ID] = @SourceID ORDER BY [Sort]
     INSERT INTO [InspectionGeneralComments] ([Parent_ID], [LibraryItem_ID], [Sort], [Selected], [Summary], [FullText], [SyncLibrary], [VirtualColumnsXML])
     SELECT @TargetID, [LibraryItem_ID], [Sort], [Selected], [Summary], [FullText], [SyncLibrary], [VirtualColumnsXML] FROM [InspectionGeneralComments] WHERE [Parent_ID] = @SourceID ORDER BY [Sort]
+END
+GO
+-- On the first load of an inspection's sections (InspectionSectionsTableAdapter.GetData), its library's sections
+-- and everything below them (categories, components, narratives with their Selected flag, pictures) are copied in,
+-- each with its LibraryItem_ID; ChildSectionsLoaded then keeps later loads on the inspection's own rows.
+CREATE PROCEDURE [spInspectionSections_LoadFromLibrary]
+    @Parent_ID int
+AS
+BEGIN
+    SET NOCOUNT ON;
+    DECLARE @Loaded bit, @Library_ID int
+    SET @Loaded = (SELECT [ChildSectionsLoaded] FROM [Inspections] WHERE [ID] = @Parent_ID)
+    IF @Loaded = 0
+    BEGIN
+        SET @Library_ID = (SELECT [Library_ID] FROM [Inspections] WHERE [ID] = @Parent_ID)
+        UPDATE [Inspections] SET [ChildSectionsLoaded] = 1 WHERE [ID] = @Parent_ID
+        INSERT INTO [InspectionSections] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [VirtualColumnsXML])
+        SELECT @Parent_ID, l.[ID], l.[Name], l.[Sort], l.[VirtualColumnsXML] FROM [LibrarySections] l WHERE l.[Parent_ID] = @Library_ID
+        INSERT INTO [InspectionCategories] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [VirtualColumnsXML])
+        SELECT s.[ID], l.[ID], l.[Name], l.[Sort], l.[VirtualColumnsXML] FROM [LibraryCategories] l INNER JOIN [InspectionSections] s ON s.[LibraryItem_ID] = l.[Parent_ID] WHERE s.[Parent_ID] = @Parent_ID
+        INSERT INTO [InspectionComponents] ([Parent_ID], [LibraryItem_ID], [Name], [Sort], [VirtualColumnsXML])
+        SELECT c.[ID], l.[ID], l.[Name], l.[Sort], l.[VirtualColumnsXML] FROM [LibraryComponents] l INNER JOIN [InspectionCategories] c ON c.[LibraryItem_ID] = l.[Parent_ID] INNER JOIN [InspectionSections] s ON s.[ID] = c.[Parent_ID] WHERE s.[Parent_ID] = @Parent_ID
+        INSERT INTO [InspectionNarratives] ([Parent_ID], [LibraryItem_ID], [Summary], [Sort], [FullText], [NarrativeType], [Selected], [VirtualColumnsXML])
+        SELECT m.[ID], l.[ID], l.[Summary], l.[Sort], l.[FullText], l.[NarrativeType], l.[Selected], l.[VirtualColumnsXML] FROM [LibraryNarratives] l INNER JOIN [InspectionComponents] m ON m.[LibraryItem_ID] = l.[Parent_ID] INNER JOIN [InspectionCategories] c ON c.[ID] = m.[Parent_ID] INNER JOIN [InspectionSections] s ON s.[ID] = c.[Parent_ID] WHERE s.[Parent_ID] = @Parent_ID
+        INSERT INTO [InspectionNarrativePictures] ([Parent_ID], [LibraryItem_ID], [Caption], [Sort], [OriginalImageData], [AnnotationData], [CompositeImageData], [CompositeThumbnailData], [VirtualColumnsXML])
+        SELECT n.[ID], l.[ID], l.[Caption], l.[Sort], l.[OriginalImageData], l.[AnnotationData], l.[CompositeImageData], l.[CompositeThumbnailData], l.[VirtualColumnsXML] FROM [LibraryNarrativePictures] l INNER JOIN [InspectionNarratives] n ON n.[LibraryItem_ID] = l.[Parent_ID] INNER JOIN [InspectionComponents] m ON m.[ID] = n.[Parent_ID] INNER JOIN [InspectionCategories] c ON c.[ID] = m.[Parent_ID] INNER JOIN [InspectionSections] s ON s.[ID] = c.[Parent_ID] WHERE s.[Parent_ID] = @Parent_ID
+    END
+END
+GO
+-- The same for an inspection's documents (all types) and general comments, on their first load.
+CREATE PROCEDURE [spInspectionDocuments_LoadFromLibrary]
+    @Parent_ID int
+AS
+BEGIN
+    SET NOCOUNT ON;
+    DECLARE @Loaded bit
+    SET @Loaded = (SELECT [ChildDocumentsLoaded] FROM [Inspections] WHERE [ID] = @Parent_ID)
+    IF @Loaded = 0
+    BEGIN
+        UPDATE [Inspections] SET [ChildDocumentsLoaded] = 1 WHERE [ID] = @Parent_ID
+        INSERT INTO [InspectionDocuments] ([Parent_ID], [DocumentType_ID], [ContentType_ID], [LibraryItem_ID], [Name], [Content], [Sort], [VirtualColumnsXML])
+        SELECT @Parent_ID, l.[DocumentType_ID], l.[ContentType_ID], l.[ID], l.[Name], l.[Content], l.[Sort], l.[VirtualColumnsXML] FROM [LibraryDocuments] l INNER JOIN [Inspections] i ON i.[Library_ID] = l.[Parent_ID] WHERE i.[ID] = @Parent_ID
+    END
+END
+GO
+CREATE PROCEDURE [spInspectionGeneralComments_LoadFromLibrary]
+    @Parent_ID int
+AS
+BEGIN
+    SET NOCOUNT ON;
+    DECLARE @Loaded bit
+    SET @Loaded = (SELECT [ChildGeneralCommentsLoaded] FROM [Inspections] WHERE [ID] = @Parent_ID)
+    IF @Loaded = 0
+    BEGIN
+        UPDATE [Inspections] SET [ChildGeneralCommentsLoaded] = 1 WHERE [ID] = @Parent_ID
+        INSERT INTO [InspectionGeneralComments] ([Parent_ID], [LibraryItem_ID], [Sort], [Selected], [Summary], [FullText], [VirtualColumnsXML])
+        SELECT @Parent_ID, l.[ID], l.[Sort], l.[Selected], l.[Summary], l.[FullText], l.[VirtualColumnsXML] FROM [LibraryGeneralComments] l INNER JOIN [Inspections] i ON i.[Library_ID] = l.[Parent_ID] WHERE i.[ID] = @Parent_ID
+    END
 END
 GO

@@ -324,6 +324,11 @@ Namespace InspectionAccessTableAdapters
         Public Sub New()
             MyBase.New("InspectionSections")
         End Sub
+        ''' <summary>An inspection's first load of its sections copies in its library's (spInspectionSections_LoadFromLibrary).</summary>
+        Public Overloads Function GetData(ByVal ID As Integer?, ByVal IDType As IDTypeEnum) As InspectionAccess.InspectionSectionsDataTable
+            If IDType = IDTypeEnum.Parent AndAlso ID.HasValue Then RunProcedure("spInspectionSections_LoadFromLibrary", P("@Parent_ID", ID.Value))
+            Return MyBase.GetData(ID, IDType)
+        End Function
     End Class
 
     Public Class InspectionCategoriesTableAdapter

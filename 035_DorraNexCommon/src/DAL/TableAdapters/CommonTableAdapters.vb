@@ -188,6 +188,8 @@ Namespace DAL.InspectionAccessTableAdapters
             MyBase.New("InspectionGeneralComments")
         End Sub
         Public Overloads Function GetData(ByVal ID As Integer?, ByVal IDType As Enums.IDTypeEnum) As InspectionAccess.InspectionGeneralCommentsDataTable
+            ' An inspection's first load takes its library's general comments.
+            If IDType = Enums.IDTypeEnum.Parent AndAlso ID.HasValue Then Execute("EXEC [spInspectionGeneralComments_LoadFromLibrary] @Parent_ID = @p0", ID)
             Return GetChildData("Parent_ID", ID, IDType)
         End Function
     End Class
@@ -216,6 +218,8 @@ Namespace DAL.InspectionAccessTableAdapters
             MyBase.New("InspectionDocuments")
         End Sub
         Public Overloads Function GetData(ByVal ID As Integer?, ByVal IDType As Enums.IDTypeEnum, ByVal DocumentType As Enums.DocumentType) As InspectionAccess.InspectionDocumentsDataTable
+            ' An inspection's first load takes its library's documents.
+            If IDType = Enums.IDTypeEnum.Parent AndAlso ID.HasValue Then Execute("EXEC [spInspectionDocuments_LoadFromLibrary] @Parent_ID = @p0", ID)
             Return GetChildData("Parent_ID", ID, IDType, "[DocumentType_ID] = @p1", CInt(DocumentType))
         End Function
     End Class
