@@ -38,6 +38,8 @@ Namespace CommonJobs
             Dim Attorneys As ContactsAccess.ContactsDataTable = New ContactsAccessTableAdapters.ContactsTableAdapter().GetFilteredData(Nothing, Nothing, Nothing, "Attorney")
             Dim Saved As ContactsAccess.ContactsRow = Attorneys.Select().Cast(Of ContactsAccess.ContactsRow)().Single(Function(R) R.Name = Name)
             Assert.AreEqual("Roe Law", Saved.Company)
+            ' The directory's Types column.
+            Assert.That(CStr(Saved("ContactTypes")).Split(New String() {", "}, StringSplitOptions.None), Iz.EquivalentTo(New String() {"Attorney", "Lender"}))
             Dim Types As String() = New ContactsAccessTableAdapters.ContactTypesTableAdapter().GetDataByContact(Saved.ID).Rows.Cast(Of ContactsAccess.ContactTypesRow)().Select(Function(T) T.TypeName).ToArray()
             Assert.That(Types, Iz.EquivalentTo(New String() {"Attorney", "Lender"}))
             Assert.IsEmpty(New ContactsAccessTableAdapters.ContactsTableAdapter().GetFilteredData(Name, Nothing, Nothing, "Agent").Rows)

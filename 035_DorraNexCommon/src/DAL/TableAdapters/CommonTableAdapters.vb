@@ -68,6 +68,15 @@ Namespace DAL.ContactsAccessTableAdapters
                 Next
                 Table.AcceptChanges()
             End If
+            ' The directory's Types column (ContactSelector colContactTypes) lists each contact's
+            ' type names; it is read only, and Update writes the table's own columns alone.
+            If Not Table.Columns.Contains("ContactTypes") Then Table.Columns.Add("ContactTypes", GetType(String))
+            Dim Links As New DataTable
+            Fill(Links, "SELECT ctc.[Contact_ID], ct.[TypeName] FROM [ContactsToContactTypes] ctc INNER JOIN [ContactTypes] ct ON ct.[ID] = ctc.[ContactType_ID] ORDER BY ct.[Sort], ct.[TypeName]")
+            For Each Row As ContactsAccess.ContactsRow In Table.Rows
+                Row("ContactTypes") = String.Join(", ", Links.Select("Contact_ID = " & Row.ID).Select(Function(L) CStr(L("TypeName"))).ToArray())
+            Next
+            Table.AcceptChanges()
             Return Table
         End Function
 
