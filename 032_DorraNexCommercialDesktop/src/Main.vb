@@ -193,7 +193,7 @@ Module Main
 
         Dim ManualFile As FileInfo = Common.Globals.AppInfo.Dirs.MainExeDir("IVC4_OwnersGuide.pdf", True)
 
-        Process.Start(ManualFile.FullName)
+        Common.Globals.OpenWithShell(ManualFile.FullName)
 
     End Sub
 
@@ -201,7 +201,7 @@ Module Main
 
         Dim AdobeURL As String = ConfigurationSettings.AppSettings("GetAdobeReaderURL")
 
-        Process.Start(AdobeURL)
+        Common.Globals.OpenWithShell(AdobeURL)
 
     End Sub
 

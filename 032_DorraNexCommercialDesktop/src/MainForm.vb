@@ -88,7 +88,7 @@ Public Class MainForm
             Case sender Is mcmdShowManual
                 ShowManual()
             Case sender Is mcmdEmailTechSupport
-                Process.Start(ConfigurationSettings.AppSettings("TechSupportEmail"))
+                Common.Globals.OpenWithShell(ConfigurationSettings.AppSettings("TechSupportEmail"))
             Case sender Is mcmdWebSupportForm
                 Me.ActivePanel = BrowserPanel.GetInstance(ConfigurationSettings.AppSettings("WebSupportForm"), Me.ActivePanel)
             Case sender Is mcmdAbout

@@ -189,13 +189,26 @@ Public Module Globals
         ' A missing file produces a warning box rather than an exception; an existing file is
         ' handed to the shell, which opens it with the app registered for its extension.
         If (File.Exists) Then
-            Process.Start(File.FullName)
+            OpenWithShell(File.FullName)
         Else
             ' Chr(13) & Chr(10) is CRLF, so each {0}{0} leaves a blank line around the quoted
             ' path.
             Dim msg As String = String.Format("The following file is missing:{0}{0}'{1}'{0}{0}Reinstallation may solve this problem.", Chr(13) & Chr(10), File.FullName)
             MsgBox(msg, MsgBoxStyle.Exclamation, "File Not Found")
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens a document or address with the program the system has for it. Mono's shell execute
+    ''' finds xdg-open but gives up before starting it (Access denied / Cannot find the specified
+    ''' file), so there xdg-open is started directly.
+    ''' </summary>
+    Public Sub OpenWithShell(ByVal Target As String)
+        Try
+            Process.Start(Target)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            Process.Start("xdg-open", """" & Target & """")
+        End Try
     End Sub
 
 #End Region
@@ -218,7 +231,7 @@ Public Module Globals
             My.Computer.Info.AvailablePhysicalMemory, _
             My.Computer.Info.TotalPhysicalMemory _
         )
-        Process.Start(BriroZo.Web.Uri.MailTo( _
+        OpenWithShell(BriroZo.Web.Uri.MailTo( _
             My.Settings.TechSupportEmail, _
             My.Settings.TechSupportTitle, _
             body))

@@ -1,0 +1,95 @@
+Imports System.IO
+Imports System.Threading
+Imports NUnit.Framework
+Imports CommercialDataSets = DorraNex.Commercial.DataSets
+
+Namespace Commercial
+    ''' <summary>The Commercial inspection list (032 InspectionList) and its backup and restore (029, 044).</summary>
+    <TestFixture()> Public Class CommercialListTests
+
+        ''' <summary>
+        ''' C3: BackupItemDialog adds an inspection's row to a manifest read from Schemas\Inspections.schema
+        ''' by position, and packs its folder; RestoreItemDialog reads the manifest back, copies its columns
+        ''' by name into the inspections table and unpacks the folder: the inspection comes back whole,
+        ''' its fields, items and pictures.
+        ''' </summary>
+        <Test()> Public Sub ABackedUpInspectionIsRestoredWhole()
+            Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComList_" & Guid.NewGuid().ToString("N")))
+            Dim Source As DirectoryInfo = Temp.CreateSubdirectory("Inspections/001")
+            Dim Pack As DirectoryInfo = Temp.CreateSubdirectory("Pack")
+            Try
+                Dim Inspections As New CommercialDataSets.InspectionsDataSet
+                Dim Row As DataRow = Inspections.Tables(0).NewRow
+                Row("Key") = "001" : Row("Name") = "Riverside Center" : Row("library_name") = "Commercial Master Library"
+                Row("last_accessed") = New DateTime(2026, 12, 15, 1, 0, 0) : Row("present_at_inspection") = "Owner" & vbCrLf & "Jane Doe"
+                Row("City") = "Northerntown" : Row("State") = "CA" : Row("fee_amount") = "300" : Row("comment") = "Needs follow-up"
+                Inspections.Tables(0).Rows.Add(Row)
+                Dim Buildings As New CommercialDataSets.BuildingsDataSet
+                Buildings.Tables(0).Rows.Add("001", "Main Building")
+                Buildings.WriteXml(Path.Combine(Source.CreateSubdirectory("Items").FullName, "Buildings.order"))
+                Using Picture As New System.Drawing.Bitmap(40, 30)
+                    Picture.Save(Path.Combine(Source.CreateSubdirectory("Items/001/001/001/001/001/001/001/001").FullName, "Composite.jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+                File.WriteAllText(Path.Combine(Source.FullName, "Notes.rtf"), "{\rtf1 Notes\par}")
+
+                Dim Schema As String = Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas/Inspections.schema")
+                Dim Manifest As New DataSet
+                Manifest.ReadXmlSchema(Schema)
+                Manifest.Tables(0).Rows.Add(Row.ItemArray)
+                Manifest.WriteXml(Path.Combine(Pack.FullName, "Inspections.order"), XmlWriteMode.IgnoreSchema)
+                Run(New BriroZo.Zip.Backup(Source, Path.Combine(Pack.FullName, "001.backup")), 500)
+                Dim Archive As String = Path.Combine(Temp.FullName, "riverside.InspectionBackup")
+                Run(New BriroZo.Zip.Backup(Pack, Archive), 0)
+
+                Dim Unpacked As DirectoryInfo = Temp.CreateSubdirectory("Unpacked")
+                Run(New BriroZo.Zip.Restore(Unpacked, Archive), False)
+                Dim Read As New DataSet
+                Read.ReadXmlSchema(Schema)
+                Read.ReadXml(Path.Combine(Unpacked.FullName, "Inspections.order"), XmlReadMode.IgnoreSchema)
+                Dim Restored As DataRow = New CommercialDataSets.InspectionsDataSet().Tables(0).NewRow
+                For Each Col As DataColumn In Read.Tables(0).Columns
+                    Restored(Col.ColumnName) = Read.Tables(0).Rows(0)(Col.ColumnName)
+                Next
+                For Each Col As DataColumn In Inspections.Tables(0).Columns
+                    Assert.AreEqual(Row(Col.ColumnName), Restored(Col.ColumnName), Col.ColumnName)
+                Next
+
+                Dim Target As DirectoryInfo = Temp.CreateSubdirectory("Inspections/002")
+                Run(New BriroZo.Zip.Restore(Target, Path.Combine(Unpacked.FullName, "001.backup")), True)
+                Dim Files As String() = Directory.GetFiles(Source.FullName, "*", SearchOption.AllDirectories)
+                Assert.AreEqual(3, Files.Length)
+                For Each F As String In Files
+                    CollectionAssert.AreEqual(File.ReadAllBytes(F), File.ReadAllBytes(Target.FullName & F.Substring(Source.FullName.Length)), F)
+                Next
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>Runs a backup or restore to its end (each runs on its own thread), failing on a cancel.</summary>
+        Private Shared Sub Run(ByVal Job As Object, ByVal Argument As Object)
+            Dim Done As New ManualResetEvent(False)
+            Dim Failure As Exception = Nothing
+            If TypeOf Job Is BriroZo.Zip.Backup Then
+                Dim B As BriroZo.Zip.Backup = CType(Job, BriroZo.Zip.Backup)
+                AddHandler B.Complete, Sub(s, e) Done.Set()
+                AddHandler B.Cancel, Sub(s, e)
+                                         Failure = e.Info
+                                         Done.Set()
+                                     End Sub
+                B.StartBackup(CInt(Argument))
+            Else
+                Dim R As BriroZo.Zip.Restore = CType(Job, BriroZo.Zip.Restore)
+                AddHandler R.Complete, Sub(s, e) Done.Set()
+                AddHandler R.Cancel, Sub(s, e)
+                                         Failure = e.Info
+                                         Done.Set()
+                                     End Sub
+                R.StartRestore(CBool(Argument))
+            End If
+            Assert.IsTrue(Done.WaitOne(20000), "backup or restore did not end")
+            If Failure IsNot Nothing Then Assert.Fail(Failure.ToString())
+        End Sub
+
+    End Class
+End Namespace
