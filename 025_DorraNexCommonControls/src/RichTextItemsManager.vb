@@ -121,8 +121,10 @@ Public Class RichTextItemsManager
     ' Tracking is off here too, so the values written back are not counted as edits.
     DirtyManager.Enabled = False
     With RTI
-      .Name = tbName.Text.Trim
+      ' The content is written first: the rename saves the list, whose grid then reloads the
+      ' selected item into the editor.
       .Content = ertbContent.Rtf
+      .Name = tbName.Text.Trim
       .Save(False)
     End With
     DirtyManager.Enabled = True

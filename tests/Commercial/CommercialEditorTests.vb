@@ -52,5 +52,61 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>A library with its own folder, as LibrariesCollection.Add makes it under Libraries.</summary>
+        Private Shared Function NewLibrary(ByVal Dir As DirectoryInfo) As Global.DorraNex.Commercial.Objects.Library
+            Dim Libraries As Global.DorraNex.Commercial.Objects.LibrariesCollection = CType(Activator.CreateInstance( _
+                GetType(Global.DorraNex.Commercial.Objects.LibrariesCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                Nothing, New Object() {Dir}, Nothing), Global.DorraNex.Commercial.Objects.LibrariesCollection)
+            Return Libraries.Add("Test Library")
+        End Function
+
+        ''' <summary>
+        ''' C4: a narrative added to a component (023 NarrativeEditor.Save, and the library update of
+        ''' 032 InspectionEditor.EnsureExistsInLibrary) is written with its summary, type, text and
+        ''' costs; its row has no name of its own, which stopped every add.
+        ''' </summary>
+        <Test()> Public Sub ANarrativeAddedToAComponentIsSavedWithItsTypeTextAndCosts()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComNarr_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Membrane As Global.DorraNex.Commercial.Objects.Component = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                    .Categories.Add("Covering").Components.Add("Membrane")
+                Membrane.Narratives.Add("Seams worn", "Repair", "Seams are worn.", 3.5, 40)
+
+                Dim Saved As New CommercialDataSets.NarrativesDataSet
+                Saved.ReadXml(Path.Combine(Membrane.Narratives.Directory.FullName, "Narratives.order"))
+                Dim Row As CommercialDataSets.NarrativesDataSet.itemsRow = CType(Saved.Tables(0).Rows(0), CommercialDataSets.NarrativesDataSet.itemsRow)
+                Assert.AreEqual("Seams worn", Row.summary)
+                Assert.AreEqual("Repair", Row.Narrative_Type)
+                Assert.AreEqual("Seams are worn.", Row.full_text)
+                Assert.AreEqual(140.0!, Row.units * Row.cost_per_unit)
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' C4: the User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
+        ''' text; saving the name reloads the list, which must not put the stored text back first.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub AUserFormKeepsTheTextSavedWithItsName()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Forms As Global.DorraNex.Commercial.Objects.UserFormsCollection = NewLibrary(Temp).Forms
+                Dim Agreement As Global.DorraNex.Commercial.Objects.UserForm = Forms.Add("Agreement")
+                Using Host As New Form, Manager As New Global.DorraNex.Common.Controls.RichTextItemsManager
+                    Host.Controls.Add(Manager)
+                    Host.Show()
+                    Manager.Items = Forms
+                    CType(Manager.Controls.Find("tbName", True)(0), TextBox).Text = "Service Agreement"
+                    Manager.Controls.Find("ertbContent", True)(0).Text = "Terms of service"
+                    CType(Manager.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                End Using
+                Assert.AreEqual("Service Agreement", Agreement.Name)
+                StringAssert.Contains("Terms of service", Agreement.Content)
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
     End Class
 End Namespace

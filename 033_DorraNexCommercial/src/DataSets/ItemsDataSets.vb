@@ -19,7 +19,7 @@ Namespace DataSets
             Table.TableName = "items"
             With Table.Columns
                 .Add("Key", GetType(String)).AllowDBNull = False
-                .Add("Name", GetType(String))
+                .Add("Name", GetType(String)).DefaultValue = String.Empty
                 .Add("ReadOnly", GetType(Boolean)).DefaultValue = False
                 ' Columns come in pairs: name, type.
                 For i As Integer = 0 To Columns.Length - 1 Step 2
