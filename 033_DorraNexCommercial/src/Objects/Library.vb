@@ -139,10 +139,11 @@ Namespace Objects
             If LibraryToCopy Is Nothing Then
                 NewLibItem.Initialize()
             Else
-                ' The item was built before this copy, and Library reads its texts only in its
-                ' constructor. So the returned object does not show the copied Scope,
-                ' ExecutiveSummary or Conclusion.
+                ' Library reads its texts only in its constructor, so the copy is built again once
+                ' its folder is filled, and shows the copied Scope, ExecutiveSummary and Conclusion.
                 CopyFolder(LibraryToCopy.Directory.FullName, CurrLibDir.FullName, True, True, Nothing, Nothing)
+                ItemWeakRefs.RemoveReference(CurrLibKey)
+                NewLibItem = Item(CurrLibKey)
             End If
             Return NewLibItem
         End Function

@@ -295,6 +295,9 @@ Namespace Utils.UI
                 Dim PositionType As BriroZo.Enums.PositionTypeEnum = BriroZo.Enums.PositionTypeEnum.WindowState
                 If (SaveType And WindowStateSaveType.Location) <> 0 Then PositionType = PositionType Or BriroZo.Enums.PositionTypeEnum.Location
                 If (SaveType And WindowStateSaveType.Size) <> 0 Then PositionType = PositionType Or BriroZo.Enums.PositionTypeEnum.Size
+                ' Mono scales a form by its AutoScaleBaseSize as it loads, the restored size too, so it
+                ' grew at each opening: a form not yet loaded takes its saved place again once loaded.
+                If Not FormToPosition.IsHandleCreated Then AddHandler FormToPosition.Load, Sub(s, e) PositionForm(FormToPosition, PositionType, RestoreIfMinimized)
                 Return PositionForm(FormToPosition, PositionType, RestoreIfMinimized)
             End Function
 
