@@ -52,6 +52,12 @@ Public Class EnhancedRichTextBox
         End Get
         Set(ByVal Value As String)
             rtbMain.Rtf = If(Value, "")
+            ' Mono's RichTextBox reads the document's closing \par as one more empty paragraph
+            ' (RichEdit does not), so each load and save would add a line: it is taken off again.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso rtbMain.Text.EndsWith(vbLf) Then
+                rtbMain.Select(rtbMain.TextLength - 1, 1)
+                rtbMain.SelectedText = ""
+            End If
         End Set
     End Property
 

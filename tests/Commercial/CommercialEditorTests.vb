@@ -86,7 +86,8 @@ Namespace Commercial
 
         ''' <summary>
         ''' C4: the User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
-        ''' text; saving the name reloads the list, which must not put the stored text back first.
+        ''' text; saving the name reloads the list, which must not put the stored text back first,
+        ''' and a text loaded and saved again gets no empty line added.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub AUserFormKeepsTheTextSavedWithItsName()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
@@ -100,9 +101,14 @@ Namespace Commercial
                     CType(Manager.Controls.Find("tbName", True)(0), TextBox).Text = "Service Agreement"
                     Manager.Controls.Find("ertbContent", True)(0).Text = "Terms of service"
                     CType(Manager.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                    Assert.AreEqual("Service Agreement", Agreement.Name)
+                    StringAssert.Contains("Terms of service", Agreement.Content)
+                    ' Saved again after the reload, the text gets no paragraph added.
+                    Dim Paragraphs As Integer = Split(Agreement.Content, "\par").Length
+                    CType(Manager.Controls.Find("tbName", True)(0), TextBox).Text = "Agreement"
+                    CType(Manager.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                    Assert.LessOrEqual(Split(Agreement.Content, "\par").Length, Paragraphs)
                 End Using
-                Assert.AreEqual("Service Agreement", Agreement.Name)
-                StringAssert.Contains("Terms of service", Agreement.Content)
             Finally
                 Temp.Delete(True)
             End Try
