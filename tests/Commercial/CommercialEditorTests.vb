@@ -52,12 +52,16 @@ Namespace Commercial
             End Try
         End Sub
 
-        ''' <summary>A library with its own folder, as LibrariesCollection.Add makes it under Libraries.</summary>
-        Private Shared Function NewLibrary(ByVal Dir As DirectoryInfo) As Global.DorraNex.Commercial.Objects.Library
-            Dim Libraries As Global.DorraNex.Commercial.Objects.LibrariesCollection = CType(Activator.CreateInstance( _
+        ''' <summary>The libraries of a Libraries folder, as 033 Globals.MainLibrariesCollection builds them.</summary>
+        Friend Shared Function LibrariesIn(ByVal Dir As DirectoryInfo) As Global.DorraNex.Commercial.Objects.LibrariesCollection
+            Return CType(Activator.CreateInstance( _
                 GetType(Global.DorraNex.Commercial.Objects.LibrariesCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
                 Nothing, New Object() {Dir}, Nothing), Global.DorraNex.Commercial.Objects.LibrariesCollection)
-            Return Libraries.Add("Test Library")
+        End Function
+
+        ''' <summary>A library with its own folder, as LibrariesCollection.Add makes it under Libraries.</summary>
+        Private Shared Function NewLibrary(ByVal Dir As DirectoryInfo) As Global.DorraNex.Commercial.Objects.Library
+            Return LibrariesIn(Dir).Add("Test Library")
         End Function
 
         ''' <summary>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports NUnit.Framework
 Imports BriroZo.Data
 Imports DorraNex.Commercial.Objects
@@ -19,18 +18,13 @@ Namespace Commercial
             Temp.Delete(True)
         End Sub
 
-        ''' <summary>The libraries of a Libraries folder, as 033 Globals.MainLibrariesCollection builds them.</summary>
-        Private Function Libraries() As LibrariesCollection
-            Return CType(Activator.CreateInstance(GetType(LibrariesCollection), BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {Temp}, Nothing), LibrariesCollection)
-        End Function
-
         ''' <summary>
         ''' C5: a new library takes its lists down to a narrative with text, type and cost (the narrative
         ''' editor's Add, whose row has no Name of its own), and a library copied from it (the create
         ''' dialog) holds that narrative and shows the copied Scope at once.
         ''' </summary>
         <Test()> Public Sub ANewLibraryTakesANarrativeAndItsCopyShowsTheCopiedTexts()
-            Dim All As LibrariesCollection = Libraries()
+            Dim All As LibrariesCollection = CommercialEditorTests.LibrariesIn(Temp)
             Dim Office As Library = All.Add("Office")
             Office.Scope = "{\rtf1 Offices only.}"
             Dim Drywall As Component = Office.Divisions.Add("Interiors").Sections.Add("Finishes").Categories.Add("Walls").Components.Add("Drywall")

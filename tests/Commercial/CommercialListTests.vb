@@ -37,12 +37,12 @@ Namespace Commercial
                 Manifest.ReadXmlSchema(Schema)
                 Manifest.Tables(0).Rows.Add(Row.ItemArray)
                 Manifest.WriteXml(Path.Combine(Pack.FullName, "Inspections.order"), XmlWriteMode.IgnoreSchema)
-                Run(New BriroZo.Zip.Backup(Source, Path.Combine(Pack.FullName, "001.backup")), 500)
+                Backup(New BriroZo.Zip.Backup(Source, Path.Combine(Pack.FullName, "001.backup")), 500)
                 Dim Archive As String = Path.Combine(Temp.FullName, "riverside.InspectionBackup")
-                Run(New BriroZo.Zip.Backup(Pack, Archive), 0)
+                Backup(New BriroZo.Zip.Backup(Pack, Archive), 0)
 
                 Dim Unpacked As DirectoryInfo = Temp.CreateSubdirectory("Unpacked")
-                Run(New BriroZo.Zip.Restore(Unpacked, Archive), False)
+                CommercialStartTests.Restore(New BriroZo.Zip.Restore(Unpacked, Archive), False)
                 Dim Read As New DataSet
                 Read.ReadXmlSchema(Schema)
                 Read.ReadXml(Path.Combine(Unpacked.FullName, "Inspections.order"), XmlReadMode.IgnoreSchema)
@@ -55,7 +55,7 @@ Namespace Commercial
                 Next
 
                 Dim Target As DirectoryInfo = Temp.CreateSubdirectory("Inspections/002")
-                Run(New BriroZo.Zip.Restore(Target, Path.Combine(Unpacked.FullName, "001.backup")), True)
+                CommercialStartTests.Restore(New BriroZo.Zip.Restore(Target, Path.Combine(Unpacked.FullName, "001.backup")), True)
                 Dim Files As String() = Directory.GetFiles(Source.FullName, "*", SearchOption.AllDirectories)
                 Assert.AreEqual(3, Files.Length)
                 For Each F As String In Files
@@ -66,28 +66,17 @@ Namespace Commercial
             End Try
         End Sub
 
-        ''' <summary>Runs a backup or restore to its end (each runs on its own thread), failing on a cancel.</summary>
-        Private Shared Sub Run(ByVal Job As Object, ByVal Argument As Object)
+        ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
+        Private Shared Sub Backup(ByVal B As BriroZo.Zip.Backup, ByVal PacketSize As Integer)
             Dim Done As New ManualResetEvent(False)
             Dim Failure As Exception = Nothing
-            If TypeOf Job Is BriroZo.Zip.Backup Then
-                Dim B As BriroZo.Zip.Backup = CType(Job, BriroZo.Zip.Backup)
-                AddHandler B.Complete, Sub(s, e) Done.Set()
-                AddHandler B.Cancel, Sub(s, e)
-                                         Failure = e.Info
-                                         Done.Set()
-                                     End Sub
-                B.StartBackup(CInt(Argument))
-            Else
-                Dim R As BriroZo.Zip.Restore = CType(Job, BriroZo.Zip.Restore)
-                AddHandler R.Complete, Sub(s, e) Done.Set()
-                AddHandler R.Cancel, Sub(s, e)
-                                         Failure = e.Info
-                                         Done.Set()
-                                     End Sub
-                R.StartRestore(CBool(Argument))
-            End If
-            Assert.IsTrue(Done.WaitOne(20000), "backup or restore did not end")
+            AddHandler B.Complete, Sub(s, e) Done.Set()
+            AddHandler B.Cancel, Sub(s, e)
+                                     Failure = e.Info
+                                     Done.Set()
+                                 End Sub
+            B.StartBackup(PacketSize)
+            Assert.IsTrue(Done.WaitOne(20000), "backup did not end")
             If Failure IsNot Nothing Then Assert.Fail(Failure.ToString())
         End Sub
 

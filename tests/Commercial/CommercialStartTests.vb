@@ -39,7 +39,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>Runs a restore to its end (its own thread), failing on a cancel.</summary>
-        Private Shared Sub Restore(ByVal R As BriroZo.Zip.Restore, ByVal UsesPackets As Boolean)
+        Friend Shared Sub Restore(ByVal R As BriroZo.Zip.Restore, ByVal UsesPackets As Boolean)
             Dim Done As New ManualResetEvent(False)
             Dim Failure As Exception = Nothing
             AddHandler R.Complete, Sub(s, e) Done.Set()
