@@ -51,5 +51,29 @@ Namespace Database2
             Categories.LoadByID(Section.ID)
             Assert.AreEqual(1, Categories.Rows.Count)
         End Sub
+
+        ''' <summary>
+        ''' R6: an inspection opened, closed (Close Inspection saves its row) and opened again keeps the
+        ''' library's sections it took on its first open, without taking them again.
+        ''' </summary>
+        <Test()> Public Sub ReopenedInspectionTakesItsLibraryOnce()
+            Dim LibraryID, SectionID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Lib " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
+            Dim Inspections As New InspectionsCollection(True)
+            Dim Inspection As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Inspection.Name = "Reopened " & Guid.NewGuid().ToString("N")
+            Inspection.Library_ID = LibraryID.Value
+            Inspections.Save(Inspection)
+
+            For Open As Integer = 1 To 2
+                ' As InspectionEditor: OnLoad loads the sections, ClosePanel saves the notes into the row.
+                Dim Sections As New InspectionSectionsCollection()
+                Sections.LoadByID(Inspection.ID)
+                Assert.AreEqual(1, Sections.Rows.Count, "open " & Open)
+                Inspection.Notes = "Notes " & Open
+                DorraNex.Common.DAL.Collections.IVCollectionBase.SaveItem(Inspection)
+            Next
+        End Sub
     End Class
 End Namespace

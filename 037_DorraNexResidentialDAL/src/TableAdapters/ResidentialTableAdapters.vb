@@ -306,6 +306,8 @@ Namespace InspectionAccessTableAdapters
         Inherits ResidentialTableAdapterBase(Of InspectionAccess.InspectionsDataTable)
         Public Sub New()
             MyBase.New("Inspections")
+            ' Set in the database by spInspection*_LoadFromLibrary and spInspections_Copy; saving the row leaves them as stored.
+            ProcedureColumns = New String() {"ChildSectionsLoaded", "ChildDocumentsLoaded", "ChildGeneralCommentsLoaded"}
         End Sub
 
         ''' <summary>

@@ -17,6 +17,8 @@ Namespace DAL
         Protected ReadOnly TableName As String
         Protected ReadOnly KeyColumns As String()
         Private _DBColumns As List(Of String)
+        ''' <summary>Stored columns that only the database's procedures set: a row's UPDATE leaves them as stored.</summary>
+        Protected ProcedureColumns As String() = New String() {}
 
         ''' <param name="KeyColumns">The key, comma-separated; a key of "ID" is the table's identity.</param>
         Protected Sub New(ByVal TableName As String, Optional ByVal KeyColumns As String = "ID")
@@ -151,7 +153,7 @@ Namespace DAL
                     DA.InsertCommand.UpdatedRowSource = UpdateRowSource.None
                 End If
                 DA.UpdateCommand = New SqlCommand(String.Format("UPDATE [{0}] SET {1} WHERE {2}", TableName, _
-                    String.Join(", ", Cols.Select(Function(c) String.Format("[{0}] = @{0}", c)).ToArray()), KeyWhere), Conn)
+                    String.Join(", ", Cols.Where(Function(c) Not ProcedureColumns.Contains(c)).Select(Function(c) String.Format("[{0}] = @{0}", c)).ToArray()), KeyWhere), Conn)
                 DA.UpdateCommand.UpdatedRowSource = UpdateRowSource.None
                 DA.DeleteCommand = New SqlCommand(String.Format("DELETE FROM [{0}] WHERE {1}", TableName, KeyWhere), Conn)
                 For Each c As String In Cols
