@@ -310,7 +310,8 @@ Public Class DynamicMenuEditor
 
     Private Sub DeleteGroup()
         Dim MenuRow As DynamicMenuData.ItemsRow
-        For Each MenuRow In MasterDynamicMenuData.Items.GetItemsRows(New String() {GroupName})
+        ' Every row of the group, the children too, so none is left behind without its parent.
+        For Each MenuRow In MasterDynamicMenuData.Items.Select(String.Format("[Group] = '{0}'", If(GroupName, "").Replace("'", "''")))
             MenuRow.Delete()
         Next
         ' This commits every pending change in the Items table, not only these deletions.

@@ -219,7 +219,9 @@ Public Class DynamicMenuManager : Inherits System.ComponentModel.Component
         Dim CharAtIndex As String
         Dim Min, Max As Integer
         With t
-            ' Index 0 is ignored, so a click on the first character selects nothing.
+            ' A click past the end counts as on the last character, as Windows gives it (Mono gives
+            ' the text's length). Index 0 is ignored, so a click on the first character selects nothing.
+            index = System.Math.Min(index, .Text.Length - 1)
             If index <= 0 Then Exit Sub
 
             'Get the char at the specified index

@@ -30,5 +30,32 @@ Namespace Database
             Assert.IsFalse(Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Any(Function(R) R.Caption = Caption))
         End Sub
 
+        ''' <summary>
+        ''' R13: two pictures imported at once both stay. With the newest row deleted, the database's next
+        ''' ID is the one the second new row takes in memory, as ID 1 is in an empty list.
+        ''' </summary>
+        <Test()> Public Sub TwoImportedPicturesAreBothSaved()
+            Dim Adapter As New AffiliationsTableAdapter()
+            Dim Tag As String = Guid.NewGuid().ToString("N")
+            Adapter.Insert(Tag & " kept", 0, New Byte() {1}, New Byte() {1}, False, Nothing)
+            Adapter.Insert(Tag & " deleted", 0, New Byte() {1}, New Byte() {1}, False, Nothing)
+            Dim Deleted As AffiliationsAccess.AffiliationsRow = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Single(Function(R) R.Caption = Tag & " deleted")
+            Adapter.Delete(Deleted.ID, Deleted.Caption, Deleted.Sort, Deleted.Selected)
+
+            Dim Files As String() = {IO.Path.Combine(IO.Path.GetTempPath(), Tag & " a.jpg"), IO.Path.Combine(IO.Path.GetTempPath(), Tag & " b.jpg")}
+            For Each File As String In Files
+                Using Bmp As New Bitmap(8, 8)
+                    Bmp.Save(File, Imaging.ImageFormat.Jpeg)
+                End Using
+            Next
+            Try
+                Call New AffiliationsAccess.AffiliationsCollection().ImportPictures(Files)
+            Finally
+                Array.ForEach(Files, AddressOf IO.File.Delete)
+            End Try
+            Dim Captions As String() = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Select(Function(R) R.Caption).Where(Function(C) C.StartsWith(Tag)).OrderBy(Function(C) C).ToArray()
+            Assert.AreEqual(New String() {Tag & " a", Tag & " b", Tag & " kept"}, Captions)
+        End Sub
+
     End Class
 End Namespace

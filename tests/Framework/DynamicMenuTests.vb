@@ -63,6 +63,17 @@ Namespace Framework
             Menu.Items(0).PerformClick()
             Assert.AreEqual("Stained", Clicked)
         End Sub
+
+        ''' <summary>A right-click past the end of the text selects its last word, as on Windows.</summary>
+        <Test()> Public Sub RightClickPastTheEndSelectsTheLastWord()
+            Using F As New Form(), Box As New RichTextBox()
+                Box.Text = "Roof leaks"
+                F.Controls.Add(Box)
+                F.Show()
+                Call New DynamicMenuManager().SelectCharRangeAtPos(Box, New Point(Box.Width - 5, 5))
+                Assert.AreEqual("leaks", Box.SelectedText)
+            End Using
+        End Sub
         <Test()> Public Sub EditorSavesItsTreeAsTheGroupsRows()
             Dim Data As DynamicMenuData = Globals.MasterDynamicMenuData
             Data.Items.Clear()
@@ -77,8 +88,11 @@ Namespace Framework
                 ' "Move right" makes "Loose" a child of "Gutters".
                 DirectCast(Editor.Controls.Find("btnMoveRt", True)(0), Button).PerformClick()
                 Editor.Save(True)
+                ' A second save replaces the group's rows, the child too.
+                Editor.Save(True)
             End Using
             Data.ResetMenuData()
+            Assert.AreEqual(2, Data.Items.Rows.Count)
             Dim Top As DynamicMenuData.ItemsRow() = Data.Items.GetItemsRows("EditGroup")
             Assert.AreEqual(1, Top.Length)
             Assert.AreEqual("Gutters", Top(0).Value)

@@ -47,5 +47,19 @@ Namespace Residential
             End Try
         End Sub
 
+        ''' <summary>Restore Inspections cancelled in its file dialog says nothing.</summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelledInspectionsRestoreSaysNothing()
+            Dim Watching As Boolean = True
+            Dim Said As String = Nothing
+            CommonJobs.Modal.WhenShown("DialogForm", Sub(F) F.CancelButton.PerformClick())
+            CommonJobs.Modal.WhenShown(Function(F) Watching AndAlso F.GetType().Name = "MessageBoxForm", Sub(M)
+                                                                                                    Said = M.Text
+                                                                                                    M.Close()
+                                                                                                End Sub)
+            DorraNex.Residential.Desktop.Forms.InspectionForms.InspectionsBackupRestoreDialog.RestoreInspections(True)
+            Watching = False
+            Assert.IsNull(Said)
+        End Sub
+
     End Class
 End Namespace

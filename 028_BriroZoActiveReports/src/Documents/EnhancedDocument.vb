@@ -39,7 +39,7 @@ Namespace Documents
 			End If
 			If Open Then
 				Try
-					Process.Start(FileName)
+					DorraNex.Common.Globals.OpenWithShell(FileName)
 				Catch ex As System.ComponentModel.Win32Exception
 					' No program here opens PDF files; the file stays saved.
 				End Try

@@ -80,7 +80,7 @@ Public Class ExternalFilePicker
 
     Private Sub LaunchFile()
         ' Hands the path to the shell, which opens it with the program registered for its type.
-        Diagnostics.Process.Start(Me.p_SelectedFile.LocalPath)
+        Common.Globals.OpenWithShell(Me.p_SelectedFile.LocalPath)
     End Sub
 
     Private Sub Button_Click(ByVal Sender As Object, ByVal E As System.EventArgs) Handles btnBrowse.Click, btnLaunch.Click

@@ -439,6 +439,8 @@ Partial Public Class AffiliationsAccess
 			MyBase.Columns.Add(Me.columnVirtualColumnsXML)
 			Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, True))
 			Me.columnID.AutoIncrement = True
+			Me.columnID.AutoIncrementSeed = -1
+			Me.columnID.AutoIncrementStep = -1
 			Me.columnID.AllowDBNull = False
 			Me.columnID.ReadOnly = True
 			Me.columnID.Unique = True

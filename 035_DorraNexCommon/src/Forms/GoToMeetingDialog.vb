@@ -12,7 +12,7 @@ Public Class GoToMeetingDialog
         Dim dlg As New GoToMeetingDialog
         If BriroZo.Utils.UI.Forms.Display(dlg, ParentForm) = DialogResult.OK Then
             ' Runs only on OK, which the Join button returns.
-            Process.Start(String.Format("http://www.gotomeeting.com/join/{0}", dlg.MeetingID))
+            Common.Globals.OpenWithShell(String.Format("http://www.gotomeeting.com/join/{0}", dlg.MeetingID))
         End If
     End Sub
 

@@ -77,7 +77,7 @@ Public Class InspectionsBackupRestoreDialog
 
       Dim restoredInspections() As String = _
           DorraNex.Common.IO.PromptForRestoreFilenames("R5", BackupType.Inspection, allowMultiSelect)
-      If restoredInspections Is Nothing Then
+      If restoredInspections.Length = 0 Then
         Exit Sub
       End If
 
