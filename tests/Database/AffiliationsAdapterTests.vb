@@ -50,11 +50,15 @@ Namespace Database
             Next
             Try
                 Call New AffiliationsAccess.AffiliationsCollection().ImportPictures(Files)
+                Dim Captions As String() = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Select(Function(R) R.Caption).Where(Function(C) C.StartsWith(Tag)).OrderBy(Function(C) C).ToArray()
+                Assert.AreEqual(New String() {Tag & " a", Tag & " b", Tag & " kept"}, Captions)
             Finally
                 Array.ForEach(Files, AddressOf IO.File.Delete)
+                ' The company info dialog shows every affiliation's thumbnail.
+                For Each R As AffiliationsAccess.AffiliationsRow In Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Where(Function(Row) Row.Caption.StartsWith(Tag)).ToArray()
+                    Adapter.Delete(R.ID, R.Caption, R.Sort, R.Selected)
+                Next
             End Try
-            Dim Captions As String() = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Select(Function(R) R.Caption).Where(Function(C) C.StartsWith(Tag)).OrderBy(Function(C) C).ToArray()
-            Assert.AreEqual(New String() {Tag & " a", Tag & " b", Tag & " kept"}, Captions)
         End Sub
 
     End Class
