@@ -26,8 +26,11 @@ Namespace InspectionHistoryAccessTableAdapters
             "CASE WHEN EXISTS (SELECT 1 FROM [Inspections] i WHERE i.[ID] = h.[Inspection_ID]) THEN 'Current' ELSE 'History' END AS [Status], " & _
             "h.[VirtualColumnsXML] FROM [InspectionHistory] h"
 
+        ''' <summary>The table is made with its expressions (Total), as the typed DataSet makes its own.</summary>
         Public Overrides Function GetData() As InspectionHistoryAccess.InspectionHistoryDataTable
-            Return Fill(StatusSQL)
+            Dim Table As New InspectionHistoryAccess.InspectionHistoryDataTable(True)
+            Fill(Table, StatusSQL)
+            Return Table
         End Function
 
         Public Overrides Function Fill(ByVal Table As InspectionHistoryAccess.InspectionHistoryDataTable) As Integer

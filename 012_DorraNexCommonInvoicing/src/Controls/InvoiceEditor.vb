@@ -59,6 +59,8 @@ Public Class InvoiceEditor
 
     Public Sub Save()
 
+        ' Ends the line item edit a ticked check box leaves open, so the row saves what is shown.
+        bindLineItems.EndEdit()
         _Invoice.InvoiceNumber = txtInvoiceNum.Text
         pteMain.SaveTo(_Invoice.Cost.Payment)
         ceMain.SaveTo(_Invoice.Contact)

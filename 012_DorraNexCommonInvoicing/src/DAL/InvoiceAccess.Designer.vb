@@ -1053,6 +1053,7 @@ Partial Public Class InvoiceAccess
             Me.columnIsTaxable.AllowDBNull = false
             Me.columnIsTaxable.DefaultValue = CType(false,Boolean)
             Me.columnIsSelected.AllowDBNull = false
+            Me.columnIsSelected.DefaultValue = CType(false,Boolean)
             Me.columnVirtualColumnsXML.MaxLength = 2147483647
         End Sub
         

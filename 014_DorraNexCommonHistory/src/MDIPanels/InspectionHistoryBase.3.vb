@@ -64,13 +64,19 @@ Partial Public Class InspectionHistoryBase
 
     End Sub
 
+    ' Mono draws a check box cell from its Value, not from CellFormatting's, and asks here for an
+    ' unbound cell's Value.
+    Private Sub DataGridViewBase_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvInspectionHistory.CellValueNeeded
+        If e.ColumnIndex = dgvInspectionHistory.Columns("FeesPaid").Index Then e.Value = IsFeePaid(DirectCast(DirectCast(dgvInspectionHistory.Rows(e.RowIndex).DataBoundItem, System.Data.DataRowView).Row, InspectionHistoryAccess.InspectionHistoryRow))
+    End Sub
+
     Private Sub DataGridViewBase_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvInspectionHistory.SelectionChanged
 
         Dim inspFees, inspTax, inspTotal As Decimal
 
-        ' There is no current row when the grid is empty, and then the detail fields keep whatever
-        ' they showed before.
-        If dgvInspectionHistory.CurrentRow IsNot Nothing Then
+        ' There is no current row when the grid is empty, nor a bound item while the last row is
+        ' removed, and then the detail fields keep whatever they showed before.
+        If dgvInspectionHistory.CurrentRow IsNot Nothing AndAlso dgvInspectionHistory.CurrentRow.DataBoundItem IsNot Nothing Then
             tbInspectionName.Text = dgvInspectionHistory.CurrentRow.Cells("InspectionName").Value.ToString()
             tbInspectionStreet.Text = dgvInspectionHistory.CurrentRow.Cells("AddressStreet").Value.ToString()
             tbInspectionCity.Text = dgvInspectionHistory.CurrentRow.Cells("AddressCity").Value.ToString()

@@ -753,8 +753,8 @@ Namespace DAL.Collections
                 If Row.RowState = DataRowState.Detached Then
                     ' In new item scenarios, the collection is called, not the db layer.  The calling code then
                     ' calls save, never having to worry about whether the item is an existing row (update) or a new one (add).
-                    AddedRow = True
                     Row.Table.Rows.Add(Row)
+                    AddedRow = True
                 End If
 
                 SyncLock prop_TableAdapter

@@ -46,11 +46,11 @@ Namespace DAL.Collections
         End Sub
 
         Public Overrides Sub LoadByID(ByVal ID As Integer?)
-            Me.LoadByID(ID, IDTypeEnum.Parent, False)
+            Me.LoadByID(ID, IDTypeEnum.ID, False)
         End Sub
 
         Public Overrides Sub LoadByID(ByVal ID As Integer?, ByVal SuppressCurrentIDChangedOnce As Boolean)
-            Me.LoadByID(ID, IDTypeEnum.Parent, SuppressCurrentIDChangedOnce)
+            Me.LoadByID(ID, IDTypeEnum.ID, SuppressCurrentIDChangedOnce)
         End Sub
 
         Public Overrides Sub LoadByID(ByVal ID As Integer?, ByVal IDType As IDTypeEnum)
