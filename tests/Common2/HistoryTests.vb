@@ -48,6 +48,25 @@ Namespace Common2
             Assert.IsEmpty(Found.Select().Select(Function(R) CStr(R("Name"))).Where(Function(N) N.EndsWith(Tag)).ToArray())
         End Sub
 
+        ''' <summary>
+        ''' The history's Total Fees, in the grid and the printout, is read from the adapter's
+        ''' table: taxed × rate + taxed + untaxed, 450 × 0.08 + 450 + 43 = 529.
+        ''' </summary>
+        <Test()> Public Sub HistoryTotalIsReadFromTheAdaptersTable()
+            Dim Name As String = "Total " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim History As New InspectionHistoryCollection(True)
+            Dim Row As InspectionHistoryAccess.InspectionHistoryRow = History.CreateNewRow()
+            Row.Name = Name
+            History.DataTable.AddInspectionHistoryRow(Row)
+            Row.TaxRate = 0.08
+            Row.PreTaxAmount = 450D
+            Row.UntaxedAmount = 43D
+            History.Save(Row)
+
+            Dim Read As InspectionHistoryAccess.InspectionHistoryRow = New InspectionHistoryTableAdapter().GetData().Select("Name = '" & Name & "'")(0)
+            Assert.AreEqual(529D, Read.Total)
+        End Sub
+
         ''' <summary>The panel's Print: one line per entry shown, and their count.</summary>
         <Test()> Public Sub PrintedHistoryListsTheEntriesShown()
             Dim Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)

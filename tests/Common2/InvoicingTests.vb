@@ -1,5 +1,7 @@
 Imports NUnit.Framework
 Imports DorraNex.Common.Invoicing.DAL.InvoiceAccess
+Imports DorraNex.Common.Invoicing.DAL.InvoiceAccessTableAdapters
+Imports DorraNex.Common.DAL.Collections
 
 Namespace Common2
     ''' <summary>
@@ -11,6 +13,9 @@ Namespace Common2
         <OneTimeSetUp()> Public Sub UseStandIn()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
             BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
+            ' A new invoice takes the options' default tax rate; its editor's text boxes need the mouse menus.
+            CommonJobs.Modal.UseDynamicMenus()
+            Global.DorraNex.Residential.Options.ProgramOptions.Initialize(New IO.FileInfo(IO.Path.Combine(IO.Path.GetTempPath(), "ProgramOptions_" & Guid.NewGuid().ToString("N") & ".xml")))
         End Sub
 
         ''' <summary>
@@ -40,6 +45,56 @@ Namespace Common2
             Assert.AreEqual(26.6, CDbl(Row.GrandTotal), 0.0001)
             Assert.AreEqual(20D, Row.PreTaxAmount)
             Assert.AreEqual(5D, Row.UntaxedAmount)
+        End Sub
+
+        ''' <summary>
+        ''' A master line item is saved as the manager's Add New saves it, comes onto a new invoice
+        ''' and is ticked there with a quantity. The grid leaves that line in edit, and the
+        ''' invoice's Save writes what the line shows.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub MasterItemIsSavedAndUsedOnAnInvoice()
+            Dim Tag As String = "Radon " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim Master As New MasterInvoiceItemsCollection(True)
+            Dim Item As MasterInvoiceLineItemsRow = Master.CreateNewRow()
+            Item.Description = Tag
+            Item.Cost = 43D
+            IVCollectionBase.SaveItem(Item)
+
+            Dim Invoices As New InvoicesCollection(True)
+            Dim Invoice As InvoicesRow = Invoices.CreateNewRow()
+            Invoice.InvoiceNumber = Tag
+            Using Host As New Form, Editor As New DorraNex.Common.Invoicing.Controls.InvoiceEditor
+                Host.Controls.Add(Editor)
+                Editor.LoadFrom(Invoice)
+                Host.Show()
+                ' As a tick in the grid's check box does: the line becomes current and stays in edit.
+                Dim Grid As DataGridView = Editor.Controls.Find("grdLineItems", True)(0)
+                Dim Line As DataGridViewRow = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells("colDescription").Value) = Tag)
+                Grid.CurrentCell = Line.Cells("colSelected")
+                Dim View As DataRowView = Line.DataBoundItem
+                View.BeginEdit()
+                View("IsSelected") = True
+                View("Quantity") = 2
+                Editor.Save()
+                Invoices.Save(Invoice)
+            End Using
+
+            Dim Saved As InvoiceLineItemsRow = New InvoiceLineItemsTableAdapter().GetData(Invoice.ID).Select("Description = '" & Tag & "'")(0)
+            Assert.IsTrue(Saved.IsSelected)
+            Assert.AreEqual(2, Saved.Quantity)
+        End Sub
+
+        ''' <summary>General Info of an invoiced inspection: its cost editor loads the invoice by its own ID.</summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CostEditorLoadsTheInvoiceByItsID()
+            Dim Invoices As New InvoicesCollection(True)
+            Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
+            Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Invoices.DataTable.AddInvoicesRow(Invoice)
+            Invoices.Save(Invoice)
+            Using Editor As New DorraNex.Common.Invoicing.Controls.InvoiceCostEditor
+                Editor.LoadFrom(Invoice.Cost, Nothing)
+                Assert.AreEqual("Edit Invoice...", Editor.Controls.Find("btnUpdate", True)(0).Text)
+            End Using
         End Sub
 
     End Class

@@ -84,5 +84,35 @@ Namespace CommonJobs
             End Using
         End Sub
 
+        ''' <summary>The grid's last row is deleted: the row goes, and the panel goes on.</summary>
+        <Test()> Public Sub TheLastRowIsDeleted()
+            Dim Client As String = "Client " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim History As New History.DAL.InspectionHistoryCollection(True)
+            For Each Name As String In New String() {"First", "Last"}
+                Dim Row As InspectionHistoryAccess.InspectionHistoryRow = History.CreateNewRow()
+                Row.Name = Name
+                Row.ClientName = Client
+                History.DataTable.AddInspectionHistoryRow(Row)
+                Row.DateOfInspection = Today
+                History.Save(Row)
+            Next
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, Panel As New HistoryPanel
+                Panel.Dock = DockStyle.Fill
+                Host.Controls.Add(Panel)
+                Host.Show()
+                Modal.Find(Of TextBox)(Panel, "tbClientName").Text = Client
+                Click(Panel, "tsbtnFindBy")
+                Dim Grid As DataGridView = Modal.Find(Of DataGridView)(Panel, "dgvInspectionHistory")
+                Grid.CurrentCell = Grid.Rows(1).Cells("InspectionName")
+
+                Modal.WhenShown(Of Forms.ConfirmDeleteDialog)(Sub(D)
+                                                                  Modal.WhenShown("MessageBoxForm", Sub(M) M.Close())
+                                                                  Modal.Find(Of Button)(D, "btnDelete").PerformClick()
+                                                              End Sub)
+                Click(Panel, "tsbtnDeleteHistory")
+                Assert.AreEqual(New String() {"First"}, Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("InspectionName").Value)).ToArray())
+            End Using
+        End Sub
+
     End Class
 End Namespace
