@@ -74,6 +74,36 @@ Namespace Database2
             StringAssert.Contains("UNIQUE KEY", Ex.Message)
         End Sub
 
+        ''' <summary>
+        ''' ItemEditDialogBase reloads its collection by the saved item's own ID (Sibling) after each add:
+        ''' the next item added lands under the same parent, and a Sibling load takes the parent of its rows.
+        ''' </summary>
+        <Test()> Public Sub ItemsAddedInARowKeepTheirParent()
+            Dim InspectionID As Integer = NewInspection(New InspectionsCollection(True), "Two adds").ID
+            Dim SectionID As Integer = AddItem(New InspectionSectionsCollection(), InspectionID, "Interior")
+            Dim Categories As New InspectionCategoriesCollection()
+            Dim Contracts As New InspectionDocumentsCollection(DocumentType.Contract)
+            Categories.ParentID = SectionID
+            Contracts.ParentID = InspectionID
+            For Each Name As String In New String() {"Kitchen", "Bath"}
+                Dim Row As DataRow = Categories.CreateNewRow()
+                Row("Name") = Name
+                Categories.Save(Row)
+                Categories.LoadByID(CInt(Row("ID")), IDTypeEnum.Sibling)
+                Dim Doc As DataRow = Contracts.CreateNewRow()
+                Doc("Name") = Name
+                Doc("Content") = String.Empty
+                Contracts.Save(Doc)
+                Contracts.LoadByID(CInt(Doc("ID")), IDTypeEnum.Sibling)
+            Next
+
+            Assert.AreEqual(New String() {"Kitchen", "Bath"}, Names(New InspectionCategoriesTableAdapter().GetData(SectionID, IDTypeEnum.Parent)))
+            Assert.AreEqual(2, New DorraNex.Common.DAL.InspectionAccessTableAdapters.InspectionDocumentsTableAdapter().GetData(InspectionID, IDTypeEnum.Parent, DocumentType.Contract).Rows.Count)
+            Dim Fresh As New InspectionCategoriesCollection()
+            Fresh.LoadByID(Categories.CurrentID, IDTypeEnum.Sibling)
+            Assert.AreEqual(SectionID, Fresh.ParentID)
+        End Sub
+
         ''' <summary>InspectionMoveCopy: a copied section takes its checked categories, with their components and narratives.</summary>
         <Test()> Public Sub SectionCopyTakesItsCheckedChildren()
             Dim InspectionID As Integer = NewInspection(New InspectionsCollection(True), "Section copy").ID

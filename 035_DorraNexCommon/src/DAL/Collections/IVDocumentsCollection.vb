@@ -74,6 +74,8 @@ Namespace DAL.Collections
             ' again. Without the tag, GetIVCollection and SaveItem cannot reach the collection
             ' from its rows.
             DoPostLoadProcess()
+            ' A Sibling load keeps the parent of the rows it loaded.
+            If IDType = IDTypeEnum.Sibling Then NewParentID = CInt(_DataTable.Rows(0)("Parent_ID"))
 
             ' ParentID is set before rebinding so the comparison below sees the new value.
             prop_ParentID = NewParentID

@@ -105,6 +105,8 @@ Namespace DAL.Collections
 
             _DataTable = CObj(TableAdapter).GetData(NewParentID, IDType)
             DoPostLoadProcess()
+            ' A Sibling load keeps the parent of the rows it loaded.
+            If IDType = IDTypeEnum.Sibling Then NewParentID = CInt(_DataTable.Rows(0)("Parent_ID"))
 
             ' Assigned before DataSource, so handlers run by that assignment already see the new
             ' owner.
