@@ -344,8 +344,8 @@ Partial Public Class LibraryEditor
 
     Public Sub RenameLibrary()
         If Common.Forms.SimpleItemDialog.Display(Me.CurrentLibrary, "Name", Nothing) = Windows.Forms.DialogResult.OK Then
-            ' The banner shows the library name, so it is refreshed after a rename.
-            Me.UpdateUI()
+            ' The rename reloads the libraries, so the editor takes the reloaded row of its library.
+            Me.CurrentLibrary = MainLibrariesCollection.CurrentRow
         End If
     End Sub
 

@@ -63,11 +63,9 @@ Public Class ExternalFilePicker
 
     Private Sub SetSelectedFile(ByVal Value As Uri)
         Me.p_SelectedFile = Value
-        ' Enabled stands for "a file is selected" in the next two lines, so it must be set before
-        ' them.
         Me.btnLaunch.Enabled = CBool(Not (Me.SelectedFile) Is Nothing)
-        Me.lblFile.Text = If(Me.btnLaunch.Enabled, Me.SelectedFile.LocalPath, Me.NoFileText)
-        Me.dlgBrowse.FileName = If(Me.btnLaunch.Enabled, Me.SelectedFile.LocalPath, String.Empty)
+        Me.lblFile.Text = If(Me.SelectedFile IsNot Nothing, Me.SelectedFile.LocalPath, Me.NoFileText)
+        Me.dlgBrowse.FileName = If(Me.SelectedFile IsNot Nothing, Me.SelectedFile.LocalPath, String.Empty)
         Me.UpdatePreview()
     End Sub
 
