@@ -46,8 +46,9 @@ Public Class SelectedNarrativesDialog
                 Return Nothing
             Else
                 ' Every node in the tree is a LevelNode, and InitUI always selects a narrative
-                ' when there are rows, so the cast has a node to work on.
-                Return CType(Form.MainTreeView.SelectedNode, LevelNode).LevelInfo
+                ' when there are rows, so the cast has a node to work on. The node is read from
+                ' Tag, as Mono's SelectedNode gives InitUI's node again once the dialog is closed.
+                Return CType(Form.MainTreeView.Tag, LevelNode).LevelInfo
             End If
         End If
     End Function
@@ -87,6 +88,7 @@ Public Class SelectedNarrativesDialog
     Private Sub MainTreeView_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles MainTreeView.AfterSelect
 
         Dim LNode As LevelNode = DirectCast(e.Node, LevelNode)
+        MainTreeView.Tag = LNode
         Dim Row As DAL.InspectionAccess.SelectedNarrativesRow = LNode.LevelInfo.Row
 
         Dim Template As New StringBuilder

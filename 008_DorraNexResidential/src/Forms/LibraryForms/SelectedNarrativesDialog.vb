@@ -105,8 +105,9 @@ Public Class SelectedNarrativesDialog
         ' Any result other than Cancel counts as a selection.
         If BriroZo.Utils.UI.Forms.Display(Dialog, ParentForm) = Windows.Forms.DialogResult.Cancel Then Return Nothing
         ' The returned item can be at any level, not only a narrative. A node is always selected
-        ' here because the constructor selects the first narrative.
-        Return CType(Dialog.MainTreeView.SelectedNode, LevelNode).LevelInfo
+        ' here because the constructor selects the first narrative. The node is read from Tag, as
+        ' Mono's SelectedNode gives the constructor's node again once the dialog is closed.
+        Return CType(Dialog.MainTreeView.Tag, LevelNode).LevelInfo
     End Function
     ''' <summary>
     ''' Creates a new SelectedNarrativesDialog based on the given parameters
@@ -147,6 +148,7 @@ Public Class SelectedNarrativesDialog
     Private Sub MainTreeView_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles MainTreeView.AfterSelect
         ' Every node is added as a LevelNode, so this cast holds.
         Dim Node As LevelNode = CType(e.Node, LevelNode)
+        Me.MainTreeView.Tag = Node
         Dim Row As LibraryAccess.SelectedNarrativesRow = Node.LevelInfo.Row
 
         Dim Builder As New StringBuilder
