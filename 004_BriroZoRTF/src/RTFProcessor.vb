@@ -102,9 +102,9 @@ Public Class RTFProcessor
     ' Removes all references to font size and inserts a single one
     Public Shared Function ForceSingleFontSize(ByVal RTF As String, ByVal FontSize As Single) As String
         Dim m_RTF As String = Regex.Replace(RTF, c_FontSizeRegex, String.Empty)
-        ' \fs is in half-points, so 10.25pt gives 20.5, rounded to \fs21. With no CrLf, IndexOf
-        ' returns -1 and the size goes in at index 1.
-        Return m_RTF.Insert(m_RTF.IndexOf(ControlChars.CrLf) + 2, String.Format(c_FontSizeFormat, Math.Round(FontSize * 2, MidpointRounding.AwayFromZero)))
+        ' \fs is in half-points, so 10.25pt gives 20.5, rounded to \fs21. The size goes in after
+        ' the first line end, CrLf or Lf alike.
+        Return m_RTF.Insert(m_RTF.IndexOf(ControlChars.Lf) + 1, String.Format(c_FontSizeFormat, Math.Round(FontSize * 2, MidpointRounding.AwayFromZero)))
     End Function
 
     ' Remove a block of text containing an embedded image

@@ -14,12 +14,12 @@ namespace DataDynamics.ActiveReports.Document
 {
     public enum PageOrientation { Default = 0, Portrait = 1, Landscape = 2 }
 
-    /// <summary>Page margins in inches, given as (left, right, top, bottom).</summary>
+    /// <summary>Page margins in inches, given as (left, top, right, bottom).</summary>
     public class Margins
     {
         public float Left, Right, Top, Bottom;
         public Margins() : this(1, 1, 1, 1) { }
-        public Margins(float left, float right, float top, float bottom)
+        public Margins(float left, float top, float right, float bottom)
         {
             Left = left; Right = right; Top = top; Bottom = bottom;
         }

@@ -103,10 +103,14 @@ namespace DataDynamics.ActiveReports
             foreach (string line in lines)
             {
                 if (clip && y + lh > box.Bottom + 0.01f) break;
-                if (line.Length > 0)
+                // A line that does not wrap is cut at its box's sides, as a control cuts it; right-aligned text keeps its end.
+                string shown = line;
+                while (!wordWrap && shown.Length > 1 && Measure(shown, font).Width > box.Width + 0.01f)
+                    shown = align == TextAlignment.Right ? shown.Substring(1) : shown.Remove(shown.Length - 1);
+                if (shown.Length > 0)
                     items.Add(new TextItem
                     {
-                        Text = line, Font = font, Color = color,
+                        Text = shown, Font = font, Color = color,
                         Alignment = align == TextAlignment.Justify ? TextAlignment.Left : align,
                         Bounds = new RectangleF(box.X, y, box.Width, lh)
                     });

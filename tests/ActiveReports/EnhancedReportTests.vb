@@ -123,6 +123,8 @@ Namespace Reporting
             Dim Text As String = PageText(TOC.Document.Pages(0))
             StringAssert.Contains("Second page", Text)
             StringAssert.Contains(".4", Text)
+            ' The dotted leader is cut at its box, so it runs from the entry's text to its page number.
+            Assert.IsTrue(TOC.Document.Pages(0).DrawItems.OfType(Of TextItem)().All(Function(T) T.Width <= T.Bounds.Width + 0.02!))
         End Sub
 
         <Test()> Public Sub BookmarkOffsetsFollowOffsetBookmarksBy()

@@ -18,6 +18,7 @@ Namespace Framework
                 Dim RTF As String = RTFProcessor.ConvertTextToRTF("Roof is sound", Small)
                 RTF = RTFProcessor.ReplaceFontTable(RTF, RTFProcessor.GetFontTableEntry(Large))
                 RTF = RTFProcessor.ForceSingleFontSize(RTF, Large.Size)
+                StringAssert.StartsWith("{\rtf", RTF)
                 StringAssert.Contains("\fs24", RTF)
                 StringAssert.DoesNotContain("\fs20", RTF)
                 Assert.AreEqual("Roof is sound", RTFProcessor.ConvertRTFToText(RTF).TrimEnd())

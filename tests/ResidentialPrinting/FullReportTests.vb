@@ -67,9 +67,9 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>Narrative text as the narrative editor stores it.</summary>
+        ''' <summary>Narrative text as the narrative editor stores it under Mono (Lf line ends).</summary>
         Private Shared Function Rtf(ByVal Text As String) As String
-            Return "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & vbCrLf & "\viewkind4\uc1\pard\f0\fs20 " & Text & "\par" & vbCrLf & "}"
+            Return "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & vbLf & "\viewkind4\uc1\pard\f0\fs20 " & Text & "\par" & vbLf & "}"
         End Function
 
         Private Function LoadInspection() As InspectionAccess.InspectionsRow
@@ -103,6 +103,10 @@ Namespace ResidentialPrinting
                 StringAssert.Contains("The chimney flashing is loose.", All)
                 StringAssert.Contains("The chimney is built of brick.", All)
                 StringAssert.DoesNotContain("This narrative was not chosen.", All)
+                ' Each narrative prints as its text, in the size of its line number; page titles print below the page header.
+                Dim Items As List(Of TextItem) = Report.Pages.Cast(Of Page)().SelectMany(Function(P) P.DrawItems.OfType(Of TextItem)()).ToList()
+                Assert.AreEqual(Items.First(Function(T) T.Text = "1.1.1").Font.Size, Items.First(Function(T) T.Text = "The chimney flashing is loose.").Font.Size)
+                Assert.GreaterOrEqual(Items.First(Function(T) T.Text = Options.TOCOptions.Title).Bounds.Top, Report.CommonHeader.Document.Pages(0).DrawItems.Max(Function(I) I.Bounds.Bottom))
                 StringAssert.Contains("Figure Set 1", All)
                 ' Only a binder cover goes before the table of contents, which lists the cover and the narratives.
                 StringAssert.StartsWith(Options.TOCOptions.Title, Texts(0))
