@@ -183,11 +183,11 @@ namespace DataDynamics.ActiveReports
             return s.EndsWith("\n") ? s.Substring(0, s.Length - 1) : s;
         }
 
-        /// <summary>An RTF string holding plain text in one font.</summary>
+        /// <summary>An RTF string holding plain text in one font, with a line end after its font table as a RichTextBox writes it.</summary>
         public static string TextToRtf(string text, Font font)
         {
             StringBuilder sb = new StringBuilder();
-            sb.Append("{\\rtf1{\\fonttbl{\\f0\\fnil\\fcharset0 ").Append(font != null ? font.Name : "Arial").Append(";}}\\pard\\plain\\f0\\fs");
+            sb.Append("{\\rtf1{\\fonttbl{\\f0\\fnil\\fcharset0 ").Append(font != null ? font.Name : "Arial").Append(";}}\r\n\\pard\\plain\\f0\\fs");
             sb.Append(font != null ? (int)Math.Round(font.SizeInPoints * 2) : 20).Append(' ');
             foreach (char c in text ?? "")
             {

@@ -173,7 +173,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary.</summary>
+        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary, in full or by their summary lines.</summary>
         <Test()> Public Sub SummaryLeavesOutTypesNotMarkedForIt()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.SummaryReport)
@@ -182,6 +182,11 @@ Namespace ResidentialPrinting
                 StringAssert.Contains(Options.SummaryOptions.Title, All)
                 StringAssert.Contains("The chimney flashing is loose.", All)
                 StringAssert.DoesNotContain("The chimney is built of brick.", All)
+            End Using
+            ' Without the full narratives the summary prints each narrative's summary line as text.
+            Options.NarrativeOptions.SummaryNotes = False
+            Using Report As New FullReport(Options)
+                Assert.IsTrue(Report.Pages.Cast(Of Page)().Any(Function(P) P.DrawItems.OfType(Of TextItem)().Any(Function(T) T.Text = "Loose flashing")))
             End Using
         End Sub
 
