@@ -67,9 +67,9 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>Narrative text as the narrative editor stores it.</summary>
+        ''' <summary>Narrative text as the narrative editor stores it under Mono (Lf line ends).</summary>
         Private Shared Function Rtf(ByVal Text As String) As String
-            Return "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & vbCrLf & "\viewkind4\uc1\pard\f0\fs20 " & Text & "\par" & vbCrLf & "}"
+            Return "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Arial;}}" & vbLf & "\viewkind4\uc1\pard\f0\fs20 " & Text & "\par" & vbLf & "}"
         End Function
 
         Private Function LoadInspection() As InspectionAccess.InspectionsRow
@@ -103,6 +103,10 @@ Namespace ResidentialPrinting
                 StringAssert.Contains("The chimney flashing is loose.", All)
                 StringAssert.Contains("The chimney is built of brick.", All)
                 StringAssert.DoesNotContain("This narrative was not chosen.", All)
+                ' Each narrative prints as its text, in the size of its line number; page titles print below the page header.
+                Dim Items As List(Of TextItem) = Report.Pages.Cast(Of Page)().SelectMany(Function(P) P.DrawItems.OfType(Of TextItem)()).ToList()
+                Assert.AreEqual(Items.First(Function(T) T.Text = "1.1.1").Font.Size, Items.First(Function(T) T.Text = "The chimney flashing is loose.").Font.Size)
+                Assert.GreaterOrEqual(Items.First(Function(T) T.Text = Options.TOCOptions.Title).Bounds.Top, Report.CommonHeader.Document.Pages(0).DrawItems.Max(Function(I) I.Bounds.Bottom))
                 StringAssert.Contains("Figure Set 1", All)
                 ' Only a binder cover goes before the table of contents, which lists the cover and the narratives.
                 StringAssert.StartsWith(Options.TOCOptions.Title, Texts(0))
@@ -169,7 +173,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary.</summary>
+        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary, in full or by their summary lines.</summary>
         <Test()> Public Sub SummaryLeavesOutTypesNotMarkedForIt()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.SummaryReport)
@@ -178,6 +182,11 @@ Namespace ResidentialPrinting
                 StringAssert.Contains(Options.SummaryOptions.Title, All)
                 StringAssert.Contains("The chimney flashing is loose.", All)
                 StringAssert.DoesNotContain("The chimney is built of brick.", All)
+            End Using
+            ' Without the full narratives the summary prints each narrative's summary line as text.
+            Options.NarrativeOptions.SummaryNotes = False
+            Using Report As New FullReport(Options)
+                Assert.IsTrue(Report.Pages.Cast(Of Page)().Any(Function(P) P.DrawItems.OfType(Of TextItem)().Any(Function(T) T.Text = "Loose flashing")))
             End Using
         End Sub
 
