@@ -65,10 +65,10 @@ Public Class SelectExportOptions
     Public Sub New(ByVal tbl As DataTable, ByVal excludedCols As String(), ByVal rtfCols As String())
         MyBase.New()
         InitializeComponent()
-        ' The designer checks the double-quote button inside InitializeComponent, which sets
-        ' _textQualifier through its handler. The wrap box starts unchecked, so this resets the
-        ' qualifier to "none".
-        If Not cbWrapInQuotes.Checked Then _textQualifier = vbNullChar
+        ' The designer checks the double-quote button inside InitializeComponent. The wrap box
+        ' starts unchecked, so the button is cleared, its handler resetting the qualifier to
+        ' "none", and ticking the box checks it again.
+        If Not cbWrapInQuotes.Checked Then rbWrapStringsDoubleQuotes.Checked = False
         prop_TableToExport = tbl
         If rtfCols IsNot Nothing Then
             _rtfColNames = New ArrayList(rtfCols)

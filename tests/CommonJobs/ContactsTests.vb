@@ -25,6 +25,9 @@ Namespace CommonJobs
                         Dim Fields As TableLayoutPanel = Modal.Find(Of TableLayoutPanel)(Modal.Find(Of Control)(D, "mfeGeneral"), "tlpMain")
                         Fields.GetControlFromPosition(1, 0).Text = Name
                         Fields.GetControlFromPosition(1, 2).Text = "Roe Law"
+                        Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbBusiness").Text = "555 0101"
+                        Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbMobile").Text = "555 0102"
+                        Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbFax").Text = "555 0103"
                         Modal.Find(Of BriroZo.Controls.PresetList)(D, "plMain").SelectedItems = New String() {"Attorney", "Lender"}
                         D.AcceptButton.PerformClick()
                     End Sub)
@@ -43,6 +46,68 @@ Namespace CommonJobs
             Dim Types As String() = New ContactsAccessTableAdapters.ContactTypesTableAdapter().GetDataByContact(Saved.ID).Rows.Cast(Of ContactsAccess.ContactTypesRow)().Select(Function(T) T.TypeName).ToArray()
             Assert.That(Types, Iz.EquivalentTo(New String() {"Attorney", "Lender"}))
             Assert.IsEmpty(New ContactsAccessTableAdapters.ContactsTableAdapter().GetFilteredData(Name, Nothing, Nothing, "Agent").Rows)
+
+            ' The phones, as the directory's Edit shows them and saves a changed one.
+            Dim Contact As New Objects.ContactInfo(Saved)
+            Assert.AreEqual(New String() {"555 0101", "555 0102", "555 0103"}, New String() {Contact.PhoneBusiness, Contact.PhoneMobile, Contact.PhoneFax})
+            Dim ShownMobile As String = Nothing
+            Modal.WhenShown(Of Forms.ContactEditorDialog)(
+                Sub(D)
+                    ShownMobile = Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbMobile").Text
+                    Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbMobile").Text = "555 0199"
+                    D.AcceptButton.PerformClick()
+                End Sub)
+            Forms.ContactEditorDialog.Display(Contact, Nothing)
+            Assert.AreEqual("555 0102", ShownMobile)
+            Assert.AreEqual(New String() {"555 0101", "555 0199", "555 0103"}, New String() {Contact.PhoneBusiness, Contact.PhoneMobile, Contact.PhoneFax})
+        End Sub
+
+        ''' <summary>
+        ''' R3's contacts tab: a directory contact picked with "Choose Contact..." is saved into the
+        ''' inspection's contact by InspectionContactManager, with its name and details.
+        ''' </summary>
+        <Test()> Public Sub AContactChosenIntoAnInspectionIsSaved()
+            Dim Directory As New ContactsAccessTableAdapters.ContactsTableAdapter
+            Dim Table As ContactsAccess.ContactsDataTable = Directory.GetData()
+            Dim Chosen As ContactsAccess.ContactsRow = Table.NewContactsRow()
+            Chosen.Name = "Lee " & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Chosen.Company = "Lee Realty"
+            Table.AddContactsRow(Chosen)
+            Dim Details As New Objects.ContactInfo(Chosen) With {.PhoneBusiness = "555 0111"}
+            Directory.Update(Chosen)
+
+            Dim InspectionID As Integer
+            Using Conn As New System.Data.SqlClient.SqlConnection(Modal.Connection)
+                Conn.Open()
+                Dim Cmd As New System.Data.SqlClient.SqlCommand("INSERT INTO [Inspections] ([Name]) VALUES (@Name); SELECT SCOPE_IDENTITY()", Conn)
+                Cmd.Parameters.AddWithValue("@Name", Chosen.Name)
+                InspectionID = CInt(Cmd.ExecuteScalar())
+            End Using
+            Dim Contacts As New InspectionAccess.InspectionContactsCollection(InspectionID)
+            Dim Client As InspectionAccess.InspectionContactsRow = CType(Contacts.CreateNewRow(), InspectionAccess.InspectionContactsRow)
+            Client.ContactType = "Client"
+            Contacts.AddRow(Client)
+            Contacts.Save()
+
+            Using Host As New Form, Manager As New InspectionContactManager
+                ' As InspectionInfoEditor: loaded while its tab is hidden, shown after.
+                Host.Controls.Add(Manager)
+                Manager.Contacts = New InspectionAccess.InspectionContactsCollection
+                Manager.Contacts.LoadByID(InspectionID, Enums.IDTypeEnum.InspectionID)
+                Host.Show()
+                Modal.WhenShown(Of Forms.ContactSelectorDialog)(
+                    Sub(D)
+                        Dim Grid As DataGridView = Modal.Find(Of DataGridView)(D, "grdContacts")
+                        Grid.ClearSelection()
+                        Grid.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(DirectCast(R.DataBoundItem, DataRowView)("Name")) = Chosen.Name).Selected = True
+                        D.AcceptButton.PerformClick()
+                    End Sub)
+                Modal.Find(Of Button)(Manager, "btnChoose").PerformClick()
+                Manager.Save()
+            End Using
+
+            Dim Saved As New Objects.ContactInfo(New InspectionAccess.InspectionContactsCollection(InspectionID).DataTable.Rows(0))
+            Assert.AreEqual(New String() {Chosen.Name, "Lee Realty", "555 0111"}, New String() {Saved.Name, Saved.Company, Saved.PhoneBusiness})
         End Sub
 
 
@@ -65,18 +130,27 @@ Namespace CommonJobs
 
             Dim File As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Contacts_" & Guid.NewGuid().ToString("N") & ".csv")
             Try
-                Modal.WhenShown(Of SelectExportOptions)(Sub(D)
-                                                            Modal.WhenShown("DialogForm", Sub(F) Modal.ChooseFile(F, File))
-                                                            Modal.WhenShown("MessageBoxForm", Sub(M) M.BeginInvoke(New MethodInvoker(AddressOf M.Close)))
-                                                            Modal.Find(Of CheckBox)(D, "cbConvertRTF").Checked = True
-                                                            Modal.Find(Of Button)(D, "btnExport").PerformClick()
-                                                        End Sub)
-                SelectExportOptions.Display(Table, New String() {"ID", "VirtualColumnsXML", "PhotoData"}, New String() {"Notes"})
+                For Each Quoted As Boolean In New Boolean() {False, True}
+                    Modal.WhenShown(Of SelectExportOptions)(Sub(D)
+                                                                Modal.WhenShown("DialogForm", Sub(F) Modal.ChooseFile(F, File))
+                                                                Modal.WhenShown("MessageBoxForm", Sub(M) M.BeginInvoke(New MethodInvoker(AddressOf M.Close)))
+                                                                Modal.Find(Of CheckBox)(D, "cbConvertRTF").Checked = True
+                                                                Modal.Find(Of CheckBox)(D, "cbWrapInQuotes").Checked = Quoted
+                                                                Modal.Find(Of Button)(D, "btnExport").PerformClick()
+                                                            End Sub)
+                    SelectExportOptions.Display(Table, New String() {"ID", "VirtualColumnsXML", "PhotoData"}, New String() {"Notes"})
 
-                ' Empty job title, address, phones and e-mails lie between the company and the notes.
-                Dim Text As String = System.IO.File.ReadAllText(File)
-                StringAssert.Contains(String.Format("""{0}"",Acme{1}""Call first", Name, New String(","c, 13)), Text)
-                StringAssert.DoesNotContain("\rtf", Text)
+                    ' Empty job title, address, phones and e-mails lie between the company and the notes.
+                    Dim Text As String = System.IO.File.ReadAllText(File)
+                    If Quoted Then
+                        ' "Wrap text and dates in quotes": every text field in double quotes.
+                        StringAssert.Contains(String.Format("""{0}"",""Acme""{1},""Call first", Name, String.Concat(Enumerable.Repeat(",""""", 12))), Text)
+                    Else
+                        StringAssert.Contains(String.Format("""{0}"",Acme{1}""Call first", Name, New String(","c, 13)), Text)
+                    End If
+                    StringAssert.DoesNotContain("\rtf", Text)
+                    System.IO.File.Delete(File)
+                Next
             Finally
                 System.IO.File.Delete(File)
             End Try

@@ -220,6 +220,8 @@ Public Class ContactEditor
         Dim csd As New ContactSelectorDialog(ItemEditDialogBase.DialogButtonMode.OkCancel)
         If BriroZo.Utils.UI.Forms.Display(csd, ParentForm) = DialogResult.OK Then
             LoadFrom(csd.SelectedContact)
+            ' LoadFrom leaves the editor clean; a chosen contact is a change to be saved.
+            DirtyStateManager.IsDirty = True
         End If
 
     End Sub

@@ -54,7 +54,7 @@ Public Class ContactSelectorFilter
             Return Result
         End Get
         Set(ByVal value As String)
-            Me.cboType.SelectedText = value
+            Me.cboType.SelectedItem = value
         End Set
     End Property
 

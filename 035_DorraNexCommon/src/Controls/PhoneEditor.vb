@@ -51,6 +51,8 @@ Public Class PhoneEditor
     Private _OtherField As String = c_DefaultOtherField
 
     Private _ReadOnly As Boolean = False
+    Private _BusinessVisible As Boolean = True, _HomeVisible As Boolean = True, _MobileVisible As Boolean = True
+    Private _FaxVisible As Boolean = True, _OtherVisible As Boolean = True
 
     Public Sub New()
 
@@ -251,12 +253,13 @@ Public Class PhoneEditor
     <DefaultValue(True)> _
     Public Property BusinessVisible() As Boolean
         Get
-            ' Windows Forms also reports Visible as False while the control or a parent is not
-            ' shown, so loading and writing skip the field in that state too.
-            Return tbBusiness.Visible
+            ' Kept apart from tbBusiness.Visible, which reads False until the editor is on screen,
+            ' so that loading before showing and writing after closing carry the field.
+            Return _BusinessVisible
         End Get
         Set(ByVal Value As Boolean)
             ' Label and box are hidden together so no caption is left without its box.
+            _BusinessVisible = Value
             tbBusiness.Visible = Value
             lblBusiness.Visible = Value
         End Set
@@ -266,9 +269,10 @@ Public Class PhoneEditor
     <DefaultValue(True)> _
     Public Property HomeVisible() As Boolean
         Get
-            Return tbHome.Visible
+            Return _HomeVisible
         End Get
         Set(ByVal Value As Boolean)
+            _HomeVisible = Value
             tbHome.Visible = Value
             lblHome.Visible = Value
         End Set
@@ -278,9 +282,10 @@ Public Class PhoneEditor
     <DefaultValue(True)> _
     Public Property MobileVisible() As Boolean
         Get
-            Return tbMobile.Visible
+            Return _MobileVisible
         End Get
         Set(ByVal Value As Boolean)
+            _MobileVisible = Value
             tbMobile.Visible = Value
             lblMobile.Visible = Value
         End Set
@@ -290,9 +295,10 @@ Public Class PhoneEditor
     <DefaultValue(True)> _
     Public Property FaxVisible() As Boolean
         Get
-            Return tbFax.Visible
+            Return _FaxVisible
         End Get
         Set(ByVal Value As Boolean)
+            _FaxVisible = Value
             tbFax.Visible = Value
             lblFax.Visible = Value
         End Set
@@ -302,9 +308,10 @@ Public Class PhoneEditor
     <DefaultValue(True)> _
     Public Property OtherVisible() As Boolean
         Get
-            Return tbOther.Visible
+            Return _OtherVisible
         End Get
         Set(ByVal Value As Boolean)
+            _OtherVisible = Value
             tbOther.Visible = Value
             lblOther.Visible = Value
         End Set
