@@ -55,6 +55,8 @@ Namespace CommonJobs
             Assert.IsFalse(Read.IncludeInSummary)
             Assert.That(Read.Sort, Iz.GreaterThan(5))
             Assert.AreEqual(Color.Blue.ToArgb(), New NarrativeTypeAccess.NarrativeTypesCollection(True).DataTable.FindRowByName("Minor").Color.ToArgb())
+            ' A colour of six zeros reads as the number 0, transparent: Informational prints in opaque black.
+            Assert.AreEqual(Color.Black.ToArgb(), New NarrativeTypeAccess.NarrativeTypesCollection(True).DataTable.FindRowByName("Informational").Color.ToArgb())
         End Sub
 
     End Class

@@ -401,7 +401,7 @@ INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary],
 INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary], [OverrideNarrativeColor]) VALUES ('Marginal', 'FF8C00', 2, 1, 0)
 INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary], [OverrideNarrativeColor]) VALUES ('Defective', 'FF0000', 3, 1, 0)
 INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary], [OverrideNarrativeColor]) VALUES ('Safety', '8B0000', 4, 1, 0)
-INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary], [OverrideNarrativeColor]) VALUES ('Informational', '000000', 5, 0, 0)
+INSERT INTO [NarrativeTypes] ([Name], [ColorString], [Sort], [IncludeInSummary], [OverrideNarrativeColor]) VALUES ('Informational', 'FF000000', 5, 0, 0)
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Client', 1, 1)
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Agent', 0, 2)
 INSERT INTO [ContactTypes] ([TypeName], [IsSystemType], [Sort]) VALUES ('Attorney', 0, 3)
