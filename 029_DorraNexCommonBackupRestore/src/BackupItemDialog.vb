@@ -323,6 +323,9 @@ Public Class BackupItemDialog
 
 #Region " Backup Event Handlers "
 	Private Sub m_backup_Update(ByVal source As Object, ByVal args As UpdateEventArgs) Handles m_backup.Update
+		' Backup raises its events on its own thread; they are handled on the dialog's, in order.
+		' BeginInvoke, as a Cancel click waits for that thread to end.
+		If Me.InvokeRequired Then Me.BeginInvoke(New UpdateEventHandler(AddressOf m_backup_Update), source, args) : Exit Sub
 		Dim itemName As String = String.Empty
 		Dim itemKey As String
 
@@ -347,6 +350,7 @@ Public Class BackupItemDialog
 	''' and starts the next run.
 	''' </summary>
 	Private Sub m_backup_Complete(ByVal source As Object, ByVal args As EventArgs) Handles m_backup.Complete
+		If Me.InvokeRequired Then Me.BeginInvoke(New CompleteEventHandler(AddressOf m_backup_Complete), source, args) : Exit Sub
 		If Not Me.m_isFinalPass Then
 			If Me.m_currentIndex < Me.m_maxIndex Then
 				' This item is finished, add it to the manifest
@@ -386,6 +390,7 @@ Public Class BackupItemDialog
 	End Sub
 
 	Private Sub m_backup_Cancel(ByVal source As Object, ByVal args As CancelEventArgs) Handles m_backup.Cancel
+		If Me.InvokeRequired Then Me.BeginInvoke(New CancelEventHandler(AddressOf m_backup_Cancel), source, args) : Exit Sub
 		Me.cleanup()
 
 		Dim errMsg As String = IIf(args.AbortType = CancelEventArgs.AbortTypes.UserAbort, c_CANCEL_MESSAGE, c_ERROR_MESSAGE)

@@ -381,6 +381,9 @@ Public Class RestoreItemDialog
 
 #Region " con_RestoreUpdate - Event Handler "
   Private Sub m_restore_Update(ByVal source As Object, ByVal args As BriroZo.Zip.UpdateEventArgs) Handles m_restore.Update
+    ' Restore raises its events on its own thread; they are handled on the dialog's, in order.
+    ' BeginInvoke, as a Cancel click waits for that thread to end.
+    If Me.InvokeRequired Then Me.BeginInvoke(New BriroZo.Zip.UpdateEventHandler(AddressOf m_restore_Update), source, args) : Exit Sub
     'Purpose: Update UI controls to show restore progress.
     'Inputs: None.
     'Returns: Nothing.
@@ -403,6 +406,7 @@ Public Class RestoreItemDialog
 
 #Region " con_RestoreComplete - Event Handler "
   Private Sub m_restore_Complete(ByVal source As Object, ByVal args As System.EventArgs) Handles m_restore.Complete
+    If Me.InvokeRequired Then Me.BeginInvoke(New BriroZo.Zip.CompleteEventHandler(AddressOf m_restore_Complete), source, args) : Exit Sub
     'Purpose: Handle end of restore.
     'Inputs: None.
     'Returns: Nothing.
@@ -459,6 +463,7 @@ Public Class RestoreItemDialog
 
 #Region " con_RestoreCancel - Event Handler "
   Private Sub m_restore_Cancel(ByVal source As Object, ByVal args As BriroZo.Zip.CancelEventArgs) Handles m_restore.Cancel
+    If Me.InvokeRequired Then Me.BeginInvoke(New BriroZo.Zip.CancelEventHandler(AddressOf m_restore_Cancel), source, args) : Exit Sub
     'Purpose: Handle restore abort due to cancel or error.
     'Inputs: None.
     'Returns: Nothing.

@@ -212,11 +212,16 @@ Namespace Controls
 #Region "  Private Methods  "
 
     Private Sub UpdateToolbar()
-        ' SelectionFont is Nothing when the selection spans more than one font. In that case the
-        ' buttons keep their previous checked state.
-        If Me.rtbMain.SelectionFont Is Nothing Then
+        ' SelectionFont is Nothing when the selection spans more than one font, and Mono's
+        ' RichTextBox throws reading it at a line just made or taken off, or in a box just
+        ' emptied. In those cases the buttons keep their previous checked state.
+        Try
+            If Me.rtbMain.SelectionFont Is Nothing Then
+                Exit Sub
+            End If
+        Catch ex As NullReferenceException
             Exit Sub
-        End If
+        End Try
         With Me.rtbMain.SelectionFont
             Me.toolBold.Checked = .Bold
             Me.toolItalic.Checked = .Italic
