@@ -51,6 +51,9 @@ Public Class EnhancedRichTextBox
             Return rtbMain.Rtf
         End Get
         Set(ByVal Value As String)
+            ' Mono's RichTextBox drops the formatting of a text loaded before its window is made
+            ' (a box on a tab not shown yet), so the window is made first.
+            Dim Window As IntPtr = rtbMain.Handle
             rtbMain.Rtf = If(Value, "")
             ' Mono's RichTextBox reads the document's closing \par as one more empty paragraph
             ' (RichEdit does not), so each load and save would add a line: it is taken off again.
