@@ -89,6 +89,31 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' C4: the Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
+        ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
+        ''' one, load and take typing (Mono's RichTextBox throws reading SelectionFont there).
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
+            Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Scope As New BriroZo.Controls.EnhancedRichTextBox With {.Dock = DockStyle.Fill}
+                Tabs.TabPages.Add("Narratives")
+                Tabs.TabPages.Add("Scope")
+                Tabs.TabPages(1).Controls.Add(Scope)
+                Host.Controls.Add(Tabs)
+                Host.Show()
+                Scope.Rtf = "{\rtf1\ansi Roof \b and\b0  paving\par}"
+                Tabs.SelectedIndex = 1
+                Application.DoEvents()
+                Scope.RichTextBox.Select(5, 3)
+                Assert.IsTrue(Scope.RichTextBox.SelectionFont.Bold)
+                Scope.RichTextBox.Focus()
+                Scope.Rtf = "{\rtf1\ansi Roof\par\par}"
+                Scope.Rtf = "{\rtf1\ansi \par}"
+                Scope.RichTextBox.SelectedText = "Gutters"
+                StringAssert.Contains("Gutters", Scope.Rtf)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' C4: the User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.

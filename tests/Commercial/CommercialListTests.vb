@@ -66,6 +66,39 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C3/C5: BackupItemDialog's handlers, raised from the backup's own thread, run on the
+        ''' dialog's: the master archive is packed, its message shows and the dialog closes.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABackupEndsOnTheDialogsThread()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBackupDlg_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Pack As DirectoryInfo = Temp.CreateSubdirectory("Pack")
+                File.WriteAllText(Path.Combine(Pack.FullName, "001.backup"), "inspection")
+                Dim Archive As New FileInfo(Path.Combine(Temp.FullName, "riverside.InspectionBackup"))
+                Dim Dialog As Type = GetType(Global.DorraNex.Common.BackupRestore.BackupItemDialog)
+                Dim Hidden As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                Using Dlg As Form = CType(Activator.CreateInstance(Dialog, Hidden, Nothing, New Object() {CommercialEditorTests.LibrariesIn(Temp)}, Nothing), Form)
+                    Dim Manifest As New DataSet
+                    Manifest.Tables.Add("Inspections")
+                    Dialog.GetField("m_manifest", Hidden).SetValue(Dlg, Manifest)
+                    Dialog.GetField("m_tempFolder", Hidden).SetValue(Dlg, Pack)
+                    Dialog.GetField("m_outputFile", Hidden).SetValue(Dlg, Archive)
+                    Dim FromOtherThread As Boolean = True
+                    CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M)
+                                                                    FromOtherThread = M.InvokeRequired
+                                                                    M.BeginInvoke(New MethodInvoker(AddressOf M.Close))
+                                                                End Sub)
+                    AddHandler Dlg.Shown, Sub() Dialog.GetMethod("backupMaster", Hidden).Invoke(Dlg, Nothing)
+                    Dlg.ShowDialog()
+                    Assert.IsFalse(FromOtherThread, "message shown from the backup's thread")
+                    Assert.IsTrue(Archive.Exists)
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
         ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
         Private Shared Sub Backup(ByVal B As BriroZo.Zip.Backup, ByVal PacketSize As Integer)
             Dim Done As New ManualResetEvent(False)

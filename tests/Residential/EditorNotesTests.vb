@@ -20,18 +20,24 @@ Namespace Residential
 
         ''' <summary>
         ''' A dialog opened over the editor (Mono disables its owner form meanwhile) leaves the
-        ''' notes in place; disabling the box itself still empties it.
+        ''' notes in place; disabling the box itself (NarrativeEditor.ReadFrom with no narrative)
+        ''' still empties it, also after an edit at the text's end.
         ''' </summary>
         <Test()> Public Sub NotesOutliveADialogButNotDisablingTheBox()
             Using Host As New Form, Box As New EditBox With {.Dock = DockStyle.Fill}
                 Host.Controls.Add(Box)
                 Host.Show()
-                Box.PlainText = "Roof notes"
+                Box.RichText = "{\rtf1\ansi Roof notes\par}"
                 Using Dlg As New Form
                     AddHandler Dlg.Shown, Sub() Dlg.Close()
                     Dlg.ShowDialog(Host)
                 End Using
                 Assert.AreEqual("Roof notes", Box.PlainText.Trim())
+                ' Backspace takes off the last line; the box emptied then has Mono's RichTextBox
+                ' throw on SelectionFont, which the toolbar update reads.
+                Dim Rtb As RichTextBox = CType(Box.Controls.Find("rtbMain", True)(0), RichTextBox)
+                Rtb.Select(Rtb.TextLength - 1, 1)
+                Rtb.SelectedText = ""
                 Box.Enabled = False
                 Assert.AreEqual(String.Empty, Box.PlainText)
             End Using
