@@ -51,6 +51,9 @@ Public Class EnhancedRichTextBox
             Return rtbMain.Rtf
         End Get
         Set(ByVal Value As String)
+            ' Mono's RichTextBox drops the formatting of a text loaded before its window is made
+            ' (a box on a tab not shown yet), so the window is made first.
+            Dim Window As IntPtr = rtbMain.Handle
             rtbMain.Rtf = If(Value, "")
             ' Mono's RichTextBox reads the document's closing \par as one more empty paragraph
             ' (RichEdit does not), so each load and save would add a line: it is taken off again.
@@ -79,7 +82,13 @@ Public Class EnhancedRichTextBox
     End Sub
 
     Private Sub rtbMain_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rtbMain.SelectionChanged
-        If rtbMain.SelectionFont Is Nothing Then Exit Sub
+        ' Mono's RichTextBox throws reading SelectionFont at a line just made or taken off, or in
+        ' a box just emptied: the buttons then stay as they are.
+        Try
+            If rtbMain.SelectionFont Is Nothing Then Exit Sub
+        Catch ex As NullReferenceException
+            Exit Sub
+        End Try
         toolBold.Checked = rtbMain.SelectionBold
         toolItalic.Checked = rtbMain.SelectionItalic
         toolUnderline.Checked = rtbMain.SelectionUnderline
