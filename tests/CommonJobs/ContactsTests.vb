@@ -110,6 +110,39 @@ Namespace CommonJobs
             Assert.AreEqual(New String() {Chosen.Name, "Lee Realty", "555 0111"}, New String() {Saved.Name, Saved.Company, Saved.PhoneBusiness})
         End Sub
 
+        ''' <summary>
+        ''' R3's General Info opened on an inspection with a client: the client's notes show, and a
+        ''' changed job title and home phone are saved with them.
+        ''' </summary>
+        <Test()> Public Sub AnInspectionContactEditedInGeneralInfoIsSaved()
+            Dim Inspections As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsCollection(True)
+            Dim Inspection As Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsRow = CType(Inspections.CreateNewRow(), Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsRow)
+            Inspection.Name = "Info " & Guid.NewGuid().ToString("N")
+            Inspections.Save(Inspection)
+            Dim Contacts As New InspectionAccess.InspectionContactsCollection(Inspection.ID)
+            Dim Client As InspectionAccess.InspectionContactsRow = CType(Contacts.CreateNewRow(), InspectionAccess.InspectionContactsRow)
+            Client.ContactType = "Client"
+            Contacts.AddRow(Client)
+            Dim Details As New Objects.ContactInfo(Client) With {.Name = "Kim", .JobTitle = "Clerk", .Notes = "{\rtf1\ansi Call first\par}"}
+            Contacts.Save()
+
+            Dim ShownNotes As String = Nothing
+            Modal.WhenShown(Of Global.DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog)(
+                Sub(D)
+                    Modal.Find(Of TabControl)(D, "MainTabControl").SelectedTab = Modal.Find(Of TabPage)(D, "tabContacts")
+                    ShownNotes = Modal.Find(Of Controls.EditBox)(Modal.Find(Of Control)(D, "ceMain"), "ebNotes").PlainText
+                    Modal.Find(Of TableLayoutPanel)(Modal.Find(Of Control)(D, "mfeGeneral"), "tlpMain").GetControlFromPosition(1, 1).Text = "Architect"
+                    Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbHome").Text = "555 0222"
+                    Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                End Sub)
+            Global.DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog.Display(Inspection, Forms.BaseForms.ItemEditDialogBase.DialogButtonMode.OkCancel, Nothing)
+
+            StringAssert.Contains("Call first", ShownNotes)
+            Dim Saved As New Objects.ContactInfo(New InspectionAccess.InspectionContactsCollection(Inspection.ID).DataTable.Rows(0))
+            Assert.AreEqual(New String() {"Architect", "555 0222"}, New String() {Saved.JobTitle, Saved.PhoneHome})
+            StringAssert.Contains("Call first", Saved.Notes)
+        End Sub
+
 
         ''' <summary>
         ''' InspectionList's contact export: the columns chosen are written to the file picked, a

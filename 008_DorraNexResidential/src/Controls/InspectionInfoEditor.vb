@@ -146,6 +146,11 @@ Namespace Controls
                     ' The manager was given this same collection instance above. The client lookup
                     ' below relies on the collection being loaded by this point.
                     Me.InspectionContactsList.LoadByID(.ID, IDTypeEnum.InspectionID)
+                    ' Loading the same inspection again keeps the current contact and raises no
+                    ' change, so the contact editor is refilled here: the Nothing load of the first
+                    ' show disabled it, which erased its notes and marked it changed before the
+                    ' manager linked it.
+                    Me.InspectionContactsList.CheckIfCurrentIDChanged(True)
 
                     Dim ClientRows() As DataRow
                     Dim ClientInfo As ContactInfo = Nothing
