@@ -84,6 +84,39 @@ Namespace Common2
             Assert.AreEqual(2, Saved.Quantity)
         End Sub
 
+        ''' <summary>
+        ''' A line added with the editor's Add New and then edited in the line item dialog: the
+        ''' totals follow the edit at once (1 x 200.00 taxed at 0.1 gives 220.00).
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub EditedLineIsTotalled()
+            Dim Invoices As New InvoicesCollection(False)
+            Invoices.Load()
+            Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
+            Invoice.TaxRate = 0.1
+            Invoices.DataTable.AddInvoicesRow(Invoice)
+            Using Host As New Form, Editor As New DorraNex.Common.Invoicing.Controls.InvoiceEditor
+                Host.Controls.Add(Editor)
+                Editor.LoadFrom(Invoice)
+                Host.Show()
+                For Each Tool As String() In New String()() {New String() {"toolbtnNew", "100"}, New String() {"toolbtnEdit", "200"}}
+                    Dim Cost As String = Tool(1)
+                    CommonJobs.Modal.WhenShown(Of DorraNex.Common.Invoicing.Forms.InvoiceLineItemEditorDialog)(Sub(D)
+                                                                                                                 CommonJobs.Modal.Find(Of TextBox)(D, "txtDescription").Text = "Roof"
+                                                                                                                 CommonJobs.Modal.Find(Of NumericUpDown)(D, "nudQuantity").Value = 1
+                                                                                                                 CommonJobs.Modal.Find(Of TextBox)(D, "txtCost").Text = Cost
+                                                                                                                 CommonJobs.Modal.Find(Of CheckBox)(D, "chkTaxable").Checked = True
+                                                                                                                 CommonJobs.Modal.Find(Of Button)(D, "btnSave").PerformClick()
+                                                                                                             End Sub)
+                    ' The tool as the mouse clicks it (the strip's ItemClicked).
+                    Dim Strip As ToolStrip = CommonJobs.Modal.Find(Of ToolStrip)(Editor, "toolsLineItems")
+                    GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                        .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(Tool(0)))})
+                Next
+                Assert.AreEqual(1, Invoice.LineItemsTable.Rows.Count)
+                Assert.AreEqual("220.00", CommonJobs.Modal.Find(Of TextBox)(Editor, "txtTotal").Text)
+            End Using
+        End Sub
+
         ''' <summary>General Info of an invoiced inspection: its cost editor loads the invoice by its own ID.</summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CostEditorLoadsTheInvoiceByItsID()
             Dim Invoices As New InvoicesCollection(True)

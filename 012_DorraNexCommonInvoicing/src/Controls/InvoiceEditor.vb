@@ -87,7 +87,10 @@ Public Class InvoiceEditor
                     DirtyStateManager.IsDirty = True
                 End If
             Case E.ClickedItem Is toolbtnEdit
-                If InvoiceLineItemEditorDialog.Display(bindLineItems.Current.Row) = DialogResult.OK Then DirtyStateManager.IsDirty = True
+                If InvoiceLineItemEditorDialog.Display(bindLineItems.Current.Row) = DialogResult.OK Then
+                    RefreshLineItems()
+                    DirtyStateManager.IsDirty = True
+                End If
             Case E.ClickedItem Is toolbtnDelete
                 bindLineItems.Current.Row.Delete()
                 DirtyStateManager.IsDirty = True
@@ -113,7 +116,10 @@ Public Class InvoiceEditor
         Dim hit As DataGridView.HitTestInfo = grdLineItems.HitTest(grdLineItems.PointToClient(Control.MousePosition).X, grdLineItems.PointToClient(Control.MousePosition).Y)
         Select Case hit.Type
             Case DataGridViewHitTestType.Cell
-                If InvoiceLineItemEditorDialog.Display(bindLineItems.Current.Row) = DialogResult.OK Then DirtyStateManager.IsDirty = True
+                If InvoiceLineItemEditorDialog.Display(bindLineItems.Current.Row) = DialogResult.OK Then
+                    RefreshLineItems()
+                    DirtyStateManager.IsDirty = True
+                End If
         End Select
     End Sub
 End Class
