@@ -424,13 +424,14 @@ Public Class RestoreItemDialog
       Me.lblStatus.Text = String.Format(c_NEXT_PASS_MESSAGE, Me.m_singleTypeName)
       Me.progStatus.Maximum = 0
       Me.progStatus.Value = 0
-      ' The row is added and saved only after its files are in place. Initialize then runs on the
-      ' item fetched by its new key.
+      ' The row is added and saved only after its files are in place. Initialize runs on the
+      ' item fetched by its new key before the save, as the save shows the item in its list,
+      ' whose views read the folders Initialize makes (a backup holds no empty folder).
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
-      Me.m_targetCollection.Save()
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)
       restoredItem.Initialize()
+      Me.m_targetCollection.Save()
 
       ' Advance before starting the next item so that Update shows the name of the item now
       ' extracting.
@@ -439,10 +440,10 @@ Public Class RestoreItemDialog
     Else
       ' Last item: save it, reset state, report success and close.
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
-      Me.m_targetCollection.Save()
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)
       restoredItem.Initialize()
+      Me.m_targetCollection.Save()
 
       Me.lblStatus.Text = c_CLEANUP_MESSAGE
       cleanup()

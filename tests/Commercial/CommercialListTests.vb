@@ -99,6 +99,37 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C5: a library restored (RestoreItemDialog's last item) is shown in the editor's list with
+        ''' its folders made: a backup holds no empty folder, and the library editor reads the forms
+        ''' of the library its list selects (on a throw there, its notes stayed disabled).
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ARestoredLibraryIsShownWithItsForms()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComRestoreDlg_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim All As Global.DorraNex.Commercial.Objects.LibrariesCollection = CommercialEditorTests.LibrariesIn(Temp)
+                Using Host As New Form, List As New Global.DorraNex.Common.Controls.SmartList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = All
+                    Dim Forms As Object = Nothing
+                    AddHandler List.SelectedItemChanged, Sub(s, e) If e.SelectedItem IsNot Nothing Then Forms = CType(e.SelectedItem, Global.DorraNex.Commercial.Objects.Library).Forms
+                    Dim Dialog As Type = GetType(Global.DorraNex.Common.BackupRestore.RestoreItemDialog)
+                    Dim Hidden As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                    Using Dlg As Form = CType(Activator.CreateInstance(Dialog, Hidden, Nothing, New Object() {All}, Nothing), Form)
+                        Dim Row As DataRow = All.DataTable.NewRow
+                        Row("Key") = "001" : Row("Name") = "Office"
+                        Dialog.GetField("m_currentRow", Hidden).SetValue(Dlg, Row)
+                        CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M) M.BeginInvoke(New MethodInvoker(AddressOf M.Close)))
+                        Dialog.GetMethod("m_restore_Complete", Hidden).Invoke(Dlg, New Object() {Nothing, EventArgs.Empty})
+                    End Using
+                    Assert.IsNotNull(Forms)
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
         ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
         Private Shared Sub Backup(ByVal B As BriroZo.Zip.Backup, ByVal PacketSize As Integer)
             Dim Done As New ManualResetEvent(False)
