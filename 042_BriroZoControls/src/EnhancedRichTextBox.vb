@@ -82,13 +82,7 @@ Public Class EnhancedRichTextBox
     End Sub
 
     Private Sub rtbMain_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rtbMain.SelectionChanged
-        ' Mono's RichTextBox throws reading SelectionFont at a line just made or taken off, or in
-        ' a box just emptied: the buttons then stay as they are.
-        Try
-            If rtbMain.SelectionFont Is Nothing Then Exit Sub
-        Catch ex As NullReferenceException
-            Exit Sub
-        End Try
+        If rtbMain.SelectionFont Is Nothing Then Exit Sub
         toolBold.Checked = rtbMain.SelectionBold
         toolItalic.Checked = rtbMain.SelectionItalic
         toolUnderline.Checked = rtbMain.SelectionUnderline

@@ -38,6 +38,24 @@ Public Class RichTextBoxEx
 #Region " Properties "
     Public ReadOnly DirtyManager As BriroZo.Components.DirtyStateManager
     ''' <summary>
+    ''' Mono's RichTextBox throws reading SelectionFont on a line just made or taken off, or in a
+    ''' box just emptied: the box's own font stands for it there, so a style set there applies to
+    ''' what is typed next.
+    ''' </summary>
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
+    Public Shadows Property SelectionFont() As Font
+        Get
+            Try
+                Return MyBase.SelectionFont
+            Catch ex As NullReferenceException
+                Return Me.Font
+            End Try
+        End Get
+        Set(ByVal Value As Font)
+            MyBase.SelectionFont = Value
+        End Set
+    End Property
+    ''' <summary>
     ''' Hidden and not browsable because the value depends on the current selection at run time, so
     ''' the designer must neither show nor serialize it.
     ''' </summary>

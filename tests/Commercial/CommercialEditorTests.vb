@@ -91,7 +91,8 @@ Namespace Commercial
         ''' <summary>
         ''' C4: the Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
-        ''' one, load and take typing (Mono's RichTextBox throws reading SelectionFont there).
+        ''' one, load and take typing, bold when Bold is clicked first (Mono's RichTextBox throws
+        ''' reading SelectionFont there).
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
             Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Scope As New BriroZo.Controls.EnhancedRichTextBox With {.Dock = DockStyle.Fill}
@@ -108,8 +109,13 @@ Namespace Commercial
                 Scope.RichTextBox.Focus()
                 Scope.Rtf = "{\rtf1\ansi Roof\par\par}"
                 Scope.Rtf = "{\rtf1\ansi \par}"
+                Dim Strip As ToolStrip = Scope.Controls.OfType(Of ToolStrip)().First()
+                GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(0))})
                 Scope.RichTextBox.SelectedText = "Gutters"
                 StringAssert.Contains("Gutters", Scope.Rtf)
+                Scope.RichTextBox.Select(0, 7)
+                Assert.IsTrue(Scope.RichTextBox.SelectionFont.Bold, "Bold clicked in the emptied box")
             End Using
         End Sub
 
