@@ -71,6 +71,22 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C6/F1: the Addendum Pictures section, run as InspectionFullReport runs it, gives the table
+        ''' of contents its own entry once and none named after the report's class.
+        ''' </summary>
+        <Test()> Public Sub TheAddendumPicturesTakeOneTableOfContentsEntry()
+            Dim Totals As New Global.DorraNex.Commercial.Printing.DataSets.BuildingReportDataSet
+            Dim TOC As New BriroZo.ActiveReports.TOCItems
+            Using R As New Global.DorraNex.Commercial.Printing.Reports.NarrativePicturesReport(Nothing, Nothing, New Global.DorraNex.Commercial.Printing.Overlays.CommonFooter(), Global.DorraNex.Commercial.Printing.Reports.NarrativePicturesReport.ReportTypeEnum.Addendum)
+                R.DataSource = Totals.NarrativePictures
+                R.Run(True)
+                TOC.AddDocumentBookmarks(R.Document)
+            End Using
+            Assert.AreEqual(1, TOC.Rows.Count)
+            Assert.AreEqual("Addendum Pictures", TOC(0).TOCItemText)
+        End Sub
+
         ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
         <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
             For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))

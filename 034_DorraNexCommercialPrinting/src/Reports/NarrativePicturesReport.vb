@@ -256,7 +256,7 @@ Namespace Reports
             Me.New(PrintOptions, Nothing, Nothing, ReportType)
         End Sub
         Public Sub New(ByVal PrintOptions As Objects.PrintOptions, ByVal CommonHeader As Overlays.CommonHeader, ByVal CommonFooter As Overlays.CommonFooter, ByVal ReportType As ReportTypeEnum)
-            MyBase.New(CStr(Nothing), CommonHeader, CommonFooter)
+            MyBase.New(String.Empty, CommonHeader, CommonFooter)
             InitializeComponent()
             Me.PrintOptions = PrintOptions
             Me.ReportType = ReportType
