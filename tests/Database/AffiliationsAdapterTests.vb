@@ -61,5 +61,36 @@ Namespace Database
             End Try
         End Sub
 
+        ''' <summary>
+        ''' R13: a picture imported after the list's tick (company info's thumbnails) saves too, and the tick stays.
+        ''' </summary>
+        <Test()> Public Sub ImportAfterATickInTheListIsSaved()
+            Dim Adapter As New AffiliationsTableAdapter()
+            Dim Tag As String = Guid.NewGuid().ToString("N")
+            Dim Files As String() = {"a", "b", "c"}.Select(Function(N) IO.Path.Combine(IO.Path.GetTempPath(), Tag & " " & N & ".jpg")).ToArray()
+            For Each File As String In Files
+                Using Bmp As New Bitmap(8, 8)
+                    Bmp.Save(File, Imaging.ImageFormat.Jpeg)
+                End Using
+            Next
+            Try
+                DorraNex.Common.Globals.MainAffiliationsCollection.ImportPictures({Files(0), Files(1)})
+                DorraNex.Common.Globals.MainAffiliationThumbnailsCollection.Load(False)
+                For Each R As AffiliationsAccess.AffiliationThumbnailsRow In DorraNex.Common.Globals.MainAffiliationThumbnailsCollection.DataTable.Rows
+                    If R.Caption.StartsWith(Tag) Then R.Selected = True
+                Next
+                DorraNex.Common.Globals.MainAffiliationThumbnailsCollection.Save()
+                DorraNex.Common.Globals.MainAffiliationsCollection.ImportPictures({Files(2)})
+                Dim Rows As AffiliationsAccess.AffiliationsRow() = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Where(Function(R) R.Caption.StartsWith(Tag)).OrderBy(Function(R) R.Caption).ToArray()
+                Assert.AreEqual(New String() {Tag & " a", Tag & " b", Tag & " c"}, Rows.Select(Function(R) R.Caption).ToArray())
+                Assert.AreEqual(New Boolean() {True, True, False}, Rows.Select(Function(R) R.Selected).ToArray())
+            Finally
+                Array.ForEach(Files, AddressOf IO.File.Delete)
+                For Each R As AffiliationsAccess.AffiliationsRow In Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Where(Function(Row) Row.Caption.StartsWith(Tag)).ToArray()
+                    Adapter.Delete(R.ID, R.Caption, R.Sort, R.Selected)
+                Next
+            End Try
+        End Sub
+
     End Class
 End Namespace

@@ -6,7 +6,8 @@ Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 Namespace Residential
     ''' <summary>
     ''' Residential jobs on the IVR5 database (the SQL Server stand-in): the company info check of
-    ''' the start (R1), a library narrative added through its dialog (R7), the printed invoice (R12).
+    ''' the start (R1), the inspection editor's unsaved-narrative question (R6), a library narrative
+    ''' added through its dialog (R7), the printed invoice (R12).
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ResidentialJobsTests
 
@@ -97,6 +98,44 @@ Namespace Residential
             Assert.AreEqual(300D, Amounts("Inspection visit"))
             Assert.AreEqual(50D, Amounts("Radon test"))
             Assert.IsFalse(Amounts.ContainsKey("Pool check"))
+        End Sub
+
+        ''' <summary>
+        ''' R6: No to the inspection editor's "unsaved changes" question, asked as another narrative
+        ''' is clicked, keeps the editor on the edited narrative with its edit.
+        ''' </summary>
+        <Test()> Public Sub NoToTheUnsavedChangesQuestionKeepsTheEditedNarrative()
+            Dim LibraryID, SectionID, CategoryID, ComponentID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
+            Call New LibraryCategoriesTableAdapter().Insert(CategoryID, SectionID.Value, "Shingles", Nothing, Nothing)
+            Call New LibraryComponentsTableAdapter().Insert(ComponentID, CategoryID.Value, "Condition", Nothing, Nothing)
+            Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Minor", "Worn shingles", "{\rtf1\ansi Worn.\par}", False, 1, Nothing)
+            Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Defective", "Missing shingles", "{\rtf1\ansi Missing.\par}", False, 2, Nothing)
+            Dim Inspections As New InspectionAccess.InspectionsCollection(True)
+            Dim Inspection As InspectionAccess.InspectionsRow = CType(Inspections.CreateNewRow(), InspectionAccess.InspectionsRow)
+            Inspection.Name = "Inspection " & Guid.NewGuid().ToString("N")
+            Inspection.Library_ID = LibraryID.Value
+            Inspections.Save(Inspection)
+
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, Editor As New DorraNex.Residential.Desktop.MDIPanels.InspectionEditor(Inspection)
+                Editor.Dock = DockStyle.Fill
+                Host.Controls.Add(Editor)
+                Host.Show()
+                Dim Summary As Control = Find(Of Control)(Editor, "tbSummary")
+                Summary.Focus()
+                Summary.Text = "Worn shingles, edited"
+                Dim Grid As DataGridView = Find(Of DorraNex.Common.Controls.SmartList)(Editor, "slNarratives").DataGridView
+                Dim Cell As Rectangle = Grid.GetCellDisplayRectangle(Grid.ColumnCount - 1, 1, False)
+                Dim At As New IntPtr((Cell.Y + 2) << 16 Or (Cell.X + 2))
+                CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M) M.Controls.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "No").PerformClick())
+                ' A click on the second narrative, as the window system hands it to the list.
+                Dim WndProc As Reflection.MethodInfo = GetType(DataGridView).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, &H201, New IntPtr(1), At)})
+                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, &H202, IntPtr.Zero, At)})
+                Assert.AreEqual("Worn shingles", Editor.CurrentNarrative.Summary)
+                Assert.AreEqual("Worn shingles, edited", Summary.Text)
+            End Using
         End Sub
 
         ''' <summary>Runs Act on the dialog of type T once the code under test shows it modally.</summary>

@@ -299,7 +299,7 @@ Partial Public Class InspectionEditor
 
     Private Sub MainNarrativeEditor_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MainNarrativeEditor.Validating
         ' The prompt appears only while the editor has unsaved changes. Answering Yes clears the
-        ' editor text.
+        ' editor text; No keeps the focus, and the edit, in the editor.
         If DirtyStateManager.IsDirty Then
             Const prompt = "You have unsaved changes. If you continue, your changes will be lost. Continue?"
             Dim answer = CType( _
@@ -308,6 +308,8 @@ Partial Public Class InspectionEditor
                                  , "Confirmation Required"), System.Windows.Forms.DialogResult)
             If answer = Windows.Forms.DialogResult.Yes Then
                 MainNarrativeEditor.ResetText()
+            Else
+                e.Cancel = True
             End If
         End If
     End Sub

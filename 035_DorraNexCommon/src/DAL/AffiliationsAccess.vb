@@ -22,9 +22,11 @@ Partial Class AffiliationsAccess
 
     ''' <summary>
     ''' Adds one affiliation per picture file, placed after the current one, captioned with the file's
-    ''' name, with its image and an 80 by 80 thumbnail, and saves them.
+    ''' name, with its image and an 80 by 80 thumbnail, and saves them. The rows are read anew first:
+    ''' the list ticks, renames and deletes them through the thumbnails.
     ''' </summary>
     Public Sub ImportPictures(ByVal FileNames As String())
+      Load(False)
       For Each FileName As String In FileNames
         Dim Row As AffiliationsRow = CType(CreateNewRow(), AffiliationsRow)
         Row.Caption = System.IO.Path.GetFileNameWithoutExtension(FileName)
