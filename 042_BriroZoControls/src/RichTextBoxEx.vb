@@ -38,23 +38,32 @@ Public Class RichTextBoxEx
 #Region " Properties "
     Public ReadOnly DirtyManager As BriroZo.Components.DirtyStateManager
     ''' <summary>
-    ''' Mono's RichTextBox throws reading SelectionFont on a line just made or taken off, or in a
-    ''' box just emptied: the box's own font stands for it there, so a style set there applies to
-    ''' what is typed next.
+    ''' Mono's RichTextBox reads SelectionFont by the length of the last selection set from code
+    ''' (Select, SelectionLength), kept after typing or a click has taken that selection off, so it
+    ''' throws on a line just made or taken off, or in a box just emptied. Setting the length of
+    ''' the caret again lets it read the font there: that of the text before it, which is what is
+    ''' typed next and what a style set there applies to. A selection that starts on an empty line
+    ''' it cannot read at all: the box's own font stands for it.
     ''' </summary>
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
     Public Shadows Property SelectionFont() As Font
         Get
-            Try
-                Return MyBase.SelectionFont
-            Catch ex As NullReferenceException
-                Return Me.Font
-            End Try
+            Return SelectionFontOf(Me)
         End Get
         Set(ByVal Value As Font)
             MyBase.SelectionFont = Value
         End Set
     End Property
+    ''' <summary>SelectionFont of a rich text box, read as above (EditBox's toolbar reads it so too).</summary>
+    Public Shared Function SelectionFontOf(ByVal Box As RichTextBox) As Font
+        Try
+            Return Box.SelectionFont
+        Catch ex As NullReferenceException
+            If Box.SelectionLength > 0 Then Return Box.Font
+            Box.SelectionLength = 0
+            Return Box.SelectionFont
+        End Try
+    End Function
     ''' <summary>
     ''' Hidden and not browsable because the value depends on the current selection at run time, so
     ''' the designer must neither show nor serialize it.

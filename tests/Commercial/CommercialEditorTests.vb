@@ -91,8 +91,8 @@ Namespace Commercial
         ''' <summary>
         ''' C4: the Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
-        ''' one, load and take typing, bold when Bold is clicked first (Mono's RichTextBox throws
-        ''' reading SelectionFont there).
+        ''' one, load and take typing; Bold clicked on a new line after a bold one (where Mono's
+        ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
             Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Scope As New BriroZo.Controls.EnhancedRichTextBox With {.Dock = DockStyle.Fill}
@@ -109,13 +109,17 @@ Namespace Commercial
                 Scope.RichTextBox.Focus()
                 Scope.Rtf = "{\rtf1\ansi Roof\par\par}"
                 Scope.Rtf = "{\rtf1\ansi \par}"
+                Scope.RichTextBox.SelectedText = "Gutters"
+                StringAssert.Contains("Gutters", Scope.Rtf)
+                Scope.Rtf = "{\rtf1\ansi{\fonttbl{\f0 Times New Roman;}}\f0\fs24\b Roof\par}"
+                Scope.RichTextBox.SelectedText = vbLf
                 Dim Strip As ToolStrip = Scope.Controls.OfType(Of ToolStrip)().First()
                 GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
                     .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(0))})
                 Scope.RichTextBox.SelectedText = "Gutters"
-                StringAssert.Contains("Gutters", Scope.Rtf)
-                Scope.RichTextBox.Select(0, 7)
-                Assert.IsTrue(Scope.RichTextBox.SelectionFont.Bold, "Bold clicked in the emptied box")
+                Scope.RichTextBox.Select(5, 7)
+                Assert.IsFalse(Scope.RichTextBox.SelectionFont.Bold, "Bold clicked on the line after the bold one")
+                Assert.AreEqual(12, Scope.RichTextBox.SelectionFont.SizeInPoints, "the text's size")
             End Using
         End Sub
 

@@ -21,7 +21,7 @@ Namespace Residential
         ''' <summary>
         ''' A dialog opened over the editor (Mono disables its owner form meanwhile) leaves the
         ''' notes in place; disabling the box itself (NarrativeEditor.ReadFrom with no narrative)
-        ''' still empties it, also after an edit at the text's end.
+        ''' still empties it, also after an edit at the text's end and Bold clicked on a new line.
         ''' </summary>
         <Test()> Public Sub NotesOutliveADialogButNotDisablingTheBox()
             Using Host As New Form, Box As New EditBox With {.Dock = DockStyle.Fill}
@@ -38,6 +38,14 @@ Namespace Residential
                 Dim Rtb As RichTextBox = CType(Box.Controls.Find("rtbMain", True)(0), RichTextBox)
                 Rtb.Select(Rtb.TextLength - 1, 1)
                 Rtb.SelectedText = ""
+                ' Bold on a new line there (Mono threw reading its font) applies to what is typed next.
+                Rtb.SelectedText = vbLf
+                Dim Strip As ToolStrip = CType(Box.Controls.Find("MainToolStrip", True)(0), ToolStrip)
+                GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(0))})
+                Rtb.SelectedText = "Gate"
+                Rtb.Select(Rtb.TextLength - 4, 4)
+                Assert.IsTrue(Rtb.SelectionFont.Bold)
                 Box.Enabled = False
                 Assert.AreEqual(String.Empty, Box.PlainText)
             End Using

@@ -212,16 +212,12 @@ Namespace Controls
 #Region "  Private Methods  "
 
     Private Sub UpdateToolbar()
-        ' SelectionFont is Nothing when the selection spans more than one font, and Mono's
-        ' RichTextBox throws reading it at a line just made or taken off, or in a box just
-        ' emptied. In those cases the buttons keep their previous checked state.
-        Try
-            If Me.rtbMain.SelectionFont Is Nothing Then
-                Exit Sub
-            End If
-        Catch ex As NullReferenceException
+        ' SelectionFont is Nothing when the selection spans more than one font. In that case the
+        ' buttons keep their previous checked state. Read as RichTextBoxEx reads it, where Mono's
+        ' RichTextBox throws (a line just made), so the reads here and in the toolbar follow.
+        If BriroZo.Controls.RichTextBoxEx.SelectionFontOf(Me.rtbMain) Is Nothing Then
             Exit Sub
-        End Try
+        End If
         With Me.rtbMain.SelectionFont
             Me.toolBold.Checked = .Bold
             Me.toolItalic.Checked = .Italic
