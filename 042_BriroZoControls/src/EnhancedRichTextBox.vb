@@ -51,18 +51,23 @@ Public Class EnhancedRichTextBox
             Return rtbMain.Rtf
         End Get
         Set(ByVal Value As String)
-            ' Mono's RichTextBox drops the formatting of a text loaded before its window is made
-            ' (a box on a tab not shown yet), so the window is made first.
-            Dim Window As IntPtr = rtbMain.Handle
-            rtbMain.Rtf = If(Value, "")
-            ' Mono's RichTextBox reads the document's closing \par as one more empty paragraph
-            ' (RichEdit does not), so each load and save would add a line: it is taken off again.
-            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso rtbMain.Text.EndsWith(vbLf) Then
-                rtbMain.Select(rtbMain.TextLength - 1, 1)
-                rtbMain.SelectedText = ""
-            End If
+            LoadRtf(rtbMain, Value)
         End Set
     End Property
+
+    ''' <summary>Loads an RTF text into a rich text box (this one's, and DorraNex.Common's EditBox).</summary>
+    Public Shared Sub LoadRtf(ByVal Box As RichTextBox, ByVal Value As String)
+        ' Mono's RichTextBox drops the formatting of a text loaded before its window is made
+        ' (a box on a tab not shown yet), so the window is made first.
+        Dim Window As IntPtr = Box.Handle
+        Box.Rtf = If(Value, "")
+        ' Mono's RichTextBox reads the document's closing \par as one more empty paragraph
+        ' (RichEdit does not), so each load and save would add a line: it is taken off again.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Box.Text.EndsWith(vbLf) Then
+            Box.Select(Box.TextLength - 1, 1)
+            Box.SelectedText = ""
+        End If
+    End Sub
 
     <Browsable(True), EditorBrowsable(EditorBrowsableState.Always), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)> _
     Public Overrides Property Text() As String

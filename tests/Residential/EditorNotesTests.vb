@@ -44,6 +44,28 @@ Namespace Residential
         End Sub
 
         ''' <summary>
+        ''' R3/R6: Inspection Notes (an EditBox loaded by InspectionEditor.UpdateUI on the Notes tab
+        ''' not shown yet), loaded and saved again, keep their bold line and get no empty line added.
+        ''' </summary>
+        <Test()> Public Sub NotesLoadedOnAHiddenTabKeepTheirBoldAndLines()
+            Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Box As New EditBox With {.Dock = DockStyle.Fill}
+                Tabs.TabPages.Add("Sections")
+                Tabs.TabPages.Add("Notes")
+                Tabs.TabPages(1).Controls.Add(Box)
+                Host.Controls.Add(Tabs)
+                Host.Show()
+                Box.RichText = "{\rtf1\ansi \b Gate code\b0\par One\par Two\par Three\par}"
+                Box.RichText = Box.RichText
+                Tabs.SelectedIndex = 1
+                Application.DoEvents()
+                Assert.AreEqual("Gate code" & vbLf & "One" & vbLf & "Two" & vbLf & "Three", Box.PlainText)
+                Dim Rtb As RichTextBox = CType(Box.Controls.Find("rtbMain", True)(0), RichTextBox)
+                Rtb.Select(0, 4)
+                Assert.IsTrue(Rtb.SelectionFont.Bold)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' The first narrative row, bordered at its top, is tall enough for Mono to draw its
         ''' summary (it drew none at 18 pixels).
         ''' </summary>

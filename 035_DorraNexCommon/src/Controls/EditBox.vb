@@ -114,7 +114,7 @@ Namespace Controls
             Try
                 ' The Rtf setter rejects strings that are not valid RTF, so plain strings are
                 ' loaded as unformatted text instead.
-                Me.rtbMain.Rtf = Value
+                BriroZo.Controls.EnhancedRichTextBox.LoadRtf(Me.rtbMain, Value)
             Catch ex As Exception
                 Me.rtbMain.Text = Value
             End Try
