@@ -71,6 +71,41 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C4/C6: a narrative ticked by a double-click in the editor's list (035 SmartList over a
+        ''' component's narratives) is saved selected and so reaches the building's report data; the
+        ''' one left unticked does not. The unit reads its divisions where an inspection's unit copies
+        ''' them from: the library's Items folder.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ANarrativeTickedInTheEditorsListReachesTheBuildingData()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComTick_" & Guid.NewGuid().ToString("N")))
+            Try
+                BriroZo.Data.ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                Dim Library As Global.DorraNex.Commercial.Objects.Library = CommercialEditorTests.LibrariesIn(Temp).Add("Test Library")
+                Dim Narratives As Global.DorraNex.Commercial.Objects.NarrativesCollection = Library.Divisions.Add("Exterior").Sections.Add("Roofing") _
+                    .Categories.Add("Roof").Components.Add("Membrane").Narratives
+                Narratives.Add("Roof membrane is torn", "Repair", "Torn.", 3.25, 200)
+                Narratives.Add("Gutters are clean", "", "Clean.", 0, 0)
+                Using Host As New Form, List As New Global.DorraNex.Common.Controls.SmartList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Narratives
+                    GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                        .Invoke(List.DataGridView, New Object() {New DataGridViewCellEventArgs(1, 0)})
+                End Using
+                Dim Units As String = Path.Combine(Library.Directory.FullName, "Units.order")
+                WriteItems(New CommercialDataSets.UnitsDataSet, Units, "Unit A", "Items")
+
+                Using Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Main Building", 1, New FileInfo(Units), 0)
+                    Assert.AreEqual(1, Data.Narratives.Rows.Count)
+                    Assert.AreEqual("Roof membrane is torn", Data.Narratives(0).NarrativeSummary)
+                    Assert.AreEqual(650.0R, Data.Narratives(0).TotalCost)
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
         ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
         <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
             For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))
@@ -97,9 +132,9 @@ Namespace Commercial
             Return New FileInfo(Path.Combine(Temp.FullName, "Units.order"))
         End Function
 
-        Private Shared Sub WriteItems(ByVal Items As DataSet, ByVal FileName As String, ByVal Name As String)
+        Private Shared Sub WriteItems(ByVal Items As DataSet, ByVal FileName As String, ByVal Name As String, Optional ByVal Key As String = "001")
             Directory.CreateDirectory(Path.GetDirectoryName(FileName))
-            Items.Tables(0).Rows.Add("001", Name)
+            Items.Tables(0).Rows.Add(Key, Name)
             Items.WriteXml(FileName)
         End Sub
 

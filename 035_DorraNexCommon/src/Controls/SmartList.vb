@@ -251,12 +251,14 @@ Public Class SmartList
     ''' <summary>
     ''' A file-based table marks the columns it shows with a "hidden" extended property of FALSE
     ''' (its column settings, as 042 SmartGrid.FormatFromSchema reads them); those columns replace
-    ''' the view's. A table with no such marks keeps the view's columns.
+    ''' the view's, after a tick for the table's Selected column, if it has one. A table with no
+    ''' such marks keeps the view's columns.
     ''' </summary>
     Private Sub ShowVisibleColumns(ByVal Table As DataTable)
         Dim Shown As List(Of DataColumn) = Table.Columns.Cast(Of DataColumn)().Where(Function(c) c.ExtendedProperties.ContainsKey("hidden") AndAlso CStr(c.ExtendedProperties("hidden")).ToUpper = "FALSE").ToList()
         If Shown.Count = 0 Then Exit Sub
         Me.DataGridView.Columns.Clear()
+        If Table.Columns.Contains("Selected") Then Me.DataGridView.Columns.Add(New Columns.SelectedColumn)
         For Each dc As DataColumn In Shown
             Dim Col As New DataGridViewTextBoxColumn With {.Name = dc.ColumnName, .DataPropertyName = dc.ColumnName, .HeaderText = dc.Caption}
             If dc.ExtendedProperties.ContainsKey("colwidth") Then Col.Width = CInt(dc.ExtendedProperties("colwidth"))
@@ -538,9 +540,10 @@ Public Class SmartList
         If Col Is Nothing Then Return False
 
         ' Flips the value in the first SelectedColumn found for the current row, then saves that
-        ' row straight away. This needs a current row.
-        _Items.CurrentRow(Col.DataPropertyName) = Not _Items.CurrentRow(Col.DataPropertyName)
-        _Items.Save(_Items.CurrentRow)
+        ' row (a file-based collection, its file) straight away. This needs a current row.
+        Dim Row As DataRow = CurrentDataRow()
+        Row(Col.DataPropertyName) = Not Row(Col.DataPropertyName)
+        If _ItemsCollection Is Nothing Then _Items.Save(Row) Else _ItemsCollection.Save()
         Return True
     End Function
 #End Region
@@ -1037,6 +1040,8 @@ Public Class SmartList
         OnBeforeCellClicked(CellArgs)
         If CellArgs.Cancel Then Exit Sub
         OnCellClicked(New SmartListCellEventArgs(Me, e.ColumnIndex))
+        ' A file-based list's tick flips at a click (the Residential views flip their own).
+        If _ItemsCollection IsNot Nothing AndAlso e.RowIndex >= 0 AndAlso TypeOf DataGridView.Columns(e.ColumnIndex) Is Columns.SelectedColumn Then ToggleSelected()
     End Sub
 
     Private Sub _DataGridView_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _DataGridView.CellDoubleClick
