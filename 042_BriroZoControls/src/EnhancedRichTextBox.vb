@@ -52,6 +52,8 @@ Public Class EnhancedRichTextBox
         End Get
         Set(ByVal Value As String)
             LoadRtf(rtbMain, Value)
+            ' A text loaded from code (a reload, or Cancel putting the saved text back) is unchanged.
+            rtbMain.DirtyManager.IsDirty = False
         End Set
     End Property
 

@@ -124,6 +124,25 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' C4: Cancel on the Scope tab (025 RichTextEditor) puts the saved text back and leaves nothing
+        ''' unsaved, so leaving the tab asks no question.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelOnTheScopeLeavesNothingUnsaved()
+            Using Host As New Form, Scope As New Global.DorraNex.Common.Controls.RichTextEditor
+                Host.Controls.Add(Scope)
+                Host.Show()
+                Scope.Contents = "{\rtf1\ansi Roof\par}"
+                Dim Box As BriroZo.Controls.EnhancedRichTextBox = CType(Scope.Controls.Find("ertbMain", True)(0), BriroZo.Controls.EnhancedRichTextBox)
+                Box.RichTextBox.Focus()
+                Box.RichTextBox.SelectedText = "Gutters "
+                Assert.IsTrue(Scope.DirtyManager.IsDirty)
+                CType(Scope.Controls.Find("btnCancel", True)(0), Button).PerformClick()
+                Assert.IsFalse(Scope.DirtyManager.IsDirty)
+                Assert.IsFalse(Scope.Controls.Find("btnSave", True)(0).Enabled)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' C4: the User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
