@@ -122,6 +122,23 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C2/C6: a new building (BuildingsCollection.Add sets its key and name, and saves it) is
+        ''' selected, so the print options tick it and the Full Report, reading the buildings file
+        ''' through BuildingsParser as ProcessBuildings does, prints it.
+        ''' </summary>
+        <Test()> Public Sub ANewBuildingIsSelectedForTheFullReport()
+            Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComBldg_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Buildings As New FileInfo(Path.Combine(Temp.FullName, "Buildings.order"))
+                WriteItems(New CommercialDataSets.BuildingsDataSet, Buildings.FullName, "North Block")
+                Dim Rows As DataRowCollection = New Global.DorraNex.Commercial.DataParsers.BuildingsParser().LoadRows(Buildings)
+                Assert.IsTrue(CType(Rows(0), CommercialDataSets.BuildingsDataSet.itemsRow).selected)
+            Finally
+                If Temp.Exists Then Temp.Delete(True)
+            End Try
+        End Sub
+
         ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
         <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
             For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))

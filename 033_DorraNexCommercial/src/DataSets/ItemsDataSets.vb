@@ -151,6 +151,8 @@ Namespace DataSets
                        "approx_area", GetType(String), "weather_conditions", GetType(String), "temperature", GetType(String), _
                        "humidity", GetType(String), "PictureFileName", GetType(String), _
                        "Address", GetType(String), "City", GetType(String), "State", GetType(String), "Zip", GetType(String))
+            ' A new building is selected for printing, as BuildingsCollection.RefreshData takes an unset one.
+            Tables("items").Columns("Selected").DefaultValue = True
         End Sub
 
         Public Class itemsRow
