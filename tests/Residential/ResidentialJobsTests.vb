@@ -6,7 +6,8 @@ Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 Namespace Residential
     ''' <summary>
     ''' Residential jobs on the IVR5 database (the SQL Server stand-in): the company info check of
-    ''' the start (R1), a library narrative added through its dialog (R7), the printed invoice (R12).
+    ''' the start (R1), a library narrative added through its dialog (R7), the printed invoice (R12),
+    ''' the inspection editor on the main list's row (R2, R3/R6, R4).
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ResidentialJobsTests
 
@@ -98,6 +99,88 @@ Namespace Residential
             Assert.AreEqual(50D, Amounts("Radon test"))
             Assert.IsFalse(Amounts.ContainsKey("Pool check"))
         End Sub
+
+        ''' <summary>
+        ''' R2: New in the inspection list, through the new inspection and General Info dialogs,
+        ''' opens the editor on the row the list holds: the list's row has the opening time the
+        ''' editor saved (a reopen saves the list's row over what the editor saved).
+        ''' </summary>
+        <Test()> Public Sub ANewInspectionIsEditedOnTheListsRow()
+            Dim LibraryID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Global.DorraNex.Residential.Globals.MainLibrariesCollection().Load(True)
+            Global.DorraNex.Residential.Globals.ProgramOptions.InspectionList.NewsVisible = False
+            Dim Name As String = "New " & Guid.NewGuid().ToString("N")
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, List As New DorraNex.Residential.Desktop.MDIPanels.InspectionList
+                Host.ActiveMDIPanel = List
+                Host.Show()
+                WhenShown(Of DorraNex.Residential.Forms.InspectionForms.NewInspectionDialog)(
+                    Sub(D)
+                        D.SelectedLibrary = CType(Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", LibraryID.Value), LibraryAccess.LibrariesRow)
+                        Find(Of DorraNex.Common.Controls.SpellCheckTextBox)(D, "txtName").Text = Name
+                        WhenShown(Of DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog)(Sub(I) Find(Of Button)(I, "btnOK").PerformClick())
+                        Find(Of Button)(D, "btnSelect").PerformClick()
+                    End Sub)
+                ' New, clicked as the mouse does (the strip's ItemClicked).
+                Dim Strip As ToolStrip = Find(Of ToolStrip)(List, "InspectionListToolStrip")
+                GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items("toolNew"))})
+
+                Dim Saved = CType(New InspectionAccess.InspectionsCollection(True).FindRow("Name", Name), InspectionAccess.InspectionsRow)
+                Assert.AreEqual(Name, List.SelectedInspection.Name)
+                Assert.That(List.SelectedInspection.DateLastOpened, NUnit.Framework.Is.EqualTo(Saved.DateLastOpened).Within(1).Milliseconds)
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' R3/R6: General Info saved from the editor reloads the main list; notes written
+        ''' afterwards and saved at Close reach the row the list holds, which a reopen saves.
+        ''' </summary>
+        <Test()> Public Sub NotesAfterGeneralInfoReachTheListsRow()
+            Dim Inspections As InspectionAccess.InspectionsCollection = Nothing
+            Dim Inspection As InspectionAccess.InspectionsRow = NewInspection(Inspections)
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, Editor As New DorraNex.Residential.Desktop.MDIPanels.InspectionEditor(Inspection)
+                Host.ActiveMDIPanel = Editor
+                Host.Show()
+                WhenShown(Of DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog)(Sub(I) Find(Of Button)(I, "btnOK").PerformClick())
+                DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog.Display(Editor.Inspection, DorraNex.Common.Forms.BaseForms.ItemEditDialogBase.DialogButtonMode.OkCancel, Host)
+                Find(Of DorraNex.Common.Controls.EditBox)(Find(Of TabPage)(Editor, "TabPage_Notes"), "ebNotes").PlainText = "Key under mat."
+                Editor.ClosePanel()
+            End Using
+            StringAssert.Contains("Key under mat.", CType(Inspections.FindRow("ID", Inspection.ID), InspectionAccess.InspectionsRow).Notes)
+        End Sub
+
+        ''' <summary>
+        ''' R4: an inspection opened in the editor and closed is deleted from the main list as
+        ''' ConfirmDeleteDialog does it; the closed editor no longer follows the list.
+        ''' </summary>
+        <Test()> Public Sub AnInspectionIsDeletedAfterItsEditorClosed()
+            Dim Inspections As InspectionAccess.InspectionsCollection = Nothing
+            NewInspection(Inspections)
+            Dim Inspection As InspectionAccess.InspectionsRow = NewInspection(Inspections)
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm
+                Host.Show()
+                Host.ActiveMDIPanel = New DorraNex.Residential.Desktop.MDIPanels.InspectionEditor(Inspection)
+                Host.ActiveMDIPanel.ClosePanel()
+                ' Selected in the list among others, then deleted.
+                Inspections.CurrentRow = Inspection
+                Inspection.Delete()
+                Inspections.Save()
+                Assert.DoesNotThrow(Sub() Inspections.ResetBindings())
+            End Using
+        End Sub
+
+        ''' <summary>A saved inspection in the main inspections collection, as the list holds it.</summary>
+        Private Shared Function NewInspection(ByRef Inspections As InspectionAccess.InspectionsCollection) As InspectionAccess.InspectionsRow
+            Dim LibraryID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Inspections = Global.DorraNex.Residential.Globals.MainInspectionsCollection()
+            Dim Inspection As InspectionAccess.InspectionsRow = Inspections.CreateNewRow()
+            Inspection.Name = "Inspection " & Guid.NewGuid().ToString("N")
+            Inspection.Library_ID = LibraryID.Value
+            Inspections.Save(Inspection)
+            Return Inspection
+        End Function
 
         ''' <summary>Runs Act on the dialog of type T once the code under test shows it modally.</summary>
         Private Shared Sub WhenShown(Of T As Form)(ByVal Act As Action(Of T))

@@ -24,7 +24,7 @@ Namespace MDIPanels
 Partial Public Class InspectionEditor
     Inherits DorraNex.Common.MDIPanels.MDIPanel
 
-    Public ReadOnly Inspection As InspectionsRow
+    Public Inspection As InspectionsRow
 
     Private WithEvents cxInspections As InspectionsCollection
     Private WithEvents cxForms As New InspectionDocumentsCollection(DocumentType.Forms)
@@ -94,8 +94,10 @@ Partial Public Class InspectionEditor
     End Sub
 
     Public Overrides Sub ClosePanel()
-        ' Notes are saved before the base class closes the panel.
+        ' Notes are saved, and the shared inspections collection no longer heard, before the base
+        ' class closes the panel.
         SaveNotes()
+        cxInspections = Nothing
         MyBase.ClosePanel()
     End Sub
 
@@ -257,6 +259,9 @@ Partial Public Class InspectionEditor
     End Sub
 
     Private Sub InspectionInfoChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cxInspections.CurrentItemChanged
+        ' A reload of the shared collection (General Info, SelectItem) replaces its rows; the
+        ' editor goes on with the row the collection holds now.
+        Inspection = cxInspections.FindRow("ID", Inspection.ID)
         UpdateUI()
     End Sub
 

@@ -155,10 +155,10 @@ Public Class InspectionList
     Private Sub CreateInspection()
         Dim newInsp = Globals.CreateInspection()
         ' Nothing means no inspection was created. The editor opens only after the info dialog
-        ' returns OK.
+        ' returns OK, on the row the list holds after the dialog's reload.
         If newInsp IsNot Nothing Then
             If Residential.Forms.InspectionForms.InspectionInfoDialog.Display(newInsp, Common.Forms.BaseForms.ItemEditDialogBase.DialogButtonMode.OKCancel, My.Forms.MainForm) = DialogResult.OK Then
-                EditInspection(newInsp)
+                EditInspection(SelectedInspection)
             End If
         End If
     End Sub
