@@ -122,6 +122,24 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' C6: on the Cost Estimates pages (034 BuildingEstimatesReport, laid out by its .resx) the
+        ''' Units, Cost/Unit and Total Cost of a narrative stand on one line, side by side from left to
+        ''' right, each under its heading; they were printed one above the other.
+        ''' </summary>
+        <Test()> Public Sub TheCostEstimateColumnsStandSideBySideUnderTheirHeadings()
+            Using R As New Global.DorraNex.Commercial.Printing.Reports.BuildingEstimatesReport(Nothing, "Main Building", New Global.DorraNex.Commercial.Printing.DataSets.BuildingReportDataSet().Narratives)
+                Dim Line As DataDynamics.ActiveReports.ControlCollection = R.Sections("NarrativeLineItem").Controls
+                Dim Columns As String() = {"tbUnits", "tbCostPerUnit", "tbTotalCost"}, Headings As String() = {"tbUnitsHeading", "tbCostHeading", "tbTotalHeading"}
+                For I As Integer = 0 To 2
+                    Dim Column As DataDynamics.ActiveReports.ARControl = Line(Columns(I)), Heading As DataDynamics.ActiveReports.ARControl = R.Sections("UnitHeader").Controls(Headings(I))
+                    Assert.AreEqual(Line(Columns(0)).Top, Column.Top, Columns(I))
+                    If I > 0 Then Assert.LessOrEqual(Line(Columns(I - 1)).Left + Line(Columns(I - 1)).Width, Column.Left, Columns(I))
+                    Assert.IsTrue(Heading.Left < Column.Left + Column.Width AndAlso Column.Left < Heading.Left + Heading.Width, Headings(I))
+                Next
+            End Using
+        End Sub
+
         ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
         <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
             For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))
