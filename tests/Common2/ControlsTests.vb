@@ -40,5 +40,35 @@ Namespace Common2
             End Using
         End Sub
 
+        ''' <summary>
+        ''' The button of a lookup combo (035 LookupCombo) on a file-based list, as the Commercial
+        ''' lookups are, opens 025's list editor, and the item chosen there lands in the combo.
+        ''' </summary>
+        <Test()> Public Sub TheButtonOfAFileListComboOpensTheListEditor()
+            Dim FileName As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".lookup")
+            Try
+                ' The dialog keeps its size (041 WindowStateManager), as the program does in its settings folder.
+                BriroZo.Utils.UI.Forms.WindowStateManager.DataFile = New IO.FileInfo(FileName & ".windowstates")
+                Dim List As DorraNex.Common.Objects.LookupList = DorraNex.Common.Objects.LookupList.GetInstance(FileName, "Narrative Types")
+                List.Add("Repair")
+                List.Add("Information")
+                Using Host As New Form, Combo As New LookupCombo
+                    Host.Controls.Add(Combo)
+                    Combo.LookupList = List
+                    Host.Show()
+                    CommonJobs.Modal.WhenShown(Of LookupListEditorDialog)(Sub(D)
+                                                                              D.SelectedItem = "Information"
+                                                                              CommonJobs.Modal.Find(Of Button)(D, "btnDone").PerformClick()
+                                                                          End Sub)
+                    Dim ComboButton As Control = CommonJobs.Modal.Find(Of Control)(Combo, "cbtnMain")
+                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ComboButton, New Object() {EventArgs.Empty})
+                    Assert.AreEqual("Information", Combo.Text)
+                End Using
+            Finally
+                IO.File.Delete(FileName)
+                IO.File.Delete(FileName & ".windowstates")
+            End Try
+        End Sub
+
     End Class
 End Namespace

@@ -161,13 +161,14 @@ Public Class LookupCombo
         End Get
         Set(ByVal Value As Objects.LookupList)
             _LookupList = Value
+            cbtnMain.Enabled = ListAttached
         End Set
     End Property
 
     <Browsable(False)> _
     Public ReadOnly Property ListAttached() As Boolean
         Get
-            Return LookupColl IsNot Nothing
+            Return LookupColl IsNot Nothing OrElse _LookupList IsNot Nothing
         End Get
     End Property
 
@@ -376,6 +377,15 @@ Public Class LookupCombo
 
         'Return if LookupColl is not defined
         If LookupColl Is Nothing Then
+            ' A file-based list opens DorraNex.Common.Controls' (025's) list editor, reached by its full
+            ' name because that part builds on this one.
+            If _LookupList IsNot Nothing Then
+                Dim NewSelection As Object = Type.GetType("DorraNex.Common.Controls.LookupListEditorDialog, DorraNex.Common.Controls", True).GetMethod("Display").Invoke(Nothing, New Object() {_LookupList, Me.ParentForm, cbMain.Text})
+                If NewSelection IsNot Nothing Then
+                    ReloadList()
+                    cbMain.Text = CStr(NewSelection)
+                End If
+            End If
             Exit Sub
         End If
 
