@@ -190,6 +190,16 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>R10: the general information keeps a contact's lines at their height, so the contacts end on their page.</summary>
+        <Test()> Public Sub GeneralInformationPrintsContactsOnOnePage()
+            Insert("INSERT INTO [InspectionContacts] ([Inspection_ID], [ContactType], [Name], [Company]) VALUES (@P, 'Client', 'Jane Client', 'Acme Co')", "@P", InspectionID)
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options, PrintSectionTypeEnum.GeneralInformation)
+            Using Report As New FullReport(Options)
+                Assert.AreEqual(1, Report.Pages.Count)
+            End Using
+        End Sub
+
         ''' <summary>R10: the chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())

@@ -731,10 +731,11 @@ Namespace Reports
 					Case Else
 						Continue For
 				End Select
-				MeasureGraphics.PageUnit = GraphicsUnit.Inch
+				' Mono's MeasureString measures in pixels whatever the PageUnit, so inches are measured as pixels.
+				MeasureGraphics.PageUnit = GraphicsUnit.Pixel
 				' CInt rounds the layout width to whole inches, using banker's rounding. A width
 				' of 2.4 measures at 2, 2.6 at 3 and 2.5 at 2.
-				C.Height = MeasureGraphics.MeasureString(Text, f, CInt(C.Width), sf).Height
+				C.Height = MeasureGraphics.MeasureString(Text, f, CInt(CInt(C.Width) * MeasureGraphics.DpiX), sf).Height / MeasureGraphics.DpiY
 			Next
 		End Sub
 
