@@ -209,6 +209,28 @@ Namespace Residential
             End Using
         End Sub
 
+        ''' <summary>
+        ''' R6: a cover picture chosen in the editor (as its SelectCoverPictureHandler saves it)
+        ''' shows in the main list's cover preview once the editor is closed.
+        ''' </summary>
+        <Test()> Public Sub ACoverChosenInTheEditorShowsInTheList()
+            Dim Inspections As InspectionAccess.InspectionsCollection = Nothing
+            Dim Inspection As InspectionAccess.InspectionsRow = NewInspection(Inspections)
+            Global.DorraNex.Residential.Globals.ProgramOptions.InspectionList.NewsVisible = False
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, List As New DorraNex.Residential.Desktop.MDIPanels.InspectionList
+                Host.ActiveMDIPanel = List
+                Host.Show()
+                List.SelectedInspection = Inspection
+                Dim Editor As New DorraNex.Residential.Desktop.MDIPanels.InspectionEditor(List.SelectedInspection)
+                Host.ActiveMDIPanel = Editor
+                Editor.Inspection.CoverImage = New Bitmap(40, 30)
+                DorraNex.Common.DAL.Collections.IVCollectionBase.SaveItem(Editor.Inspection)
+                Editor.ClosePanel()
+                Host.ActiveMDIPanel = List
+                Assert.IsTrue(Find(Of DorraNex.Common.Controls.CoverPicturePreview)(List, "CoverPicturePreview").HasImage)
+            End Using
+        End Sub
+
         ''' <summary>A saved inspection in the main inspections collection, as the list holds it.</summary>
         Private Shared Function NewInspection(ByRef Inspections As InspectionAccess.InspectionsCollection) As InspectionAccess.InspectionsRow
             Dim LibraryID As Integer?

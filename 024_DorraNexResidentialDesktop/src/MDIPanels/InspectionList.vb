@@ -641,9 +641,10 @@ Public Class InspectionList
 
     ''' <summary>
     ''' Handles both the collection's current-item change and the grid selection, so the preview
-    ''' follows either one.
+    ''' follows either one; and its list changes, as Mono's BindingSource raises no current-item
+    ''' change for an edited row (a cover set in the editor) once the position has moved.
     ''' </summary>
-    Private Sub Inspections_CurrentItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Inspections.CurrentItemChanged, InspectionsDataGridView.SelectionChanged
+    Private Sub Inspections_CurrentItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Inspections.CurrentItemChanged, Inspections.ListChanged, InspectionsDataGridView.SelectionChanged
         With SelectedInspection
             If SelectedInspection Is Nothing Then
                 CoverPicturePreview.NothingSelected = True
