@@ -89,6 +89,32 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' C4: a narrative moved away (its source deleted, as InspectionMoveCopyDialog does) while the
+        ''' editor's list shows it: the list selects the next one, whose summary the editor reads.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ANarrativeMovedAwayLeavesTheNextOneReadable()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComMove_" & Guid.NewGuid().ToString("N")))
+            Try
+                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                Dim Narratives As Global.DorraNex.Commercial.Objects.NarrativesCollection = NewLibrary(Temp).Divisions.Add("Site").Sections.Add("Paving") _
+                    .Categories.Add("Parking").Components.Add("Asphalt").Narratives
+                Narratives.Add("Paving is cracked", "Repair", "Cracked.", 3.25, 200)
+                Narratives.Add("Paving is sound", "", "Sound.", 0, 0)
+                GC.Collect() : GC.WaitForPendingFinalizers()
+                Dim Moved As Global.DorraNex.Commercial.Objects.Narrative = Narratives.Item(0)
+                Moved.DataRow.Delete()
+                Try
+                    Dim Unused As Object = Narratives.Item(1)
+                Catch
+                End Try
+                Narratives.Save()
+                Assert.AreEqual("Paving is sound", Narratives.Item(0).Summary)
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' C4: the Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
         ''' one, load and take typing; Bold clicked on a new line after a bold one (where Mono's

@@ -19,6 +19,9 @@ Namespace Objects
             Me.ContainingCollection = ContainingCollection
             Me.Key = Key
 
+            ' A key with no row throws here, before a folder is made or a weak reference held.
+            Me.DataRow = ContainingCollection.GetItemDataRow(Key)
+
             Me.Directory = ContainingCollection.GetChildItemDir(Key)
 
             ' Create does nothing if the folder already exists.
@@ -26,10 +29,6 @@ Namespace Objects
 
             'Hold a weakref to this class back in the collection object
             Me.ContainingCollection.ItemWeakRefs.HoldReference(Me, Key)
-
-            ' This runs last, so a key with no row throws after the folder has been created and
-            ' the weak reference registered.
-            Me.DataRow = ContainingCollection.GetItemDataRow(Key)
 
         End Sub
 
