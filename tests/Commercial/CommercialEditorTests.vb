@@ -89,8 +89,9 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4: a narrative moved away (its source deleted, as InspectionMoveCopyDialog does) while the
-        ''' editor's list shows it: the list selects the next one, whose summary the editor reads.
+        ''' C4: a narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
+        ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
+        ''' its summary once the move is saved.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ANarrativeMovedAwayLeavesTheNextOneReadable()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComMove_" & Guid.NewGuid().ToString("N")))
