@@ -43,11 +43,7 @@ Namespace Database
             Adapter.Delete(Deleted.ID, Deleted.Caption, Deleted.Sort, Deleted.Selected)
 
             Dim Files As String() = {IO.Path.Combine(IO.Path.GetTempPath(), Tag & " a.jpg"), IO.Path.Combine(IO.Path.GetTempPath(), Tag & " b.jpg")}
-            For Each File As String In Files
-                Using Bmp As New Bitmap(8, 8)
-                    Bmp.Save(File, Imaging.ImageFormat.Jpeg)
-                End Using
-            Next
+            WritePictures(Files)
             Try
                 Call New AffiliationsAccess.AffiliationsCollection().ImportPictures(Files)
                 Dim Captions As String() = Adapter.GetData().Rows.Cast(Of AffiliationsAccess.AffiliationsRow)().Select(Function(R) R.Caption).Where(Function(C) C.StartsWith(Tag)).OrderBy(Function(C) C).ToArray()
@@ -68,11 +64,7 @@ Namespace Database
             Dim Adapter As New AffiliationsTableAdapter()
             Dim Tag As String = Guid.NewGuid().ToString("N")
             Dim Files As String() = {"a", "b", "c"}.Select(Function(N) IO.Path.Combine(IO.Path.GetTempPath(), Tag & " " & N & ".jpg")).ToArray()
-            For Each File As String In Files
-                Using Bmp As New Bitmap(8, 8)
-                    Bmp.Save(File, Imaging.ImageFormat.Jpeg)
-                End Using
-            Next
+            WritePictures(Files)
             Try
                 DorraNex.Common.Globals.MainAffiliationsCollection.ImportPictures({Files(0), Files(1)})
                 DorraNex.Common.Globals.MainAffiliationThumbnailsCollection.Load(False)
@@ -92,5 +84,13 @@ Namespace Database
             End Try
         End Sub
 
+        ''' <summary>Writes a small JPEG picture to each of the files.</summary>
+        Private Shared Sub WritePictures(ByVal Files As String())
+            For Each File As String In Files
+                Using Bmp As New Bitmap(8, 8)
+                    Bmp.Save(File, Imaging.ImageFormat.Jpeg)
+                End Using
+            Next
+        End Sub
     End Class
 End Namespace

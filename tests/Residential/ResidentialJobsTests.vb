@@ -56,11 +56,8 @@ Namespace Residential
         ''' takes the summary.
         ''' </summary>
         <Test()> Public Sub ANewLibraryNarrativeIsWrittenByItsDialog()
-            Dim LibraryID, SectionID, CategoryID, ComponentID As Integer?
-            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
-            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
-            Call New LibraryCategoriesTableAdapter().Insert(CategoryID, SectionID.Value, "Shingles", Nothing, Nothing)
-            Call New LibraryComponentsTableAdapter().Insert(ComponentID, CategoryID.Value, "Condition", Nothing, Nothing)
+            Dim LibraryID As Integer?
+            Dim ComponentID As Integer? = NewLibraryComponent(LibraryID)
             Dim Narratives As New LibraryAccess.LibraryNarrativesCollection
             Narratives.LoadByID(ComponentID)
             Dim Row As LibraryAccess.LibraryNarrativesRow = CType(Narratives.CreateNewRow(), LibraryAccess.LibraryNarrativesRow)
@@ -106,11 +103,8 @@ Namespace Residential
         ''' is clicked, keeps the editor on the edited narrative with its edit.
         ''' </summary>
         <Test()> Public Sub NoToTheUnsavedChangesQuestionKeepsTheEditedNarrative()
-            Dim LibraryID, SectionID, CategoryID, ComponentID As Integer?
-            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
-            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
-            Call New LibraryCategoriesTableAdapter().Insert(CategoryID, SectionID.Value, "Shingles", Nothing, Nothing)
-            Call New LibraryComponentsTableAdapter().Insert(ComponentID, CategoryID.Value, "Condition", Nothing, Nothing)
+            Dim LibraryID As Integer?
+            Dim ComponentID As Integer? = NewLibraryComponent(LibraryID)
             Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Minor", "Worn shingles", "{\rtf1\ansi Worn.\par}", False, 1, Nothing)
             Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Defective", "Missing shingles", "{\rtf1\ansi Missing.\par}", False, 2, Nothing)
             Dim Inspections As New InspectionAccess.InspectionsCollection(True)
@@ -230,6 +224,16 @@ Namespace Residential
                 Assert.IsTrue(Find(Of DorraNex.Common.Controls.CoverPicturePreview)(List, "CoverPicturePreview").HasImage)
             End Using
         End Sub
+
+        ''' <summary>A new library with one section, category and component; returns the component's ID.</summary>
+        Private Shared Function NewLibraryComponent(ByRef LibraryID As Integer?) As Integer?
+            Dim SectionID, CategoryID, ComponentID As Integer?
+            Call New LibrariesTableAdapter().Insert(LibraryID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
+            Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
+            Call New LibraryCategoriesTableAdapter().Insert(CategoryID, SectionID.Value, "Shingles", Nothing, Nothing)
+            Call New LibraryComponentsTableAdapter().Insert(ComponentID, CategoryID.Value, "Condition", Nothing, Nothing)
+            Return ComponentID
+        End Function
 
         ''' <summary>A saved inspection in the main inspections collection, as the list holds it.</summary>
         Private Shared Function NewInspection(ByRef Inspections As InspectionAccess.InspectionsCollection) As InspectionAccess.InspectionsRow

@@ -213,12 +213,13 @@ Namespace Controls
 
     Private Sub UpdateToolbar()
         ' SelectionFont is Nothing when the selection spans more than one font. In that case the
-        ' buttons keep their previous checked state. Read as RichTextBoxEx reads it, where Mono's
-        ' RichTextBox throws (a line just made), so the reads here and in the toolbar follow.
-        If BriroZo.Controls.RichTextBoxEx.SelectionFontOf(Me.rtbMain) Is Nothing Then
+        ' buttons keep their previous checked state. It is read once, as RichTextBoxEx reads it,
+        ' where Mono's RichTextBox throws (a line just made).
+        Dim SelectionFont As System.Drawing.Font = BriroZo.Controls.RichTextBoxEx.SelectionFontOf(Me.rtbMain)
+        If SelectionFont Is Nothing Then
             Exit Sub
         End If
-        With Me.rtbMain.SelectionFont
+        With SelectionFont
             Me.toolBold.Checked = .Bold
             Me.toolItalic.Checked = .Italic
             Me.toolUnderline.Checked = .Underline
