@@ -42,6 +42,8 @@ namespace DataDynamics.ActiveReports.Export.Pdf
                     foreach (PageItem item in page.DrawItems) DrawItem(g, item, images, fonts);
                 }
             }
+            // A report with no pages is written as one blank page (PDFsharp saves no empty document).
+            if (pdf.PageCount == 0) pdf.AddPage();
             pdf.Save(stream, false);
         }
 

@@ -129,6 +129,24 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>R10 Create PDF... with every item removed: the empty report is written as one blank page.</summary>
+        <Test()> Public Sub EmptyReportExportsABlankPdf()
+            Dim Options As New PrintOptions(LoadInspection())
+            SelectSections(Options)
+            Using Report As New FullReport(Options)
+                Assert.AreEqual(0, Report.Pages.Count)
+                Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+                Try
+                    BriroZo.ActiveReports.Exporters.PDFExporter.Export(Report, FileName)
+                    Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                        Assert.AreEqual(1, Pdf.PageCount)
+                    End Using
+                Finally
+                    File.Delete(FileName)
+                End Try
+            End Using
+        End Sub
+
         ''' <summary>R10: the report goes to the printer (here to a PostScript file), one printed page per page.</summary>
         <Test()> Public Sub FullReportPrintsEveryPageToAFile()
             Dim Options As New PrintOptions(LoadInspection())
