@@ -22,10 +22,10 @@ Public Class RichText
 	''' </summary>
 	''' <remarks></remarks>
 	Shared Sub New()
+		' The box gets no window handle: Rtf, Text and the selection work without one, and with one
+		' Mono scrolls the window to each selection, which from a thread other than the one running
+		' the message loop (FastPrint's print thread) waits for ever on an X event that loop takes.
 		RichTextBox_Worker = New RichTextBox()
-		' CreateControl forces a window handle, so Rtf and Text work on controls never placed
-		' on a form.
-		RichTextBox_Worker.CreateControl()
 		TXTextControl_Worker = New TXTextControl.TextControl()
 		TXTextControl_Worker.CreateControl()
 	End Sub

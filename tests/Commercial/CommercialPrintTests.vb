@@ -164,6 +164,46 @@ Namespace Commercial
             Next
         End Sub
 
+        ''' <summary>
+        ''' C6/F1: FastPrint builds the report on its print thread while the main thread runs the status
+        ''' window's message loop, and BuildingNarrativesReport aligns each ticked narrative's text through
+        ''' BriroZo.RichText, which that thread is the first to use: the text comes back within a time
+        ''' limit (the print thread waited for ever on an X event). Run in an application domain of its own,
+        ''' as in a FastPrint just started, with its own connection to the X server.
+        ''' </summary>
+        <Test()> Public Sub ANarrativeIsAlignedOnThePrintThreadWhileTheStatusWindowRuns()
+            Const Narrative As String = "The roof membrane shows blisters over the north half of the roof and at both drains; the blistered areas should be cut out and patched."
+            Dim Domain As AppDomain = AppDomain.CreateDomain("FastPrint", Nothing, AppDomain.CurrentDomain.SetupInformation)
+            Dim FastPrint As FastPrintThreads = CType(Domain.CreateInstanceAndUnwrap(GetType(FastPrintThreads).Assembly.FullName, GetType(FastPrintThreads).FullName), FastPrintThreads)
+            Dim Aligned As String = FastPrint.Align("{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 " & Narrative & "\par}", 60000)
+            Assert.IsNotNull(Aligned, "The print thread is still aligning the narrative.")
+            StringAssert.Contains(Narrative, Aligned)
+            AppDomain.Unload(Domain)
+        End Sub
+
+        ''' <summary>FastPrint's two threads: the status window's message loop, and the print thread.</summary>
+        Public Class FastPrintThreads : Inherits MarshalByRefObject
+            ''' <summary>Aligns RichText on the print thread; Nothing when that takes longer than TimeLimit (ms).</summary>
+            Public Function Align(ByVal RichText As String, ByVal TimeLimit As Integer) As String
+                Dim Aligned As String = Nothing
+                Dim Main As New Threading.Thread(Sub()
+                                                     Dim Status As Global.DorraNex.Commercial.Printing.Forms.StatusDialog = Global.DorraNex.Commercial.Printing.Globals.Status
+                                                     Dim PrintThread As New Threading.Thread(Sub()
+                                                                                                 Aligned = BriroZo.RichText.SimpleAlign(RichText, TXTextControl.HorizontalAlignment.Justify, True)
+                                                                                                 Status.BeginInvoke(New MethodInvoker(AddressOf Status.Close))
+                                                                                             End Sub)
+                                                     PrintThread.IsBackground = True
+                                                     AddHandler Status.Shown, Sub() PrintThread.Start()
+                                                     Application.Run(Status)
+                                                 End Sub)
+                Main.IsBackground = True
+                Main.SetApartmentState(Threading.ApartmentState.STA)
+                Main.Start()
+                Main.Join(TimeLimit)
+                Return Aligned
+            End Function
+        End Class
+
         ''' <summary>One unit, one item at each level below it, two narratives (one selected); returns the units file.</summary>
         Private Shared Function WriteUnit(ByVal Temp As DirectoryInfo) As FileInfo
             Dim Dir As String = Temp.FullName
