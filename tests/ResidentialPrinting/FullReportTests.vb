@@ -117,15 +117,7 @@ Namespace ResidentialPrinting
                     StringAssert.Contains(SampleStamp.StampText, T)
                 Next
 
-                Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
-                Try
-                    BriroZo.ActiveReports.Exporters.PDFExporter.Export(Report, FileName)
-                    Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
-                        Assert.AreEqual(Texts.Length, Pdf.PageCount)
-                    End Using
-                Finally
-                    File.Delete(FileName)
-                End Try
+                Assert.AreEqual(Texts.Length, PdfPageCount(Report))
             End Using
         End Sub
 
@@ -135,17 +127,22 @@ Namespace ResidentialPrinting
             SelectSections(Options)
             Using Report As New FullReport(Options)
                 Assert.AreEqual(0, Report.Pages.Count)
-                Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
-                Try
-                    BriroZo.ActiveReports.Exporters.PDFExporter.Export(Report, FileName)
-                    Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
-                        Assert.AreEqual(1, Pdf.PageCount)
-                    End Using
-                Finally
-                    File.Delete(FileName)
-                End Try
+                Assert.AreEqual(1, PdfPageCount(Report))
             End Using
         End Sub
+
+        ''' <summary>Exports the report as Create PDF... does, and counts the pages of the file written.</summary>
+        Private Shared Function PdfPageCount(ByVal Report As FullReport) As Integer
+            Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+            Try
+                BriroZo.ActiveReports.Exporters.PDFExporter.Export(Report, FileName)
+                Using Pdf = PdfSharp.Pdf.IO.PdfReader.Open(FileName, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+                    Return Pdf.PageCount
+                End Using
+            Finally
+                File.Delete(FileName)
+            End Try
+        End Function
 
         ''' <summary>R10: the report goes to the printer (here to a PostScript file), one printed page per page.</summary>
         <Test()> Public Sub FullReportPrintsEveryPageToAFile()
