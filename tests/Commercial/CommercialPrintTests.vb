@@ -88,6 +88,49 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' C6/F1: General Information and the Summary of Estimates, run as InspectionFullReport runs
+        ''' them, give the table of contents one entry each under their names.
+        ''' </summary>
+        <Test()> Public Sub GeneralInformationAndTheSummaryOfEstimatesTakeOneTableOfContentsEntryEach()
+            Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComPrint_" & Guid.NewGuid().ToString("N")))
+            ' An inspection reads its contacts schema from the program's folders beside the running
+            ' program (035 AppDirsClass), laid out here as the start command lays them out.
+            Dim Made As New List(Of String)
+            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
+                If Not Directory.Exists(Path.Combine(Windows.Forms.Application.StartupPath, Name)) Then Made.Add(Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, Name)).FullName)
+            Next
+            Try
+                File.Copy(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas/Contacts.schema"), Path.Combine(Windows.Forms.Application.StartupPath, "Schemas/Contacts.schema"), True)
+                Dim Totals As New Global.DorraNex.Commercial.Printing.DataSets.BuildingReportDataSet
+                Using Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Cedar Hall", 1, WriteUnit(Temp), 0)
+                    Totals.Merge(Data)
+                End Using
+                Dim Inspections As Global.DorraNex.Commercial.Objects.InspectionsCollection = CType(Activator.CreateInstance( _
+                    GetType(Global.DorraNex.Commercial.Objects.InspectionsCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                    Nothing, New Object() {Temp}, Nothing), Global.DorraNex.Commercial.Objects.InspectionsCollection)
+                Dim Row As DataRow = Inspections.DataTable.NewRow
+                Row("Key") = "001" : Row("Name") = "Cedar Hall"
+                Inspections.DataTable.Rows.Add(Row)
+                Temp.CreateSubdirectory("001")
+                Dim TOC As New BriroZo.ActiveReports.TOCItems
+                Dim Footer As New Global.DorraNex.Commercial.Printing.Overlays.CommonFooter()
+                Using G As New Global.DorraNex.Commercial.Printing.Reports.GeneralInformationPage(Nothing, Footer, Inspections("001")), _
+                      S As New Global.DorraNex.Commercial.Printing.Reports.SiteEstimatesReport(Nothing, Footer, Totals.EstimatesByUnit)
+                    G.Run(True)
+                    TOC.AddDocumentBookmarks(G.Document)
+                    S.Run(True)
+                    TOC.AddDocumentBookmarks(S.Document)
+                End Using
+                Dim Texts As String() = TOC.Rows.Cast(Of DataRow)().Select(Function(R) CStr(R("TOCItemText"))).ToArray()
+                Assert.AreEqual(1, Texts.Count(Function(T) T = "General Information"), String.Join(", ", Texts))
+                Assert.AreEqual(1, Texts.Count(Function(T) T = "Summary of Estimates"), String.Join(", ", Texts))
+            Finally
+                If Temp.Exists Then Temp.Delete(True)
+                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' C4/C6: a narrative ticked by a double-click in the editor's list (035 SmartList over a
         ''' component's narratives) is saved selected and so reaches the building's report data; the
         ''' one left unticked does not. The unit reads its divisions where an inspection's unit copies

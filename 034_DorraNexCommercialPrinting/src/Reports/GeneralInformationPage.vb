@@ -35,6 +35,9 @@ Partial Public Class GeneralInformationPage
     ' this public reference.
     Me.Inspection = Inspection
 
+    ' Turned off because OnReportEnd adds its own bookmark.
+    Me.AddDefaultBookmark = False
+
   End Sub '-----
 
   '-----

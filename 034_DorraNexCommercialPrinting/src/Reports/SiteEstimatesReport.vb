@@ -379,6 +379,8 @@ Public Class SiteEstimatesReport
         InitializeComponent()
 
         Me.BookmarkRootText = ReportName
+        ' Turned off because OnReportEnd adds its own bookmark.
+        Me.AddDefaultBookmark = False
 
         Me.DataSource = ReportData
     End Sub
