@@ -42,11 +42,12 @@ Public Class RTFProcessor
     ' RichTextBox used to do the dirty work!
     Private Shared ReadOnly s_RichTextBox As New RichTextBox()
     ''' <summary>
-    ''' Created up front so that Rtf can be read on first use.
+    ''' The box gets no window handle: Rtf and Text work without one, and with one Mono lays out
+    ''' each text through libgdiplus, which breaks the native heap when the import's worker thread
+    ''' does so while the UI thread measures a label.
     ''' </summary>
     Shared Sub New()
         With s_RichTextBox
-            .CreateControl()
             .Text = "dummy"
         End With
 

@@ -1,4 +1,5 @@
 Imports NUnit.Framework
+Imports System.IO
 Imports BriroZo.RTF
 
 Namespace Framework
@@ -22,6 +23,36 @@ Namespace Framework
                 StringAssert.Contains("\fs24", RTF)
                 StringAssert.DoesNotContain("\fs20", RTF)
                 Assert.AreEqual("Roof is sound", RTFProcessor.ConvertRTFToText(RTF).TrimEnd())
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' R16: the library imports turn each text into RTF on their BackgroundWorker while the UI thread
+        ''' repaints the progress dialog's AutoEllipsis labels. Run in a Mono process of its own, whose
+        ''' error output tells whether the native heap broke (GLib warnings) and which must not crash.
+        ''' </summary>
+        <Test()> Public Sub TextIsTurnedIntoRTFOnTheImportWorkerWhileTheProgressDialogRepaints()
+            Const Program As String = "using System; using System.Drawing; using System.Windows.Forms; using System.ComponentModel;" &
+                "class Import { [STAThread] static void Main() { string Rtf = null;" &
+                " var Dialog = new Form(); var Label = new Label { AutoEllipsis = true }; Dialog.Controls.Add(Label);" &
+                " var Worker = new BackgroundWorker { WorkerReportsProgress = true };" &
+                " Worker.DoWork += (s, e) => { var F = new Font(""Arial"", 10); for (int i = 0; i < 2000; i++) { Rtf = BriroZo.RTF.RTFProcessor.ConvertTextToRTF(""Line one "" + i + ""\r\nLine two"", F); Worker.ReportProgress(0, i); } };" &
+                " Worker.ProgressChanged += (s, e) => { Label.Text = ""A long narrative summary "" + e.UserState; Dialog.Refresh(); };" &
+                " Worker.RunWorkerCompleted += (s, e) => Dialog.Close(); Dialog.Shown += (s, e) => Worker.RunWorkerAsync();" &
+                " Application.Run(Dialog); Console.Write(BriroZo.RTF.RTFProcessor.ConvertRTFToText(Rtf)); } }"
+            Dim Exe As String = Path.Combine(Path.GetTempPath(), "Import_" & Guid.NewGuid().ToString("N") & ".exe")
+            Dim Compiled As CodeDom.Compiler.CompilerResults = New Microsoft.CSharp.CSharpCodeProvider().CompileAssemblyFromSource(New CodeDom.Compiler.CompilerParameters({"System.dll", "System.Drawing.dll", "System.Windows.Forms.dll", GetType(RTFProcessor).Assembly.Location}, Exe) With {.GenerateExecutable = True}, Program)
+            Assert.IsFalse(Compiled.Errors.HasErrors)
+            Dim Start As New ProcessStartInfo("mono", """" & Exe & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+            Start.EnvironmentVariables("MONO_PATH") = Path.GetDirectoryName(GetType(RTFProcessor).Assembly.Location)
+            Using Child As Process = Process.Start(Start)
+                Dim Errors As Threading.Tasks.Task(Of String) = Child.StandardError.ReadToEndAsync()
+                Dim Text As String = Child.StandardOutput.ReadToEnd()
+                Child.WaitForExit()
+                File.Delete(Exe)
+                StringAssert.DoesNotContain("GLib", Errors.Result)
+                Assert.AreEqual(0, Child.ExitCode)
+                Assert.AreEqual("Line one 1999" & vbLf & "Line two", Text.TrimEnd())
             End Using
         End Sub
     End Class
