@@ -97,7 +97,8 @@ Namespace Commercial
             ' program (035 AppDirsClass), laid out here as the start command lays them out.
             Dim Made As New List(Of String)
             For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
-                If Not Directory.Exists(Path.Combine(Windows.Forms.Application.StartupPath, Name)) Then Made.Add(Directory.CreateDirectory(Path.Combine(Windows.Forms.Application.StartupPath, Name)).FullName)
+                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
+                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
             Next
             Try
                 File.Copy(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas/Contacts.schema"), Path.Combine(Windows.Forms.Application.StartupPath, "Schemas/Contacts.schema"), True)
