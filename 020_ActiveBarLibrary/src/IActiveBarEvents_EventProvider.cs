@@ -113,7 +113,7 @@ namespace ActiveBarLibrary
                     // The count is taken once, before anything is removed. The loop stops at the
                     // first match, so RemoveAt never shifts an element the loop has yet to visit.
                     // If the list is empty or nothing matches, no sink is touched.
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -197,7 +197,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -261,7 +261,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -325,7 +325,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -389,7 +389,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -454,7 +454,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -518,7 +518,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -582,7 +582,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -646,7 +646,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -710,7 +710,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -774,7 +774,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -838,7 +838,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -902,7 +902,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -966,7 +966,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1030,7 +1030,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1094,7 +1094,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1158,7 +1158,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1222,7 +1222,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1286,7 +1286,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1350,7 +1350,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1414,7 +1414,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1478,7 +1478,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1542,7 +1542,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
@@ -1606,7 +1606,7 @@ namespace ActiveBarLibrary
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     if (index < count)
                     {
