@@ -226,11 +226,12 @@ namespace BriroZo.Zip {
     }
 
     private static void Abort() {
-      if (_thread == null || !_thread.IsAlive) return;
+      Thread thread = _thread;
+      if (thread == null || !thread.IsAlive) return;
 
       // Join waits for the worker's catch and finally blocks, so cleanup is over when this
       // returns.
-      _thread.Abort(); _thread.Join(); _thread = null;
+      thread.Abort(); thread.Join(); _thread = null;
     }
   }
 
