@@ -63,6 +63,8 @@ namespace BriroZo.Zip {
     /// Holds the paths of the extracted part archives so they can be unpacked and then removed.
     /// </summary>
     private ArrayList _packetList;
+    /// <summary>Holds the paths of the files written by this restore.</summary>
+    private ArrayList _restoredList;
     /// <summary>
     /// _usesPackets must match how the backup was made, because it decides whether the outer
     /// entries are treated as part archives.
@@ -95,6 +97,7 @@ namespace BriroZo.Zip {
     private void ThreadStart() {
       try {
         _packetList = new ArrayList();
+        _restoredList = new ArrayList();
         _wasCancelled = false;
         
         int totalFileCount = 0, filesProcessed = 0;
@@ -106,6 +109,7 @@ namespace BriroZo.Zip {
         // extract the allocated target set from the archive
         foreach (C1ZipEntry entry in backupZip.Entries) {
           string node = resolveEntryPath(_targetDir.FullName, entry.FileName);
+          _restoredList.Add(node);
           backupZip.Entries.Extract(entry.FileName, node);
           // The count starts as the outer entry count and grows as each part is opened, so
           // TotalFiles can rise between updates.
@@ -139,6 +143,7 @@ namespace BriroZo.Zip {
                 FileInfo target = new FileInfo(node);
                 Utils.IO.EnsurePathExists(target.DirectoryName);
                 
+                _restoredList.Add(target.FullName);
                 packetZip.Entries.Extract(entry.FileName, target.FullName);
                 this.OnUpdate(target, ++filesProcessed, totalFileCount);
               }
@@ -156,9 +161,10 @@ namespace BriroZo.Zip {
         _wasCancelled = true; this.OnCancel(CancelEventArgs.AbortTypes.SystemAbort, ex);
       } finally {
         if (_wasCancelled) {
-          // On any cancel or failure the whole target folder is deleted recursively, including
-          // files that were there before the restore.
-          if (_targetDir.Exists) _targetDir.Delete(true);
+          // On any cancel or failure the files written by this restore are deleted; other files
+          // in the target folder are kept.
+          foreach (string restored in _restoredList)
+            if (File.Exists(restored)) File.Delete(restored);
         } else {
           foreach (string part in _packetList)
             if (File.Exists(part)) File.Delete(part);
@@ -207,11 +213,12 @@ namespace BriroZo.Zip {
     }
 
     private static void Abort() {
-      if (_thread == null || !_thread.IsAlive) return;
+      Thread thread = _thread;
+      if (thread == null || !thread.IsAlive) return;
 
       // The thread is not cleared here. That happens in worker_Cancel, which runs on the worker
       // before Join returns.
-      _thread.Abort(); _thread.Join();
+      thread.Abort(); thread.Join();
     }
   }
 }

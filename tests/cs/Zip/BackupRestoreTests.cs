@@ -68,10 +68,11 @@ namespace Stubs.Tests.Zip
         }
 
         [Test]
-        public void ABrokenArchiveCancelsAndRemovesTheTarget()
+        public void ABrokenArchiveCancelsAndKeepsWhatTheTargetHeld()
         {
             string target = Path.Combine(_root, "restored"), zip = Path.Combine(_root, "broken.zip");
             Directory.CreateDirectory(target);
+            File.WriteAllText(Path.Combine(target, "Earlier.xml"), "<earlier/>");
             File.WriteAllText(zip, "not a zip file");
             var restore = new Restore(target, zip);
             var done = new ManualResetEvent(false);
@@ -82,9 +83,42 @@ namespace Stubs.Tests.Zip
             Assert.IsTrue(done.WaitOne(30000));
             Assert.IsNotNull(cancelled);
             Assert.AreEqual(CancelEventArgs.AbortTypes.SystemAbort, cancelled.AbortType);
-            // The target is removed after the Cancel event, when the restore thread ends.
-            for (int i = 0; i < 100 && Directory.Exists(target); i++) Thread.Sleep(50);
-            Assert.IsFalse(Directory.Exists(target));
+            // The restore thread's clean-up follows the Cancel event.
+            Thread.Sleep(1000);
+            Assert.AreEqual("<earlier/>", File.ReadAllText(Path.Combine(target, "Earlier.xml")));
+        }
+
+        /// <summary>The backup and restore dialogs' Cancel button stops the running thread and returns once its clean-up is over.</summary>
+        [Test]
+        public void CancellingARunningBackupOrRestoreReturnsAfterItsCleanUp()
+        {
+            for (int i = 0; i < 200; i++)
+                File.WriteAllText(Path.Combine(_root, "source", "Pictures", "picture" + i + ".jpg"), new string('x', 50000));
+            string zip = Path.Combine(_root, "backup.zip"), target = Path.Combine(_root, "restored");
+            var started = new ManualResetEvent(false);
+            CancelEventArgs cancelled = null;
+            var backup = new Backup(Path.Combine(_root, "source"), zip);
+            backup.Update += (s, e) => started.Set();
+            backup.Cancel += (s, e) => cancelled = e;
+            backup.StartBackup(0);
+            Assert.IsTrue(started.WaitOne(30000));
+            backup.CancelBackup();
+            Assert.AreEqual(CancelEventArgs.AbortTypes.UserAbort, cancelled.AbortType);
+            Assert.IsFalse(File.Exists(zip));
+
+            Run((c, x) => { backup.Complete += (s, e) => c(s, e); backup.Cancel += x; }, () => backup.StartBackup(0));
+            Directory.CreateDirectory(target);
+            File.WriteAllText(Path.Combine(target, "Earlier.xml"), "<earlier/>");
+            started.Reset(); cancelled = null;
+            var restore = new Restore(target, zip);
+            restore.Update += (s, e) => started.Set();
+            restore.Cancel += (s, e) => cancelled = e;
+            restore.StartRestore(false);
+            Assert.IsTrue(started.WaitOne(30000));
+            restore.CancelRestore();
+            Assert.AreEqual(CancelEventArgs.AbortTypes.UserAbort, cancelled.AbortType);
+            Assert.AreEqual(new[] { Path.Combine(target, "Earlier.xml") }, Directory.GetFiles(target, "*", SearchOption.AllDirectories),
+                "the files the restore wrote are gone and the earlier one is kept");
         }
     }
 }
