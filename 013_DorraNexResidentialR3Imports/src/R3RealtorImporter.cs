@@ -62,9 +62,8 @@ namespace DorraNex.Residential.R3Imports
 			}
 			try {
 				sr = ContactListFile.OpenText();
-				StreamReader listReader = sr;
-				while (!listReader.EndOfStream) {
-					realtorName = listReader.ReadLine();
+				while (!sr.EndOfStream) {
+					realtorName = sr.ReadLine();
 					if (!string.IsNullOrEmpty(realtorName)) {
 						ProcessContact(ContactListFile.DirectoryName, realtorName, ContactType);
 					}
@@ -190,22 +189,21 @@ namespace DorraNex.Residential.R3Imports
 			try {
 				contactRow = contacts.CreateNewRow();
 				sr = textFile.OpenText();
-				StreamReader textReader = sr;
 				// Each pass reads ten lines in fixed order, and a short file leaves the later
 				// fields null. A file with more than one record keeps only the last, because Init
 				// clears the fields each pass.
-				while (!textReader.EndOfStream) {
+				while (!sr.EndOfStream) {
 					realtor.Init();
-					realtor.Name = textReader.ReadLine();
-					realtor.Company = textReader.ReadLine();
-					realtor.AddressStreet = textReader.ReadLine();
-					realtor.AddressCity = textReader.ReadLine();
-					realtor.AddressState = textReader.ReadLine();
-					realtor.AddressZip = textReader.ReadLine();
-					realtor.PhoneBusiness = textReader.ReadLine();
-					realtor.PhoneFax = textReader.ReadLine();
-					realtor.PhoneMobile = textReader.ReadLine();
-					realtor.Email1 = textReader.ReadLine();
+					realtor.Name = sr.ReadLine();
+					realtor.Company = sr.ReadLine();
+					realtor.AddressStreet = sr.ReadLine();
+					realtor.AddressCity = sr.ReadLine();
+					realtor.AddressState = sr.ReadLine();
+					realtor.AddressZip = sr.ReadLine();
+					realtor.PhoneBusiness = sr.ReadLine();
+					realtor.PhoneFax = sr.ReadLine();
+					realtor.PhoneMobile = sr.ReadLine();
+					realtor.Email1 = sr.ReadLine();
 				}
 				// Empty fields are never assigned, so the new row keeps its column defaults for
 				// them.
