@@ -182,7 +182,7 @@ namespace DorraNex.Residential.R3Imports
 			Common.DAL.ContactsAccess.ContactsDataTable dt;
 			dt = new Common.DAL.ContactsAccess.ContactsDataTable();
 			var textFile = new FileInfo(string.Format(@"{0}\{1}.txt", realtorPath, realtorName));
-			var rtfFile = new FileInfo(string.Format(@"{0}\{1}.nts", realtorPath, realtorName));
+			var notesFile = new FileInfo(string.Format(@"{0}\{1}.nts", realtorPath, realtorName));
 			// Reloaded for every contact so rows added for earlier contacts are included.
 			contacts.Load(true);
 			StreamReader sr = null;
@@ -249,8 +249,8 @@ namespace DorraNex.Residential.R3Imports
 				}
 				// Load up RTF notes if they exist
 				sr.Close();
-				if (rtfFile.Exists) {
-					sr = rtfFile.OpenText();
+				if (notesFile.Exists) {
+					sr = notesFile.OpenText();
 					// Notes are plain text converted to RTF with the default font set in the
 					// import options.
 					realtor.Notes = BriroZo.RTF.RTFProcessor.ConvertTextToRTF(sr.ReadToEnd(), Globals.ProgramOptions.R3ImportOptions.DefaultRTFFont);
