@@ -85,7 +85,7 @@ namespace DorraNex.Residential.R3Imports
             if (importResults.numSevereErrors > 0)
             {
                 // Notepad is only offered if notepad.exe exists in one of the PATH folders.
-                string[] arrCmd, paths = Strings.Split(System.Environment.GetEnvironmentVariable("PATH"), ";", -1, CompareMethod.Binary);
+                string[] logPathParts, paths = Strings.Split(System.Environment.GetEnvironmentVariable("PATH"), ";", -1, CompareMethod.Binary);
                 string Notepad_EXE = "notepad.exe";
                 bool Notepad_Valid = false;
                 foreach (string path in paths)
@@ -100,8 +100,8 @@ namespace DorraNex.Residential.R3Imports
                
                     // Keeps just the file name after the last backslash for the prompt, while the
                     // message still shows the full log path.
-                    arrCmd = ImporterBase.LogFileName.Split(new char[]{'\\'});
-                    sFile = arrCmd[arrCmd.GetUpperBound(0)];
+                    logPathParts = ImporterBase.LogFileName.Split(new char[]{'\\'});
+                    sFile = logPathParts[logPathParts.GetUpperBound(0)];
 
                     if (Interaction.MsgBox(string.Format("The import utility has imported {0} contacts with {1} errors and {2} warnings.", importResults.numImported.ToString(), importResults.numSevereErrors.ToString(), importResults.numWarnings.ToString()) + "\r\n" + string.Format("For more information, see {0}.", ImporterBase.LogFileName) + "\r\n" + string.Format("Would you like to view {0} now?", sFile), MsgBoxStyle.YesNo | MsgBoxStyle.Information, "Import Complete") == MsgBoxResult.Yes)
                     {
