@@ -451,9 +451,9 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("HighlightColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                // The interface types this color as uint, so the OLE color value is cast. The same
+                // The interface types this color as uint, the OLE color value's own type. The same
                 // conversion is used for ShadowColor.
-                this.ocx.HighlightColor = ((uint)(GetOleColorFromColor(value)));
+                this.ocx.HighlightColor = GetOleColorFromColor(value);
             }
         }
         
@@ -476,7 +476,7 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("ShadowColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.ShadowColor = ((uint)(GetOleColorFromColor(value)));
+                this.ocx.ShadowColor = GetOleColorFromColor(value);
             }
         }
         
