@@ -352,10 +352,8 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("picture", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                stdole.StdPicture pdisp;
-                pdisp = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
                 // let_picture hands the converted picture object to the control as-is.
-                this.ocx.let_picture(pdisp);
+                this.ocx.let_picture((stdole.StdPicture)GetIPictureFromPicture(value));
             }
         }
         
@@ -531,9 +529,7 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("ControlFont", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                stdole.StdFont pfontDef;
-                pfontDef = ((stdole.StdFont)(GetIFontFromFont(value)));
-                this.ocx.let_ControlFont(pfontDef);
+                this.ocx.let_ControlFont((stdole.StdFont)GetIFontFromFont(value));
             }
         }
         
