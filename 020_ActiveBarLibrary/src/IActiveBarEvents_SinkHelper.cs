@@ -47,29 +47,29 @@ namespace ActiveBarLibrary
         /// </summary>
         public int m_dwCookie;
 
-        public void PageChange(Page a)
+        public void PageChange(Page page)
         {
             // The field is read twice, once for the null test and once for the call, so a handler
             // cleared from another thread between the two could make the call fail.
             if (this.m_PageChangeDelegate != null)
             {
-                this.m_PageChangeDelegate(a);
+                this.m_PageChangeDelegate(page);
             }
         }
 
-        public void KeyUp(short a, short b)
+        public void KeyUp(short keyCode, short shift)
         {
             if (this.m_KeyUpDelegate != null)
             {
-                this.m_KeyUpDelegate(a, b);
+                this.m_KeyUpDelegate(keyCode, shift);
             }
         }
 
-        public void KeyDown(short a, short b)
+        public void KeyDown(short keyCode, short shift)
         {
             if (this.m_KeyDownDelegate != null)
             {
-                this.m_KeyDownDelegate(a, b);
+                this.m_KeyDownDelegate(keyCode, shift);
             }
         }
 
@@ -77,43 +77,43 @@ namespace ActiveBarLibrary
         /// The ReturnBool object goes to the handler as the same reference, so a value it sets is
         /// visible to the control once this method returns. With no handler nothing touches it.
         /// </summary>
-        public void PreCustomizeMenu(ReturnBool a)
+        public void PreCustomizeMenu(ReturnBool cancel)
         {
             if (this.m_PreCustomizeMenuDelegate != null)
             {
-                this.m_PreCustomizeMenuDelegate(a);
+                this.m_PreCustomizeMenuDelegate(cancel);
             }
         }
 
-        public void MenuItemExit(Tool a)
+        public void MenuItemExit(Tool tool)
         {
             if (this.m_MenuItemExitDelegate != null)
             {
-                this.m_MenuItemExitDelegate(a);
+                this.m_MenuItemExitDelegate(tool);
             }
         }
 
-        public void MenuItemEnter(Tool a)
+        public void MenuItemEnter(Tool tool)
         {
             if (this.m_MenuItemEnterDelegate != null)
             {
-                this.m_MenuItemEnterDelegate(a);
+                this.m_MenuItemEnterDelegate(tool);
             }
         }
 
-        public void MouseExit(Tool a)
+        public void MouseExit(Tool tool)
         {
             if (this.m_MouseExitDelegate != null)
             {
-                this.m_MouseExitDelegate(a);
+                this.m_MouseExitDelegate(tool);
             }
         }
 
-        public void MouseEnter(Tool a)
+        public void MouseEnter(Tool tool)
         {
             if (this.m_MouseEnterDelegate != null)
             {
-                this.m_MouseEnterDelegate(a);
+                this.m_MouseEnterDelegate(tool);
             }
         }
 
@@ -128,11 +128,11 @@ namespace ActiveBarLibrary
             }
         }
 
-        public void PreSysMenu(Band a)
+        public void PreSysMenu(Band band)
         {
             if (this.m_PreSysMenuDelegate != null)
             {
-                this.m_PreSysMenuDelegate(a);
+                this.m_PreSysMenuDelegate(band);
             }
         }
 
@@ -141,91 +141,91 @@ namespace ActiveBarLibrary
         /// handed over as the same references, so whatever the handler sets on them is what the
         /// control sees afterwards.
         /// </summary>
-        public void Error(short a, ReturnString b, int c, string d, string e, int f, ReturnBool g)
+        public void Error(short number, ReturnString description, int scode, string source, string helpFile, int helpContext, ReturnBool cancelDisplay)
         {
             if (this.m_ErrorDelegate != null)
             {
-                this.m_ErrorDelegate(a, b, c, d, e, f, g);
+                this.m_ErrorDelegate(number, description, scode, source, helpFile, helpContext, cancelDisplay);
             }
         }
 
-        public void BandResize(Band a)
+        public void BandResize(Band band)
         {
             if (this.m_BandResizeDelegate != null)
             {
-                this.m_BandResizeDelegate(a);
+                this.m_BandResizeDelegate(band);
             }
         }
 
-        public void BandMove(Band a)
+        public void BandMove(Band band)
         {
             if (this.m_BandMoveDelegate != null)
             {
-                this.m_BandMoveDelegate(a);
+                this.m_BandMoveDelegate(band);
             }
         }
 
-        public void LostFocus(Tool a)
+        public void LostFocus(Tool tool)
         {
             if (this.m_LostFocusDelegate != null)
             {
-                this.m_LostFocusDelegate(a);
+                this.m_LostFocusDelegate(tool);
             }
         }
 
-        public void GotFocus(Tool a)
+        public void GotFocus(Tool tool)
         {
             if (this.m_GotFocusDelegate != null)
             {
-                this.m_GotFocusDelegate(a);
+                this.m_GotFocusDelegate(tool);
             }
         }
 
-        public void DblClick(Tool a)
+        public void DblClick(Tool tool)
         {
             if (this.m_DblClickDelegate != null)
             {
-                this.m_DblClickDelegate(a);
+                this.m_DblClickDelegate(tool);
             }
         }
 
-        public void BandClose(Band a)
+        public void BandClose(Band band)
         {
             if (this.m_BandCloseDelegate != null)
             {
-                this.m_BandCloseDelegate(a);
+                this.m_BandCloseDelegate(band);
             }
         }
 
-        public void BandOpen(Band a)
+        public void BandOpen(Band band)
         {
             if (this.m_BandOpenDelegate != null)
             {
-                this.m_BandOpenDelegate(a);
+                this.m_BandOpenDelegate(band);
             }
         }
 
-        public void TextChange(Tool a)
+        public void TextChange(Tool tool)
         {
             if (this.m_TextChangeDelegate != null)
             {
-                this.m_TextChangeDelegate(a);
+                this.m_TextChangeDelegate(tool);
             }
         }
 
-        public void ComboSelChange(Tool a)
+        public void ComboSelChange(Tool tool)
         {
             if (this.m_ComboSelChangeDelegate != null)
             {
-                this.m_ComboSelChangeDelegate(a);
+                this.m_ComboSelChangeDelegate(tool);
             }
         }
 
-        public void ComboDrop(Tool a)
+        public void ComboDrop(Tool tool)
         {
             if (this.m_ComboDropDelegate != null)
             {
-                this.m_ComboDropDelegate(a);
+                this.m_ComboDropDelegate(tool);
             }
         }
 
@@ -233,27 +233,27 @@ namespace ActiveBarLibrary
         /// The ReturnString object goes to the handler as the same reference, so a value it sets is
         /// visible to the control once this method returns.
         /// </summary>
-        public void NewToolbar(ReturnString a)
+        public void NewToolbar(ReturnString name)
         {
             if (this.m_NewToolbarDelegate != null)
             {
-                this.m_NewToolbarDelegate(a);
+                this.m_NewToolbarDelegate(name);
             }
         }
 
-        public void Reset(string a)
+        public void Reset(string bandName)
         {
             if (this.m_ResetDelegate != null)
             {
-                this.m_ResetDelegate(a);
+                this.m_ResetDelegate(bandName);
             }
         }
 
-        public void Click(Tool a)
+        public void Click(Tool tool)
         {
             if (this.m_ClickDelegate != null)
             {
-                this.m_ClickDelegate(a);
+                this.m_ClickDelegate(tool);
             }
         }
 
