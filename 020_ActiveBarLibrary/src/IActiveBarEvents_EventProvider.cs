@@ -92,13 +92,12 @@ namespace ActiveBarLibrary
                     // The cookie is the only key Unadvise accepts. It must stay with this helper
                     // until the handler is removed.
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
                     // Only this one delegate field is set. That is how remove later tells which
                     // event the helper serves.
-                    registered.m_PageChangeDelegate = value;
+                    sinkHelper.m_PageChangeDelegate = value;
                     // The list order is the order handlers were added. Remove scans from the
                     // front, so among equal handlers the earliest is detached first.
-                    this.m_aEventSinkHelpers.Add(registered);
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -120,14 +119,13 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_PageChangeEventHandler handler = value;
                             // Each helper carries only the delegate of the event it was added for,
                             // so the null check skips helpers that belong to other events. Equals
                             // compares target and method, so a separately created delegate for the
                             // same method still matches. If the same handler was added twice, each
                             // remove detaches only one of the two sinks. A null handler is never
                             // matched here.
-                            if (sinkHelper.m_PageChangeDelegate != null && sinkHelper.m_PageChangeDelegate.Equals(handler))
+                            if (sinkHelper.m_PageChangeDelegate != null && sinkHelper.m_PageChangeDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 // The helper is taken out of the list before Unadvise. If Unadvise
@@ -183,9 +181,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_KeyUpDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_KeyUpDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -204,8 +201,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_KeyUpEventHandler handler = value;
-                            if (sinkHelper.m_KeyUpDelegate != null && sinkHelper.m_KeyUpDelegate.Equals(handler))
+                            if (sinkHelper.m_KeyUpDelegate != null && sinkHelper.m_KeyUpDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -247,9 +243,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_KeyDownDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_KeyDownDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -268,8 +263,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_KeyDownEventHandler handler = value;
-                            if (sinkHelper.m_KeyDownDelegate != null && sinkHelper.m_KeyDownDelegate.Equals(handler))
+                            if (sinkHelper.m_KeyDownDelegate != null && sinkHelper.m_KeyDownDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -311,9 +305,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_PreCustomizeMenuDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_PreCustomizeMenuDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -332,8 +325,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_PreCustomizeMenuEventHandler handler = value;
-                            if (sinkHelper.m_PreCustomizeMenuDelegate != null && sinkHelper.m_PreCustomizeMenuDelegate.Equals(handler))
+                            if (sinkHelper.m_PreCustomizeMenuDelegate != null && sinkHelper.m_PreCustomizeMenuDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -375,9 +367,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_MenuItemExitDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_MenuItemExitDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -396,8 +387,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_MenuItemExitEventHandler handler = value;
-                            if (sinkHelper.m_MenuItemExitDelegate != null && sinkHelper.m_MenuItemExitDelegate.Equals(handler))
+                            if (sinkHelper.m_MenuItemExitDelegate != null && sinkHelper.m_MenuItemExitDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -440,9 +430,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_MenuItemEnterDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_MenuItemEnterDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -461,8 +450,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_MenuItemEnterEventHandler handler = value;
-                            if (sinkHelper.m_MenuItemEnterDelegate != null && sinkHelper.m_MenuItemEnterDelegate.Equals(handler))
+                            if (sinkHelper.m_MenuItemEnterDelegate != null && sinkHelper.m_MenuItemEnterDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -504,9 +492,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_MouseExitDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_MouseExitDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -525,8 +512,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_MouseExitEventHandler handler = value;
-                            if (sinkHelper.m_MouseExitDelegate != null && sinkHelper.m_MouseExitDelegate.Equals(handler))
+                            if (sinkHelper.m_MouseExitDelegate != null && sinkHelper.m_MouseExitDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -568,9 +554,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_MouseEnterDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_MouseEnterDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -589,8 +574,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_MouseEnterEventHandler handler = value;
-                            if (sinkHelper.m_MouseEnterDelegate != null && sinkHelper.m_MouseEnterDelegate.Equals(handler))
+                            if (sinkHelper.m_MouseEnterDelegate != null && sinkHelper.m_MouseEnterDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -632,9 +616,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_DataReadyDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_DataReadyDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -653,8 +636,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_DataReadyEventHandler handler = value;
-                            if (sinkHelper.m_DataReadyDelegate != null && sinkHelper.m_DataReadyDelegate.Equals(handler))
+                            if (sinkHelper.m_DataReadyDelegate != null && sinkHelper.m_DataReadyDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -696,9 +678,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_PreSysMenuDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_PreSysMenuDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -717,8 +698,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_PreSysMenuEventHandler handler = value;
-                            if (sinkHelper.m_PreSysMenuDelegate != null && sinkHelper.m_PreSysMenuDelegate.Equals(handler))
+                            if (sinkHelper.m_PreSysMenuDelegate != null && sinkHelper.m_PreSysMenuDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -760,9 +740,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_ErrorDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_ErrorDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -781,8 +760,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_ErrorEventHandler handler = value;
-                            if (sinkHelper.m_ErrorDelegate != null && sinkHelper.m_ErrorDelegate.Equals(handler))
+                            if (sinkHelper.m_ErrorDelegate != null && sinkHelper.m_ErrorDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -824,9 +802,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_BandResizeDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_BandResizeDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -845,8 +822,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_BandResizeEventHandler handler = value;
-                            if (sinkHelper.m_BandResizeDelegate != null && sinkHelper.m_BandResizeDelegate.Equals(handler))
+                            if (sinkHelper.m_BandResizeDelegate != null && sinkHelper.m_BandResizeDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -888,9 +864,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_BandMoveDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_BandMoveDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -909,8 +884,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_BandMoveEventHandler handler = value;
-                            if (sinkHelper.m_BandMoveDelegate != null && sinkHelper.m_BandMoveDelegate.Equals(handler))
+                            if (sinkHelper.m_BandMoveDelegate != null && sinkHelper.m_BandMoveDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -952,9 +926,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_LostFocusDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_LostFocusDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -973,8 +946,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_LostFocusEventHandler handler = value;
-                            if (sinkHelper.m_LostFocusDelegate != null && sinkHelper.m_LostFocusDelegate.Equals(handler))
+                            if (sinkHelper.m_LostFocusDelegate != null && sinkHelper.m_LostFocusDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1016,9 +988,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_GotFocusDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_GotFocusDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1037,8 +1008,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_GotFocusEventHandler handler = value;
-                            if (sinkHelper.m_GotFocusDelegate != null && sinkHelper.m_GotFocusDelegate.Equals(handler))
+                            if (sinkHelper.m_GotFocusDelegate != null && sinkHelper.m_GotFocusDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1080,9 +1050,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_DblClickDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_DblClickDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1101,8 +1070,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_DblClickEventHandler handler = value;
-                            if (sinkHelper.m_DblClickDelegate != null && sinkHelper.m_DblClickDelegate.Equals(handler))
+                            if (sinkHelper.m_DblClickDelegate != null && sinkHelper.m_DblClickDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1144,9 +1112,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_BandCloseDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_BandCloseDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1165,8 +1132,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_BandCloseEventHandler handler = value;
-                            if (sinkHelper.m_BandCloseDelegate != null && sinkHelper.m_BandCloseDelegate.Equals(handler))
+                            if (sinkHelper.m_BandCloseDelegate != null && sinkHelper.m_BandCloseDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1208,9 +1174,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_BandOpenDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_BandOpenDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1229,8 +1194,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_BandOpenEventHandler handler = value;
-                            if (sinkHelper.m_BandOpenDelegate != null && sinkHelper.m_BandOpenDelegate.Equals(handler))
+                            if (sinkHelper.m_BandOpenDelegate != null && sinkHelper.m_BandOpenDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1272,9 +1236,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_TextChangeDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_TextChangeDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1293,8 +1256,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_TextChangeEventHandler handler = value;
-                            if (sinkHelper.m_TextChangeDelegate != null && sinkHelper.m_TextChangeDelegate.Equals(handler))
+                            if (sinkHelper.m_TextChangeDelegate != null && sinkHelper.m_TextChangeDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1336,9 +1298,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_ComboSelChangeDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_ComboSelChangeDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1357,8 +1318,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_ComboSelChangeEventHandler handler = value;
-                            if (sinkHelper.m_ComboSelChangeDelegate != null && sinkHelper.m_ComboSelChangeDelegate.Equals(handler))
+                            if (sinkHelper.m_ComboSelChangeDelegate != null && sinkHelper.m_ComboSelChangeDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1400,9 +1360,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_ComboDropDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_ComboDropDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1421,8 +1380,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_ComboDropEventHandler handler = value;
-                            if (sinkHelper.m_ComboDropDelegate != null && sinkHelper.m_ComboDropDelegate.Equals(handler))
+                            if (sinkHelper.m_ComboDropDelegate != null && sinkHelper.m_ComboDropDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1464,9 +1422,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_NewToolbarDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_NewToolbarDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1485,8 +1442,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_NewToolbarEventHandler handler = value;
-                            if (sinkHelper.m_NewToolbarDelegate != null && sinkHelper.m_NewToolbarDelegate.Equals(handler))
+                            if (sinkHelper.m_NewToolbarDelegate != null && sinkHelper.m_NewToolbarDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1528,9 +1484,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_ResetDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_ResetDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1549,8 +1504,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_ResetEventHandler handler = value;
-                            if (sinkHelper.m_ResetDelegate != null && sinkHelper.m_ResetDelegate.Equals(handler))
+                            if (sinkHelper.m_ResetDelegate != null && sinkHelper.m_ResetDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -1592,9 +1546,8 @@ namespace ActiveBarLibrary
                     int cookie = 0;
                     this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
                     sinkHelper.m_dwCookie = cookie;
-                    IActiveBarEvents_SinkHelper registered = sinkHelper;
-                    registered.m_ClickDelegate = value;
-                    this.m_aEventSinkHelpers.Add(registered);
+                    sinkHelper.m_ClickDelegate = value;
+                    this.m_aEventSinkHelpers.Add(sinkHelper);
                 }
                 finally
                 {
@@ -1613,8 +1566,7 @@ namespace ActiveBarLibrary
                         do
                         {
                             IActiveBarEvents_SinkHelper sinkHelper = (IActiveBarEvents_SinkHelper)this.m_aEventSinkHelpers[index];
-                            IActiveBarEvents_ClickEventHandler handler = value;
-                            if (sinkHelper.m_ClickDelegate != null && sinkHelper.m_ClickDelegate.Equals(handler))
+                            if (sinkHelper.m_ClickDelegate != null && sinkHelper.m_ClickDelegate.Equals(value))
                             {
                                 this.m_aEventSinkHelpers.RemoveAt(index);
                                 m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
