@@ -2,7 +2,7 @@ using System.Linq;
 using System.Windows.Forms;
 using NUnit.Framework;
 
-namespace Stubs.Tests.ActiveBar
+namespace CSharp.Tests.ActiveBar
 {
     /// <summary>
     /// The toolbars of the move/copy and print dialogs: a tool clicked on the bar reaches the

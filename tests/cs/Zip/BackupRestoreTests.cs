@@ -4,7 +4,7 @@ using System.Threading;
 using NUnit.Framework;
 using BriroZo.Zip;
 
-namespace Stubs.Tests.Zip
+namespace CSharp.Tests.Zip
 {
     /// <summary>Backup and restore of inspections and libraries go through BriroZo.Zip.</summary>
     [TestFixture]
