@@ -352,10 +352,8 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("picture", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                stdole.StdPicture pdisp;
-                pdisp = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
                 // let_picture hands the converted picture object to the control as-is.
-                this.ocx.let_picture(pdisp);
+                this.ocx.let_picture((stdole.StdPicture)GetIPictureFromPicture(value));
             }
         }
         
@@ -451,9 +449,9 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("HighlightColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                // The interface types this color as uint, so the OLE color value is cast. The same
+                // The interface types this color as uint, the OLE color value's own type. The same
                 // conversion is used for ShadowColor.
-                this.ocx.HighlightColor = ((uint)(GetOleColorFromColor(value)));
+                this.ocx.HighlightColor = GetOleColorFromColor(value);
             }
         }
         
@@ -476,7 +474,7 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("ShadowColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.ShadowColor = ((uint)(GetOleColorFromColor(value)));
+                this.ocx.ShadowColor = GetOleColorFromColor(value);
             }
         }
         
@@ -531,9 +529,7 @@ namespace AxActiveBarLibrary
                 {
                     throw new AxHost.InvalidActiveXStateException("ControlFont", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                stdole.StdFont pfontDef;
-                pfontDef = ((stdole.StdFont)(GetIFontFromFont(value)));
-                this.ocx.let_ControlFont(pfontDef);
+                this.ocx.let_ControlFont((stdole.StdFont)GetIFontFromFont(value));
             }
         }
         
