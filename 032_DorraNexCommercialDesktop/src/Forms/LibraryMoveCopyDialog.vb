@@ -62,7 +62,6 @@ Namespace Forms
             txtSourceName.Text = _Item.Name
 
             ' Figure the child object type we're working with
-            'Bug 8520 - 9/29/04
             Select Case True
                 Case TypeOf _Item Is Library
                     _ChildItems = CType(_Item, Library).Divisions
@@ -332,7 +331,7 @@ Namespace Forms
 
         End Sub
 
-        'Bug 5711-If mouse down on text, toggle check state.
+        'If mouse down on text, toggle check state.
         Private Sub flexSource_BeforeMouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs) Handles flexSourceList.BeforeMouseDown
             Dim intRow As Integer
 
@@ -340,7 +339,7 @@ Namespace Forms
                 Dim ht As C1.Win.C1FlexGrid.HitTestInfo = .HitTest(e.X, e.Y)
                 intRow = ht.Row
                 ' HitTest gives -1 when the click lands below the last row.
-                If intRow = -1 Then Exit Sub              'Bug 13166 - Added this check for -1 row
+                If intRow = -1 Then Exit Sub
                 ' The grid's own selection handling is cancelled, and the row is set by hand at
                 ' the end of this handler.
                 e.Cancel = True 'cancel the selection change
@@ -374,7 +373,7 @@ Namespace Forms
         Private Sub cmdCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
             If Not PrepSelected() Then Exit Sub
 
-            ' Bug 12505, check if the names are difference if trying to copy to same directories
+            ' Check if the names are different if trying to copy to same directories
             If _Item.Name.ToUpper().Trim() = txtSourceName.Text.ToUpper.Trim() Then
                 Dim Message As String
                 If IsSameDir() Then
