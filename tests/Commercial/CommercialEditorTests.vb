@@ -8,7 +8,7 @@ Namespace Commercial
     <TestFixture()> Public Class CommercialEditorTests
 
         ''' <summary>
-        ''' C4, C5: every item collection lays the shipped column settings (Settings\DorraNex.Commercial.dsxprops,
+        ''' Every item collection lays the shipped column settings (Settings\DorraNex.Commercial.dsxprops,
         ''' loaded by Main) on its DataSet when it is made; a setting naming a column the DataSet lacks
         ''' stops the list from opening, as it did for a narrative's pictures.
         ''' </summary>
@@ -27,7 +27,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4, C6: a narrative's pictures file, as its picture collection writes it (NarrativePicturesDataSet to
+        ''' A narrative's pictures file, as its picture collection writes it (NarrativePicturesDataSet to
         ''' AnnotatedPictures.order), is what the report reads (034 BuildingReportDataAssembler through
         ''' NarrativePicturesParser): one row a picture, its caption, and its composite image in its folder.
         ''' </summary>
@@ -65,7 +65,7 @@ Namespace Commercial
         End Function
 
         ''' <summary>
-        ''' C4: a narrative added to a component (023 NarrativeEditor.Save, and the library update of
+        ''' A narrative added to a component (023 NarrativeEditor.Save, and the library update of
         ''' 032 InspectionEditor.EnsureExistsInLibrary) is written with its summary, type, text and
         ''' costs; its row has no name of its own, which stopped every add.
         ''' </summary>
@@ -89,7 +89,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4: a narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
+        ''' A narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
         ''' its summary once the move is saved.
         ''' </summary>
@@ -116,7 +116,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4: the Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
+        ''' The Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
         ''' one, load and take typing; Bold clicked on a new line after a bold one (where Mono's
         ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font.
@@ -151,7 +151,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4: Cancel on the Scope tab (025 RichTextEditor) puts the saved text back and leaves nothing
+        ''' Cancel on the Scope tab (025 RichTextEditor) puts the saved text back and leaves nothing
         ''' unsaved, so leaving the tab asks no question.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelOnTheScopeLeavesNothingUnsaved()
@@ -170,7 +170,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4: the User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
+        ''' The User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
         ''' </summary>

@@ -6,7 +6,7 @@ Namespace Commercial
     <TestFixture()> Public Class CommercialHelpTests
 
         ''' <summary>
-        ''' C8: a manual opened with the registered program (Common.Globals.OpenWithRegisteredApp; Help's
+        ''' A manual opened with the registered program (Common.Globals.OpenWithRegisteredApp; Help's
         ''' Owner's Guide takes the same OpenWithShell) reaches xdg-open (a recording one
         ''' here) under Mono instead of failing with "Access denied".
         ''' </summary>

@@ -19,7 +19,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C5: a new library takes its lists down to a narrative with text, type and cost (the narrative
+        ''' A new library takes its lists down to a narrative with text, type and cost (the narrative
         ''' editor's Add, whose row has no Name of its own), and a library copied from it (the create
         ''' dialog) holds that narrative and shows the copied Scope at once.
         ''' </summary>

@@ -8,7 +8,7 @@ Namespace Commercial
     <TestFixture()> Public Class CommercialListTests
 
         ''' <summary>
-        ''' C3: BackupItemDialog adds an inspection's row to a manifest read from Schemas\Inspections.schema
+        ''' BackupItemDialog adds an inspection's row to a manifest read from Schemas\Inspections.schema
         ''' by position, and packs its folder; RestoreItemDialog reads the manifest back, copies its columns
         ''' by name into the inspections table and unpacks the folder: the inspection comes back whole,
         ''' its fields, items and pictures.
@@ -67,7 +67,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C3/C5: BackupItemDialog's handlers, raised from the backup's own thread, run on the
+        ''' BackupItemDialog's handlers, raised from the backup's own thread, run on the
         ''' dialog's: the master archive is packed, its message shows and the dialog closes.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABackupEndsOnTheDialogsThread()
@@ -100,7 +100,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C5: a library restored (RestoreItemDialog's last item) is shown in the editor's list with
+        ''' A library restored (RestoreItemDialog's last item) is shown in the editor's list with
         ''' its folders made: a backup holds no empty folder, and the library editor reads the forms
         ''' of the library its list selects (on a throw there, its notes stayed disabled).
         ''' </summary>

@@ -9,7 +9,7 @@ Namespace Commercial
     <TestFixture()> Public Class CommercialPrintTests
 
         ''' <summary>
-        ''' C6: InspectionFullReport gathers each building through BuildingReportDataAssembler, which
+        ''' InspectionFullReport gathers each building through BuildingReportDataAssembler, which
         ''' walks the units' .order files down to the narratives: only selected narratives are printed,
         ''' numbered building.unit.narrative, with units x cost, and each unit's total is its estimate.
         ''' </summary>
@@ -33,7 +33,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C6/F1: as InspectionFullReport assembles it, a building's totals run into the Summary of
+        ''' As InspectionFullReport assembles it, a building's totals run into the Summary of
         ''' Estimates, whose pages are numbered by the common footer, each carries the demo stamp, and
         ''' the document exports to a PDF of as many pages.
         ''' </summary>
@@ -72,7 +72,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C6/F1: the Addendum Pictures section, run as InspectionFullReport runs it, gives the table
+        ''' The Addendum Pictures section, run as InspectionFullReport runs it, gives the table
         ''' of contents its own entry once and none named after the report's class.
         ''' </summary>
         <Test()> Public Sub TheAddendumPicturesTakeOneTableOfContentsEntry()
@@ -88,7 +88,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C6/F1: General Information and the Summary of Estimates, run as InspectionFullReport runs
+        ''' General Information and the Summary of Estimates, run as InspectionFullReport runs
         ''' them, give the table of contents one entry each under their names.
         ''' </summary>
         <Test()> Public Sub GeneralInformationAndTheSummaryOfEstimatesTakeOneTableOfContentsEntryEach()
@@ -132,7 +132,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C4/C6: a narrative ticked by a double-click in the editor's list (035 SmartList over a
+        ''' A narrative ticked by a double-click in the editor's list (035 SmartList over a
         ''' component's narratives) is saved selected and so reaches the building's report data; the
         ''' one left unticked does not. The unit reads its divisions where an inspection's unit copies
         ''' them from: the library's Items folder.
@@ -167,7 +167,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C2/C6: a new building (BuildingsCollection.Add sets its key and name, and saves it) is
+        ''' A new building (BuildingsCollection.Add sets its key and name, and saves it) is
         ''' selected, so the print options tick it and the Full Report, reading the buildings file
         ''' through BuildingsParser as ProcessBuildings does, prints it.
         ''' </summary>
@@ -184,7 +184,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C6: on the Cost Estimates pages (034 BuildingEstimatesReport, laid out by its .resx) the
+        ''' On the Cost Estimates pages (034 BuildingEstimatesReport, laid out by its .resx) the
         ''' Units, Cost/Unit and Total Cost of a narrative stand on one line, side by side from left to
         ''' right, each under its heading; they were printed one above the other.
         ''' </summary>
@@ -201,7 +201,7 @@ Namespace Commercial
             End Using
         End Sub
 
-        ''' <summary>C6: in the print options only the cover pages are locked, so no section can be moved past them.</summary>
+        ''' <summary>In the print options only the cover pages are locked, so no section can be moved past them.</summary>
         <Test()> Public Sub OnlyTheCoverPagesAreLockedInTheSectionOrder()
             For Each Name As String In [Enum].GetNames(GetType(PrintOptions.PrintSectionTypeEnum))
                 Assert.AreEqual(Name = "BinderCoverPage" OrElse Name = "ReportCoverPage", PrintOptions.GetLockedStatus(Name), Name)
@@ -209,7 +209,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' C6/F1: FastPrint builds the report on its print thread while the main thread runs the status
+        ''' FastPrint builds the report on its print thread while the main thread runs the status
         ''' window's message loop, and BuildingNarrativesReport aligns each ticked narrative's text through
         ''' BriroZo.RichText, which that thread is the first to use: the text comes back within a time
         ''' limit (the print thread waited for ever on an X event). Run in an application domain of its own,

@@ -7,7 +7,7 @@ Namespace Commercial
     <TestFixture()> Public Class CommercialStartTests
 
         ''' <summary>
-        ''' C1: with no library installed, Main.InitLibraries restores Backups\Master.LibraryBackup
+        ''' With no library installed, Main.InitLibraries restores Backups\Master.LibraryBackup
         ''' through AppInit: the archive's Libraries.order, read against Schemas\Libraries.schema, names
         ''' each library, and the library's own archive unpacks its packet into the library folder.
         ''' </summary>
@@ -29,7 +29,7 @@ Namespace Commercial
                 Restore(New BriroZo.Zip.Restore(LibraryDir, Path.Combine(Temp.FullName, Key & ".backup")), True)
                 Assert.IsTrue(File.Exists(Path.Combine(LibraryDir.FullName, "Scope.rtf")))
                 ' A library keeps its divisions under Items (Library.Initialize, DivisionsCollection),
-                ' where new inspections copy them from (C2, C4).
+                ' where new inspections copy them from.
                 Dim Divisions As New Global.DorraNex.Commercial.DataSets.DivisionsDataSet
                 Divisions.ReadXml(Path.Combine(LibraryDir.FullName, "Items/Divisions.order"))
                 Assert.AreEqual(2, Divisions.Tables(0).Rows.Count)
