@@ -4,7 +4,7 @@ Imports DorraNex.Common.DAL.AffiliationsAccessTableAdapters
 
 Namespace Database
     ''' <summary>
-    ''' Company info's affiliations (R13) through 035's own AffiliationsTableAdapter and Mono's SqlClient,
+    ''' Company info's affiliations through 035's own AffiliationsTableAdapter and Mono's SqlClient,
     ''' against the SQL Server stand-in (IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class AffiliationsAdapterTests
@@ -31,7 +31,7 @@ Namespace Database
         End Sub
 
         ''' <summary>
-        ''' R13: two pictures imported at once both stay. With the newest row deleted, the database's next
+        ''' Two pictures imported at once both stay. With the newest row deleted, the database's next
         ''' ID is the one the second new row takes in memory, as ID 1 is in an empty list.
         ''' </summary>
         <Test()> Public Sub TwoImportedPicturesAreBothSaved()
@@ -58,7 +58,7 @@ Namespace Database
         End Sub
 
         ''' <summary>
-        ''' R13: a picture imported after the list's tick (company info's thumbnails) saves too, and the tick stays.
+        ''' A picture imported after the list's tick (company info's thumbnails) saves too, and the tick stays.
         ''' </summary>
         <Test()> Public Sub ImportAfterATickInTheListIsSaved()
             Dim Adapter As New AffiliationsTableAdapter()

@@ -7,7 +7,7 @@ Imports DorraNex.Residential.DAL.InspectionAccessTableAdapters
 
 Namespace Database2
     ''' <summary>
-    ''' 037's inspection collections and TableAdapters (R2, R4, R5, R6) on the IVR5 database: the SQL
+    ''' 037's inspection collections and TableAdapters on the IVR5 database: the SQL
     ''' Server stand-in loaded with Schema/IVR5.sql (IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class InspectionDALTests
@@ -50,7 +50,7 @@ Namespace Database2
             Return Table.Rows.Cast(Of DataRow)().Select(Function(R) CStr(R(Column))).ToArray()
         End Function
 
-        ''' <summary>R2: an inspection saved through the collection is read back with its virtual fields.</summary>
+        ''' <summary>An inspection saved through the collection is read back with its virtual fields.</summary>
         <Test()> Public Sub InspectionSavedThroughTheCollectionIsReadBack()
             Dim Inspections As New InspectionsCollection(True)
             Dim Row As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)

@@ -3,7 +3,7 @@ Imports DorraNex.Residential.DAL.InspectionAccess
 Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 
 Namespace Database2
-    ''' <summary>R2/R6: a new inspection takes its library's items on the first load of its sections (IVR5 stand-in).</summary>
+    ''' <summary>A new inspection takes its library's items on the first load of its sections (IVR5 stand-in).</summary>
     <TestFixture()> Public Class InspectionFromLibraryTests
 
         <OneTimeSetUp()> Public Sub UseStandIn()
@@ -53,7 +53,7 @@ Namespace Database2
         End Sub
 
         ''' <summary>
-        ''' R6: an inspection opened, closed (Close Inspection saves its row) and opened again keeps the
+        ''' An inspection opened, closed (Close Inspection saves its row) and opened again keeps the
         ''' library's sections it took on its first open, without taking them again.
         ''' </summary>
         <Test()> Public Sub ReopenedInspectionTakesItsLibraryOnce()

@@ -8,7 +8,7 @@ Imports DorraNex.Residential.R4Imports
 
 Namespace ImportJobs
     ''' <summary>
-    ''' R15 and R16: realtors and libraries of R3 and R4 imported through their importers, from
+    ''' Realtors and libraries of R3 and R4 imported through their importers, from
     ''' folders made here in the readers' formats, into the IVR5 database (the SQL Server stand-in;
     ''' IVR5_CONNECTION, or its default port).
     ''' </summary>
@@ -30,7 +30,7 @@ Namespace ImportJobs
             Root.Delete(True)
         End Sub
 
-        ''' <summary>R15: R3's Realtor.lst gives Agents and referral.lst Others; a name without its file is logged and skipped.</summary>
+        ''' <summary>R3's Realtor.lst gives Agents and referral.lst Others; a name without its file is logged and skipped.</summary>
         <Test()> Public Sub R3RealtorsLandAsContactsWithTheirTypes()
             Dim Tag As String = MakeRealtors("R3")
             Dim Status As ImporterBase.ImportStatus = ImportRealtors(New R3RealtorImporter, Tag)
@@ -40,7 +40,7 @@ Namespace ImportJobs
             Assert.AreEqual(1, Status.numNonSevereErrors)
         End Sub
 
-        ''' <summary>R15: R4's Realtor.lst gives Agents and referral.lst Clients; a name without its file is logged and skipped.</summary>
+        ''' <summary>R4's Realtor.lst gives Agents and referral.lst Clients; a name without its file is logged and skipped.</summary>
         <Test()> Public Sub R4RealtorsLandAsContactsWithTheirTypes()
             Dim Tag As String = MakeRealtors("R4")
             Dim Status As ImporterBase.ImportStatus = ImportRealtors(New R4RealtorImporter, Tag)
@@ -50,7 +50,7 @@ Namespace ImportJobs
             Assert.AreEqual(1, Status.numNonSevereErrors)
         End Sub
 
-        ''' <summary>R15: a contact the directory already holds by name and company is logged as a warning, not imported again.</summary>
+        ''' <summary>A contact the directory already holds by name and company is logged as a warning, not imported again.</summary>
         <Test()> Public Sub AContactAlreadyInTheDirectoryIsNotImportedAgain()
             Dim Tag As String = MakeRealtors("R4")
             ImportRealtors(New R4RealtorImporter, Tag)
@@ -60,7 +60,7 @@ Namespace ImportJobs
             Assert.AreEqual(2, ContactNames(Tag, "Agent").Length)
         End Sub
 
-        ''' <summary>R16: an R3 library folder becomes a new library with its sections, narratives and pictures.</summary>
+        ''' <summary>An R3 library folder becomes a new library with its sections, narratives and pictures.</summary>
         <Test()> Public Sub R3LibraryLandsAsANewLibrary()
             Dim Name As String = MakeLibrary("R3")
             Dim Found As R3Library = New R3LibrariesCollection(Path.Combine(Root.FullName, "R3")).Single()
@@ -70,7 +70,7 @@ Namespace ImportJobs
             AssertLibrary(Name)
         End Sub
 
-        ''' <summary>R16: an R4 library folder becomes a new library with its sections, narratives and pictures.</summary>
+        ''' <summary>An R4 library folder becomes a new library with its sections, narratives and pictures.</summary>
         <Test()> Public Sub R4LibraryLandsAsANewLibrary()
             Dim Name As String = MakeLibrary("R4")
             Dim Found As R4Library = New R4LibrariesCollection(Path.Combine(Root.FullName, "R4")).Single()

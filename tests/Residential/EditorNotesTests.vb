@@ -3,7 +3,7 @@ Imports DorraNex.Common.Controls
 
 Namespace Residential
     ''' <summary>
-    ''' R6/R7: the editors' notes boxes (EditBox) and narrative lists (SmartList with a
+    ''' The editors' notes boxes (EditBox) and narrative lists (SmartList with a
     ''' NarrativesSmartListView), as the inspection and library editors hold them, under Xvfb.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class EditorNotesTests
@@ -52,7 +52,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R3/R6: Inspection Notes (an EditBox loaded by InspectionEditor.UpdateUI on the Notes tab
+        ''' Inspection Notes (an EditBox loaded by InspectionEditor.UpdateUI on the Notes tab
         ''' not shown yet), loaded and saved again, keep their bold line and get no empty line added.
         ''' </summary>
         <Test()> Public Sub NotesLoadedOnAHiddenTabKeepTheirBoldAndLines()

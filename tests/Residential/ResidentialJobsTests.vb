@@ -6,9 +6,9 @@ Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 Namespace Residential
     ''' <summary>
     ''' Residential jobs on the IVR5 database (the SQL Server stand-in): the company info check of
-    ''' the start (R1), the inspection editor's unsaved-narrative question (R6), a library narrative
-    ''' added through its dialog (R7), the printed invoice (R12), the inspection editor on the main
-    ''' list's row (R2, R3/R6, R4).
+    ''' the start, the inspection editor's unsaved-narrative question, a library narrative
+    ''' added through its dialog, the printed invoice, the inspection editor on the main
+    ''' list's row.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ResidentialJobsTests
 
@@ -27,7 +27,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R1: the start's company info dialog offers Save only once both Contact and Company are
+        ''' The start's company info dialog offers Save only once both Contact and Company are
         ''' filled in, whichever is typed first.
         ''' </summary>
         <Test()> Public Sub CompanyInfoCanBeSavedOnceContactAndCompanyAreFilled()
@@ -51,7 +51,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R7: the library editor's New narrative hands a new row of the component's narratives to
+        ''' The library editor's New narrative hands a new row of the component's narratives to
         ''' NarrativeEditDialog; Save writes the type and summary into it, and a blank full text
         ''' takes the summary.
         ''' </summary>
@@ -76,7 +76,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R12: the printed invoice lists the selected line items only, each with quantity times
+        ''' The printed invoice lists the selected line items only, each with quantity times
         ''' cost, under the company header.
         ''' </summary>
         <Test()> Public Sub ThePrintedInvoiceListsTheSelectedLineItems()
@@ -99,7 +99,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R6: No to the inspection editor's "unsaved changes" question, asked as another narrative
+        ''' No to the inspection editor's "unsaved changes" question, asked as another narrative
         ''' is clicked, keeps the editor on the edited narrative with its edit.
         ''' </summary>
         <Test()> Public Sub NoToTheUnsavedChangesQuestionKeepsTheEditedNarrative()
@@ -134,7 +134,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R2: New in the inspection list, through the new inspection and General Info dialogs,
+        ''' New in the inspection list, through the new inspection and General Info dialogs,
         ''' opens the editor on the row the list holds: the list's row has the opening time the
         ''' editor saved (a reopen saves the list's row over what the editor saved).
         ''' </summary>
@@ -166,7 +166,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R3/R6: General Info saved from the editor reloads the main list; notes written
+        ''' General Info saved from the editor reloads the main list; notes written
         ''' afterwards and saved at Close reach the row the list holds, which a reopen saves.
         ''' </summary>
         <Test()> Public Sub NotesAfterGeneralInfoReachTheListsRow()
@@ -184,7 +184,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R4: an inspection opened in the editor and closed is deleted from the main list as
+        ''' An inspection opened in the editor and closed is deleted from the main list as
         ''' ConfirmDeleteDialog does it; the closed editor no longer follows the list.
         ''' </summary>
         <Test()> Public Sub AnInspectionIsDeletedAfterItsEditorClosed()
@@ -204,7 +204,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>
-        ''' R6: a cover picture chosen in the editor (as its SelectCoverPictureHandler saves it)
+        ''' A cover picture chosen in the editor (as its SelectCoverPictureHandler saves it)
         ''' shows in the main list's cover preview once the editor is closed.
         ''' </summary>
         <Test()> Public Sub ACoverChosenInTheEditorShowsInTheList()

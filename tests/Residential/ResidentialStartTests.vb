@@ -7,7 +7,7 @@ Namespace Residential
     <TestFixture()> Public Class ResidentialStartTests
 
         ''' <summary>
-        ''' R1: Globals.InitializeResidential reads Settings\ProgramOptions.xml through
+        ''' Globals.InitializeResidential reads Settings\ProgramOptions.xml through
         ''' ProgramOptions.Initialize, the panels change it and MainForm saves it on close.
         ''' </summary>
         <Test()> Public Sub ProgramOptionsAreReadBackAfterSave()

@@ -10,7 +10,7 @@ Imports DorraNex.Residential.Printing.ReportAssemblers
 
 Namespace ResidentialPrinting
     ''' <summary>
-    ''' Printing an inspection (R10 full report, R11 summary) through the print options and the
+    ''' Printing an inspection's full report and summary through the print options and the
     ''' report assembly, against the SQL Server stand-in with 037's IVR5 schema. No licence is
     ''' stored, so the program runs in demo mode and stamps its pages.
     ''' </summary>
@@ -93,7 +93,7 @@ Namespace ResidentialPrinting
             Return String.Join(" ", P.DrawItems.OfType(Of TextItem)().Select(Function(t) t.Text))
         End Function
 
-        ''' <summary>R10: contents, cover, narratives and addendum pictures, numbered, listed, stamped, and exported to PDF.</summary>
+        ''' <summary>Contents, cover, narratives and addendum pictures, numbered, listed, stamped, and exported to PDF.</summary>
         <Test()> Public Sub FullReportPrintsTheChosenSections()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.TableOfContents, PrintSectionTypeEnum.Narratives, PrintSectionTypeEnum.AddendumPictures)
@@ -121,7 +121,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R10 Create PDF... with every item removed: the empty report is written as one blank page.</summary>
+        ''' <summary>Create PDF... with every item removed: the empty report is written as one blank page.</summary>
         <Test()> Public Sub EmptyReportExportsABlankPdf()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options)
@@ -144,7 +144,7 @@ Namespace ResidentialPrinting
             End Try
         End Function
 
-        ''' <summary>R10: the report goes to the printer (here to a PostScript file), one printed page per page.</summary>
+        ''' <summary>The report goes to the printer (here to a PostScript file), one printed page per page.</summary>
         <Test()> Public Sub FullReportPrintsEveryPageToAFile()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.Narratives, PrintSectionTypeEnum.AddendumPictures)
@@ -163,7 +163,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R10 preview: the viewer shows one picture per page, with its Print and Close buttons on its strip (drawn only when the strip owns them).</summary>
+        ''' <summary>Preview: the viewer shows one picture per page, with its Print and Close buttons on its strip (drawn only when the strip owns them).</summary>
         <Test()> Public Sub PreviewShowsEveryPage()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage, PrintSectionTypeEnum.Narratives)
@@ -188,7 +188,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R11: the summary shows only the narratives whose type is marked for the summary, in full or by their summary lines.</summary>
+        ''' <summary>The summary shows only the narratives whose type is marked for the summary, in full or by their summary lines.</summary>
         <Test()> Public Sub SummaryLeavesOutTypesNotMarkedForIt()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.SummaryReport)
@@ -205,7 +205,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R10: the general information keeps a contact's lines at their height, so the contacts end on their page.</summary>
+        ''' <summary>The general information keeps a contact's lines at their height, so the contacts end on their page.</summary>
         <Test()> Public Sub GeneralInformationPrintsContactsOnOnePage()
             Insert("INSERT INTO [InspectionContacts] ([Inspection_ID], [ContactType], [Name], [Company]) VALUES (@P, 'Client', 'Jane Client', 'Acme Co')", "@P", InspectionID)
             Dim Options As New PrintOptions(LoadInspection())
@@ -215,7 +215,7 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
-        ''' <summary>R10: the chosen sections and their order are kept with the inspection.</summary>
+        ''' <summary>The chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())
             SelectSections(Options, PrintSectionTypeEnum.AddendumPictures, PrintSectionTypeEnum.Narratives)
