@@ -9,7 +9,7 @@ Imports BriroZo.ActiveReports.Exporters
 
 Namespace Reporting
     ''' <summary>
-    ''' The printing jobs (R9-R11, C6, F1) run EnhancedReport subclasses, gather their pages in an
+    ''' The printing jobs (history, Residential and Commercial reports, FastPrint) run EnhancedReport subclasses, gather their pages in an
     ''' EnhancedDocument with a table of contents, and preview, print or export them.
     ''' </summary>
     <TestFixture()> Public Class EnhancedReportTests

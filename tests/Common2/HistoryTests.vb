@@ -5,7 +5,7 @@ Imports DorraNex.Common.History.InspectionHistoryAccessTableAdapters
 
 Namespace Common2
     ''' <summary>
-    ''' The inspection history panel's filter (R9) on the IVR5 database, against the SQL Server
+    ''' The inspection history panel's filter on the IVR5 database, against the SQL Server
     ''' stand-in. City and inspectors are kept in VirtualColumnsXML.
     ''' </summary>
     <TestFixture()> Public Class HistoryTests

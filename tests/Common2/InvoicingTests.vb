@@ -5,7 +5,7 @@ Imports DorraNex.Common.DAL.Collections
 
 Namespace Common2
     ''' <summary>
-    ''' Invoices (R12) on the IVR5 database, against the SQL Server stand-in (IVR5_CONNECTION, or the
+    ''' Invoices on the IVR5 database, against the SQL Server stand-in (IVR5_CONNECTION, or the
     ''' stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class InvoicingTests

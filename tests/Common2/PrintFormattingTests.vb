@@ -33,7 +33,7 @@ Namespace Common2
         End Sub
 
         ''' <summary>
-        ''' PrintFormatDialog's Save As (R10 print options): a new preset gets the items of the preset
+        ''' PrintFormatDialog's Save As (print options): a new preset gets the items of the preset
         ''' shown, as they are edited.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub SaveAsGivesTheNewPresetTheItemsShown()

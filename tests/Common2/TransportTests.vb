@@ -3,7 +3,7 @@ Imports DorraNex.Common.Transport
 
 Namespace Common2
     ''' <summary>
-    ''' The restore choice (R8) for a library whose name is taken: the dialog's answer is what the
+    ''' The restore choice for a library whose name is taken: the dialog's answer is what the
     ''' transport classes act on.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class TransportTests

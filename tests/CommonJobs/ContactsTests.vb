@@ -3,7 +3,7 @@ Imports DorraNex.Common
 Imports DorraNex.Common.DAL
 
 Namespace CommonJobs
-    ''' <summary>The contacts directory (R14) on the IVR5 database, against the SQL Server stand-in.</summary>
+    ''' <summary>The contacts directory on the IVR5 database, against the SQL Server stand-in.</summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ContactsTests
 
         <OneTimeSetUp()> Public Sub SetUp()
@@ -63,7 +63,7 @@ Namespace CommonJobs
         End Sub
 
         ''' <summary>
-        ''' R3's contacts tab: a directory contact picked with "Choose Contact..." is saved into the
+        ''' General Info's contacts tab: a directory contact picked with "Choose Contact..." is saved into the
         ''' inspection's contact by InspectionContactManager, with its name and details.
         ''' </summary>
         <Test()> Public Sub AContactChosenIntoAnInspectionIsSaved()
@@ -111,7 +111,7 @@ Namespace CommonJobs
         End Sub
 
         ''' <summary>
-        ''' R3's General Info opened on an inspection with a client: the client's notes show, and a
+        ''' General Info opened on an inspection with a client: the client's notes show, and a
         ''' changed job title and home phone are saved with them.
         ''' </summary>
         <Test()> Public Sub AnInspectionContactEditedInGeneralInfoIsSaved()

@@ -4,7 +4,7 @@ Imports DorraNex.Common.History
 
 Namespace CommonJobs
     ''' <summary>
-    ''' The inspection history panel (R9) as the Residential program derives it: an entry is
+    ''' The inspection history panel as the Residential program derives it: an entry is
     ''' created, marked paid and deleted from its tool buttons, and the totals follow.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class HistoryPanelTests

@@ -3,7 +3,7 @@ Imports DorraNex.Common
 Imports DorraNex.Common.DAL
 
 Namespace CommonJobs
-    ''' <summary>Lookup lists and narrative types (R17) on the IVR5 database, against the SQL Server stand-in.</summary>
+    ''' <summary>Lookup lists and narrative types on the IVR5 database, against the SQL Server stand-in.</summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class LookupsTests
 
         <OneTimeSetUp()> Public Sub SetUp()

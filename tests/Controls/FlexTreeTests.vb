@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Imports BriroZo.Controls
 
 Namespace BriroZoControlsTests
-    ''' <summary>FlexTree holds the print sections and formats (C6): checks pass down and up the tree.</summary>
+    ''' <summary>FlexTree holds the print sections and formats: checks pass down and up the tree.</summary>
     <TestFixture()> Public Class FlexTreeTests
 
         Private Tree As FlexTree

@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.Controls
 
 Namespace BriroZoControlsTests
-    ''' <summary>PresetList picks the inspectors, persons present (R3) and contact types (R14).</summary>
+    ''' <summary>PresetList picks the inspectors, persons present and contact types.</summary>
     <TestFixture()> Public Class PresetListTests
 
         <Test()> Public Sub EntriesOutsideThePresetsAreKeptAsTheActionSays()

@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.Controls
 
 Namespace BriroZoControlsTests
-    ''' <summary>SmartGrid shows the lists of the editors (C4, C5) and moves their rows in place.</summary>
+    ''' <summary>SmartGrid shows the lists of the editors and moves their rows in place.</summary>
     <TestFixture()> Public Class SmartGridTests
 
         Private Function NewGrid(ByVal ParamArray Names() As String) As SmartGrid

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 Imports BriroZo.Caching
 
 Namespace Framework
-    ''' <summary>The cached web panels (R18) fetch their pages through DirectoryCacheManager.</summary>
+    ''' <summary>The cached web panels fetch their pages through DirectoryCacheManager.</summary>
     <TestFixture()> Public Class CacheTests
 
         Private Root As String

@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.DynamicMenus
 
 Namespace Framework
-    ''' <summary>The mouse menu editor (R17) keeps its rows in DynamicMenuData; text boxes show them through DynamicMenuManager.</summary>
+    ''' <summary>The mouse menu editor keeps its rows in DynamicMenuData; text boxes show them through DynamicMenuManager.</summary>
     <TestFixture()> Public Class DynamicMenuTests
 
         Private Shared Store As String = Nothing

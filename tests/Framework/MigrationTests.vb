@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.Data.Migrations
 
 Namespace Framework
-    ''' <summary>The residential database check (R1) upgrades through the migration manifest.</summary>
+    ''' <summary>The residential database check upgrades through the migration manifest.</summary>
     <TestFixture()> Public Class MigrationTests
 
         Private Const Manifest As String = "<migrations>" & _

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 Imports BriroZo.Persistence
 
 Namespace Framework
-    ''' <summary>Program options and company info are kept through BriroZo.Persistence (R13, C7).</summary>
+    ''' <summary>Program options and company info are kept through BriroZo.Persistence.</summary>
     <TestFixture()> Public Class PersistenceTests
 
         ''' <summary>Properties written the way 035's option and company classes write them.</summary>

@@ -3,7 +3,7 @@ Imports System.IO
 Imports BriroZo.RTF
 
 Namespace Framework
-    ''' <summary>Imported libraries (R16) turn text into RTF, the contacts export (R14) turns it back, the report (R10) evens out its fonts.</summary>
+    ''' <summary>Imported libraries turn text into RTF, the contacts export turns it back, the report evens out its fonts.</summary>
     <TestFixture()> Public Class RTFTests
         <Test()> Public Sub TextSurvivesTheTripThroughRTF()
             Using F As New Font("Arial", 10)
@@ -14,7 +14,7 @@ Namespace Framework
         End Sub
 
         <Test()> Public Sub NarrativesAreForcedToTheReportFontSize()
-            ' As NarrativesReport does before it prints each narrative (R10).
+            ' As NarrativesReport does before it prints each narrative.
             Using Small As New Font("Arial", 10), Large As New Font("Arial", 12)
                 Dim RTF As String = RTFProcessor.ConvertTextToRTF("Roof is sound", Small)
                 RTF = RTFProcessor.ReplaceFontTable(RTF, RTFProcessor.GetFontTableEntry(Large))
@@ -27,7 +27,7 @@ Namespace Framework
         End Sub
 
         ''' <summary>
-        ''' R16: the library imports turn each text into RTF on their BackgroundWorker while the UI thread
+        ''' The library imports turn each text into RTF on their BackgroundWorker while the UI thread
         ''' repaints the progress dialog's AutoEllipsis labels. Run in a Mono process of its own, whose
         ''' error output tells whether the native heap broke (GLib warnings) and which must not crash.
         ''' </summary>

@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.Spelling.Controls
 
 Namespace Framework
-    ''' <summary>Narrative and comment boxes (R6, C4) check spelling as you type and offer synonyms on their menu.</summary>
+    ''' <summary>Narrative and comment boxes check spelling as you type and offer synonyms on their menu.</summary>
     <TestFixture()> Public Class SpellingTests
 
         Private Class Box

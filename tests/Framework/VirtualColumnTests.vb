@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports BriroZo.DAL.VirtualColumns
 
 Namespace Framework
-    ''' <summary>Contacts, inspections and company info keep extra columns inside VirtualColumnsXML (R3, R13, R14).</summary>
+    ''' <summary>Contacts, inspections and company info keep extra columns inside VirtualColumnsXML.</summary>
     <TestFixture()> Public Class VirtualColumnTests
 
         Private Table As DataTable

@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 
 Namespace Web
-    ''' <summary>Support e-mail (R18) is opened through BriroZo.Web.Uri.MailTo.</summary>
+    ''' <summary>Support e-mail is opened through BriroZo.Web.Uri.MailTo.</summary>
     <TestFixture()> Public Class MailToTests
         <Test()> Public Sub LeavesOutBlankPartsAndEscapesTheOthers()
             Dim Link As String = BriroZo.Web.Uri.MailTo("support@example.com", "  ", Nothing, "Need help", "a&b c")

@@ -6,7 +6,7 @@ using BriroZo.Zip;
 
 namespace Stubs.Tests.Zip
 {
-    /// <summary>Backup and restore of inspections and libraries (R8, C3, C5) go through BriroZo.Zip.</summary>
+    /// <summary>Backup and restore of inspections and libraries go through BriroZo.Zip.</summary>
     [TestFixture]
     public class BackupRestoreTests
     {
