@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ' The row-change delegates and event arguments of InspectionAccess's tables, and the SelectedNarratives row,
-' as LibraryAccess.8/.9.Designer.vb have them for LibraryAccess.
+' as LibraryAccess.PictureToSelectedNarrativeRows.Designer.vb and LibraryAccess.RowEvents.Designer.vb have them for LibraryAccess.
 Partial Public Class InspectionAccess
     Public Delegate Sub InspectionSectionsRowChangeEventHandler(ByVal sender As Object, ByVal e As InspectionSectionsRowChangeEvent)
     Public Delegate Sub InspectionCategoriesRowChangeEventHandler(ByVal sender As Object, ByVal e As InspectionCategoriesRowChangeEvent)
