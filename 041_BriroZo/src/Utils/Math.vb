@@ -52,7 +52,7 @@ Public NotInheritable Class Math
         ''' Both ratios are Single, so every conversion carries Single precision even in the Double
         ''' overloads.
         ''' </summary>
-        Private Shared ReadOnly D2RRation As Single = System.Math.PI / 180.0!
+        Private Shared ReadOnly D2RRatio As Single = System.Math.PI / 180.0!
         Private Shared ReadOnly R2DRatio As Single = 180.0! / System.Math.PI
         Private Sub New()
         End Sub
@@ -61,7 +61,7 @@ Public NotInheritable Class Math
 #Region "General conversions"
 
         Public Shared Function Deg2Rad(ByVal Degrees As Single) As Single
-            Return Degrees * D2RRation
+            Return Degrees * D2RRatio
         End Function
 
         Public Shared Function Rad2Deg(ByVal Radians As Single) As Single
