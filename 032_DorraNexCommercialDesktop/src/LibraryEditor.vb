@@ -134,13 +134,13 @@ Partial Public Class LibraryEditor
 
         ' The dialog is given the row just below the current selection. With nothing selected the
         ' index is -1, which gives 0.
-        Dim mpr As Library = _
+        Dim NewLibrary As Library = _
             Forms.CreateLibraryDialog.Display(slLibraries.SelectedDataRowIndex + 1)
 
         ' With no library returned, the current selection stays as it is.
-        If mpr Is Nothing Then Exit Sub
+        If NewLibrary Is Nothing Then Exit Sub
 
-        slLibraries.SelectedItem = mpr
+        slLibraries.SelectedItem = NewLibrary
 
     End Sub
 
