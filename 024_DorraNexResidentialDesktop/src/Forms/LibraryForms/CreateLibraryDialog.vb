@@ -141,7 +141,7 @@ Class CreateLibraryDialog
             Common.DAL.Collections.IVCollectionBase.SaveItem(NewLibrary)
             DialogResult = DialogResult.OK
             Me.Close()
-        Catch hpcEx As Exception When TypeOf hpcEx Is System.Data.DataException OrElse TypeOf hpcEx Is System.Data.SqlClient.SqlException
+        Catch dex As Exception When TypeOf dex Is System.Data.DataException OrElse TypeOf dex Is System.Data.SqlClient.SqlException
             ' AddLibrariesRow has already put the row in the shared table. It must come out on
             ' failure, or a retry would trip the uniqueness check on its own leftover row.
             CType(MainLibrariesCollection.DataTable, System.Data.DataTable).Rows.Remove(NewLibrary)
@@ -149,14 +149,14 @@ Class CreateLibraryDialog
             Dim ErrorTitle As String
             ' The match is on the exact runtime type name, so subclasses of DataException get the
             ' generic "Error" title.
-            Select Case hpcEx.GetType.Name
+            Select Case dex.GetType.Name
                 Case "DataException" : ErrorTitle = "Data Error"
                 Case "SqlException" : ErrorTitle = "SQL Error"
                 Case Else : ErrorTitle = "Error"
             End Select
             ' Answering Yes leaves the dialog open with its inputs intact for another try.
             If MsgBox(String.Format("There was an error while creating the new library.{0}{0}{1}: {2}{0}{0}" & _
-                                    "Would you like to try again?", vbNewLine, ErrorTitle, hpcEx.Message), _
+                                    "Would you like to try again?", vbNewLine, ErrorTitle, dex.Message), _
                       MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "Error Creating Library") = MsgBoxResult.No Then _
                 DialogResult = DialogResult.Cancel : Me.Close()
         Finally
