@@ -88,7 +88,7 @@ Namespace Objects
 
             Public ReadOnly Property AbortType() As CancelEventArgs.AbortTypes
                 Get
-                    Return CType(_type, CancelEventArgs.AbortTypes)
+                    Return _type
                 End Get
             End Property
 
@@ -113,7 +113,7 @@ Namespace Objects
 
             Public ReadOnly Property Inspection() As Inspection
                 Get
-                    Return CType(_inspection, Inspection)
+                    Return _inspection
                 End Get
             End Property
 
