@@ -260,13 +260,13 @@ Public Class LibraryMoveCopy
             Me.UseWaitCursor = True
             Select Case SourceLevel
                 Case HeirarchyLevelEnum.Section
-                    DirectCast(SourceItems, LibrarySectionsCollection).TableAdapter.Move(CInt(SourceItemID), TargetParentID, NewName)
+                    DirectCast(SourceItems, LibrarySectionsCollection).TableAdapter.Move(SourceItemID, TargetParentID, NewName)
                 Case HeirarchyLevelEnum.Category
-                    DirectCast(SourceItems, LibraryCategoriesCollection).TableAdapter.Move(CInt(SourceItemID), TargetParentID, NewName)
+                    DirectCast(SourceItems, LibraryCategoriesCollection).TableAdapter.Move(SourceItemID, TargetParentID, NewName)
                 Case HeirarchyLevelEnum.ComponentLevel
-                    DirectCast(SourceItems, LibraryComponentsCollection).TableAdapter.Move(CInt(SourceItemID), TargetParentID, NewName)
+                    DirectCast(SourceItems, LibraryComponentsCollection).TableAdapter.Move(SourceItemID, TargetParentID, NewName)
                 Case HeirarchyLevelEnum.Narrative
-                    DirectCast(SourceItems, LibraryNarrativesCollection).TableAdapter.Move(CInt(SourceItemID), TargetParentID, NewName)
+                    DirectCast(SourceItems, LibraryNarrativesCollection).TableAdapter.Move(SourceItemID, TargetParentID, NewName)
                 Case Else
                     MsgBox("Not yet supported")
             End Select
@@ -311,14 +311,14 @@ Public Class LibraryMoveCopy
             Select Case SourceLevel
                 Case HeirarchyLevelEnum.Section
                     ' In copy mode _ReturnedItemID is set only by being passed to the Copy call.
-                    DirectCast(SourceItems, LibrarySectionsCollection).TableAdapter.Copy(CInt(SourceItemID), TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
+                    DirectCast(SourceItems, LibrarySectionsCollection).TableAdapter.Copy(SourceItemID, TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
                 Case HeirarchyLevelEnum.Category
-                    DirectCast(SourceItems, LibraryCategoriesCollection).TableAdapter.Copy(CInt(SourceItemID), TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
+                    DirectCast(SourceItems, LibraryCategoriesCollection).TableAdapter.Copy(SourceItemID, TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
                 Case HeirarchyLevelEnum.ComponentLevel
-                    DirectCast(SourceItems, LibraryComponentsCollection).TableAdapter.Copy(CInt(SourceItemID), TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
+                    DirectCast(SourceItems, LibraryComponentsCollection).TableAdapter.Copy(SourceItemID, TargetParentID, _ReturnedItemID, NewName, ExcludedChildIDs, Nothing, Nothing)
                 Case HeirarchyLevelEnum.Narrative
                     ' Narratives have no children, so this overload takes no exclusion list.
-                    DirectCast(SourceItems, LibraryNarrativesCollection).TableAdapter.Copy(CInt(SourceItemID), TargetParentID, _ReturnedItemID, NewName, Nothing, Nothing)
+                    DirectCast(SourceItems, LibraryNarrativesCollection).TableAdapter.Copy(SourceItemID, TargetParentID, _ReturnedItemID, NewName, Nothing, Nothing)
                 Case Else
                     MsgBox("Not yet supported")
             End Select
