@@ -156,7 +156,7 @@ Public Class SmartList
     <System.ComponentModel.DefaultValue(False)> _
     Public Property [ReadOnly]() As Boolean
         Get
-            Return CBool(_ReadOnly)
+            Return _ReadOnly
         End Get
         Set(ByVal Value As Boolean)
             _ReadOnly = Value
