@@ -701,10 +701,10 @@ Public MustInherit Class TransportBase
             .Tables("Version").Clear()
             With vfm
                 .ClearAllFields()
-                .Field("Major") = CInt(1)
-                .Field("Minor") = CInt(0)
-                .Field("Build") = CInt(0)
-                .Field("Revision") = CInt(0)
+                .Field("Major") = 1
+                .Field("Minor") = 0
+                .Field("Build") = 0
+                .Field("Revision") = 0
                 .Field("Weight") = CInt(.Field("Major")) * 10000000 + CInt(.Field("Minor")) * 100000 + _
                                     CInt(.Field("Build")) * 1000 + CInt(.Field("Revision"))
                 .Field("Display") = String.Format("{0}.{1}.{2}.{3}", _
