@@ -45,8 +45,7 @@ Public Class Affiliation
 
     Public ReadOnly Property FileName() As String
         Get
-            Dim ToReturn As String = AppInfo.Dirs.ImagesDir("\Affiliations\" & ShortFileName, False).FullName
-            Return ToReturn
+            Return AppInfo.Dirs.ImagesDir("\Affiliations\" & ShortFileName, False).FullName
         End Get
     End Property
 
