@@ -113,9 +113,7 @@ Public Class CompanySelectorDialog
 			If flexMain.RowSel < 0 Then Return Nothing
 
 			Dim dr As DataRowView = CType(flexMain.Rows(flexMain.RowSel).DataSource, DataRowView)
-			Dim cmp As Company = Globals.MainContactManager.Companies.Item(dr("key").ToString())
-
-			Return cmp
+			Return Globals.MainContactManager.Companies.Item(dr("key").ToString())
 
 		End Get
 	End Property
