@@ -85,7 +85,7 @@ Public Class PictureSelector
         End Set
     End Property
 
-    <System.ComponentModel.Category("Appearance"), System.ComponentModel.DefaultValue(8)> _
+    <System.ComponentModel.Category("Appearance"), System.ComponentModel.DefaultValue(c_DefaultImagePadding)> _
     Public Property ImagePadding() As Integer
         Get
             Return _ImagePadding
