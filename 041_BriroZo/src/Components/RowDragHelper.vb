@@ -200,15 +200,13 @@ Namespace Components
             ' changes.
             If Not Enabled Then Exit Sub
             Select Case m.Msg
-                Case &H201
-                    ' WM_LBUTTONDOWN
+                Case Win32.Messages.WM_LBUTTONDOWN
                     Handled = (SuppressMouseFlags And SuppressMouseFlagsEnum.MouseDown) = SuppressMouseFlagsEnum.MouseDown
                     StartIndex = GetRowIndexCaller(Win32.HelperFunctions.LParamToPoint(m.LParam))
                     EndIndex = StartIndex
                     ' The drag opens only when the press lands on a row.
                     If StartIndex IsNot Nothing Then OnRowDragStart()
-                Case &H200
-                    ' WM_MOUSEMOVE
+                Case Win32.Messages.WM_MOUSEMOVE
                     Handled = (SuppressMouseFlags And SuppressMouseFlagsEnum.MouseMove) = SuppressMouseFlagsEnum.MouseMove
                     ' Handled is set above this check, so the suppression flags apply even when no
                     ' drag is open.
@@ -219,8 +217,7 @@ Namespace Components
                     If NewIndex.Equals(EndIndex) Then Exit Sub ' it's already at this index
                     EndIndex = NewIndex
                     OnRowDragging()
-                Case &H202
-                    ' WM_LBUTTONUP
+                Case Win32.Messages.WM_LBUTTONUP
                     Handled = (SuppressMouseFlags And SuppressMouseFlagsEnum.MouseUp) = SuppressMouseFlagsEnum.MouseUp
                     If StartIndex Is Nothing Then Exit Sub
                     ' Nothing when the button is released off a row; the completion event is still
