@@ -62,9 +62,8 @@ namespace DorraNex.Residential.R3Imports
 			}
 			try {
 				sr = ContactListFile.OpenText();
-				StreamReader listReader = sr;
-				while (!listReader.EndOfStream) {
-					realtorName = listReader.ReadLine();
+				while (!sr.EndOfStream) {
+					realtorName = sr.ReadLine();
 					if (!string.IsNullOrEmpty(realtorName)) {
 						ProcessContact(ContactListFile.DirectoryName, realtorName, ContactType);
 					}
@@ -183,29 +182,28 @@ namespace DorraNex.Residential.R3Imports
 			Common.DAL.ContactsAccess.ContactsDataTable dt;
 			dt = new Common.DAL.ContactsAccess.ContactsDataTable();
 			var textFile = new FileInfo(string.Format(@"{0}\{1}.txt", realtorPath, realtorName));
-			var rtfFile = new FileInfo(string.Format(@"{0}\{1}.nts", realtorPath, realtorName));
+			var notesFile = new FileInfo(string.Format(@"{0}\{1}.nts", realtorPath, realtorName));
 			// Reloaded for every contact so rows added for earlier contacts are included.
 			contacts.Load(true);
 			StreamReader sr = null;
 			try {
 				contactRow = contacts.CreateNewRow();
 				sr = textFile.OpenText();
-				StreamReader textReader = sr;
 				// Each pass reads ten lines in fixed order, and a short file leaves the later
 				// fields null. A file with more than one record keeps only the last, because Init
 				// clears the fields each pass.
-				while (!textReader.EndOfStream) {
+				while (!sr.EndOfStream) {
 					realtor.Init();
-					realtor.Name = textReader.ReadLine();
-					realtor.Company = textReader.ReadLine();
-					realtor.AddressStreet = textReader.ReadLine();
-					realtor.AddressCity = textReader.ReadLine();
-					realtor.AddressState = textReader.ReadLine();
-					realtor.AddressZip = textReader.ReadLine();
-					realtor.PhoneBusiness = textReader.ReadLine();
-					realtor.PhoneFax = textReader.ReadLine();
-					realtor.PhoneMobile = textReader.ReadLine();
-					realtor.Email1 = textReader.ReadLine();
+					realtor.Name = sr.ReadLine();
+					realtor.Company = sr.ReadLine();
+					realtor.AddressStreet = sr.ReadLine();
+					realtor.AddressCity = sr.ReadLine();
+					realtor.AddressState = sr.ReadLine();
+					realtor.AddressZip = sr.ReadLine();
+					realtor.PhoneBusiness = sr.ReadLine();
+					realtor.PhoneFax = sr.ReadLine();
+					realtor.PhoneMobile = sr.ReadLine();
+					realtor.Email1 = sr.ReadLine();
 				}
 				// Empty fields are never assigned, so the new row keeps its column defaults for
 				// them.
@@ -251,8 +249,8 @@ namespace DorraNex.Residential.R3Imports
 				}
 				// Load up RTF notes if they exist
 				sr.Close();
-				if (rtfFile.Exists) {
-					sr = rtfFile.OpenText();
+				if (notesFile.Exists) {
+					sr = notesFile.OpenText();
 					// Notes are plain text converted to RTF with the default font set in the
 					// import options.
 					realtor.Notes = BriroZo.RTF.RTFProcessor.ConvertTextToRTF(sr.ReadToEnd(), Globals.ProgramOptions.R3ImportOptions.DefaultRTFFont);
