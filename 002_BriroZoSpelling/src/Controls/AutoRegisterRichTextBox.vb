@@ -83,6 +83,7 @@ Public Class AutoRegisterRichTextBox
             If p_UseEditMenu <> value Then
                 ' Dropping the built menu makes AssignContextMenuStrip rebuild it with the new
                 ' setting on the next focus.
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_UseEditMenu = value
             End If
@@ -96,6 +97,7 @@ Public Class AutoRegisterRichTextBox
         End Get
         Set(ByVal value As Boolean)
             If p_UseSynonyms <> value Then
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_UseSynonyms = value
             End If
@@ -115,6 +117,7 @@ Public Class AutoRegisterRichTextBox
             If Not p_ContextMenuStripDefault Is value Then
                 ' Any different strip, including Nothing, discards the built menu so the next
                 ' focus rebuilds it.
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_ContextMenuStripDefault = value
             End If
