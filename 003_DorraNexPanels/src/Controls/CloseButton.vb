@@ -58,7 +58,7 @@ Public Class CloseButton
 		End If
 	End Sub
 	Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
-		If Me.ClientRectangle.Contains(e.X, e.Y) Then
+		If IsPressed AndAlso Me.ClientRectangle.Contains(e.X, e.Y) Then
 			' If focus is refused, for example because validation on the previously focused
 			' control is cancelled, no Click is raised.
 			Me.Focus()
