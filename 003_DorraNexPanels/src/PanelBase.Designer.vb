@@ -25,14 +25,13 @@ Partial Class PanelBase
 				components.Dispose()
 			End If
 		End If
-		MyBase.Dispose(disposing)
-
 		'Notify it's owner that it's going away
 		If Not Me.PanelManagerForm Is Nothing Then
 			If Me.PreviousPanel IsNot Nothing Then
 				Me.PanelManagerForm.ActivePanel = Me.PreviousPanel
 			End If
 		End If
+		MyBase.Dispose(disposing)
 		OnPanelClosed(EventArgs.Empty)
 	End Sub
 End Class
