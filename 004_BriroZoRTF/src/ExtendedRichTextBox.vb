@@ -30,6 +30,7 @@ Public Class ExtendedRichTextBox
 
         Dim objDataObj As IDataObject = Clipboard.GetDataObject ' Get data object from clipboard.
         If objDataObj Is Nothing Then                           ' If invalid data in clipboard ...
+            Pasting = False
             Exit Sub
         End If
         ' Only RTF is read; the second argument lets the clipboard convert other formats to RTF,
