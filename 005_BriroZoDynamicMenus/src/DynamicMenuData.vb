@@ -499,7 +499,7 @@ Public Class DynamicMenuData
             Dim rowItemsRow As ItemsRow = CType(Me.NewRow,ItemsRow)
             ' The ID slot is Nothing so the auto-increment value is used. Index 0 of the
             ' parent row is its ID column, and it becomes this row's Parent_ID.
-            Dim columnValuesArray() As Object = New Object() {Nothing, parentItemsRowByDynamicMenuItems_DynamicMenuItems(0), Group, Value, Sort, LockCase, MergeKey}
+            Dim columnValuesArray() As Object = New Object() {Nothing, If(parentItemsRowByDynamicMenuItems_DynamicMenuItems Is Nothing, Nothing, parentItemsRowByDynamicMenuItems_DynamicMenuItems(0)), Group, Value, Sort, LockCase, MergeKey}
             rowItemsRow.ItemArray = columnValuesArray
             Me.Rows.Add(rowItemsRow)
             Return rowItemsRow
