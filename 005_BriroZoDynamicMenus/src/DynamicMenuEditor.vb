@@ -57,7 +57,7 @@ Public Class DynamicMenuEditor
             End Set
         End Property
 
-        Private p_MergeKey As Boolean = False
+        Private p_MergeKey As String
         Public Property MergeKey() As String
             Get
                 Return p_MergeKey
@@ -259,7 +259,7 @@ Public Class DynamicMenuEditor
 
         Dim SelItemIsSeparator As Boolean = HasSelectedNode AndAlso CType(treeMain.SelectedNode, DynamicItemNode).IsSeparator
 
-        btnAddRight.Enabled = HasSelectedNode
+        btnAddRight.Enabled = HasSelectedNode AndAlso Not SelItemIsSeparator
         btnEditItem.Enabled = HasSelectedNode AndAlso Not SelItemIsSeparator
         btnRemoveItem.Enabled = HasSelectedNode
         btnMoveLt.Enabled = HasSelectedNode AndAlso (treeMain.SelectedNode.Level > 0)
