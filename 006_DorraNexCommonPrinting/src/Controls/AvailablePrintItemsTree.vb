@@ -116,6 +116,11 @@ Public Class AvailablePrintItemsTree
     End Sub
 
     Private Sub lbMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbMain.SelectedIndexChanged
+        If SelectedItem Is Nothing Then
+            lblDescription.Text = String.Empty
+            OnSelectedPrintItemChanged(Nothing)
+            Return
+        End If
         lblDescription.Text = SelectedItem.PrintSection.Description
         OnSelectedPrintItemChanged(SelectedItem)
     End Sub
@@ -165,6 +170,7 @@ Public Class AvailablePrintItemsTree
         e.Handled = True
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Space
+                If SelectedItem Is Nothing Then Exit Select
                 If SelectedItem.PrintItemRowType = PrintItemRowType.Node Then
                     With SelectedItem.PrintSection
                         .Expanded = Not SelectedItem.PrintSection.Expanded.Value
@@ -174,6 +180,7 @@ Public Class AvailablePrintItemsTree
                     If e.KeyCode = Keys.Enter Then SelectedItem.Selected = True
                 End If
             Case Keys.Left
+                If SelectedItem Is Nothing Then Exit Select
                 Select Case SelectedItem.PrintItemRowType
                     Case PrintItemRowType.Node
                         SelectedItem.PrintSection.Expanded = False
@@ -190,6 +197,7 @@ Public Class AvailablePrintItemsTree
                 ' Up and Down are handled here so that the selection skips the zero-height rows.
                 SelectNext(DirectionEnum.Up)
             Case Keys.Right
+                If SelectedItem Is Nothing Then Exit Select
                 If SelectedItem.PrintItemRowType = PrintItemRowType.Node Then
                     SelectedItem.PrintSection.Expanded = True
                 End If
