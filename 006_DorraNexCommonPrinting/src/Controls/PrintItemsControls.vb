@@ -162,7 +162,7 @@ Public NotInheritable Class PrintItemRenderer
 
             'Setup lock icon
             If RenderMode = PrintItemRenderer.RenderMode.Selected Then
-                Dim Lock As Bitmap = My.Resources.Locked
+                Using Lock As Bitmap = My.Resources.Locked
                 If Item.IsLocked Then
                     RenderTextIcon(Lock, .Graphics, TextRect, Side.Left)
                 Else
@@ -170,6 +170,7 @@ Public NotInheritable Class PrintItemRenderer
                     ' rows.
                     IndentText(TextRect, Lock.Width)
                 End If
+                End Using
                 IndentText(TextRect, 2)
             End If
             
@@ -207,6 +208,7 @@ Public NotInheritable Class PrintItemRenderer
             Dim Left As Integer = CInt(((PlusMinusRect.Width - Icon.Width) / 2) + PlusMinusRect.X)
             Dim Top As Integer = CInt(((PlusMinusRect.Height - Icon.Height) / 2) + PlusMinusRect.Y)
             g.DrawImage(Icon, Left, Top)
+            Icon.Dispose()
         End If
     End Sub
 
