@@ -55,7 +55,12 @@ Public Class PrintSectionsDataTable
             If m_Instance Is Nothing Then
                 If LoaderProc Is Nothing Then Throw New Exception("You must initialize the LoaderProc delegate before instantiating this object")
                 m_Instance = New PrintSectionsDataTable()
-                LoaderProc(m_Instance)
+                Try
+                    LoaderProc(m_Instance)
+                Catch
+                    m_Instance = Nothing
+                    Throw
+                End Try
             End If
 
             Return m_Instance
