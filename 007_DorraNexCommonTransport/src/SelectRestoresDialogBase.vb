@@ -118,6 +118,8 @@ Public Class SelectRestoresDialogBase
 
         DoRestore()
 
+        Return Me.DialogResult
+
     End Function
 
     Protected Overloads Function RestoreAll() As System.Windows.Forms.DialogResult
@@ -125,6 +127,8 @@ Public Class SelectRestoresDialogBase
         OnSelectAllClick()
 
         DoRestore()
+
+        Return Me.DialogResult
 
     End Function
 
