@@ -61,7 +61,7 @@ Public Class BuildingInfoEditor
     ''' <summary>
     ''' Any edit in the combos listed here marks the record as changed.
     ''' </summary>
-    Private Sub LookupCombo_ComboTextChanged(ByVal Sender As Object, ByVal E As EventArgs) Handles lcbApproxArea.ComboTextChanged, lcbApproxYearBuilt.ComboTextChanged, lcbBuildingStyle.ComboTextChanged, lcbClimate.ComboTextChanged, lcbConstructionType.ComboTextChanged, lcbFurnished.ComboTextChanged, lcbHumidity.ComboTextChanged, lcbOrientation.ComboTextChanged, lcbStories.ComboTextChanged, lcbTemperature.ComboTextChanged
+    Private Sub LookupCombo_ComboTextChanged(ByVal Sender As Object, ByVal E As EventArgs) Handles lcbApproxArea.ComboTextChanged, lcbApproxYearBuilt.ComboTextChanged, lcbBuildingStyle.ComboTextChanged, lcbClimate.ComboTextChanged, lcbConstructionType.ComboTextChanged, lcbFoundation.ComboTextChanged, lcbFurnished.ComboTextChanged, lcbHumidity.ComboTextChanged, lcbOrientation.ComboTextChanged, lcbStories.ComboTextChanged, lcbTemperature.ComboTextChanged
         DirtyStateManager.IsDirty = True
     End Sub
 End Class
