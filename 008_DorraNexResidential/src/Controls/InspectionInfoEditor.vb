@@ -88,6 +88,7 @@ Namespace Controls
             ' Tracking is off while the fields are filled, so loading a record does not count as
             ' an edit. Every path must reach the re-enable at the end.
             Me.DirtyStateManager.Enabled = False
+            Try
             If Inspection Is Nothing Then
                 'just clear all the controls
                 Me.tbInspectionName.Text = String.Empty
@@ -131,10 +132,10 @@ Namespace Controls
                     Me.lblLibraryName.Text = .Library_Name
                     Me.lblDateCreated.Text = .DateCreated.ToString("dddd, MMMM d, yyyy, h:mm ttt")
                     Me.lblLastAccessed.Text = .DateLastOpened.ToString("dddd, MMMM d, yyyy, h:mm ttt")
-                    ' The date goes through the picker's own display format, so it keeps only what
+                    ' The date is cut to whole minutes, so it keeps only what
                     ' the picker shows. For example, 14:05:37 becomes 14:05:00, and the seconds
                     ' are dropped.
-                    Me.dtpScheduledFor.Value = CDate(.DateOfInspection.ToString("dddd, MMMM d, yyyy, h:mm ttt"))
+                    Me.dtpScheduledFor.Value = .DateOfInspection.AddTicks(-(.DateOfInspection.Ticks Mod TimeSpan.TicksPerMinute))
 
                     Me.bieMain.Enabled = True
                     Me.bieMain.ReadFrom(Inspection)
@@ -165,7 +166,9 @@ Namespace Controls
                     Me.iceMain.LoadFrom(.InspectionCost, ClientInfo)
                 End With
             End If
-            Me.DirtyStateManager.Enabled = True
+            Finally
+                Me.DirtyStateManager.Enabled = True
+            End Try
         End Sub
 
 #End Region
