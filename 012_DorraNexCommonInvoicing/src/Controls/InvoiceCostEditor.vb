@@ -85,6 +85,9 @@ Public Class InvoiceCostEditor
 
         Invoice = Invoices.CreateNewRow()
         Invoice.InvoiceNumber = txtInvoiceNumber.Text
+        Invoice.Cost.TaxRate = IIf(String.IsNullOrEmpty(txtTaxRate.Text), 0, txtTaxRate.Text)
+        Invoice.Cost.PreTaxAmount = IIf(String.IsNullOrEmpty(txtPreTaxTotal.Text), CDec(0), txtPreTaxTotal.Text)
+        Invoice.Cost.UntaxedAmount = IIf(String.IsNullOrEmpty(txtUntaxedTotal.Text), CDec(0), txtUntaxedTotal.Text)
         pteMain.SaveTo(Invoice.Cost.Payment)
 
         If Contact IsNot Nothing Then
