@@ -18,9 +18,9 @@ Public Class InvoiceEditor
     Private Sub RefreshLineItems()
         If _Invoice IsNot Nothing Then
             If _Invoice.LineItemsTable Is Nothing Then Return
-            ' Edit and Delete act on the current row, so they are enabled only when the table has
-            ' rows.
-            toolbtnEdit.Enabled = (_Invoice.LineItemsTable.Rows.Count > 0)
+            ' Edit and Delete act on the current row, so they are enabled only when the binding
+            ' source has rows.
+            toolbtnEdit.Enabled = (bindLineItems.Count > 0)
             toolbtnDelete.Enabled = toolbtnEdit.Enabled
             CalculateTotal()
         End If
