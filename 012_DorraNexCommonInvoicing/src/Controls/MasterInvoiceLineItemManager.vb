@@ -104,9 +104,11 @@ Public Class MasterInvoiceLineItemManager
             = System.Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
+        Dim DataRow As DataRow = Nothing
         Try
             With _Items
-                .CurrentRow.Delete()
+                DataRow = .CurrentRow
+                DataRow.Delete()
                 .Save()
                 ' Reloads around whichever row is now current. It is skipped when no row is left.
                 If .CurrentRow IsNot Nothing Then .LoadByID(CType(.CurrentRow("ID"), Integer?), IDTypeEnum.ID)
@@ -116,6 +118,9 @@ Public Class MasterInvoiceLineItemManager
         Catch Exception As Exception
             MessageBox.Show(Exception.Message, _
                 "Unable to Delete", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If DataRow IsNot Nothing AndAlso DataRow.RowState = DataRowState.Deleted Then
+                DataRow.RejectChanges()
+            End If
         Finally
             ' Runs after success or failure, so the buttons and editor match the collection again.
             Me.RefreshUI()
