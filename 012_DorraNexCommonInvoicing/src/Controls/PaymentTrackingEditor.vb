@@ -48,6 +48,7 @@ Public Class PaymentTrackingEditor
         ' Dirty tracking is off while fields are filled, so loading a record never flags it as
         ' modified.
         DirtyStateManager.Enabled = False
+        Try
 
         With PaymentInfo
             ' Payment counts as tracked when either a paid date or a non-empty payer name is
@@ -56,11 +57,13 @@ Public Class PaymentTrackingEditor
 
             If chkMain.Checked Then
                 txtPaidBy.Text = .PaidBy
-                dtpPaidOn.Value = .DatePaid
+                If .DatePaid.HasValue Then dtpPaidOn.Value = .DatePaid.Value
             End If
         End With
 
+        Finally
         DirtyStateManager.Enabled = True
+        End Try
     End Sub
     Public Sub SaveTo(ByVal PaymentInfo As DorraNex.Common.Objects.PaymentInfo)
         If PaymentInfo Is Nothing Then Exit Sub
