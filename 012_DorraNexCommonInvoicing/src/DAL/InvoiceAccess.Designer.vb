@@ -2319,7 +2319,7 @@ Partial Public Class InvoiceAccess
         Public Property VirtualColumnsXML() As String
             Get
                 If Me.IsVirtualColumnsXMLNull = true Then
-                   Return "(Empty)"
+                   Return String.Empty
                 End If
                 Return CType(Me(Me.tableInvoiceLineItems.VirtualColumnsXMLColumn),String)
             End Get
