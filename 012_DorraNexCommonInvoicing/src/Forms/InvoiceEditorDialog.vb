@@ -53,6 +53,16 @@ Public Class InvoiceEditorDialog
         )
     End Sub
 
+    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+        ' Any way of leaving other than a successful save drops the edits made to the row.
+        If (Me.DialogResult <> DialogResult.OK) AndAlso (Me.Invoice.RowState <> DataRowState.Detached) Then
+            Invoice.LineItemsTable.RejectChanges()
+            Invoice.RejectChanges()
+        End If
+
+        MyBase.OnFormClosed(e)
+    End Sub
+
 #End Region
 
 #Region "Event Handlers"
