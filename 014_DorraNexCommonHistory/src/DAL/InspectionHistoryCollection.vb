@@ -104,6 +104,11 @@ Namespace DAL
             Catch ex As Exception
                 MsgBox("Unable to add history row, InspectionHistoryCollection", MsgBoxStyle.Exclamation + _
                                                                         MsgBoxStyle.OkOnly, "Error")
+                ' Take the unsaved row back out of the collection
+                If row.RowState = DataRowState.Added Then
+                    row.RejectChanges()
+                End If
+                Return False
             End Try
             Return True
         End Function
