@@ -115,7 +115,7 @@ Partial Class InspectionHistoryEditor
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.grpInspectionCompleted, 0, 2)
-        Me.TableLayoutPanel1.Controls.Add(Me.grpDistance, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.grpDistance, 1, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.grpInspectors, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.grpInspectionAddress, 0, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.grpInspectionName, 0, 0)
