@@ -56,7 +56,7 @@ Public Class InspectionHistoryEditor
     ''' optional ".digits". For example "1,234.5" and "-3" pass, while ".5", "5.", "1,23" and "$10"
     ''' fail.
     ''' </summary>
-    Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d+)*(?:\.\d+)?$"
+    Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d)*(?:\.\d+)?$"
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
@@ -196,6 +196,7 @@ Public Class InspectionHistoryEditor
             Me.tbTaxRate.Text = String.Empty
             Me.tbTotalFees.Text = String.Empty
 
+            Me.cbInvoicePaid.Checked = False
             Me.dtpDatePaid.Enabled = False
 
         Else
@@ -204,8 +205,8 @@ Public Class InspectionHistoryEditor
                 'Inspection information fields.
                 Me.tbInspectionName.Text = .Name
                 Me.InspectionAddressEditor.LoadFrom(Inspection.InspectionAddress)
-                If Not .IsDateOfInspectionNull Then Me.dtpDateOfInspection.Value = .DateOfInspection
-                If Not .IsInspectorsNull Then Me.plInspectors.SelectedItemText = .Inspectors
+                If Not .IsDateOfInspectionNull Then Me.dtpDateOfInspection.Value = .DateOfInspection Else Me.dtpDateOfInspection.Value = Date.Today
+                If Not .IsInspectorsNull Then Me.plInspectors.SelectedItemText = .Inspectors Else Me.plInspectors.SelectedItems = Nothing
 
                 If .IsDistanceNull Then
                     Me.dbDistance.Distance = Nothing
@@ -220,10 +221,10 @@ Public Class InspectionHistoryEditor
                     Me.tbClientName.Text = .ClientName
                 End If
 
-                If Not .IsContactsNull Then Me.plContacts.SelectedItemText = .Contacts
+                If Not .IsContactsNull Then Me.plContacts.SelectedItemText = .Contacts Else Me.plContacts.SelectedItems = Nothing
 
                 'Notes 
-                If Not .IsNotesNull Then Me.EditBoxNotes.RichText = .Notes
+                If Not .IsNotesNull Then Me.EditBoxNotes.RichText = .Notes Else Me.EditBoxNotes.Text = String.Empty
 
                 'Billing fields.
                 Me.tbUntaxedAmount.Text = CStr(.UntaxedAmount)
@@ -374,7 +375,7 @@ Public Class InspectionHistoryEditor
             End Select
         Next
         Try
-            ExtractNumber = Single.Parse(sb.ToString)
+            ExtractNumber = Single.Parse(sb.ToString, System.Globalization.CultureInfo.InvariantCulture)
         Catch
             ExtractNumber = 0.0
         End Try
