@@ -48,8 +48,6 @@ Public Class InspectionHistoryInfoDialog
 
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         MyBase.OnMouseDown(e)
-        ' A mouse press on the form itself also counts as a change.
-        Me.DirtyStateManager.IsDirty = True
     End Sub
 
     Protected Overrides Sub LoadFromData()
