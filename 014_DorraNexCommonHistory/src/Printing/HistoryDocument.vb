@@ -102,6 +102,7 @@ Namespace Printing
                         pg = pg + 1
                     End With
                 Next
+                pageNoFont.Dispose()
             End With
             Return pg
         End Function
