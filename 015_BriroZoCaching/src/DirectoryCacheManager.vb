@@ -95,10 +95,9 @@ Public Class DirectoryCacheManager
 
     Private Sub ReplaceFile(ByVal FullName As String, ByVal CacheName As String)
         Try
-            ' File.Copy does not overwrite, so the old cache file is removed first; any
-            ' failure is swallowed and leaves the staged file in place.
-            If File.Exists(CacheName) Then File.Delete(CacheName)
-            File.Copy(FullName, CacheName)
+            ' The copy overwrites the old cache file, so it stays in place if the copy
+            ' fails; any failure is swallowed and leaves the staged file in place.
+            File.Copy(FullName, CacheName, True)
             File.Delete(FullName)
         Catch Ex As Exception
 
