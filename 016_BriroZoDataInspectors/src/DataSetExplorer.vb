@@ -5,18 +5,20 @@ Imports Microsoft.VisualBasic
 
 Partial Public Class DataSetExplorer
     Public Shared Sub Display(ByVal T As DataTable)
-        Dim Instance As New DataSetExplorer(T)
+        Using Instance As New DataSetExplorer(T)
         With Instance
             .StartPosition = FormStartPosition.CenterScreen
             .ShowDialog()
         End With
+        End Using
     End Sub
     Public Shared Sub Display(ByVal DataSet As DataSet)
-        Dim Instance As New DataSetExplorer(DataSet)
+        Using Instance As New DataSetExplorer(DataSet)
         With Instance
             .StartPosition = FormStartPosition.CenterScreen
             .ShowDialog()
         End With
+        End Using
     End Sub
 
     Public Class TableListItem
@@ -53,7 +55,7 @@ Partial Public Class DataSetExplorer
     End Sub
     Private Sub New(ByVal T As DataTable)
         InitializeComponent()
-        MyClass.DataSet = DataSet
+        MyClass.DataSet = T.DataSet
         Dim I As New TableListItem(T)
         lbTables.Items.Add(I)
         Controls.Add(I.DataGridView)
