@@ -79,7 +79,8 @@ Public Class FilePersistedObjectBase
     Try
       Reload()
     Catch
-      ' There was a problem reading the XML.  Just forget about it.
+      ' There was a problem reading the XML.  Keep the defaults, but do not auto-save over the file.
+      LoadFailed = True
       MsgBox("There was a problem reading the XML.  Default values will be used instead.")
     End Try
   End Sub
@@ -90,6 +91,8 @@ Public Class FilePersistedObjectBase
 #Region "Public properties"
 
   Public AutoSaveOnChange As Boolean = False
+
+  Private LoadFailed As Boolean = False
 
 #End Region
 
@@ -117,6 +120,7 @@ Public Class FilePersistedObjectBase
     End If
     ' A missing file gives an empty string, not Nothing.
     Me.XML = FileText
+    LoadFailed = False
   End Sub
 
 #End Region
@@ -129,7 +133,7 @@ Public Class FilePersistedObjectBase
   ''' </summary>
   Protected Overrides Sub OnPropertyChanged(ByVal e As PropertyChangedEventArgs)
     MyBase.OnPropertyChanged(e)
-    If AutoSaveOnChange Then
+    If AutoSaveOnChange AndAlso Not LoadFailed Then
       Save()
     End If
   End Sub
