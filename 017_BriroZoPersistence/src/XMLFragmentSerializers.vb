@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports System.Xml
+Imports System.Globalization
 Imports BriroZo.Persistence.Interfaces
 
 'Purpose: Service class for serializing common framework or user data types
@@ -104,9 +105,9 @@ Public NotInheritable Class XMLFragmentSerializers
       writer.WriteStartElement(TagName)
       writer.WriteAttributeString(c_NameAttribute, F.Name)
       writer.WriteAttributeString(c_StyleAttribute, F.Style.ToString)
-      ' CStr uses the current culture, so a size of 8.25 may be written as "8,25"; reading it back
-      ' with CSng needs the same culture.
-      writer.WriteAttributeString(c_SizeAttribute, CStr(F.Size))
+      ' The size is written with the invariant culture, so a size of 8.25 is always "8.25";
+      ' sizes written earlier in the current culture are still read back.
+      writer.WriteAttributeString(c_SizeAttribute, F.Size.ToString(CultureInfo.InvariantCulture))
       writer.WriteAttributeString(c_UnitsAttribute, F.Unit.ToString)
       writer.WriteEndElement()
       F = Nothing
@@ -124,7 +125,9 @@ Public NotInheritable Class XMLFragmentSerializers
         ' Style.ToString writes combined flags as, for example, "Bold, Italic", which the
         ' case-insensitive Enum.Parse accepts back.
         Style = CType(System.Enum.Parse(GetType(FontStyle), .Item(c_StyleAttribute), True), FontStyle)
-        Size = CSng(.Item(c_SizeAttribute))
+        If Not Single.TryParse(.Item(c_SizeAttribute), NumberStyles.Float, CultureInfo.InvariantCulture, Size) Then
+          Size = CSng(.Item(c_SizeAttribute))
+        End If
         Units = CType(System.Enum.Parse(GetType(GraphicsUnit), .Item(c_UnitsAttribute), True), GraphicsUnit)
         Return New Font(Name, Size, Style, Units)
 
