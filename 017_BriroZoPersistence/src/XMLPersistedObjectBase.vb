@@ -944,9 +944,9 @@ Public Class XMLPersistedObjectBase : Implements IXmlSerializable, IEnumerable(O
                     xr.ReadToFollowing(c_PropElementTag)
 
                 Case objValType Is GetType(String)
-                    ' The XML parser turns line breaks into a single LF, so this restores CRLF. A
-                    ' string saved with a bare LF also comes back with CRLF.
-                    objVal = xr.ReadElementContentAsString.Replace(vbLf, vbCrLf)
+                    ' Line breaks may arrive as a single LF or as CRLF depending on the reader, so
+                    ' both become CRLF. A string saved with a bare LF also comes back with CRLF.
+                    objVal = xr.ReadElementContentAsString.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
 
                 Case objValType.IsValueType
                     ' The text is converted to the value type with no namespace resolver.
@@ -1002,7 +1002,11 @@ Public Class XMLPersistedObjectBase : Implements IXmlSerializable, IEnumerable(O
     End Sub
 
     Private Sub IXmlSerializable_ReadXml(ByVal reader As System.Xml.XmlReader) Implements System.Xml.Serialization.IXmlSerializable.ReadXml
-        Me.ReadXml(reader)
+        reader.MoveToContent()
+        Using subReader As XmlReader = reader.ReadSubtree()
+            Me.ReadXml(subReader)
+        End Using
+        reader.Read()
     End Sub
 
     Friend Sub WriteXml(ByVal writer As System.Xml.XmlWriter)
