@@ -33,7 +33,9 @@ Public Class PresetList
             lblMain.Visible = ShouldShowTextbox
             ' SelectedItems is read before UpdateItems clears the list. This keeps the current
             ' choices, which are then placed again under the new mode.
+            DirtyStateManager.Enabled = False
             UpdateItems(_PresetItems, SelectedItems)
+            DirtyStateManager.Enabled = True
         End Set
     End Property
 
