@@ -281,7 +281,7 @@ Public Class VirtualColumnManager
             Catch
                 ' A value that cannot be assigned is skipped. The column keeps its previous
                 ' value and the loop goes on.
-                Diagnostics.Debugger.Break()
+                If Diagnostics.Debugger.IsAttached Then Diagnostics.Debugger.Break()
             End Try
         Next
 
@@ -309,6 +309,7 @@ Public Class VirtualColumnManager
         'Ignore later events sent from modifications
         'done in this routine
         IgnoredRows.Add(Row)
+        Try
 
         'Construct an instance of the tagging module that will
         'be used to identity virtual columns in the table
@@ -330,7 +331,9 @@ Public Class VirtualColumnManager
         'Update XML column content based on internal columns, 
         Row.Item(Me.XMLDataCol) = f.XML
 
+        Finally
         IgnoredRows.Remove(Row)
+        End Try
 
     End Sub
 
