@@ -26,6 +26,9 @@ Public Class ContactEditor
         _Contact.CacheUpdates = True
         _ContactList = CType(_Contact.ContainingCollection, ContactsCollection)
         RefreshInterface()
+        _IsDirty = False
+        _IsContactDirty = False
+        _IsCompanyDirty = False
     End Sub
 
     Public Sub New(ByVal Source As ContactsCollection)
@@ -61,6 +64,7 @@ Public Class ContactEditor
             _IsDirty = False
             _IsContactDirty = False
             _IsCompanyDirty = False
+            _IsDelete = False
         End Set
     End Property
 
@@ -126,6 +130,9 @@ Public Class ContactEditor
                     End If
                 End If
             End If
+            _IsDirty = False
+            _IsContactDirty = False
+            _IsCompanyDirty = False
         ElseIf _IsDelete AndAlso _Contact IsNot Nothing Then
             _ContactList.Delete(_Contact)
             _Contact = Nothing
