@@ -8,10 +8,11 @@ Namespace Forms
     Public Class ContactSelectorDialog
 
         Public Shared Function Display(ByVal Parent As Form) As Contact
-            Dim dlg As New ContactSelectorDialog
-            ' Callers get Nothing on Cancel.
-            If BriroZo.Forms.Display(dlg, Parent) = DialogResult.Cancel Then Return Nothing
-            Return dlg.SelectedContact
+            Using dlg As New ContactSelectorDialog
+                ' Callers get Nothing on Cancel.
+                If BriroZo.Forms.Display(dlg, Parent) = DialogResult.Cancel Then Return Nothing
+                Return dlg.SelectedContact
+            End Using
         End Function
 
         Private Sub New()
@@ -36,13 +37,11 @@ Namespace Forms
         End Sub
 
         ''' <summary>
-        ''' Curly apostrophes and backticks become straight quotes before the doubling, so every
-        ''' quote form stays inside the filter's quoted literal.
+        ''' Straight quotes are doubled, so the value stays inside the filter's quoted literal;
+        ''' curly apostrophes and backticks are kept as stored.
         ''' </summary>
         Private Function CleanSQL(ByVal Source As String) As String
             Dim tsFiltered = Source
-            tsFiltered = Replace(tsFiltered, "’", "'")
-            tsFiltered = Replace(tsFiltered, Chr(96), "'")
             tsFiltered = Replace(tsFiltered, "'", "''")
             Return tsFiltered
         End Function
@@ -54,7 +53,7 @@ Namespace Forms
                 flexMain.DataSource = MainContactManager.Contacts.DataTable
             Else
                 ' Wildcard and bracket characters are wrapped in brackets so they match literally;
-                ' O’Brien [UK] becomes O''Brien [[]UK[]].
+                ' O'Brien [UK] becomes O''Brien [[]UK[]].
                 Dim sbEscaped As New System.Text.StringBuilder
                 For Each ch As Char In CleanSQL(FiltVal)
                     If ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then sbEscaped.Append("[").Append(ch).Append("]") Else sbEscaped.Append(ch)
