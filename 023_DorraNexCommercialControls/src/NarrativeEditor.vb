@@ -173,6 +173,7 @@ Public Class NarrativeEditor
             Units = _Narrative.Units
         End If
         DirtyManager.Enabled = True
+        DirtyManager.IsDirty = False
     End Sub
 
     Private Sub SetEditMode(ByVal Value As EditModeEnum)
