@@ -24,10 +24,11 @@ Public Class InspectionsBackupRestoreDialog
     End Sub
     ''' <summary>
     ''' Shared, so it keeps its value after the dialog closes. Display returns whatever it holds
-    ''' then, including a value left from an earlier dialog.
+    ''' then; it is cleared before each dialog opens.
     ''' </summary>
     Public Shared _InspectionsForBackup As InspectionAccess.InspectionsRow()
     Public Shared Function Display() As InspectionAccess.InspectionsRow()
+      _InspectionsForBackup = Nothing
       Dim _frmBackupRestore As New InspectionsBackupRestoreDialog
       UI.Forms.Display(_frmBackupRestore)
       Return _InspectionsForBackup
