@@ -49,8 +49,12 @@ Partial Public Class LocalHistoryButtons
 #Region " Event Delegates "
 
     Private Sub m_btnToggleLock_Click(ByVal sender As System.Object, ByVal Args As System.EventArgs) Handles m_btnToggleLock.Click
-        ' Locks first, so listeners handling ToggleSheetLock already see Reload disabled.
-        LockControls()
+        ' Toggles first, so listeners handling ToggleSheetLock already see the new Reload state.
+        If m_btnReload.Enabled Then
+            LockControls()
+        Else
+            UnlockControls()
+        End If
 
         ' let any listeners know they can disable their controls
         RaiseEvent ToggleSheetLock(Me, Args)
