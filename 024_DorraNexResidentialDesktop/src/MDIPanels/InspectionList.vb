@@ -311,6 +311,7 @@ Public Class InspectionList
 
             'get ID's to delete
             histID = histTable.FindByInspectionID(inspRow.ID)
+            invID = Nothing
             If Not inspRow.IsInvoice_IDNull Then invID = inspRow.Invoice_ID
 
             'delete inspection and invoice
@@ -673,8 +674,8 @@ ReplaceNonDicomImage:
         If imgName Is Nothing Then Exit Sub
         Dim img As Image
         Try
-            ' Image.FromFile keeps the file open for as long as the image exists.
-            img = Image.FromFile(imgName)
+            ' The file is read into memory, so it is not held open while the image exists.
+            img = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(imgName)))
         Catch
             MsgBox("The selected file doesn't appear to be a valid image file." & vbNewLine & "Please try again.", MsgBoxStyle.Exclamation, "Invalid Image File")
             GoTo ReplaceNonDicomImage
