@@ -417,7 +417,7 @@ Partial Public Class LibraryEditor
             If NewLibraryNames.Count = 0 Then
                 With New Residential.Transport.TransportDesktop
                     .LoadLibraryFromFile(ImportFilename(0))
-                    If .GetLibraryNames.Length = 1 AndAlso Not CurrentLibrary.Name.Equals(.GetLibraryNames(0)) Then
+                    If .GetLibraryNames.Length = 1 AndAlso (CurrentLibrary Is Nothing OrElse Not CurrentLibrary.Name.Equals(.GetLibraryNames(0))) Then
                         Dim Response As MsgBoxResult = MsgBox("Restore Successful!" & vbCrLf & vbCrLf & " Would you like to switch to the '" & .GetLibraryNames(0) & "' library now?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Switch Libraries")
                         If Response = MsgBoxResult.Yes Then
                             Dim idx As Integer = MainLibrariesCollection.Find("Name", .GetLibraryNames(0))
@@ -668,6 +668,7 @@ Partial Public Class LibraryEditor
         If FilenameList Is Nothing Then Exit Sub
 
         Dim CompleteFilename As String = String.Empty
+        Dim SourceImage As System.Drawing.Image = Nothing
         Dim FullImage As System.Drawing.Image = Nothing
         Dim FullImageBytes() As Byte = Nothing
         Dim ThumbImage As System.Drawing.Image = Nothing
@@ -688,7 +689,8 @@ Partial Public Class LibraryEditor
                 File = Nothing
 
                 'Create a full size image
-                FullImage = BriroZo.Utils.GDI.ResizeImage(System.Drawing.Image.FromFile(CompleteFilename), FullSize, BriroZo.Enums.ResizeModeEnum.CropToFill, BriroZo.Enums.ImageResizeQuality.Better)
+                SourceImage = System.Drawing.Image.FromFile(CompleteFilename)
+                FullImage = BriroZo.Utils.GDI.ResizeImage(SourceImage, FullSize, BriroZo.Enums.ResizeModeEnum.CropToFill, BriroZo.Enums.ImageResizeQuality.Better)
                 FullImageBytes = BriroZo.Utils.GDI.CreateByteArrayFromImage(FullImage, Imaging.ImageFormat.Jpeg)
 
                 'Create a thumbnail.
@@ -701,6 +703,13 @@ Partial Public Class LibraryEditor
             Catch ex As Exception
                 'Add file to Error List
                 FileList.Add(CompleteFilename)
+            Finally
+                If ThumbImage IsNot Nothing Then ThumbImage.Dispose()
+                If FullImage IsNot Nothing Then FullImage.Dispose()
+                If SourceImage IsNot Nothing Then SourceImage.Dispose()
+                ThumbImage = Nothing
+                FullImage = Nothing
+                SourceImage = Nothing
             End Try
         Next
 
