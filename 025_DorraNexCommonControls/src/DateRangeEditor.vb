@@ -40,6 +40,8 @@ Public Class DateRangeEditor
         dtpTimeStarted.Value = dtNow
         dtpTimeCompleted.Value = dtNow
 
+        UpdateLabels()
+
     End Sub
 
     Public Sub InitFrom(ByVal DateRange As DateRange)
