@@ -148,7 +148,7 @@ Public Class PhoneNumberEditor
 
 			With .ParentItem
 				.CacheUpdates = OldCacheUpdates
-				.Save(False)
+				.Save(Force)
 			End With
 		End With
 
