@@ -134,7 +134,8 @@ Public Class ProbableCostsList
 #End Region
 #Region "Non-Public Methods"
     ''' <summary>
-    ''' The total is recomputed from every table row after each data refresh. GrandTotal is only
+    ''' The total is recomputed from every table row still in use after each data refresh (a deleted
+    ''' row, or a new one deleted and detached, is skipped). GrandTotal is only
     ''' current as of the last refresh.
     ''' </summary>
     Private Sub CheckGrandTotal()
@@ -145,7 +146,9 @@ Public Class ProbableCostsList
         _GrandTotal = 0
         Dim p As DataSets.ProbableCostsDataSet.ProbableCostsRow
         For Each p In ProbableCosts.Rows
-            _GrandTotal += p.TotalCost
+            If p.RowState <> DataRowState.Deleted AndAlso p.RowState <> DataRowState.Detached Then
+                _GrandTotal += p.TotalCost
+            End If
         Next
         ' The event fires only when the sum differs from the last reported value. A refresh
         ' that leaves the total unchanged stays silent.
