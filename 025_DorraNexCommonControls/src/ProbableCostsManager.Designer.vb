@@ -77,7 +77,7 @@ Partial Class ProbableCostsManager
         'btnClear
         '
         Me.btnClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnClear.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClear.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnClear.Location = New System.Drawing.Point(478, 120)
         Me.btnClear.Name = "btnClear"
         Me.btnClear.TabIndex = 3
