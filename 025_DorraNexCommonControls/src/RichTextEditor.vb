@@ -99,6 +99,8 @@ Imports BriroZo.Objects
                     Dim BeforeSaveCancelEventArgs As New System.ComponentModel.CancelEventArgs
                     Me.OnBeforeSave(BeforeSaveCancelEventArgs)
                     If Not BeforeSaveCancelEventArgs.Cancel Then
+                        Me._OriginalContents = Me.ertbMain.Rtf
+                        Me.ertbMain.DirtyManager.IsDirty = False
                         Me.OnAfterSave(System.EventArgs.Empty)
                     End If
                 Case MsgBoxResult.No
@@ -200,6 +202,8 @@ Imports BriroZo.Objects
 
             iResponse = MsgBox(sMessage, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Save Changes?")
             If iResponse = MsgBoxResult.No Then Exit Sub
+            Me.Save()
+            If DirtyManager.IsDirty Then Exit Sub
         End If
 
         Me.OnRequestAction(New RichTextEditor.ActionEventArgs(Mode))
