@@ -19,6 +19,9 @@ Public Class RichTextItemsManager
     'This call is required by the Windows Form Designer.
     InitializeComponent()
 
+    ' Start with no item loaded so the edit fields stay disabled until an item is selected.
+    LoadFrom(Nothing)
+
   End Sub
 
 #End Region
@@ -115,6 +118,7 @@ Public Class RichTextItemsManager
       End With
     End If
     DirtyManager.Enabled = True
+    DirtyManager.IsDirty = False
   End Sub
 
   Private Sub SaveTo(ByVal RTI As RichTextItem)
@@ -128,6 +132,7 @@ Public Class RichTextItemsManager
       .Save(False)
     End With
     DirtyManager.Enabled = True
+    DirtyManager.IsDirty = False
   End Sub
 
 #End Region
