@@ -461,12 +461,12 @@ Imports DorraNex.Common.Enums
                 Case SmartGrid.DataStateEnum.NotInitialized
                     .BackColor = SystemColors.Control
                     .Text = _NotInitializedMessage
-                    .Visible = Me.Text.Length > 0
+                    .Visible = .Text.Length > 0
 
                 Case SmartGrid.DataStateEnum.NoData
                     .BackColor = SystemColors.Window
                     .Text = _EmptyDataMessage
-                    .Visible = Me.Text.Length > 0
+                    .Visible = .Text.Length > 0
 
                 Case SmartGrid.DataStateEnum.HasData
                     .Visible = False
