@@ -2,10 +2,11 @@ Public Class SmartListDialog
     Private _SourceSmartList As SmartList
 
     Public Shared Function Display(ByVal SourceSmartList As SmartList) As DialogResult
-        Dim dlg As New SmartListDialog(SourceSmartList)
+        Using dlg As New SmartListDialog(SourceSmartList)
 
-        ' The dialog is shown modal to the form that holds the source list.
-        Return dlg.ShowDialog(SourceSmartList.ParentForm)
+            ' The dialog is shown modal to the form that holds the source list.
+            Return dlg.ShowDialog(SourceSmartList.ParentForm)
+        End Using
     End Function
 
     Private Sub New(ByVal SourceSmartList As SmartList)
