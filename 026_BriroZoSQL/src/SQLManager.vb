@@ -104,7 +104,7 @@ Public Class SQLManager
     Public Sub AttachDatabase(ByVal DatabaseName As String, ByVal DataFilePath As String)
         EnsureConnected()
         ' Overload used when no log file is given, will assume it is located in the same directory as mdf and ends with _log.ldf
-        Call AttachDatabase(DatabaseName, DataFilePath, DataFilePath.Replace(".mdf", "_log.ldf"))
+        Call AttachDatabase(DatabaseName, DataFilePath, Replace(DataFilePath, ".mdf", "_log.ldf", 1, -1, CompareMethod.Text))
     End Sub
 
     Public Sub AttachDatabase(ByVal DatabaseName As String, ByVal DataFilePath As String, ByVal LogFilePath As String)
@@ -292,8 +292,11 @@ Public Class SQLManager
         ' An unknown service name is ignored.
         If FoundService Is Nothing Then Exit Sub
         ' Services in other states, such as running or pending, are left as they are.
-        If FoundService.ServiceState = Wmi.ServiceState.Paused Or FoundService.ServiceState = Wmi.ServiceState.Stopped Then _
-                FoundService.Start()
+        If FoundService.ServiceState = Wmi.ServiceState.Paused Then
+            FoundService.Resume()
+        ElseIf FoundService.ServiceState = Wmi.ServiceState.Stopped Then
+            FoundService.Start()
+        End If
     End Sub
 
     Public Shared Sub StopServiceInstance(ByVal Name As String)
