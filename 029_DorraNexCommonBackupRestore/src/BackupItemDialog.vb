@@ -273,7 +273,7 @@ Public Class BackupItemDialog
 	End Sub
 
 	Private Sub ItemsCheckedList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsCheckedList.SelectedIndexChanged
-		Me.btnBackup.Enabled = (ItemsCheckedList.CheckedIndices.Count > 0)
+		Me.btnBackup.Enabled = (ItemsCheckedList.CheckedIndices.Count > 0) AndAlso Me.m_backup Is Nothing
 	End Sub
 
 	Private Sub ItemsCheckedList_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles ItemsCheckedList.ItemCheck
@@ -291,7 +291,7 @@ Public Class BackupItemDialog
 			canBackup = itemBeingAdded
 		End If
 
-		Me.btnBackup.Enabled = (canBackup)
+		Me.btnBackup.Enabled = (canBackup) AndAlso Me.m_backup Is Nothing
 	End Sub
 
 	Private Function createOutputFile() As Boolean
