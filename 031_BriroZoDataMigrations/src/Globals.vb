@@ -20,7 +20,7 @@ Public Module Globals
             Try
                 TheConnection.Open()
                 Dim Result As Object = Command.ExecuteScalar()
-                If Result IsNot DBNull.Value Then
+                If Result IsNot Nothing AndAlso Result IsNot DBNull.Value Then
                     ReturnValue = New Version(Result.ToString())
                 End If
             Finally
@@ -36,8 +36,8 @@ Public Module Globals
     End Function
 
     Public Function NeedsUpdate(ByVal S As Version, ByVal T As Version) As Boolean
-        Dim SourceVersion As New Version(S.Major, S.Minor, S.Build)
-        Dim TargetVersion As New Version(T.Major, T.Minor, T.Build)
+        Dim SourceVersion As New Version(S.Major, S.Minor, Math.Max(0, S.Build))
+        Dim TargetVersion As New Version(T.Major, T.Minor, Math.Max(0, T.Build))
         Return SourceVersion < TargetVersion
     End Function
 
