@@ -91,6 +91,13 @@ Public Class CompanyInfoDialog
             Return False
         End If
 
+        Dim printHeight As Single
+        If Not Single.TryParse(tbCompanyLogoPrintHeight.Text, printHeight) Then
+            MsgBox("Please enter a number for the logo print height.", _
+                    MsgBoxStyle.Exclamation, "Invalid logo print height")
+            Return False
+        End If
+
         Return True
     End Function
 
