@@ -12,12 +12,13 @@ Partial Class CreateLibraryDialog
     ''' Returns Nothing on Cancel, and also when the user declines to retry after a name clash.
     ''' </summary>
     Public Shared Function Display(Optional ByVal Position As Integer = 0) As Objects.Library
-        Dim ctrl As New CreateLibraryDialog(Position)
-        If ctrl.ShowDialog() = DialogResult.OK Then
-            Return ctrl.NewLibrary
-        Else
-            Return Nothing
-        End If
+        Using ctrl As New CreateLibraryDialog(Position)
+            If ctrl.ShowDialog() = DialogResult.OK Then
+                Return ctrl.NewLibrary
+            Else
+                Return Nothing
+            End If
+        End Using
     End Function
 
     Private Sub New(Optional ByVal Position As Integer = 0)
