@@ -453,7 +453,7 @@ Public Class InspectionMoveCopyDialog
         'Confirm that there is actually a list item selected in the target list
         If Me.TargetParentList.SelectedItem Is Nothing Then
             Dim msg As String
-            msg = String.Format("You have not yet selected a {0} as a destination." & vbNewLine & vbNewLine & "Please try again.", Me.SourceChildItems.Parent.IVTypeName(IVTypeNameFormatEnum.Singular))
+            msg = String.Format("You have not yet selected a {0} as a destination." & vbNewLine & vbNewLine & "Please try again.", Me.SourceItem.Parent.IVTypeName(IVTypeNameFormatEnum.Singular))
             MsgBox(msg, MsgBoxStyle.Exclamation, "Destination Not Selected")
             Return False
         End If
