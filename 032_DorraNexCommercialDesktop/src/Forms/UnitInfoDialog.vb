@@ -124,6 +124,7 @@ Partial Public Class UnitInfoDialog
                 End With
             End If
 
+            Me.DialogResult = DialogResult.OK
             Me.Close()
         Catch Ex As Exception
             MsgBox("There was an error saving the Unit/Area" + ControlChars.NewLine + ControlChars.NewLine + Ex.Message, MsgBoxStyle.OKOnly Or MsgBoxStyle.Exclamation, "Cannot Save Changes")
