@@ -84,12 +84,14 @@ Public Shared Function CopyInspection(ByVal [Inspection] As Inspection, Optional
 
     ' Show the progress dialog; the copy starts when it is launched
     _DlgStat = New ProgressDialog
+    Dim Dlg As ProgressDialog = _DlgStat
     With _DlgStat
         .Text = "Copy Inspection Progress"
     End With
     ' ShowDialog blocks until the complete handler closes the dialog. The copy itself is started
     ' from DialogLaunch, which fires when the dialog is first activated.
-    _DlgStat.ShowDialog(Parent)
+    Dlg.ShowDialog(Parent)
+    Dlg.Dispose()
     ' Force the form to be repainted
     System.Windows.Forms.Application.DoEvents() ' required
     Return _NewInspection
@@ -152,10 +154,12 @@ Public Shared Function AmendInspection(ByVal [Inspection] As Inspection, Optiona
     Loop
     ' Show the progress dialog; the amendment starts when it is launched
     _DlgStat = New ProgressDialog
+    Dim Dlg As ProgressDialog = _DlgStat
     With _DlgStat
         .Text = "Amend Inspection Progress"
     End With
-    _DlgStat.ShowDialog(Parent)
+    Dlg.ShowDialog(Parent)
+    Dlg.Dispose()
     ' Force the form to be repainted
     System.Windows.Forms.Application.DoEvents() ' required
     Return _NewInspection
