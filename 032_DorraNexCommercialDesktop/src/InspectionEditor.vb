@@ -161,7 +161,7 @@ Public Class InspectionEditor
     End Sub
 
     Private Sub slBuildings_AddRequested(ByVal ItemsCollection As DorraNex.Common.Objects.IVBaseItemsCollection, ByVal Position As Integer) Handles slBuildings.AddRequested
-        Dim newBuilding As Building = Functions.AddBuilding(Inspection.Buildings, 0)
+        Dim newBuilding As Building = Functions.AddBuilding(Inspection.Buildings, Position)
         If newBuilding Is Nothing Then Return
 
         ' Cancelling returns before a first unit is created or anything is selected.
