@@ -134,7 +134,7 @@ Module Main
         Dim CustomDictFile As FileInfo = Common.Globals.AppInfo.Dirs.SettingsDir("DorraNex.Commercial.userdict", False)
         If Not CustomDictFile.Exists Then
             ' The custom dictionary is created empty on first run.
-            CustomDictFile.Create()
+            CustomDictFile.Create().Close()
         End If
 
         BriroZo.Correction.SpellChecker.CustomDictionaryFiles = New String() {CustomDictFile.FullName}
@@ -156,13 +156,15 @@ Module Main
 
     Public Function InitLibraries() As Boolean
         If Not Globals.MainLibrariesCollection.DataFile.Exists Then
-            ' With no library data file, the master library backup is restored without asking. Any
-            ' exception from the restore is discarded and start-up continues.
+            ' With no library data file, the master library backup is restored without asking. If the
+            ' restore fails, the user is told and start-up continues without any library installed.
             Dim BarFile As FileInfo = Common.Globals.AppInfo.Dirs.BackupsDir("Master.LibraryBackup", False)
             If BarFile.Exists Then
                 Try
                     AppInit.Initialize(BarFile)
                 Catch Ex As Exception
+                    MessageBox.Show("DorraNex Commercial could not restore the master library backup." & ControlChars.CrLf & ControlChars.CrLf & _
+                                    Ex.Message, "Restore Master Library", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 Select Case MessageBox.Show("DorraNex Commercial could not find any installed libraries." & ControlChars.CrLf & _
