@@ -11,7 +11,7 @@ Public Class ParserBase
     Protected Const DefaultTableName As String = "Items"
 
     Public Overridable Function LoadRows(ByVal DataFileName As String)
-        Return LoadRows(New FileInfo(DataFileName), DefaultTableName)
+        Return LoadRows(New FileInfo(DataFileName))
     End Function
 
     Public Overridable Function LoadRows(ByVal DataFileName As String, ByVal TableName As String)
