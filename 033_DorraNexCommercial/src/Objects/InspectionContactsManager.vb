@@ -159,17 +159,17 @@ Namespace Objects
                     '// create the new contact.
                     NewContact = TempContactsCollection.Add(CStr(TableRow.Item("Name")), CType(TableRow.Item("Type"), Integer))
                     With NewContact
-                        .Title = CStr(TableRow.Item("Title"))
-                        .Address.Street = CStr(TableRow.Item("Address"))
-                        .Address.City = CStr(TableRow.Item("City"))
-                        .Address.State = CStr(TableRow.Item("State"))
-                        .Address.Zip = CStr(TableRow.Item("ZipCode"))
-                        .PhoneNumbers.Home = CStr(TableRow.Item("Home"))
-                        .PhoneNumbers.Office = CStr(TableRow.Item("Office"))
-                        .PhoneNumbers.Mobile = CStr(TableRow.Item("Mobile"))
-                        .PhoneNumbers.Fax = CStr(TableRow.Item("Fax"))
-                        .Company = CStr( _
-                            TableRow.Item("CompanyName")).Trim
+                        .Title = TableRow.Item("Title").ToString()
+                        .Address.Street = TableRow.Item("Address").ToString()
+                        .Address.City = TableRow.Item("City").ToString()
+                        .Address.State = TableRow.Item("State").ToString()
+                        .Address.Zip = TableRow.Item("ZipCode").ToString()
+                        .PhoneNumbers.Home = TableRow.Item("Home").ToString()
+                        .PhoneNumbers.Office = TableRow.Item("Office").ToString()
+                        .PhoneNumbers.Mobile = TableRow.Item("Mobile").ToString()
+                        .PhoneNumbers.Fax = TableRow.Item("Fax").ToString()
+                        .Company = TableRow.Item( _
+                            "CompanyName").ToString().Trim
 
                         '// save.
                         NewContact.Save(True)
@@ -187,14 +187,14 @@ Namespace Objects
                             ' The new company takes the contact's own address and phone numbers.
                             Dim NewCompany As Company = Globals.MainContactManager.Companies.Add(.Company, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
                             With NewCompany
-                                .Address.Street = CStr(TableRow.Item("Address"))
-                                .Address.City = CStr(TableRow.Item("City"))
-                                .Address.State = CStr(TableRow.Item("State"))
-                                .Address.Zip = CStr(TableRow.Item("ZipCode"))
-                                .PhoneNumbers.Home = CStr(TableRow.Item("Home"))
-                                .PhoneNumbers.Office = CStr(TableRow.Item("Office"))
-                                .PhoneNumbers.Mobile = CStr(TableRow.Item("Mobile"))
-                                .PhoneNumbers.Fax = CStr(TableRow.Item("Fax"))
+                                .Address.Street = TableRow.Item("Address").ToString()
+                                .Address.City = TableRow.Item("City").ToString()
+                                .Address.State = TableRow.Item("State").ToString()
+                                .Address.Zip = TableRow.Item("ZipCode").ToString()
+                                .PhoneNumbers.Home = TableRow.Item("Home").ToString()
+                                .PhoneNumbers.Office = TableRow.Item("Office").ToString()
+                                .PhoneNumbers.Mobile = TableRow.Item("Mobile").ToString()
+                                .PhoneNumbers.Fax = TableRow.Item("Fax").ToString()
                                 .Save(True)
                             End With
                             Globals.MainContactManager.Companies.Save()
@@ -273,7 +273,7 @@ Namespace Objects
                     'this is what we want
                     Return Contacts(drs(0).Item("key").ToString())
 
-                Case 2
+                Case Else
                     'more than one IVBaseItem with the specified Type
                     Throw New Exception("Too many rows returned.")
             End Select
