@@ -64,7 +64,17 @@ Namespace Objects
             '//populate "custom prodperty bag" (PPB) dataset
             If DataFile.Exists Then
                 ' When there is no file, the in-memory data is left as it is.
-                DataSet.ReadXml(DataFile.FullName)
+                If InvoiceDetails Is Nothing Then
+                    DataSet.ReadXml(DataFile.FullName)
+                Else
+                    Dim FileData As DataSet = DataSet.Clone()
+                    FileData.ReadXml(DataFile.FullName)
+                    InvoiceItems.Clear()
+                    If FileData.Tables("Invoice").Rows.Count > 0 Then InvoiceDetails.ItemArray = FileData.Tables("Invoice").Rows(0).ItemArray
+                    For Each FileRow As DataRow In FileData.Tables("items").Rows
+                        InvoiceItems.ImportRow(FileRow)
+                    Next
+                End If
             End If
 
         End Sub
