@@ -18,9 +18,8 @@ Public Class PrintFormatsDialog
   End Sub
 
   Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-    ' Setting DialogResult closes the modal dialog, returning Cancel exactly as the Cancel button
-    ' does.
-    Me.DialogResult = DialogResult.Cancel
+    ' Setting DialogResult closes the modal dialog, returning OK to the caller.
+    Me.DialogResult = DialogResult.OK
   End Sub
 
 End Class
