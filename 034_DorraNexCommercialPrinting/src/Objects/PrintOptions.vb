@@ -105,6 +105,7 @@ Namespace Objects
     Public Sub Reset()
       ' Delete the Data file
       With DataFile
+        .Refresh()
         If .Exists Then
           .Delete()
         End If
