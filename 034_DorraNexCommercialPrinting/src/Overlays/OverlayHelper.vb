@@ -52,6 +52,8 @@ Public Class OverlayHelper
          PageNo += 1
       Next
 
+      PageCapFont.Dispose()
+
       ' The returned value is one past the last number stamped, so numbering can continue into
       ' another document. Starting at 1 over 25 pages returns 26.
       Return PageNo
