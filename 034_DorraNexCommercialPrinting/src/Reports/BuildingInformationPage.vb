@@ -527,8 +527,10 @@ Public Class BuildingInformationPage
         Me.InitializeComponent()
 
         Me.PrintOptions = PrintOptions
-        Me.HeaderOverlay = CType(IIf(HeaderOverlay Is Nothing, New Overlays.CommonHeader(Inspection), HeaderOverlay), OverlayReport)
-        Me.FooterOverlay = CType(IIf(FooterOverlay Is Nothing, New Overlays.CommonFooter(), FooterOverlay), OverlayReport)
+        If HeaderOverlay Is Nothing Then HeaderOverlay = New Overlays.CommonHeader(Inspection)
+        Me.HeaderOverlay = HeaderOverlay
+        If FooterOverlay Is Nothing Then FooterOverlay = New Overlays.CommonFooter()
+        Me.FooterOverlay = FooterOverlay
 
         Me.Inspection = Inspection
         Me.BuildingRow = BuildingRow
@@ -557,11 +559,15 @@ Public Class BuildingInformationPage
         With BuildingRow
             Me.tbReportTitle.Text = String.Format("{0}: General Information", .name)
 
-            Dim fiInspectionPicture As New IO.FileInfo(.PictureFileName)
+            Dim fiInspectionPicture As IO.FileInfo = Nothing
+            If .PictureFileName.Trim().Length > 0 Then fiInspectionPicture = New IO.FileInfo(.PictureFileName)
             ' A missing picture file hides the whole photo section, label included, instead of
             ' failing.
-            If fiInspectionPicture.Exists Then
-                Dim imgInspectionPicture As System.Drawing.Image = System.Drawing.Image.FromFile(.PictureFileName)
+            If fiInspectionPicture IsNot Nothing AndAlso fiInspectionPicture.Exists Then
+                Dim imgInspectionPicture As System.Drawing.Image
+                Using imgFile As System.Drawing.Image = System.Drawing.Image.FromFile(.PictureFileName)
+                    imgInspectionPicture = New System.Drawing.Bitmap(imgFile)
+                End Using
                 With picBuildingPicture
                     .Image = imgInspectionPicture
                     ' Scales the height to keep the photo's aspect ratio at the fixed width. A 4.0
