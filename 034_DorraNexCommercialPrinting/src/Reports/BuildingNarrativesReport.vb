@@ -32,7 +32,7 @@ Public Class BuildingNarrativesReport
         Me.PrintOptions = PrintOptions
         Me.BuildingName = BuildingName
         Me.DataTable = DataTable
-        Me.TOCDepth = TOCDepth
+        Me.TOCDepth = PrintOptions.TOCOptions.NarrativesTOCDepth
 
         ' If looking up the print section row throws, addendum pictures are treated as not
         ' selected.
