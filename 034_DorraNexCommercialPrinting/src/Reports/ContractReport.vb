@@ -24,6 +24,7 @@ Public Class ContractReport
         InitializeComponent()
         Me.FirstPageHeaderOverlay = CType(IIf(CompanyInfoHeader Is Nothing, New Printing.Overlays.CompanyInfoHeader, CompanyInfoHeader), BriroZo.ActiveReports.Reports.OverlayReport)
 
+        Me.CompanyInfoHeader = CompanyInfoHeader
         Me.Contract = Contract
         Me.StandAlone = StandAlone
         ' Turned off because OnReportEnd adds its own bookmark, standalone or nested.
