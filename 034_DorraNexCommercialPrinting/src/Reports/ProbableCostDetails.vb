@@ -194,7 +194,7 @@ Inherits EnhancedReport
         Me.EstimateTypeFooter_TotalCost.OutputFormat = "#,##0.00"
         Me.EstimateTypeFooter_TotalCost.Size = CType(resources.GetObject("EstimateTypeFooter_TotalCost.Size"), System.Drawing.SizeF)
         Me.EstimateTypeFooter_TotalCost.SummaryGroup = "EstimateTypeHeader"
-        Me.EstimateTypeFooter_TotalCost.SummaryRunning = DataDynamics.ActiveReports.SummaryRunning.All
+        Me.EstimateTypeFooter_TotalCost.SummaryRunning = DataDynamics.ActiveReports.SummaryRunning.None
         Me.EstimateTypeFooter_TotalCost.SummaryType = DataDynamics.ActiveReports.SummaryType.SubTotal
         Me.EstimateTypeFooter_TotalCost.Text = "[Sum(TotalCost)]"
         Me.EstimateTypeFooter_TotalCost.Visible = False
