@@ -10,7 +10,7 @@ Public Class AddressEditor
 	Private _ReadOnly As Boolean = False
 
 
-	Private OrigDividerPos As Integer
+	Private OrigDividerPos As Single
 	Private OrigStreetLabel As String
 	Private OrigCityLabel As String
 	Private OrigStateLabel As String
