@@ -59,15 +59,19 @@ Public Class CheckedGrid
 
       ' The check buttons are enabled only when a source is bound and has at least one row;
       ' setting Nothing disables them.
-      Dim BindingsControlsEnabled As Boolean = _
-          dgvMain.DataSource IsNot Nothing AndAlso _
-          dgvMain.Rows.Count > 0
-
-      Me.toolCheckAll.Enabled = BindingsControlsEnabled
-      Me.toolUncheckAll.Enabled = BindingsControlsEnabled
-      Me.toolToggleChecked.Enabled = BindingsControlsEnabled
+      dgvMain_RowsChanged(Me, EventArgs.Empty)
     End Set
   End Property
+
+  Private Sub dgvMain_RowsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvMain.RowsAdded, dgvMain.RowsRemoved, dgvMain.DataBindingComplete
+    Dim BindingsControlsEnabled As Boolean = _
+        dgvMain.DataSource IsNot Nothing AndAlso _
+        dgvMain.Rows.Count > 0
+
+    Me.toolCheckAll.Enabled = BindingsControlsEnabled
+    Me.toolUncheckAll.Enabled = BindingsControlsEnabled
+    Me.toolToggleChecked.Enabled = BindingsControlsEnabled
+  End Sub
 
   Public Property DisplayDataProperty() As String
     Get
