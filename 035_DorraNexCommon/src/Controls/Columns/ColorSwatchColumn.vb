@@ -44,7 +44,9 @@ Namespace Controls.Columns
 
         paintParts = paintParts Xor DataGridViewPaintParts.None
 
-        g.Clip.Exclude(rect)
+        Using clipCopy As Region = g.Clip
+          clipCopy.Exclude(rect)
+        End Using
         ' The base paint runs first so the swatch is drawn over the background and border, not
         ' under them.
         MyBase.Paint(g, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
