@@ -23,7 +23,7 @@ Namespace Controls.Columns
 
       Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As System.Windows.Forms.DataGridViewCellStyle, ByVal valueTypeConverter As System.ComponentModel.TypeConverter, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal context As System.Windows.Forms.DataGridViewDataErrorContexts) As Object
         ' This check must come before CStr, because CStr throws on DBNull.
-        If value Is DBNull.Value Then
+        If value Is Nothing OrElse value Is DBNull.Value Then
           Return String.Empty
         End If
         ' Only CRLF pairs are replaced, so "Line1" CRLF "Line2" shows as "Line1, Line2". A lone LF
