@@ -159,7 +159,7 @@ Partial Public Class CompanyInfoEditor
 
 #Region "Handle dirty state "
 
-  Private Sub TextBox_TextChanged(ByVal Sender As Object, ByVal E As System.EventArgs) Handles tbTagLine.TextChanged, tbName.TextChanged, tbCompany.TextChanged, tbCustom1Label.TextChanged, tbCustom2Label.TextChanged, tbCustom2Value.TextChanged, tbCustom1Value.TextChanged
+  Private Sub TextBox_TextChanged(ByVal Sender As Object, ByVal E As System.EventArgs) Handles tbTagLine.TextChanged, tbName.TextChanged, tbCompany.TextChanged, tbCustom1Label.TextChanged, tbCustom2Label.TextChanged, tbCustom2Value.TextChanged, tbCustom1Value.TextChanged, tbPhone1Label.TextChanged, tbPhone1Value.TextChanged, tbPhone2Label.TextChanged, tbPhone2Value.TextChanged, tbPhone3Label.TextChanged, tbPhone3Value.TextChanged
     Me.DirtyStateManager.IsDirty = True
   End Sub
 
