@@ -21,7 +21,9 @@ Public Class ContactSelector
 
         BriroZo.Utils.UI.Toolbars.MakeControlToolbar(stripOptions)
 
-        Contacts.DataSource = Contacts.TableAdapter.GetFilteredData(Nothing, Nothing, Nothing, Nothing)
+        Dim TypeFilter As String = MainFilter.ContactType
+        If String.IsNullOrEmpty(TypeFilter) Then TypeFilter = Nothing
+        Contacts.DataSource = Contacts.TableAdapter.GetFilteredData(Nothing, Nothing, Nothing, TypeFilter)
 
     End Sub
 
@@ -66,7 +68,7 @@ Public Class ContactSelector
 
     Private Sub SetContactTypes(ByVal CI As Objects.ContactInfo)
         ' Set the parent contact types
-        Dim ContactTypeFilter As String = String.Format("TypeName IN('{0}')", (String.Join("','", CI.ContactTypes)))
+        Dim ContactTypeFilter As String = String.Format("TypeName IN('{0}')", (String.Join("','", Array.ConvertAll(CI.ContactTypes, Function(T As String) T.Replace("'", "''")))))
         Dim ContactTypeAdapter As New DAL.ContactsAccessTableAdapters.ContactTypesTableAdapter()
         Dim ContactTypesToUse As DAL.ContactsAccess.ContactTypesRow() = ContactTypeAdapter.GetData.Select(ContactTypeFilter)
 
@@ -204,7 +206,7 @@ Public Class ContactSelector
     > _
     Public ReadOnly Property SelectedContacts() As DAL.ContactsAccess.ContactsRow()
         Get
-            If Contacts.Count = 0 OrElse grdContacts.SelectedRows.Count = 0 Then
+            If Contacts.Count = 0 OrElse (Not _AllowMultiSelect AndAlso grdContacts.SelectedRows.Count = 0) Then
                 ' Callers get an empty array, never Nothing, when there is nothing to return.
                 Return New DAL.ContactsAccess.ContactsRow(-1) {}
             Else
