@@ -58,7 +58,7 @@ Public Class CoverPicturePreview
         If ConfirmRemove Then
             ' The second button (No) is the default, so pressing Enter keeps the picture. Only an
             ' explicit No cancels; any other result raises the event.
-            Select Case MsgBox("Are you sure you want to remove the cover picture?", vbYesNo + vbQuestion + vbCritical + vbDefaultButton2, "Remove Cover Picture")
+            Select Case MsgBox("Are you sure you want to remove the cover picture?", vbYesNo + vbQuestion + vbDefaultButton2, "Remove Cover Picture")
                 Case MsgBoxResult.No    ' No, don't 
                     Return
             End Select
