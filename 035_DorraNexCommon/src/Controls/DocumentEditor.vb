@@ -85,8 +85,6 @@ Public Class DocumentEditor
             Return False
         Else
             With TargetRow
-                .Item("Name") = Me.txtTitle.Text.Trim
-
                 If .Item("ContentType_ID") = Enums.ContentType.RawRTF Then
                     .Item("Content") = Me.ebMain.RichText
                 Else
@@ -100,6 +98,8 @@ Public Class DocumentEditor
                     End Select
                     .Item("Content") = Me.efpMain.Text
                 End If
+
+                .Item("Name") = Me.txtTitle.Text.Trim
                 ' SyncLibrary is written only when the option is shown, so other rows keep their
                 ' stored value.
                 If Me.chkChangeInLibrary.Visible Then
