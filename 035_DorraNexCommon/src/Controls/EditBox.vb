@@ -258,10 +258,11 @@ Namespace Controls
                 ' First allow the user to select a color from the common dialog
                 Dim ColorDlg As New System.Windows.Forms.ColorDialog
                 ColorDlg.FullOpen = True
-                If ColorDlg.ShowDialog(Me.ParentForm) = Windows.Forms.DialogResult.Cancel Then Exit Sub
-                ' The recursive call sees a non-empty selection, so it applies the colour without
-                ' asking again.
-                SetColor(ColorDlg.Color)
+                If ColorDlg.ShowDialog(Me.ParentForm) <> Windows.Forms.DialogResult.Cancel Then
+                    ' The recursive call sees a non-empty selection, so it applies the colour without
+                    ' asking again.
+                    SetColor(ColorDlg.Color)
+                End If
                 ColorDlg.Dispose()
                 .HideSelection = CType(HideSelect, Boolean)
             End If
