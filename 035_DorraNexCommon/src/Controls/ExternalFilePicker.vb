@@ -55,8 +55,8 @@ Public Class ExternalFilePicker
         ' given Nothing clears it.
         If (String.IsNullOrEmpty(Value)) Then Exit Sub
         Dim Scrub As String = Value
-        If Not (Uri.IsWellFormedUriString(Scrub, UriKind.RelativeOrAbsolute)) Then
-            Scrub = String.Format("file:///{0}", Value)
+        If Not (Uri.IsWellFormedUriString(Scrub, UriKind.Absolute)) Then
+            Scrub = String.Format("file:///{0}", Value.TrimStart("/"c))
         End If
         Me.SetSelectedFile(New Uri(Scrub))
     End Sub
