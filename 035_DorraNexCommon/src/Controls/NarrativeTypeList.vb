@@ -30,6 +30,8 @@ Public Class NarrativeTypeList
         With e
             Static Include As String = "IncludeInSummary"
             Static OverrideColor As String = "OverrideNarrativeColor"
+            ' A row header click carries no column.
+            If .DataGridViewColumn Is Nothing Then Exit Sub
             ' Option Compare Text makes these column-name matches case-insensitive.
             Select Case .DataGridViewColumn.DataPropertyName
                 Case Include, OverrideColor

@@ -89,7 +89,7 @@ Public Class SmartList
         Public Sub New(ByVal SmartList As SmartList, ByVal ColumnIndex As Integer)
             Me.SmartList = SmartList
             Me.DataRow = SmartList.CurrentDataRow()
-            Me.DataGridViewColumn = SmartList.DataGridView.Columns(ColumnIndex)
+            If ColumnIndex >= 0 Then Me.DataGridViewColumn = SmartList.DataGridView.Columns(ColumnIndex)
         End Sub
 
     End Class
@@ -355,9 +355,9 @@ Public Class SmartList
         End Get
         Set(ByVal Value As Boolean)
             Me._AllowEdit = Value
-            Me.toolNew.Visible = Me._AllowEdit
+            Me.toolNew.Visible = Me._AllowEdit And Not Me._AlwaysHideNewButton
             Me.toolEdit.Visible = Me._AllowEdit And Not Me._AlwaysHideEditButton
-            Me.toolDelete.Visible = Me._AllowEdit
+            Me.toolDelete.Visible = Me._AllowEdit And Not Me._AlwaysHideDeleteButton
             AllowEditSeparator()
         End Set
     End Property
@@ -1049,8 +1049,9 @@ Public Class SmartList
         OnItemDoubleClicked(DoubleClickArgs)
         ' Double-click has three steps, in order. Subscribers go first. If they do not handle it,
         ' a SelectedColumn value is toggled. Only when the grid has no such column does Edit run.
-        ' Short-circuiting means nothing is toggled when a subscriber handled it.
-        If Not DoubleClickArgs.Handled AndAlso Not ToggleSelected() Then
+        ' Short-circuiting means nothing is toggled when a subscriber handled it, on a header, or
+        ' with nothing bound.
+        If Not DoubleClickArgs.Handled AndAlso e.RowIndex >= 0 AndAlso (_Items IsNot Nothing OrElse _ItemsCollection IsNot Nothing) AndAlso Not ToggleSelected() Then
             HandleToolItem(toolEdit)
         End If
     End Sub
