@@ -77,16 +77,18 @@ Public Class SmartListView
         Public ReadOnly Cell As DataGridViewCell
 
         ''' <summary>
-        ''' Expects a click on a data cell. The row must be bound to an item with a Row member, such
-        ''' as a DataRowView, because that lookup is resolved at run time.
+        ''' Column and Cell stay Nothing for a row header click. A bound row's item must have a Row
+        ''' member, such as a DataRowView, because that lookup is resolved at run time.
         ''' </summary>
         Public Sub New(ByVal DataGridView As DataGridView, ByVal e As DataGridViewCellEventArgs)
             MyBase.New(e.ColumnIndex, e.RowIndex)
             Me.DataGridView = DataGridView
             Row = DataGridView.Rows(e.RowIndex)
-            Column = DataGridView.Columns(e.ColumnIndex)
-            Cell = DataGridView(e.ColumnIndex, e.RowIndex)
-            DataRow = Row.DataBoundItem.Row
+            If e.ColumnIndex >= 0 Then
+                Column = DataGridView.Columns(e.ColumnIndex)
+                Cell = DataGridView(e.ColumnIndex, e.RowIndex)
+            End If
+            If Row.DataBoundItem IsNot Nothing Then DataRow = Row.DataBoundItem.Row
         End Sub
 
     End Class
