@@ -178,9 +178,9 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField1Label() As Boolean
-        ' The file uses Option Compare Text, so this comparison ignores case. A label changed only
-        ' in letter case, such as "field1:" against "Field1:", is not serialized by the designer.
-        Return (Field1Label <> OrigField1Label)
+        ' The file uses Option Compare Text, so this comparison is made ordinal. A label changed only
+        ' in letter case, such as "field1:" against "Field1:", is serialized by the designer.
+        Return Not String.Equals(Field1Label, OrigField1Label)
     End Function
 
     Public Sub ResetField1Label()
@@ -464,7 +464,11 @@ Public Class TextFieldEditor
         End Get
         Set(ByVal value As String)
             ' This setter trims before storing.
-            tbField2.Text = value.Trim
+            If value Is Nothing Then
+                tbField2.Clear()
+            Else
+                tbField2.Text = value.Trim
+            End If
         End Set
     End Property
 
