@@ -153,7 +153,7 @@ Namespace DAL.Collections
                 If value Is Nothing Then _
                     Throw New ArgumentNullException
 
-                If value Is Current.Row Then _
+                If Current IsNot Nothing AndAlso value Is Current.Row Then _
                     Exit Property ' already on this row
 
                 ' Rows are matched by reference in view order, not by ID. A row hidden by the
@@ -323,7 +323,7 @@ Namespace DAL.Collections
             Dim x As Integer
 
             ' Copy table to list for simpler processing
-            CheckInt = 1
+            CheckInt = 0
             ' Rows are copied in view order first. Writing sort values while walking the live
             ' sorted view would reorder it mid-loop.
             For x = 0 To Count - 1
@@ -358,7 +358,7 @@ Namespace DAL.Collections
 
                 ' Increment every row after the insertion point
                 For Each X In _DataTable.Rows
-                    If X(_SortField) >= NewRowSortValue Then X(_SortField) += 1
+                    If X.RowState <> DataRowState.Deleted AndAlso X(_SortField) >= NewRowSortValue Then X(_SortField) += 1
                 Next
             End If
 
@@ -539,7 +539,7 @@ Namespace DAL.Collections
                 ' Moving down the list, we pull up every row we pass. 
 
                 For Each x As DataRow In _DataTable.Rows
-                    If (x(_SortField) > SourceSortIndex) AndAlso (x(_SortField) <= TargetSortIndex) Then
+                    If x.RowState <> DataRowState.Deleted AndAlso (x(_SortField) > SourceSortIndex) AndAlso (x(_SortField) <= TargetSortIndex) Then
                         ' Pull every row in between up one.
                         x(_SortField) -= 1
                     End If
@@ -551,7 +551,7 @@ Namespace DAL.Collections
                 For Each x As DataRow In _DataTable.Rows
                     ' Example: moving 4 onto 2. The rows holding 2 and 3 become 3 and 4, and the
                     ' moved row gets 2.
-                    If (x(_SortField) < SourceSortIndex) AndAlso (x(_SortField) >= TargetSortIndex) Then
+                    If x.RowState <> DataRowState.Deleted AndAlso (x(_SortField) < SourceSortIndex) AndAlso (x(_SortField) >= TargetSortIndex) Then
                         ' Push every row in between down one.
                         x(_SortField) += 1
                     End If
@@ -633,7 +633,9 @@ Namespace DAL.Collections
             Try
                 ' A row with no table, or an untagged table, is reported as not belonging to a
                 ' collection.
-                Return GetIVCollection(R.Table)
+                Dim C As IVCollectionBase = GetIVCollection(R.Table)
+                If C Is Nothing Then Throw New InvalidOperationException()
+                Return C
             Catch
                 Throw New InvalidOperationException("This DataRow does not belong to an IVCollectionBase object")
             End Try
