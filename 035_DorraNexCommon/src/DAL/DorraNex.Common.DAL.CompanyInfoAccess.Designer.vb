@@ -213,9 +213,12 @@ Public Class CompanyInfoAccess
         If (mDefaultRow Is Nothing) Then
             Dim ta As DorraNex.Common.DAL.CompanyInfoAccessTableAdapters.CompanyInfoTableAdapter
             ta = New DorraNex.Common.DAL.CompanyInfoAccessTableAdapters.CompanyInfoTableAdapter()
-            mDefaultRow = DirectCast(BriroZo.Utils.Data.InitFirstRow(ta.GetData()), CompanyInfoRow)
-            ta.Dispose()
-            ta = Nothing
+            Try
+                mDefaultRow = DirectCast(BriroZo.Utils.Data.InitFirstRow(ta.GetData()), CompanyInfoRow)
+            Finally
+                ta.Dispose()
+                ta = Nothing
+            End Try
         End If
         Return mDefaultRow
     End Function
@@ -759,7 +762,7 @@ Public Class CompanyInfoAccess
 
         Public Overloads Function AddCompanyInfoRow(ByVal ID As Integer) As CompanyInfoRow
             Dim rowCompanyInfoRow As CompanyInfoRow = CType(NewCompanyInfoRow(), CompanyInfoRow)
-            rowCompanyInfoRow.ID = 0
+            rowCompanyInfoRow.ID = ID
             AddCompanyInfoRow(rowCompanyInfoRow)
             Return rowCompanyInfoRow
         End Function
@@ -1274,13 +1277,17 @@ Public Class CompanyInfoAccess
         Public Sub Save()
             Dim ta As DorraNex.Common.DAL.CompanyInfoAccessTableAdapters.CompanyInfoTableAdapter
             ta = New DorraNex.Common.DAL.CompanyInfoAccessTableAdapters.CompanyInfoTableAdapter()
-            ta.Update(Me)
-            ta.Dispose()
-            ta = Nothing
+            Try
+                ta.Update(Me)
+            Finally
+                ta.Dispose()
+                ta = Nothing
+            End Try
         End Sub
 
         Public Sub Reset()
             Me.RejectChanges()
+            _Logo = Nothing
         End Sub
 
         Friend _Logo As Image
