@@ -68,14 +68,14 @@ Namespace DAL
                         _Photo = Nothing
                         SetPhotoDataNull()
                     Else
-                        _Photo = value
                         ' Stored as JPEG, so a photo reloaded from PhotoData is the JPEG
                         ' re-encoding of this image.
                         PhotoData = BriroZo.Utils.GDI.CreateByteArrayFromImage(value, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        _Photo = value
                     End If
 
-                    ' An assigned image is not marked as decoded from PhotoData.
-                    _NeedsPhotoReset = False
+                    ' An assigned image is dropped when PhotoData later changes.
+                    _NeedsPhotoReset = (value IsNot Nothing)
 
                 End Set
             End Property
