@@ -629,7 +629,7 @@ Public Class NarrativeTypeAccess
         Public Function GetNewSort() As Integer
             Dim MaxSort As Integer = 0
             For Each ThisRow As NarrativeTypesRow In Me.Rows
-                MaxSort = Math.Max(MaxSort, ThisRow.Sort)
+                If ThisRow.RowState <> DataRowState.Deleted Then MaxSort = Math.Max(MaxSort, ThisRow.Sort)
             Next
             Return (MaxSort + 1)
         End Function
