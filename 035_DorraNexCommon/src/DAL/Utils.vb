@@ -23,6 +23,7 @@ Public Class Utils
   Public Shared Sub MoveRow(ByVal Table As DataTable, ByVal FromPos As Integer, ByVal ToPos As Integer)
     Dim Dir As Integer = Math.Sign(FromPos - ToPos)
     For Each row As DataRow In Table.Rows
+      If row.RowState = DataRowState.Deleted Then Continue For
       Dim Val As Object = row.Item(SortColName)
       Select Case True
         ' Checked first so the moved row is not also shifted by the range case.
