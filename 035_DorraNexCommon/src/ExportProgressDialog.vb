@@ -74,6 +74,10 @@ Public Class ExportProgressDialog
     ''' Runs on the UI thread once BeginExport returns, so closing here ends the modal display.
     ''' </summary>
     Protected Overridable Sub OnRunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        If e.Error IsNot Nothing Then
+            System.Windows.Forms.MessageBox.Show(Me, e.Error.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+        End If
         Me.Close()
     End Sub
 
