@@ -45,7 +45,7 @@ Namespace Forms.BaseForms
 
         ''' <summary>
         ''' In Continue mode the OK button reads "Continue", Close is hidden, and every close of the
-        ''' form runs Save. AllButtons shows OK and Cancel, as OkCancel does.
+        ''' form runs Save unless a save has already succeeded. AllButtons shows OK and Cancel, as OkCancel does.
         ''' </summary>
         Public Enum DialogButtonMode
             OkCancel
@@ -163,7 +163,7 @@ Namespace Forms.BaseForms
 
             ' Save does not set e.Cancel. A failed save shows its message, and the close still
             ' goes ahead.
-            If Me.ButtonMode = DialogButtonMode.Continue Then
+            If Me.ButtonMode = DialogButtonMode.Continue AndAlso Me.DialogResult <> DialogResult.OK Then
                 Call Me.Save()
             End If
         End Sub
