@@ -10,23 +10,25 @@ Partial Public Class ConfirmDeleteStrongDialog : Inherits Form
         ' With no current row there is nothing to delete, so this throws before any dialog is
         ' built.
         If Items.CurrentRow Is Nothing Then Throw New NullReferenceException
-        Dim DeleteDialog = New ConfirmDeleteStrongDialog(Items.CurrentRow, NameCol)
+        Using DeleteDialog = New ConfirmDeleteStrongDialog(Items.CurrentRow, NameCol)
         If ParentForm Is Nothing Then
             Return DeleteDialog.ShowDialog
         Else
             Return DeleteDialog.ShowDialog(ParentForm)
         End If
+        End Using
     End Function
 
     Public Shared Function Prompt(ByVal CurrentRow As DataRow, Optional ByVal NameCol As String = "Name", Optional _
                                   ByVal ParentForm As Form = Nothing) As DialogResult
         If CurrentRow Is Nothing Then Throw New NullReferenceException
-        Dim DeleteDialog = New ConfirmDeleteStrongDialog(CurrentRow, NameCol)
+        Using DeleteDialog = New ConfirmDeleteStrongDialog(CurrentRow, NameCol)
         If ParentForm Is Nothing Then
             Return DeleteDialog.ShowDialog
         Else
             Return DeleteDialog.ShowDialog(ParentForm)
         End If
+        End Using
 
     End Function
 
