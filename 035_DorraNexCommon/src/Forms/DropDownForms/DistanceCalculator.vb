@@ -28,6 +28,7 @@ Public Class DistanceCalculator
             CalculateDistances()
         Else
             Tb.ForeColor = Color.Red
+            CalculateDistances()
             lblTotalDistance.Text = InvalidNumberText
         End If
 
@@ -75,11 +76,11 @@ Public Class DistanceCalculator
         With lblTotalDistance
             If _TotalDistance.HasValue = True Then
                 .ForeColor = Color.MediumBlue
-                .Font = New Font(.Font, FontStyle.Bold)
+                If .Font.Style <> FontStyle.Bold Then .Font = New Font(.Font, FontStyle.Bold)
                 .Text = FormatDistance(_TotalDistance, True)
             Else
                 .ForeColor = SystemColors.GrayText
-                .Font = New Font(.Font, FontStyle.Regular)
+                If .Font.Style <> FontStyle.Regular Then .Font = New Font(.Font, FontStyle.Regular)
                 .Text = String.Empty
             End If
         End With
@@ -92,6 +93,7 @@ Public Class DistanceCalculator
 
         tbDistanceStart.Text = String.Empty
         tbDistanceEnd.Text = String.Empty
+        CalculateDistances()
         lblTotalDistance.Text = String.Empty
 
     End Sub
