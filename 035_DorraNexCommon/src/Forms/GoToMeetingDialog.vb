@@ -39,11 +39,11 @@ Public Class GoToMeetingDialog
     End Sub
 
     Private Sub Textbox_TextChanged(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles txtMeetingID.TextChanged
-        ' Join stays disabled until the trimmed text contains three groups of three digits with
+        ' Join stays disabled until the trimmed text is exactly three groups of three digits with
         ' optional dashes. MaxLength 11 fits nine digits plus two dashes.
         btnJoin.Enabled = txtMeetingID.Text IsNot Nothing AndAlso _
                           txtMeetingID.Text.Trim.Length > 0 AndAlso _
-                          System.Text.RegularExpressions.Regex.IsMatch(txtMeetingID.Text.Trim, "\d{3}-?\d{3}-?\d{3}")
+                          System.Text.RegularExpressions.Regex.IsMatch(txtMeetingID.Text.Trim, "^\d{3}-?\d{3}-?\d{3}$")
     End Sub
 
 End Class
