@@ -80,7 +80,7 @@ Public Class ItemWithNotesDialog
         DirtyStateManager.Enabled = False
         ' Appending String.Empty turns Nothing into "" before the setter trims it.
         ItemName = CStr(ActiveItem(NameField) & String.Empty)
-        ebNotes.RichText = CStr(ActiveItem(NotesField))
+        ebNotes.RichText = CStr(ActiveItem(NotesField) & String.Empty)
 
         DirtyStateManager.Enabled = True
     End Sub
