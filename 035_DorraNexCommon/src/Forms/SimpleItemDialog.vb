@@ -81,7 +81,8 @@ Public Class SimpleItemDialog
         ' The {0} in the prompt is filled with the item type's singular name.
         MainGroupBox.Text = String.Format(IIf(bAddNew, cstrAddNewNamePrompt, cstrUpdateNamePrompt), Items.IVTypeName(NameTypeEnum.Singular))
         ' The box length follows the data column's limit on the named field.
-        tbName.MaxLength = ActiveItem.Table.Columns(NameField).MaxLength
+        Dim iMaxLength As Integer = ActiveItem.Table.Columns(NameField).MaxLength
+        If iMaxLength >= 0 Then tbName.MaxLength = iMaxLength
         ' The setter trims, so leading and trailing spaces in stored names are dropped on load.
         ItemName = ActiveItem.Item(NameField)
 
