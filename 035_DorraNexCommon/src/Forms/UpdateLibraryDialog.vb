@@ -26,6 +26,7 @@ Partial Public Class UpdateLibraryDialog
         ' Yes is disabled while the box is checked, so turning off the prompt always comes with a
         ' no answer.
         UserOptions.PromptToUpdateLibrary = Not uld.chkNoPrompt.Checked
+        uld.Dispose()
     End Function
 
     Public Sub New(ByVal LibraryName As String, ByVal ItemSaved As String)
