@@ -15,7 +15,7 @@ Public Class Functions
    Private Sub New()
    End Sub
 
-   Public Property SupressSounds As Boolean
+   Public Shared Property SupressSounds As Boolean
       Get
          Return _SupressSounds
       End Get
