@@ -51,7 +51,11 @@ Public Class BrowserPanel
             toolBack.Enabled = .CanGoBack
             toolForward.Enabled = .CanGoForward
             ' A page with an empty title falls back to the panel's own caption.
-            MainBanner.Text = IIf(.Document.Title.Length = 0, "Web Browser", .Document.Title)
+            If .Document Is Nothing OrElse .Document.Title.Length = 0 Then
+                MainBanner.Text = "Web Browser"
+            Else
+                MainBanner.Text = .Document.Title
+            End If
         End With
     End Sub
 
@@ -74,6 +78,11 @@ Public Class BrowserPanel
 
                 Case e.ClickedItem Is toolStop
                     .Stop()
+                    Me.UseWaitCursor = False
+                    toolStop.Enabled = False
+                    toolGo.Enabled = True
+                    toolBack.Enabled = .CanGoBack
+                    toolForward.Enabled = .CanGoForward
 
                 Case e.ClickedItem Is toolReload
                     .Refresh()
