@@ -30,15 +30,19 @@ Public Class Mapping
     Private Sub New()
     End Sub
 
+    Private Shared Function EscapeValue(ByVal Value As String) As String
+        If Value Is Nothing Then Return String.Empty
+        Return Uri.EscapeDataString(Value).Replace("%20", "+")
+    End Function
+
     Public Shared Function BuildMapURL(ByVal Address As String, ByVal City As String, ByVal State As String, ByVal Zip As String, Optional ByVal Country As String = "US") As String
         ' Only the text before the first CR of the address is used, so "12 Oak St" & vbCrLf &
-        ' "Apt 4" yields "12+Oak+St". Only spaces are replaced; no other characters are
-        ' escaped.
-        Return String.Format(MapURL, Address.Split(vbCr)(0), City, State, Zip, Country).Replace(" ", "+")
+        ' "Apt 4" yields "12+Oak+St". Each value is escaped, with spaces sent as "+".
+        Return String.Format(MapURL, EscapeValue(Address.Split(vbCr)(0)), EscapeValue(City), EscapeValue(State), EscapeValue(Zip), EscapeValue(Country)).Replace(" ", "+")
     End Function
 
     Public Shared Function BuildDirectionsURL(ByVal FromAddress As String, ByVal FromCity As String, ByVal FromState As String, ByVal FromZip As String, ByVal ToAddress As String, ByVal ToCity As String, ByVal ToState As String, ByVal ToZip As String) As String
-        Return String.Format(DirectionsURL, FromAddress.Split(vbCr)(0), FromCity, FromState, FromZip, ToAddress.Split(vbCr)(0), ToCity, ToState, ToZip).Replace(" ", "+")
+        Return String.Format(DirectionsURL, EscapeValue(FromAddress.Split(vbCr)(0)), EscapeValue(FromCity), EscapeValue(FromState), EscapeValue(FromZip), EscapeValue(ToAddress.Split(vbCr)(0)), EscapeValue(ToCity), EscapeValue(ToState), EscapeValue(ToZip)).Replace(" ", "+")
     End Function
 
     Public Shared Function BuildDirectionsURL(ByVal ToAddress As String, ByVal ToCity As String, ByVal ToState As String, ByVal ToZip As String) As String
