@@ -243,9 +243,15 @@ Namespace Objects
 					If .Length Then .Append(strSeparator)
 					.Append(City)
 				End If
-				' The City-to-State separator is always ", ". SingleLinePartSeparator only goes
-				' between the street and the city.
-				.Append(IIf(City.Length, ", ", Nothing))
+				' The City-to-State separator is always ", ". With no city, the street and the
+				' state are separated by SingleLinePartSeparator or a line break.
+				If State.Length <> 0 OrElse Len(ZipCode) <> 0 Then
+					If City.Length Then
+						.Append(", ")
+					ElseIf .Length Then
+						.Append(strSeparator)
+					End If
+				End If
 				.Append(State)
 				' The State-to-Zip gap is ", " on one line and two spaces in multiline form.
 				.Append(IIf( _
