@@ -98,6 +98,7 @@ Public Class AffiliationsCollection
 
         'save our changes...
         [Save]()
+        Return Item(Name)
     End Function
 
     ''' <summary>
