@@ -167,7 +167,8 @@ Namespace Objects
         End Function
         Public Function GetPrintFormat(ByVal UserSetID As Integer, ByVal PrintObjectGroup As String, ByVal PrintObjectName As String, Optional ByVal ExceptionIfNotFound As Boolean = True) As PrintFormat
             Dim PrintObjectRow As DataRow = FindPrintObjectRow(PrintObjectGroup, PrintObjectName)
-            If PrintObjectRow Is Nothing Then Throw New ArgumentException("The requested PrintFormat is either missing or does not exist")
+            If PrintObjectRow Is Nothing AndAlso ExceptionIfNotFound Then Throw New ArgumentException("The requested PrintFormat is either missing or does not exist")
+            If PrintObjectRow Is Nothing Then Return Nothing
             Return GetPrintFormat(UserSetID, PrintObjectRow)
         End Function
 
@@ -182,7 +183,7 @@ Namespace Objects
             ' With no stored user format, a new unsaved format filled from the print object
             ' defaults is returned.
             If Row Is Nothing Then
-                Return New PrintFormat(PrintObjectRow, CurrentUserSetID)
+                Return New PrintFormat(PrintObjectRow, UserSetID)
             Else
                 Return New PrintFormat(PrintObjectRow, Row)
             End If
@@ -248,7 +249,7 @@ Namespace Objects
                 ' NewRow only creates the row; it is not added to UserFormats. It stays out of
                 ' Save until it is added to the table.
                 UserFormatRow = .Tables.UserFormats.NewRow
-                UserFormatRow.Item("user_set_id") = .CurrentUserSetID
+                UserFormatRow.Item("user_set_id") = UserSetID
                 UserFormatRow.Item("print_object_group") = PrintObjectRow("print_object_group")
                 UserFormatRow.Item("print_object_name") = PrintObjectRow("name")
             End With
@@ -492,7 +493,7 @@ Namespace Objects
 
         Public ReadOnly Property IsNew() As Boolean
             Get
-                Return UserFormatRow.Table Is Nothing
+                Return UserFormatRow.RowState = DataRowState.Detached
             End Get
         End Property
 
@@ -676,7 +677,7 @@ Namespace Objects
         '
         Public Shared Function GetInstance(ByVal FileName As String, ByVal LookupTypeName As String) As LookupList
             ' Lists are shared per file, so callers editing the same file see one collection.
-            Dim oLookupList As LookupList = CType(m_wrcxLookupLists.GetExistingReference(FileName.ToLower), LookupList)
+            Dim oLookupList As LookupList = CType(m_wrcxLookupLists.GetExistingReference(New FileInfo(FileName).FullName.ToLower), LookupList)
             If oLookupList Is Nothing Then oLookupList = New LookupList(FileName, LookupTypeName)
             Return oLookupList
         End Function
@@ -690,7 +691,7 @@ Namespace Objects
         '
         Private Sub New(ByVal FileName As String, ByVal LookupTypeName As String)
             DataFile = New FileInfo(FileName)
-            m_wrcxLookupLists.HoldReference(Me, DataFile.FullName)
+            m_wrcxLookupLists.HoldReference(Me, DataFile.FullName.ToLower)
 
             _LookupTypeName = LookupTypeName.Trim
             If Not DataFile.Exists Then
@@ -763,6 +764,7 @@ Namespace Objects
 
             ' Reload from the file.
             With New StreamReader(DataFile.FullName)
+              Try
                 ' The first line is taken as the type name, never as a value.
                 _LookupTypeName = .ReadLine.Trim
                 Do
@@ -774,7 +776,9 @@ Namespace Objects
                     End If
                 Loop
 
+              Finally
                 .Close()
+              End Try
             End With
         End Sub
 
