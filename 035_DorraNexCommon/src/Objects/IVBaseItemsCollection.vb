@@ -405,6 +405,12 @@ Namespace Objects
 
                 If index > -1 Then
 
+                    If Me(index).Directory.FullName = ItemToCopy.Directory.FullName Then
+
+                        Return ItemToCopy
+
+                    End If
+
                     Me(index).Delete()
 
                 End If
@@ -447,6 +453,8 @@ Namespace Objects
                 Me.Save()
 
             End Try
+
+            Return Me.Item(CopyKey)
 
         End Function
 
