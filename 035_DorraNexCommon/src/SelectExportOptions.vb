@@ -307,17 +307,17 @@ Public Class SelectExportOptions
 
     Private Sub rbCustom_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbCustom.CheckedChanged
         If rbCustom.Checked Then
-            tbCustomDelimiter.Enabled = True : _delimiter = CChar(tbCustomDelimiter.Text.Trim)
+            tbCustomDelimiter.Enabled = True : _delimiter = CChar(tbCustomDelimiter.Text)
         Else
             tbCustomDelimiter.Enabled = False : _delimiter = vbNullChar
         End If
     End Sub
 
     ''' <summary>
-    ''' MaxLength is 1, and CChar keeps only the first character of the trimmed text.
+    ''' MaxLength is 1, and CChar keeps only the first character of the text.
     ''' </summary>
     Private Sub tbCustomDelimeter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCustomDelimiter.TextChanged
-        _delimiter = CChar(tbCustomDelimiter.Text.Trim)
+        _delimiter = CChar(tbCustomDelimiter.Text)
     End Sub
 
     ''' <summary>
