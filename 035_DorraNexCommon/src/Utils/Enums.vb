@@ -25,7 +25,7 @@ Namespace Utils
                         Case NameTypeEnum.SinglePossessive
                             Return "Form's"
                         Case NameTypeEnum.PluralPossessive
-                            Return "Form"
+                            Return "Forms'"
                     End Select
                 Case Common.Enums.DocumentType.Contract
                     Select Case NameType
@@ -36,7 +36,7 @@ Namespace Utils
                         Case NameTypeEnum.SinglePossessive
                             Return "Contract's"
                         Case NameTypeEnum.PluralPossessive
-                            Return "Contract"
+                            Return "Contracts'"
                     End Select
                 Case Common.Enums.DocumentType.Letter
                     Select Case NameType
@@ -47,7 +47,7 @@ Namespace Utils
                         Case NameTypeEnum.SinglePossessive
                             Return "Letter's"
                         Case NameTypeEnum.PluralPossessive
-                            Return "Letter"
+                            Return "Letters'"
                     End Select
             End Select
 
