@@ -45,7 +45,7 @@ Public Class PrintFormatEditor
         ' neither writes nor loads editor values here.
         If e.Action = TreeViewAction.ByMouse OrElse e.Action = TreeViewAction.ByKeyboard Then
             If Me.treeGroups.SelectedNode IsNot Nothing AndAlso _
-                Me.treeGroups.SelectedNode.Level = 1 Then
+                (Me.treeGroups.SelectedNode.Level = 1 OrElse Me.treeGroups.SelectedNode.FirstNode IsNot Nothing) Then
                 ' The outgoing item's edits are copied into its row before the selection moves.
                 ' Otherwise switching items would lose them.
                 Me.pfoeMain.WriteTo(GetRowFromNode(Me.treeGroups.SelectedNode))
@@ -84,9 +84,10 @@ Public Class PrintFormatEditor
             Me.BuildTree()
             m_InitialFillDone = True
         End If
-        ' At least one group node must exist. The node selected here is not what gets loaded; the
-        ' editor reads the selection captured on entry.
-        treeGroups.SelectedNode = treeGroups.Nodes(0).FirstNode
+        ' At least one group node must exist. The node selected on entry stays selected (the first
+        ' item when there is none), and the editor loads that node.
+        If SelectedOption Is Nothing Then SelectedOption = treeGroups.Nodes(0).FirstNode
+        treeGroups.SelectedNode = SelectedOption
         pfoeMain.ReadFrom(GetRowFromNode(SelectedOption))
         Me.DirtyStateManager.Enabled = True
         Me.DirtyStateManager.IsDirty = False
@@ -123,7 +124,9 @@ Public Class PrintFormatEditor
         OptionAdapter.Update(_Options)
     End Sub
     Private Function GetRowFromNode(ByVal Node As TreeNode) As PrintFormatObjectsRow
-        If Node Is Nothing OrElse Node.Level = 0 Then Return Nothing
+        ' A group stands for its first item, as shown in the editor.
+        If Node IsNot Nothing AndAlso Node.Level = 0 Then Node = Node.FirstNode
+        If Node Is Nothing Then Return Nothing
         ' Tags hold names rather than rows. The lookup therefore resolves against the current
         ' preset's ID, even though the tree is built only once.
         Return _Options.FindByPreset_IDNameGroupName(_Preset.ID, Node.Tag, Node.Parent.Tag)
