@@ -167,8 +167,8 @@ Public Class PrintFormatObjectEditor
 
 #End Region 'IReadWriteBindingObject
     ''' <summary>
-    ''' Each event sets IsDirty from the sender alone, so the flag reflects only the most recently
-    ''' changed field.
+    ''' Each event compares only the sender's field and never clears a flag that an earlier change
+    ''' has already set.
     ''' </summary>
     Private Sub cboAlign_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAlign.SelectedIndexChanged, cboVisible.SelectedIndexChanged, numPadAfter.ValueChanged, numPadBefore.ValueChanged, txtText.TextChanged
         ' Deleted rows cannot be read, so comparing against them would throw.
@@ -178,15 +178,15 @@ Public Class PrintFormatObjectEditor
 
         Select Case True
             Case sender Is cboAlign
-                Me.DirtyStateManager.IsDirty = Me._DataSource.Alignment <> Me.cboAlign.SelectedIndex
+                Me.DirtyStateManager.IsDirty = Me.DirtyStateManager.IsDirty OrElse Me._DataSource.Alignment <> Me.cboAlign.SelectedIndex
             Case sender Is cboVisible
-                Me.DirtyStateManager.IsDirty = Not (CType(IIf(Me._DataSource.Visible, 1, 0), Integer) = Me.cboVisible.SelectedIndex)
+                Me.DirtyStateManager.IsDirty = Me.DirtyStateManager.IsDirty OrElse Not (CType(IIf(Me._DataSource.Visible, 1, 0), Integer) = Me.cboVisible.SelectedIndex)
             Case sender Is numPadAfter
-                Me.DirtyStateManager.IsDirty = Me._DataSource.PaddingAfter <> CType(Me.numPadAfter.Value, Double)
+                Me.DirtyStateManager.IsDirty = Me.DirtyStateManager.IsDirty OrElse Me._DataSource.PaddingAfter <> CType(Me.numPadAfter.Value, Double)
             Case sender Is numPadBefore
-                Me.DirtyStateManager.IsDirty = Me._DataSource.PaddingBefore <> CType(Me.numPadBefore.Value, Double)
+                Me.DirtyStateManager.IsDirty = Me.DirtyStateManager.IsDirty OrElse Me._DataSource.PaddingBefore <> CType(Me.numPadBefore.Value, Double)
             Case sender Is txtText
-                Me.DirtyStateManager.IsDirty = Me._DataSource.Text <> Me.txtText.Text
+                Me.DirtyStateManager.IsDirty = Me.DirtyStateManager.IsDirty OrElse Me._DataSource.Text <> Me.txtText.Text
         End Select
     End Sub
 
