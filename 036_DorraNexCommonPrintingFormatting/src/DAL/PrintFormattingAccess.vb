@@ -1372,6 +1372,12 @@ Namespace DAL
                 Dim r As PrintFormatObjectsRow = DirectCast(E.Row, PrintFormatObjectsRow)
                 With r
                     Select Case True
+                        Case TypeOf E.ProposedValue Is DBNull
+                            ' A null part cannot be converted here, so the matching cache is
+                            ' cleared and built again from the stored values on its next read.
+                            If E.Column Is ForeColorStringColumn Then ._ForeColor = Nothing
+                            If E.Column Is BackColorStringColumn Then ._BackColor = Nothing
+                            If E.Column Is FontNameColumn OrElse E.Column Is FontSizeColumn OrElse E.Column Is FontStyleColumn Then ._Font = Nothing
                         Case E.Column Is ForeColorStringColumn
                             ._ForeColor = ColorConverterEx.ConvertFromString(CStr(E.ProposedValue))
                         Case E.Column Is BackColorStringColumn
