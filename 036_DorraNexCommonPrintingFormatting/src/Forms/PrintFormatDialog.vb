@@ -18,6 +18,7 @@ Public Class PrintFormatDialog
     End Function
 
     Private Presets As PrintFormatPresetsCollection
+    Private LoadedRow As PrintFormatPresetsRow
 
     Private Sub New(ByVal Preset As PrintFormatPresetsRow)
         InitializeComponent()
@@ -57,6 +58,7 @@ Public Class PrintFormatDialog
             Presets.Save(Preset)
             pfeMain.WriteTo(Preset)
             pfeMain.SaveOptions()
+            LoadedRow = Preset
             Presets.CurrentRow = Preset
         End If
     End Sub
@@ -92,13 +94,16 @@ Public Class PrintFormatDialog
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.Yes
-                    UpdatePreset()
+                    pfeMain.WriteTo(LoadedRow)
+                    Presets.Save()
+                    pfeMain.SaveOptions()
                 ' No falls through, so ReadFrom below replaces the edits with the stored row.
                 Case Else
                     'Do nothing
             End Select
         End If
         pfeMain.ReadFrom(Presets.CurrentRow)
+        LoadedRow = Presets.CurrentRow
         ' Delete is disabled while the selected preset's ID is 0.
         btnDelete.Enabled = 0 <> cboPresetName.SelectedValue
     End Sub
