@@ -31,6 +31,7 @@ Public Class SumamryPrintOptionsDialog
 		CancelButton = pbsMain.CloseButton
 		BriroZo.Utils.UI.Forms.WindowStateManager.PositionForm(Me)
         ' PrintOptions must be created before LoadPrintOptions reads from it.
+        Me.Inspection = Inspection
         PrintOptions = New PrintOptions(Inspection)
 		LoadPrintOptions()
 	End Sub
