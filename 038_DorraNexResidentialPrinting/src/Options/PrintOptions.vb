@@ -110,6 +110,8 @@ Namespace Options
             End If
 
             Me.XML = Options_XML
+            p_FormatOptions = Nothing
+            If Not String.IsNullOrEmpty(FormatPresetName) Then p_FormatOptions = PrintFormatPresetsCollection.GetPrintFormatObjects(FormatPresetName)
 
             ' This runs after XML is assigned, because SelectedPrintSections and
             ' SelectedPrintItems are read from that XML.
@@ -135,10 +137,13 @@ Namespace Options
             If UpdateLibrary Then
                 Dim Command As SqlCommand = CommandParser.ParseCommand(My.Resources.SQL_UpdateLibraryPrintOptions, MainConnectionString)
                 Command.Parameters("@Inspection_ID").Value = Inspection.ID
-                Command.Connection.Open()
-                Command.ExecuteNonQuery()
-                Command.Connection.Close()
-                Command.Dispose()
+                Try
+                    Command.Connection.Open()
+                    Command.ExecuteNonQuery()
+                Finally
+                    Command.Connection.Close()
+                    Command.Dispose()
+                End Try
                 Command = Nothing
             End If
         End Sub
