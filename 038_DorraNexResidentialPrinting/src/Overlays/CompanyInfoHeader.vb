@@ -358,20 +358,19 @@ Public Class CompanyInfoHeader
             phone = .FormattedPhone(BriroZo.Enums.LineFormatStyle.SingleLine)
             ' Get company address
             addresses.Append(.CompanyAddress.ToString())
-            ' The phone is added only after a non-empty address. With no address, the phone,
-            ' e-mail and website are all dropped, the text stays empty and the section hides.
-            If addresses.Length > 0 AndAlso phone.Length > 0 Then
-                addresses.Append(vbCrLf & phone)
+            ' The phone, e-mail and website follow whatever precedes them on a new line. With
+            ' none of address, phone, e-mail or website, the text stays empty and the section hides.
+            If phone.Length > 0 Then
+                If addresses.Length > 0 Then addresses.Append(vbCrLf)
+                addresses.Append(phone)
             End If
-            If addresses.Length > 0 Then
-                If .Website.Length > 0 OrElse .Email.Length > 0 Then
-                    addresses.Append(vbCrLf)
-                    If .Email.Length > 0 Then addresses.Append(.Email)
-                    If .Email.Length > 0 AndAlso .Website.Length > 0 Then
-                        addresses.Append("  |  ")
-                    End If
-                    If .Website.Length > 0 Then addresses.Append(.Website)
+            If .Website.Length > 0 OrElse .Email.Length > 0 Then
+                If addresses.Length > 0 Then addresses.Append(vbCrLf)
+                If .Email.Length > 0 Then addresses.Append(.Email)
+                If .Email.Length > 0 AndAlso .Website.Length > 0 Then
+                    addresses.Append("  |  ")
                 End If
+                If .Website.Length > 0 Then addresses.Append(.Website)
             End If
         End With
         tbCompanyInfo.Text = addresses.ToString()
