@@ -31,9 +31,9 @@ Namespace Reports
             ' Block visibility is fixed here, before OnReportStart; formatting can still hide
             ' single text boxes inside a shown block.
             Me.TitleBlock.Visible = ShowTitle
-            Me.ClientBlock.Visible = PrintOptions.NarrativeOptions.ContractClient
-            Me.AddressBlock.Visible = PrintOptions.NarrativeOptions.ContractAddress
-            Me.SignatureBlock.Visible = PrintOptions.NarrativeOptions.ContractSignature
+            Me.ClientBlock.Visible = ShowClientBlock AndAlso PrintOptions.NarrativeOptions.ContractClient
+            Me.AddressBlock.Visible = ShowAddressBlock AndAlso PrintOptions.NarrativeOptions.ContractAddress
+            Me.SignatureBlock.Visible = ShowSignatureBlock AndAlso PrintOptions.NarrativeOptions.ContractSignature
         End Sub
 
         Protected Overrides Sub OnReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
