@@ -731,6 +731,7 @@ Public Class GeneralInfoReport
             Me.DataSource = genCmts.DataTable
             Me.grpComments.Visible = True
             With Me.ThisDetail
+                .Visible = True
                 .CanShrink = True
                 .CanGrow = True
             End With
@@ -918,12 +919,11 @@ Public Class GeneralInfoReport
             End Try
 
             AlignText(Me.rtbDisclaimer, DataDynamics.ActiveReports.TextAlignment.Justify)
-            ' ThisDetail_Format may change this later, since it hides the band for each record
-            ' whenever there is no data source.
-            Me.ThisDetail.Visible = True
-            Me.ThisDetail.SizeToFit(True)
+            ' The disclaimer footer is shown only when there is disclaimer text.
+            Me.grpDisclaimerFooter.Visible = True
+            Me.grpDisclaimerFooter.SizeToFit(True)
         Else
-            Me.ThisDetail.Visible = False
+            Me.grpDisclaimerFooter.Visible = False
         End If
     End Sub
 
