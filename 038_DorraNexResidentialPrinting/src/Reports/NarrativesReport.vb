@@ -367,7 +367,8 @@ Public Class NarrativesReport
             If .FigureSet_Ordinal > 0 AndAlso Me.PrintOptions.SelectedPrintSections.IsPrintSectionSelected(PrintSectionTypeEnum.AddendumPictures) Then
                 ' For example, ordinal 3 with inline images gives "For additional images, see
                 ' Figure Set 3 in the '<title>' section".
-                Dim strInlineOrExternal As String = IIf(Me.PrintOptions.NarrativeOptions.PrintInlineImages, "additional", "related,")
+                Dim blnInlineImages As Boolean = IIf(Me.Variation = ReportVariation.InlineSummary, Me.PrintOptions.SummaryOptions.PrintInlineImages, Me.PrintOptions.NarrativeOptions.PrintInlineImages)
+                Dim strInlineOrExternal As String = IIf(blnInlineImages, "additional", "related,")
 
                 Me.tbFigureSetRef.Text = String.Format("For {0} images, see Figure Set {1} in the '{2}' section", strInlineOrExternal, .FigureSet_Ordinal, Me.PrintOptions.AddendumPictureOptions.Title)
                 Me.tbFigureSetRef.Visible = True
