@@ -93,15 +93,15 @@ Partial Public Class SummaryReport
     Protected Overrides Sub OnReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
         MyBase.OnReportStart(sender, e)
 
+        'Set the various summary labels.
+        Me.tbTitle.Text = Me.Name
+
         'Apply user selected formatting options to the title text box.
         Me.ApplyTextboxFormatting(Me.tbTitle, _
             Me.PrintOptions.FormatOptions.FindByNameGroupName("Title", SummaryReport.c_PrintFormatGroupName))
 
         'Span the report so that Summary fills entire paper width.
         Me.SpanControls(Me.tbTitle, Me.rtbDisclaimer, Me.rtbOwnershipRights, Me.srvNarratives)
-
-        'Set the various summary labels.
-        Me.tbTitle.Text = Me.Name
 
         ' If the disclaimer is not accepted as RTF, it is shown as plain text instead.
         Try
