@@ -76,6 +76,10 @@ Public Class R4RealtorImportProgressDialog
                                                       ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _
                                                       Handles ImportThreadWorker.RunWorkerCompleted
         ' Reached whether BeginImport returned or threw.
+        If e.Error IsNot Nothing Then
+            MsgBox("Error importing " & ReportFile.Name & vbCrLf & "Error: " & e.Error.Message, _
+                   vbExclamation, "Import Error")
+        End If
         Me.Close()
     End Sub
 
