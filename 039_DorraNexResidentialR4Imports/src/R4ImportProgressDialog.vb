@@ -76,6 +76,10 @@ Public Class R4ImportProgressDialog
     End Sub
 
     Private Sub ImportThreadWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ImportThreadWorker.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(Me, e.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.DialogResult = DialogResult.Abort
+        End If
         Me.Close()
     End Sub
 
