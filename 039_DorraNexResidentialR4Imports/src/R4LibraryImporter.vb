@@ -33,7 +33,7 @@ Public Class R4LibraryImporter
 
         Dim NewName As String
         Dim CurrentR4Library As R4Library = R4Lib
-        NewName = CurrentR4Library.OriginalName
+        NewName = CurrentR4Library.Name
         ' Repeats until the entered name is free, so every new name is checked against the loaded
         ' libraries too.
         While Libraries.FindRow("Name", NewName) IsNot Nothing
