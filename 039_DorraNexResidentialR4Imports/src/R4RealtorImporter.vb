@@ -78,7 +78,7 @@ Public Class R4RealtorImporter
     End Structure
 
     ''' <summary>
-    ''' Carries the list file name with trailing extension characters trimmed, and the saved
+    ''' Carries the list file name without its extension, and the saved
     ''' contact's name.
     ''' </summary>
     Public Class ImportedRealtorEventArgs
@@ -211,8 +211,11 @@ Public Class R4RealtorImporter
                     If photoInfo.Exists Then
                         ' Scaled to fit 800 by 800 while keeping the aspect ratio, then stored as
                         ' JPEG bytes.
-                        photoImage = BriroZo.Utils.GDI.ResizeImage(Image.FromFile(photoInfo.FullName), photoSize, BriroZo.Enums.ResizeModeEnum.MaintainAspectRatio, BriroZo.Enums.ImageResizeQuality.Low)
-                        photoData = BriroZo.Utils.GDI.CreateByteArrayFromImage(photoImage, Imaging.ImageFormat.Jpeg)
+                        Using sourceImage As Image = Image.FromFile(photoInfo.FullName)
+                            photoImage = BriroZo.Utils.GDI.ResizeImage(sourceImage, photoSize, BriroZo.Enums.ResizeModeEnum.MaintainAspectRatio, BriroZo.Enums.ImageResizeQuality.Low)
+                            photoData = BriroZo.Utils.GDI.CreateByteArrayFromImage(photoImage, Imaging.ImageFormat.Jpeg)
+                            If photoImage IsNot sourceImage Then photoImage.Dispose()
+                        End Using
                         row.PhotoData = photoData
                     End If
 
@@ -220,7 +223,7 @@ Public Class R4RealtorImporter
                     realtors.TableAdapter.Update(row)
                     ' Keep this after Update, since the link takes row.ID of the saved contact.
                     ContactsToContactTypesAdapter.Insert(row.ID, ContactType.ID)
-                    RaiseEventItemImported(Me, New ImportedRealtorEventArgs(ContactListFile.Name.TrimEnd(ContactListFile.Extension.ToCharArray), row.Name))
+                    RaiseEventItemImported(Me, New ImportedRealtorEventArgs(IO.Path.GetFileNameWithoutExtension(ContactListFile.Name), row.Name))
                 End If
             End While
         Catch e As IO.DirectoryNotFoundException
