@@ -103,6 +103,7 @@ Public Class SelectRestoresDialog
 
     Private Sub LoadForLibrariesOrInspections()
         ValidateImportNames()
+        If _importNames.Length = 0 Then Return
         AddImportNamesToList()
 
         ' With exactly one entry there is nothing to choose, so it is restored directly (after a
@@ -125,6 +126,7 @@ Public Class SelectRestoresDialog
 
     Private Sub LoadForSystemOrHistory(ByVal restoreName As String)
         ValidateImportNames()
+        If _importNames.Length = 0 Then Return
         AddImportNamesToList()
 
         ' System and history restores always ask for confirmation, even when _suppressConfirmation
