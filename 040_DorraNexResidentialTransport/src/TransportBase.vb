@@ -267,7 +267,7 @@ Public MustInherit Class TransportBase
             ' Replace deletes the library already in the database under OldName before the
             ' lookup. The FindID in ImportRowFromTransport then finds no match, and the whole
             ' tree is inserted fresh.
-            If currentImportInfo.ImportAction = ImportActionEnum.Replace Then
+            If currentImportInfo.ImportAction = ImportActionEnum.Replace AndAlso Not FindRow(LibraryDataSet.Tables("Libraries").Rows, "Name", currentImportInfo.OldName) Is Nothing Then
                 DeleteLibraryFromDB(currentImportInfo.OldName)
             End If
             Select Case currentImportInfo.ImportAction
@@ -364,9 +364,9 @@ Public MustInherit Class TransportBase
                         rowColl.Add(rc)
                     End If
                 Next
-                ' Modify removes database rows of this table that the file does not hold. An
-                ' empty table in the file passes an empty list here.
-                If currentImportInfo.ImportAction = ImportActionEnum.Modify Then
+                ' Modify removes database rows of this table that the file does not hold. A
+                ' table that the file leaves empty is skipped here.
+                If currentImportInfo.ImportAction = ImportActionEnum.Modify AndAlso SystemDataSet.Tables(tblName).Rows.Count > 0 Then
                     SyncDeletedItems(tblName, rowColl, Nothing)
                 End If
             End If
@@ -519,7 +519,9 @@ Public MustInherit Class TransportBase
                             ' top-level row uses its primary key. The recursion follows
                             ' MySchema, so a library goes down as far as
                             ' LibraryNarrativePictures, five levels below Libraries.
-                            ImportChildrenFromTransport(GetChildTableNames(currentChildTableName), newID, currentDR("ID"))
+                            If Not newID Is Nothing Then
+                                ImportChildrenFromTransport(GetChildTableNames(currentChildTableName), newID, currentDR("ID"))
+                            End If
                         End If
                     Next
                     ' With Modify, database children of this parent whose IDs were not
