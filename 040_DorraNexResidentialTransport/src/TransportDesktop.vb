@@ -169,7 +169,7 @@ Public Class TransportDesktop : Inherits TransportBase
       End If
       ' The error message looks up the library name by ID, so this catch block runs a second query
       ' itself.
-      MsgBox(String.Format("Library {0} could not be loaded. {1}", FindFieldByID("Libraries", "Name", ID), ex.Message), MsgBoxStyle.Exclamation, "Error exporting Library")
+      MsgBox(String.Format("Library {0} could not be loaded. {1}", If(ID.HasValue, FindFieldByID("Libraries", "Name", ID.Value), String.Empty), ex.Message), MsgBoxStyle.Exclamation, "Error exporting Library")
       Return False
     End Try
     ' True means the dataset was filled. False has already been reported to the user.
@@ -206,7 +206,7 @@ Public Class TransportDesktop : Inherits TransportBase
       If (Not reader Is Nothing) Then
         reader.Close()
       End If
-      MsgBox(String.Format("Inspection {0} could not be loaded.  {1}", FindFieldByID("Inspections", "Name", ID), ex.Message), MsgBoxStyle.Exclamation, "Error exporting Inspection")
+      MsgBox(String.Format("Inspection {0} could not be loaded.  {1}", If(ID.HasValue, FindFieldByID("Inspections", "Name", ID.Value), String.Empty), ex.Message), MsgBoxStyle.Exclamation, "Error exporting Inspection")
       Return False
     End Try
     Return True
