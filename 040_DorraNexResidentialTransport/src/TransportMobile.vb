@@ -321,7 +321,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select * from LibrarySections")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "LibraryCategories"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select * from LibraryCategories Where Parent_ID in ({0})", GetIDString(rs1))
@@ -329,7 +329,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select * from LibraryCategories")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "LibraryComponents"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select * from LibraryComponents Where Parent_ID in ({0})", GetIDString(rs1))
@@ -337,7 +337,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select * from LibraryComponents")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "LibraryNarratives"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select * from LibraryNarratives Where Parent_ID in ({0})", GetIDString(rs1))
@@ -345,7 +345,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select * from LibraryNarratives")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "LibraryNarrativePictures"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select * from LibraryNarrativePictures Where Parent_ID in ({0})", GetIDString(rs1))
@@ -355,7 +355,7 @@ Public Class TransportMobile
                     com.CommandType = CommandType.Text
                     ' No later table filters on narrative pictures, so the set is dropped. The
                     ' remaining library tables use IDString.
-                    rs1 = Nothing
+                    ReplaceResultSet(rs1, Nothing)
                 Case "LibraryDocuments"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select * from LibraryDocuments Where Parent_ID in ({0})", IDString)
@@ -386,6 +386,7 @@ Public Class TransportMobile
                     reader.Close()
                 End If
                 MsgBox(String.Format("Library table {0} could not be loaded. {1}", table, ex.Message), MsgBoxStyle.Exclamation, "Error exporting Library")
+                ReplaceResultSet(rs1, Nothing)
                 Return False
             End Try
         Next
@@ -424,7 +425,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select I.*, LS.Name as LibraryItem_Name From InspectionSections as I Left Join LibrarySections as LS on I.LibraryItem_ID = LS.ID")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "InspectionCategories"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select I.*, LC.Name as LibraryItem_Name From InspectionCategories as I Left Join LibraryCategories as LC on I.LibraryItem_ID = LC.ID WHERE I.Parent_ID IN ({0})", GetIDString(rs1))
@@ -432,7 +433,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select I.*, LC.Name as LibraryItem_Name From InspectionCategories as I Left Join LibraryCategories as LC on I.LibraryItem_ID = LC.ID")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "InspectionComponents"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select I.*, LC.Name as LibraryItem_Name From InspectionComponents as I Left Join LibraryComponents as LC on I.LibraryItem_ID = LC.ID WHERE I.Parent_ID IN ({0})", GetIDString(rs1))
@@ -440,7 +441,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select I.*, LC.Name as LibraryItem_Name From InspectionComponents as I Left Join LibraryComponents as LC on I.LibraryItem_ID = LC.ID")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "InspectionNarratives"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select I.*, LN.Summary as LibraryItem_Summary From InspectionNarratives as I Left Join LibraryNarratives as LN on I.LibraryItem_ID = LN.ID WHERE I.Parent_ID IN ({0})", GetIDString(rs1))
@@ -448,7 +449,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select I.*, LN.Summary as LibraryItem_Summary From InspectionNarratives as I Left Join LibraryNarratives as LN on I.LibraryItem_ID = LN.ID")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = com.ExecuteResultSet(ResultSetOptions.Scrollable)
+                    ReplaceResultSet(rs1, com.ExecuteResultSet(ResultSetOptions.Scrollable))
                 Case "InspectionNarrativePictures"
                     If ID IsNot Nothing Then
                         com.CommandText = String.Format("Select I.*, LN.Caption as LibraryItem_Caption From InspectionNarrativePictures as I Left Join LibraryNarrativePictures as LN on I.LibraryItem_ID = LN.ID WHERE I.Parent_ID IN ({0})", GetIDString(rs1))
@@ -456,7 +457,7 @@ Public Class TransportMobile
                         com.CommandText = String.Format("Select I.*, LN.Caption as LibraryItem_Caption From InspectionNarrativePictures as I Left Join LibraryNarrativePictures as LN on I.LibraryItem_ID = LN.ID")
                     End If
                     com.CommandType = CommandType.Text
-                    rs1 = Nothing
+                    ReplaceResultSet(rs1, Nothing)
                 Case "InspectionDocuments"
                     If ID IsNot Nothing Then
                         ' Documents, contacts, inspectors and general comments hang off the
@@ -506,7 +507,7 @@ Public Class TransportMobile
                     ' "NULL" yields no line items.
                     com.CommandText = String.Format("Select I.*  From InvoiceLineItems as I WHERE I.Invoice_ID IN ({0})", GetIDString(rs1))
                     com.CommandType = CommandType.Text
-                    rs1 = Nothing
+                    ReplaceResultSet(rs1, Nothing)
                 Case Else
                     MsgBox("TransportMobile.vb::LoadInspectionTables unrecognized table " & table)
             End Select
@@ -519,6 +520,7 @@ Public Class TransportMobile
                     reader.Close()
                 End If
                 MsgBox(String.Format("Inspection table {0} could not be loaded. {1}", table, ex.Message), MsgBoxStyle.Exclamation, "Error exporting Inspection")
+                ReplaceResultSet(rs1, Nothing)
                 Return False
             End Try
         Next
@@ -614,6 +616,16 @@ Public Class TransportMobile
         Return ID
 
     End Function
+
+    ''' <summary>
+    ''' Closes the set held in rs, if any, and puts newSet in its place.
+    ''' </summary>
+    Private Sub ReplaceResultSet(ByRef rs As SqlCeResultSet, newSet As SqlCeResultSet)
+        If rs IsNot Nothing Then
+            rs.Close()
+        End If
+        rs = newSet
+    End Sub
 
     ''' <summary>
     ''' Not supported here. After the message the function returns Nothing.
@@ -730,6 +742,9 @@ Public Class TransportMobile
             MsgBox("Failed to update Library Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -811,6 +826,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibrarySections Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -879,6 +897,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryCategories Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -945,6 +966,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryComponents Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1011,6 +1035,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryNarratives Record " & rs("Summary").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1077,6 +1104,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryNarrativePictures Record " & rs("Caption").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1143,6 +1173,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryDocuments Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1213,6 +1246,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LibraryGeneralComments Record " & rs("Summary").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1317,6 +1353,9 @@ Public Class TransportMobile
             MsgBox("Failed to update Inspections Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1423,6 +1462,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionSections Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1522,6 +1564,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionCategories Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1621,6 +1666,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionComponents Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1720,6 +1768,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionNarratives Record " & rs("Summary").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1815,6 +1866,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionNarrativePictures Record " & rs("Caption").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1910,6 +1964,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionDocuments Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -1996,6 +2053,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionContacts Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2077,6 +2137,9 @@ Public Class TransportMobile
             MsgBox("Failed to update InspectionGeneralComments Record " & rs("Summary").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2160,6 +2223,9 @@ Public Class TransportMobile
             MsgBox("Failed to update Invoices Record for Inspection: " & inspName & vbNewLine &
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2240,6 +2306,9 @@ Public Class TransportMobile
                    rs("Description").ToString & "," & rs("Cost").ToString & vbNewLine & _
                    "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2310,6 +2379,9 @@ Public Class TransportMobile
             MsgBox("Failed to update Contacts Record " & rs("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2345,6 +2417,9 @@ Public Class TransportMobile
         Catch ex As Exception
             MsgBox("Failed to insert Contacts Record " & row("Name").ToString & vbNewLine & _
                        "Error: " & ex.Message)
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Function
@@ -2381,6 +2456,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LookupTypes Record " & rs("Key").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2415,7 +2493,10 @@ Public Class TransportMobile
                        "Error: " & ex.Message)
         End Try
 
-        Return rec("Key")
+        Dim key As Object = rec("Key")
+        rs.Close()
+        com.Dispose()
+        Return key
 
     End Function
 
@@ -2454,6 +2535,9 @@ Public Class TransportMobile
             MsgBox("Failed to update LookupValues Record " & rs("Value").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2492,6 +2576,9 @@ Public Class TransportMobile
         Catch ex As Exception
             MsgBox("Failed to insert LookupValues Record " & row("Value").ToString & vbNewLine & _
                        "Error: " & ex.Message)
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Function
@@ -2525,6 +2612,9 @@ Public Class TransportMobile
             MsgBox("Failed to update NarrativeTypes Record " & rs("NarrativeType").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
@@ -2560,6 +2650,9 @@ Public Class TransportMobile
             MsgBox("Failed to insert NarrativeTypes Record " & row("NarrativeType").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Return -1
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Function
@@ -2593,6 +2686,9 @@ Public Class TransportMobile
             MsgBox("Failed to update CompanyInfo Record " & rs("CompanyName").ToString & vbNewLine & _
                        "Error: " & ex.Message)
             Exit Sub
+        Finally
+            rs.Close()
+            com.Dispose()
         End Try
 
     End Sub
