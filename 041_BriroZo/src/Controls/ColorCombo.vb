@@ -192,10 +192,9 @@ Namespace Controls
                 If Me.DisplayMember.Length = 0 Then
                     itemText = itemValue.ToString()
                 Else
-                    ' Late bound, as Option Strict is off in this file: the item must have a
-                    ' default property taking the member name, as a DataRowView does, or this
-                    ' throws at run time.
-                    itemText = itemValue(DisplayMember).ToString()
+                    ' The base list control resolves the member by name, for a DataRowView as
+                    ' well as for a plain object with a property of that name.
+                    itemText = Me.GetItemText(itemValue)
                 End If
 
                 ' Define event args and fire the GetItemColor event.
