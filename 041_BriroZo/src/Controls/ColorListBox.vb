@@ -162,10 +162,9 @@ Namespace Controls
                 ElseIf Me.DisplayMember.Length = 0 Then
                     itemText = itemValue.ToString()
                 Else
-                    ' Late bound, as Option Strict is off in this file: the item must have a
-                    ' default property taking the member name, as a DataRowView does, or this
-                    ' throws at run time.
-                    itemText = itemValue(DisplayMember).ToString()
+                    ' The list control resolves DisplayMember on the item, whether it names a
+                    ' property of a plain object or a column of a DataRowView.
+                    itemText = GetItemText(itemValue)
                 End If
 
                 ' Define event args and fire the GetItemColor event.
