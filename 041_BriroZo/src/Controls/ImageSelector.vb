@@ -155,7 +155,10 @@ Public Class ImageSelector
                 ' Images load at full size only when both limits are zero. Otherwise they are
                 ' shrunk in proportion and never enlarged.
                 If MaximumImageWidth = 0 AndAlso MaximumImageHeight = 0 Then
-                    Image = Bitmap.FromFile(Value)
+                    ' A copy in memory, so the file is not held open while the image lives on. The
+                    ' image is handed to the callers' rows (logo, photo, cover picture), so it is
+                    ' never disposed here.
+                    Image = Utils.GDI.CacheLoadImageFile(Value)
                 Else
                     Image = Utils.GDI.LoadImageResized(Value, MaximumImageWidth, MaximumImageHeight, ResizeModeEnum.ProportionateShrinkOnly, ImageResizeQuality.HighQuality)
                 End If
