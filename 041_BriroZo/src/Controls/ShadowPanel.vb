@@ -181,7 +181,7 @@ Namespace Controls
             Padding = DefaultPadding
         End Sub
         ''' <summary>Used by designers to determine whether or not to serialize Padding changes.</summary>
-        Private Function ShouldSerializePadding() As Object
+        Private Function ShouldSerializePadding() As Boolean
             Return (Not Padding.Equals(DefaultPadding))
         End Function
 
