@@ -136,6 +136,10 @@ Namespace Converters
                 End If
             Next
 
+            If i <> 0 Then
+                Throw New ArgumentException("Incomplete byte in BinString")
+            End If
+
             Return Result.ToString()
         End Function
     End Class
