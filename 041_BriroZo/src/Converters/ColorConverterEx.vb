@@ -273,8 +273,9 @@ Namespace Converters
         <DebuggerHidden()> _
         Public Shared Function ConvertFromString(ByVal text As String) As Color
             Try
-                ' The name lookup runs first, so any string the base converter accepts is never
-                ' read as plain hex. Only a failed lookup falls through to ConvertFromHexString.
+                ' Up to eight decimal digits are read as hex. Otherwise the name lookup runs
+                ' first, and only a failed lookup falls through to ConvertFromHexString.
+                If IsDecimalDigits(text) AndAlso text.Length <= 8 Then Return ConvertFromHexString(text)
                 Return ConvertFromKnownString(text)
             Catch ex As Exception
                 Try
@@ -285,6 +286,14 @@ Namespace Converters
                     Throw New ArgumentException([String].Format("Cannot determine a color from the string '{0}'", text))
                 End Try
             End Try
+        End Function
+
+        Private Shared Function IsDecimalDigits(ByVal text As String) As Boolean
+            If String.IsNullOrEmpty(text) Then Return False
+            For Each c As Char In text
+                If c < "0"c OrElse c > "9"c Then Return False
+            Next
+            Return True
         End Function
 
 #End Region
