@@ -86,17 +86,19 @@ Public Module DataExtendedProperties
 					For Each tmpRowView In tmpRows
 						tmpRow = CType(tmpRowView.Row, DataSets.ExtendedPropertiesDataSet.ExtendedPropertySetsRow)
 						With tmpRow
-							' Properties holds "key=value;key=value". A segment without "=",
-							' including an empty one from a trailing ";", throws
-							' IndexOutOfRangeException. A key that is already present on the
+							' Properties holds "key=value;key=value". Empty segments, such as one
+							' from a trailing ";", are skipped; any other segment without "="
+							' throws IndexOutOfRangeException. A key that is already present on the
 							' column throws when it is added again, so applying twice fails.
 							Dim tmpProperties() As String = .Properties.Split(";"c)
 							Dim tmpProperty As String
 							Dim tmpPair() As String
 							For Each tmpProperty In tmpProperties
-								tmpPair = tmpProperty.Split("="c)
-								tmpTable.Columns(.ColumnName).ExtendedProperties.Add( _
-								 tmpPair(0).Trim, tmpPair(1).Trim)
+								If tmpProperty.Trim.Length <> 0 Then
+									tmpPair = tmpProperty.Split("="c)
+									tmpTable.Columns(.ColumnName).ExtendedProperties.Add( _
+									 tmpPair(0).Trim, tmpPair(1).Trim)
+								End If
 							Next
 						End With
 					Next
