@@ -104,7 +104,7 @@ Public Module DataRows
 
 		' Returns the first matching index, or -1 when nothing matches.
 		For Idx As Integer = 0 To DataTable.Rows.Count - 1
-			If DataTable.Rows(Idx)(FieldName) = Value Then Return Idx
+			If Not IsDBNull(DataTable.Rows(Idx)(FieldName)) AndAlso DataTable.Rows(Idx)(FieldName) = Value Then Return Idx
 		Next
 
 		Return -1
