@@ -65,7 +65,7 @@ Public Class PropertiesDialog
                 End If
 
                 Dim PropGrid As New PropertyGrid, NameLabel As New Label
-                .Controls.Add(NameLabel) : .SetRow(PropGrid, 0) : .SetColumn(PropGrid, i)
+                .Controls.Add(NameLabel) : .SetRow(NameLabel, 0) : .SetColumn(NameLabel, i)
                 .Controls.Add(PropGrid) : .SetRow(PropGrid, 1) : .SetColumn(PropGrid, i)
                 ' The designer already created one column style, so the first column reuses it and
                 ' only later columns add one.
