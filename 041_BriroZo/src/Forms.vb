@@ -65,7 +65,7 @@ Public Class Forms
 			' title-bar button or Alt+F4 arrive here, while calls to Close do not.
 			If m.Msg = &H112 Then
 
-				If CType(m.WParam, IntPtr).ToInt32 = &HF060 Then
+				If (CType(m.WParam, IntPtr).ToInt32 And &HFFF0) = &HF060 Then
 					Dim tmpArgs As New ComponentModel.CancelEventArgs
 					OnCloseViaControlMenu(tmpArgs)
 
