@@ -121,7 +121,7 @@ Public Class DropDownFormBase : Inherits Form
     End Sub
 
     Public Sub DropDown(ByVal ParentControl As Control, ByVal MatchParentWidth As Boolean)
-        DropDown(ParentControl, ParentControl.Width)
+        DropDown(ParentControl, If(MatchParentWidth, ParentControl.Width, Width))
     End Sub
 
     Public Sub DropDown(ByVal ParentControl As Control, ByVal Width As Integer)
