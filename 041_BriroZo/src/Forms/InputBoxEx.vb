@@ -8,7 +8,7 @@ Public Class InputBoxEx
     ''' <param name="ThrowOnCancel">True raises an Exception on Cancel instead of returning Nothing, as the
     ''' old top-level InputBoxEx (out of the build) did for its callers.</param>
     Public Shared Function Display(ByVal Title As String, ByVal Prompt As String, ByVal DefaultValue As String, Optional ByVal ThrowOnCancel As Boolean = False) As String
-        Dim I As New InputBoxEx
+        Using I As New InputBoxEx
         With I
             .Text = Title
             .lblPrompt.Text = Prompt
@@ -22,6 +22,7 @@ Public Class InputBoxEx
         Else
             Return I.tbValue.Text.Trim
         End If
+        End Using
     End Function
 
 #End Region
