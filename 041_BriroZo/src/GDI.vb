@@ -25,16 +25,19 @@ Public NotInheritable Class GDI
 	Public Shared Function ResizeImage(ByVal [Path] As String, _
 	ByVal TargWidth As Integer, ByVal TargHeight As Integer) As Object
 
-		Dim tmpImage As Bitmap = CacheImageFileInMemory([Path])
-		Dim tmpSize As New Size(TargWidth, TargHeight)
+		Using tmpImage As Bitmap = CacheImageFileInMemory([Path])
+			Dim tmpSize As New Size(TargWidth, TargHeight)
 
-		Return ResizeImage(tmpImage, tmpSize)
+			Return ResizeImage(tmpImage, tmpSize)
+		End Using
 
 	End Function
 
 	Public Shared Function ResizeImage(ByVal [Path] As String, ByVal TargSize As Size) As Object
 
-		Return ResizeImage(CacheImageFileInMemory([Path]), TargSize)
+		Using tmpImage As Bitmap = CacheImageFileInMemory([Path])
+			Return ResizeImage(tmpImage, TargSize)
+		End Using
 
 	End Function
 
