@@ -30,7 +30,7 @@ Public Class InputBoxEx
 ''' <remarks>If the user cancels the input, an Exception is raised</remarks>
 Public Shared Function Display(ByVal Title As String, ByVal Prompt As String, ByVal DefaultValue As String) As String
 ' A new dialog is built on every call.
-Dim IBX As New InputBoxEx()
+Using IBX As New InputBoxEx()
 With IBX
 .Text = Title
 .lblPrompt.Text = Prompt
@@ -44,5 +44,6 @@ Else
 ' Surrounding whitespace is removed, so all-space input returns an empty string.
 Return (IBX.tbValue.Text.Trim())
 End If
+End Using
 End Function
 End Class
