@@ -107,7 +107,7 @@ Public Class UserOptionsBase
 
 	Public Sub SetOption(ByVal OptionName As String, ByVal Value As String)
 
-		Dim optX As XmlElement = FindOptionElement(OptionName, True)
+		Dim optX As XmlElement = FindOptionElement(OptionName)
 		Dim tmpChangeType As ChangeTypeEnum
 
 		' Check if the specified option exists...
