@@ -16,9 +16,12 @@ Public Class AlsazoCommandArgs
         For Each Arg As String In CmdArgs
 
 
-            ' The first '=' or ':' as a 0-based index, plus 2, gives the 1-based Mid position just
+            ' The first separator as a 0-based index, plus 2, gives the 1-based Mid position just
             ' after it. With no separator this is 1, so the whole arg becomes the value.
-            Dim iPos As Integer = Arg.IndexOfAny("=:") + 2 'Value Starts here
+            ' ':' separates only after a '/', '\' or '-' prefix, so paths and URLs stay positional.
+            Dim Seps As String = "=:"
+            If Mid(Arg, 1, 1).IndexOfAny("/\-") = -1 Then Seps = "="
+            Dim iPos As Integer = Arg.IndexOfAny(Seps) + 2 'Value Starts here
             Dim ValueType As String
             Dim ValueName As String
             ' This is above 2 only when the separator comes after the first character, so an arg
