@@ -108,7 +108,7 @@ Public Class RichText
 			End Try
 
 			' With AutoTrim off, whitespace-only input is still aligned and returned.
-			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Return (String.Empty)
+			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Monitor.Exit(TXTextControl_Worker) : Return (String.Empty)
 
 			.SelectAll()
 			.ParagraphFormat.Alignment = Alignment
@@ -151,7 +151,7 @@ Public Class RichText
 				.Text = RichText
 			End Try
 
-			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Return (String.Empty)
+			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Monitor.Exit(TXTextControl_Worker) : Return (String.Empty)
 
 			.SelectAll()
 			With .Selection
@@ -208,7 +208,7 @@ Public Class RichText
 				.Text = RichText
 			End Try
 
-			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Return (String.Empty)
+			If (AutoTrim AndAlso .Text.Trim().Length = 0) Then Monitor.Exit(TXTextControl_Worker) : Return (String.Empty)
 
 			.SelectAll()
 			With .Selection
