@@ -188,9 +188,9 @@ Public Class [IO]
 
     Public Shared Sub WriteTextFileContents(ByVal Filename As String, ByVal Contents As String)
         ' Creates the file or overwrites it completely. It throws if the folder does not exist.
-        Dim SW As New System.IO.StreamWriter(Filename)
-        SW.Write(Contents)
-        SW.Close()
+        Using SW As New System.IO.StreamWriter(Filename)
+            SW.Write(Contents)
+        End Using
     End Sub
 
 #End Region
@@ -355,6 +355,7 @@ Public Class [IO]
         Public Sub New(ByVal File As System.IO.FileInfo, Optional ByVal IncludeBlankLines As Boolean = True)
                 Dim SR As System.IO.StreamReader = File.OpenText
                 Dim CurLine As String
+                Try
 
                 ' A last line without a line break is still read. A final line break does not add
                 ' an empty entry.
@@ -368,8 +369,10 @@ Public Class [IO]
 
                 Loop
 
+                Finally
                 SR.Close()
                 SR = Nothing
+                End Try
 
             End Sub
 #End Region
