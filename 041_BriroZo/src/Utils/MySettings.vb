@@ -37,6 +37,7 @@ Public Class MySettings
                     MsgBoxStyle.Exclamation, _
                     "Missing Connection String")
                 Application.Exit()
+                Environment.Exit(0)
             End Try
 
             Try
@@ -52,6 +53,7 @@ Public Class MySettings
                     "Invalid Connection String")
 
                 Application.Exit()
+                Environment.Exit(0)
 
             End Try
 
