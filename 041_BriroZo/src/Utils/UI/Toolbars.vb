@@ -42,7 +42,7 @@ Namespace Utils.UI
                             .Size = New Size(20, 18)
                         Case TypeOf C Is ToolStripDropDownButton
                             .Size = New Size(29, 18)
-                        Case TypeOf C Is ToolStripDropDownButton
+                        Case TypeOf C Is ToolStripSplitButton
                             .Size = New Size(C.Size.Width, 18)
                         Case TypeOf C Is ToolStripSeparator
                             ' Separators are 4 wide and 20 tall, with a 2-pixel right margin.
