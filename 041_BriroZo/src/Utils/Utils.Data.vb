@@ -103,7 +103,7 @@ Public Class Data
         Dim R As DataRow
 
         For Each r In T.Rows
-            AssignDefaultsToNullFields(r)
+            If r.RowState <> DataRowState.Deleted Then AssignDefaultsToNullFields(r)
 
         Next
     End Sub
@@ -261,7 +261,7 @@ Public Class Data
             If r.RowState <> DataRowState.Deleted Then
                 ' This is an Object comparison under Option Compare Text, so string values match
                 ' without regard to case.
-                If r(c) = Value Then
+                If r(c) IsNot DBNull.Value AndAlso r(c) = Value Then
                     Return r
 
                 End If
