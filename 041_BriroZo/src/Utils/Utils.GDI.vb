@@ -47,10 +47,13 @@ Public NotInheritable Class GDI
                                             ByVal TargWidth As Integer, ByVal TargHeight As Integer, _
                                             Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions, _
                                             Optional ByVal ImageQuality As ImageResizeQuality = ImageResizeQuality.HighQuality) As Image
-        Return ResizeImage(CacheLoadImageFile(ImagePath), _
+        Dim Source As Bitmap = CacheLoadImageFile(ImagePath)
+        Dim Result As Image = ResizeImage(Source, _
                            New Size(TargWidth, TargHeight), _
                            ResizeMode, _
                            ImageQuality)
+        If Result IsNot Source Then Source.Dispose()
+        Return Result
     End Function
 
 
@@ -58,10 +61,13 @@ Public NotInheritable Class GDI
                                             ByVal TargSize As Size, _
                                             Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions, _
                                             Optional ByVal ImageQuality As ImageResizeQuality = ImageResizeQuality.HighQuality) As Image
-        Return ResizeImage(CacheLoadImageFile(ImagePath), _
+        Dim Source As Bitmap = CacheLoadImageFile(ImagePath)
+        Dim Result As Image = ResizeImage(Source, _
                            TargSize, _
                            ResizeMode, _
                            ImageQuality)
+        If Result IsNot Source Then Source.Dispose()
+        Return Result
     End Function
 
     Public Shared Function ResizeImage(ByVal SourceImage As Image, _
@@ -93,12 +99,17 @@ Public NotInheritable Class GDI
         'The adjusted size matches the original resolution, return the SourceImage that was passed in
         If (Size.Equals(SourceImage.Size)) Then Return SourceImage
 
-        ' Fast uses the Bitmap resize constructor. Every other quality value goes through
-        ' GetThumbnailImage.
+        ' Fast uses the Bitmap resize constructor. Every other quality value is drawn with
+        ' high quality bicubic interpolation.
         If (ImageQuality = ImageResizeQuality.Fast) Then Return New Bitmap(SourceImage, Size)
 
         'return a high quality resized image
-        Return SourceImage.GetThumbnailImage(Size.Width, Size.Height, AddressOf GetThumbnailImageAbort, IntPtr.Zero)
+        Dim Result As New Bitmap(Size.Width, Size.Height)
+        Using G As Graphics = Graphics.FromImage(Result)
+            G.InterpolationMode = InterpolationMode.HighQualityBicubic
+            G.DrawImage(SourceImage, 0, 0, Size.Width, Size.Height)
+        End Using
+        Return Result
     End Function
 
     Private Shared Function GetThumbnailImageAbort() As Boolean
@@ -248,9 +259,8 @@ Public NotInheritable Class GDI
     End Function
 
     Public Shared Function ColorToString(ByVal Color As Color) As String
-        ' Hex drops leading zeros, so a color with alpha below &H10 yields fewer than eight
-        ' digits.
-        Return Hex(Color.ToArgb)
+        ' Hex drops leading zeros, so the result is padded to eight digits to keep the alpha.
+        Return Hex(Color.ToArgb).PadLeft(8, "0"c)
 
     End Function
 
