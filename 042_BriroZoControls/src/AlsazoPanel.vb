@@ -64,6 +64,9 @@ Public Class AlsazoPanel
             PanelRectangle.Inflate(-Me._InnerBorderInsetSize, -Me._InnerBorderInsetSize)
             ControlPaint.DrawBorder3D(e.Graphics, PanelRectangle, PanelStyleTo3DStyle(Me._InnerBorderStyle))
         End If
+
+        ' call the base method so the Paint event is raised
+        MyBase.OnPaint(e)
     End Sub
 
     Private Function PanelStyleTo3DStyle(ByVal PanelBorderStyle As PanelBorderStyle) As Border3DStyle
