@@ -53,7 +53,7 @@ Public Class Banner
         MyBase.OnBackgroundImageChanged(e)
         If Me.BackgroundImage Is Nothing = False Then
             ' Goes through the override above so the height follows the new image.
-            SetBoundsCore(0, 0, 0, 0, BoundsSpecified.Width Or BoundsSpecified.Height)
+            SetBoundsCore(Me.Left, Me.Top, Me.Width, Me.Height, BoundsSpecified.Width Or BoundsSpecified.Height)
         End If
     End Sub
 
