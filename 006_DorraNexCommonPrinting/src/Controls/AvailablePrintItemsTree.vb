@@ -153,7 +153,7 @@ Public Class AvailablePrintItemsTree
     End Sub
     Private Sub lbMain_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbMain.MouseDoubleClick
         'If it has sub-items, we want to toggle expansion
-        If Not IgnoreMouseDoubleClick Then
+        If Not IgnoreMouseDoubleClick AndAlso SelectedItem IsNot Nothing Then
             If SelectedItem.PrintItemRowType = PrintItemRowType.Node Then
                 With SelectedItem.PrintSection
                     .Expanded = Not .Expanded.Value
