@@ -22,7 +22,7 @@ Public Class InvoiceCostEditor
 
     Private Const c_ERR_LBL As String = "Attention"
     Private Const c_ERR_MSG As String = "{0} contains invalid input. Discard changes?"
-    Private Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d+)*(?:\.\d+)?$"
+    Private Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d)*(?:\.\d+)?$"
     Private ReadOnly Invoices As InvoicesCollection = Globals.MainInvoicesCollection
     Private Invoice As InvoicesRow
     Private OrigCost As CostInfo
