@@ -227,9 +227,9 @@ Public Class InspectionHistoryEditor
                 If Not .IsNotesNull Then Me.EditBoxNotes.RichText = .Notes Else Me.EditBoxNotes.Text = String.Empty
 
                 'Billing fields.
-                Me.tbUntaxedAmount.Text = CStr(.UntaxedAmount)
-                Me.tbTaxedAmount.Text = CStr(.PreTaxAmount)
-                Me.tbTaxRate.Text = CType(.TaxRate, String)
+                Me.tbUntaxedAmount.Text = .UntaxedAmount.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                Me.tbTaxedAmount.Text = .PreTaxAmount.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                Me.tbTaxRate.Text = .TaxRate.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
 
                 TotalFees = Me.CalculateTotal(Inspection.PreTaxAmount, Inspection.UntaxedAmount, Inspection.TaxRate)
