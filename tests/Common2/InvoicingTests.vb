@@ -130,5 +130,43 @@ Namespace Common2
             End Using
         End Sub
 
+        ''' <summary>
+        ''' An invoice marked paid by someone, with no date paid yet, loads in the payment editor:
+        ''' the box is ticked and the payer shown.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub PaymentWithAPayerButNoDateLoads()
+            Dim Invoices As New InvoicesCollection(True)
+            Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
+            Invoices.DataTable.AddInvoicesRow(Invoice)
+            Invoice.Cost.Payment.PaidBy = "J. Smith"
+            Using Editor As New DorraNex.Common.Invoicing.Controls.PaymentTrackingEditor
+                Editor.LoadFrom(Invoice.Cost.Payment)
+                Assert.IsTrue(CommonJobs.Modal.Find(Of CheckBox)(Editor, "chkMain").Checked)
+                Assert.AreEqual("J. Smith", CommonJobs.Modal.Find(Of TextBox)(Editor, "txtPaidBy").Text)
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' A line deleted in the invoice dialog, which is then shut with its window's close box:
+        ''' the invoice keeps the line, as after Close.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ClosingTheInvoiceDialogDropsItsEdits()
+            Dim Invoices As New InvoicesCollection(True)
+            Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
+            Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Invoices.DataTable.AddInvoicesRow(Invoice)
+            Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 1, "Roof", 10D, True, True, Nothing)
+            Invoices.Save(Invoice)
+
+            CommonJobs.Modal.WhenShown(Of DorraNex.Common.Invoicing.Forms.InvoiceEditorDialog)(Sub(D)
+                                                                                                  Dim Strip As ToolStrip = CommonJobs.Modal.Find(Of ToolStrip)(D, "toolsLineItems")
+                                                                                                  GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                                                                                      .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items("toolbtnDelete"))})
+                                                                                                  D.Close()
+                                                                                              End Sub)
+            Assert.AreEqual(DialogResult.Cancel, DorraNex.Common.Invoicing.Forms.InvoiceEditorDialog.Display(Invoice))
+            Assert.AreEqual(DataRowState.Unchanged, Invoice.LineItemsTable.Rows(0).RowState)
+        End Sub
+
     End Class
 End Namespace
