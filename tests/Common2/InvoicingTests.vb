@@ -168,5 +168,28 @@ Namespace Common2
             Assert.AreEqual(DataRowState.Unchanged, Invoice.LineItemsTable.Rows(0).RowState)
         End Sub
 
+        ''' <summary>
+        ''' The invoice's one saved line deleted in the editor: Edit and Delete, which act on the
+        ''' current line, are no longer enabled.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub DeletingTheLastLineDisablesEditAndDelete()
+            Dim Invoices As New InvoicesCollection(True)
+            Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
+            Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Invoices.DataTable.AddInvoicesRow(Invoice)
+            Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 1, "Roof", 10D, True, True, Nothing)
+            Invoices.Save(Invoice)
+            Using Host As New Form, Editor As New DorraNex.Common.Invoicing.Controls.InvoiceEditor
+                Host.Controls.Add(Editor)
+                Editor.LoadFrom(Invoice)
+                Host.Show()
+                Dim Strip As ToolStrip = CommonJobs.Modal.Find(Of ToolStrip)(Editor, "toolsLineItems")
+                GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items("toolbtnDelete"))})
+                Assert.IsFalse(Strip.Items("toolbtnEdit").Enabled)
+                Assert.IsFalse(Strip.Items("toolbtnDelete").Enabled)
+            End Using
+        End Sub
+
     End Class
 End Namespace
