@@ -157,7 +157,7 @@ Namespace Objects
                 For Each TableRow In ContactsDT.Rows
 
                     '// create the new contact.
-                    NewContact = TempContactsCollection.Add(CStr(TableRow.Item("Name")), CType(TableRow.Item("Type"), Integer))
+                    NewContact = TempContactsCollection.Add(TableRow.Item("Name").ToString(), CType(TableRow.Item("Type"), Integer))
                     With NewContact
                         .Title = TableRow.Item("Title").ToString()
                         .Address.Street = TableRow.Item("Address").ToString()
