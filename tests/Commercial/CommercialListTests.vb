@@ -130,6 +130,59 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' An inspection kept by an older version (its InspectionContacts.info in the old format, with
+        ''' attributes on its root) is converted when it opens (033 InspectionContactsManager): a contact
+        ''' with no fax number comes over with an empty one, beside the contact that has one.
+        ''' </summary>
+        <Test()> Public Sub AnOlderInspectionWhoseContactHasNoFaxOpensWithItsContacts()
+            Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComContacts_" & Guid.NewGuid().ToString("N")))
+            ' The inspection and the global contact list read their schemas from the program's folders
+            ' beside the running program (035 AppDirsClass), laid out here as the start command lays them out.
+            Dim Made As New List(Of String)
+            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
+                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
+                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
+            Next
+            Dim Written As New List(Of String)
+            Try
+                For Each Name As String In {"Contacts.schema", "Companies.schema", "Inspections.schema", "Libraries.schema"}
+                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Name)
+                    If Not File.Exists(Target) Then
+                        File.Copy(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas", Name), Target)
+                        Written.Add(Target)
+                    End If
+                Next
+                For Each Name As String In {"MasterContacts.info", "MasterCompanies.info"}
+                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Settings", Name)
+                    If Not File.Exists(Target) Then Written.Add(Target)
+                Next
+                File.WriteAllText(Path.Combine(Temp.CreateSubdirectory("001").FullName, "InspectionContacts.info"), _
+                    "<?xml version=""1.0"" standalone=""yes""?>" & vbCrLf & _
+                    "<Contacts xmlns=""http://tempuri.org/Contacts.xsd"">" & vbCrLf & _
+                    "  <Contact><Name>Jane Doe</Name><Type>1</Type><Title>Owner</Title><Address>1 Main St</Address><City>Northerntown</City><State>CA</State><ZipCode>90001</ZipCode><Home>555-0100</Home><Office>555-0101</Office><Mobile>555-0102</Mobile><Fax>555-0103</Fax><CompanyName>Doe Holdings</CompanyName></Contact>" & vbCrLf & _
+                    "  <Contact><Name>John Roe</Name><Type>2</Type><Title>Agent</Title><Address>2 Oak Ave</Address><City>Northerntown</City><State>CA</State><ZipCode>90002</ZipCode><Home>555-0200</Home><Office>555-0201</Office><Mobile>555-0202</Mobile><CompanyName></CompanyName></Contact>" & vbCrLf & _
+                    "</Contacts>")
+                Dim Inspections As Global.DorraNex.Commercial.Objects.InspectionsCollection = CType(Activator.CreateInstance( _
+                    GetType(Global.DorraNex.Commercial.Objects.InspectionsCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                    Nothing, New Object() {Temp}, Nothing), Global.DorraNex.Commercial.Objects.InspectionsCollection)
+                Dim Row As DataRow = Inspections.DataTable.NewRow
+                Row("Key") = "001" : Row("Name") = "Riverside Center"
+                Inspections.DataTable.Rows.Add(Row)
+
+                Dim Inspection As Global.DorraNex.Commercial.Objects.Inspection = CType(Inspections("001"), Global.DorraNex.Commercial.Objects.Inspection)
+                Assert.AreEqual("Jane Doe", Inspection.Client.Name)
+                Assert.AreEqual("555-0103", Inspection.Client.PhoneNumbers.Fax)
+                Assert.AreEqual("John Roe", Inspection.RepresentedBy.Name)
+                Assert.AreEqual("555-0202", Inspection.RepresentedBy.PhoneNumbers.Mobile)
+                Assert.AreEqual("", Inspection.RepresentedBy.PhoneNumbers.Fax)
+            Finally
+                If Temp.Exists Then Temp.Delete(True)
+                Written.ForEach(Sub(F) If File.Exists(F) Then File.Delete(F))
+                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+            End Try
+        End Sub
+
         ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
         Private Shared Sub Backup(ByVal B As BriroZo.Zip.Backup, ByVal PacketSize As Integer)
             Dim Done As New ManualResetEvent(False)
