@@ -199,5 +199,60 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' Add on the editor's building list (035 SmartList) with a building selected asks for the
+        ''' new one just below it: the building named in the prompt goes there, not to the top.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBuilding_" & Guid.NewGuid().ToString("N")))
+            ' The inspection reads its schemas from the program's folders beside the running program
+            ' (035 AppDirsClass), laid out here as the start command lays them out.
+            Dim Made As New List(Of String)
+            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
+                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
+                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
+            Next
+            Dim Written As New List(Of String)
+            Try
+                For Each Name As String In Directory.GetFiles(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas"))
+                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Path.GetFileName(Name))
+                    If Not File.Exists(Target) Then
+                        File.Copy(Name, Target)
+                        Written.Add(Target)
+                    End If
+                Next
+                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                ' The building's info dialog fills its lists from the lookups in the database.
+                CommonJobs.Modal.UseStandIn()
+                Dim Inspections As Global.DorraNex.Commercial.Objects.InspectionsCollection = CType(Activator.CreateInstance( _
+                    GetType(Global.DorraNex.Commercial.Objects.InspectionsCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                    Nothing, New Object() {Temp}, Nothing), Global.DorraNex.Commercial.Objects.InspectionsCollection)
+                Dim Inspection As Global.DorraNex.Commercial.Objects.Inspection = Inspections.Add("Riverside Center", "")
+                Dim North As Global.DorraNex.Commercial.Objects.Building = Inspection.Buildings.Add("North Tower")
+                Inspection.Buildings.Add("South Tower")
+
+                Using Host As New Global.DorraNex.Panels.PanelManagerForm, Editor As New Global.DorraNex.Commercial.Desktop.InspectionEditor(Inspection)
+                    Host.Controls.Add(Editor)
+                    Host.Show()
+                    Dim Buildings As Global.DorraNex.Common.Controls.SmartList = CommonJobs.Modal.Find(Of Global.DorraNex.Common.Controls.SmartList)(Editor, "slBuildings")
+                    Buildings.SelectedItem = North
+                    ' The name prompt (Visual Basic's InputBox, a plain form under Mono), then the new building's info dialog, cancelled.
+                    CommonJobs.Modal.WhenShown(Function(F) F.GetType() Is GetType(Form) AndAlso F.Controls.OfType(Of TextBox)().Any(), _
+                        Sub(F)
+                            CommonJobs.Modal.WhenShown(Of Global.DorraNex.Commercial.Desktop.Forms.BuildingInfoDialog)(Sub(D) D.DialogResult = DialogResult.Cancel)
+                            F.Controls.OfType(Of TextBox)().First().Text = "Annex"
+                            F.AcceptButton.PerformClick()
+                        End Sub)
+                    Buildings.RequestAdd()
+                End Using
+                Dim Names As String() = Inspection.Buildings.DataTable.Rows.Cast(Of DataRow)().Select(Function(R) CStr(R("Name"))).ToArray()
+                CollectionAssert.AreEqual({"North Tower", "Annex", "South Tower"}, Names)
+            Finally
+                Temp.Delete(True)
+                Written.ForEach(Sub(F) If File.Exists(F) Then File.Delete(F))
+                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+            End Try
+        End Sub
+
     End Class
 End Namespace
