@@ -102,14 +102,12 @@ Public Class CompaniesCollection
     End Function
 
     ''' <summary>
-    ''' Curly and back quotes are turned into straight quotes before every quote is doubled, keeping
-    ''' the filter literal closed: O’Brien becomes O''Brien.
+    ''' Straight quotes are doubled, so the value stays inside the filter's quoted literal;
+    ''' curly apostrophes and backticks are kept as stored.
     ''' </summary>
     Private Function CleanSQL(ByVal Source As String) As String
         Dim Result As String = Source
 
-        Result = Replace(Result, "’", "'")
-        Result = Replace(Result, "`", "'")
         Result = Replace(Result, "'", "''")
 
         Return Result

@@ -85,14 +85,12 @@ Public Class ContactsCollection
     End Function
 
     ''' <summary>
-    ''' Curly and back quotes become straight quotes first, then all are doubled for the filter
-    ''' literal: O’Brien becomes O'Brien, then O''Brien.
+    ''' Straight quotes are doubled, so the value stays inside the filter's quoted literal;
+    ''' curly apostrophes and backticks are kept as stored.
     ''' </summary>
     Private Function CleanSQL(ByVal Source As String) As String
         Dim Result As String = Source
 
-        Result = Replace(Result, "’", "'")
-        Result = Replace(Result, "`", "'")
         Result = Replace(Result, "'", "''")
 
         Return Result
