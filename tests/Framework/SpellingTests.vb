@@ -12,6 +12,13 @@ Namespace Framework
             End Sub
         End Class
 
+        Private Class RichBox
+            Inherits AutoRegisterRichTextBox
+            Public Sub Enter()
+                OnGotFocus(EventArgs.Empty)
+            End Sub
+        End Class
+
         <Test()> Public Sub OnlyTheFocusedBoxIsCheckedAsYouType()
             Dim Checker As BriroZo.Spelling.InlineSpellChecker = BriroZo.Spelling.Globals.MainCombinedSpellChecker.InlineSpellChecker
             Dim First As New Box(), Second As New Box()
@@ -41,6 +48,20 @@ Namespace Framework
                 Assert.AreEqual("a  " & Word & " house", B.Text)
                 Assert.AreEqual(Word, B.SelectedText)
                 B.Dispose()
+            End Using
+        End Sub
+
+        <Test()> Public Sub TheCallersMenuItemsStayWhenTheMenuIsRebuilt()
+            Using Caller As New ContextMenuStrip(), B As New RichBox()
+                Caller.Items.Add(New ToolStripMenuItem("Insert Date", Nothing, Nothing, "toolInsertDate"))
+                B.ContextMenuStripDefault = Caller
+                B.Enter()
+                ' A changed option drops the built menu; the next focus builds it again.
+                B.UseSynonyms = True
+                B.Enter()
+                Dim Menu As ContextMenuStrip = DirectCast(B, Keyoti.RapidSpell.AYTRichTextBox).ContextMenuStripDefault
+                Assert.IsNotNull(Menu.Items("toolSynonyms"))
+                Assert.IsNotNull(Menu.Items("toolInsertDate"), "the caller's entry is missing from the rebuilt menu")
             End Using
         End Sub
 
