@@ -85,6 +85,22 @@ Namespace Framework
             End Try
         End Sub
 
+        <Test()> Public Sub ALineBreakReadsBackAsOneLineBreak()
+            Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml")
+            Try
+                Dim First As New Options(FileName)
+                First.Title = "Smith & Sons" & vbCrLf & "Roofing"
+                First.Save()
+                ' An options file written on Windows ends its lines with CRLF.
+                File.WriteAllText(FileName, File.ReadAllText(FileName).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf))
+
+                Dim Second As New Options(FileName)
+                Assert.AreEqual("Smith & Sons" & vbCrLf & "Roofing", Second.Title)
+            Finally
+                File.Delete(FileName)
+            End Try
+        End Sub
+
         <Test()> Public Sub UnsetValuesGiveTheirTypeDefault()
             Dim Fresh As New Options(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xml"))
             Assert.AreEqual(0, Fresh.Copies)
