@@ -41,6 +41,15 @@ Namespace Framework
             Assert.AreEqual(DBNull.Value, Row("Floors"))
         End Sub
 
+        <Test()> Public Sub AnEditTheXMLColumnRefusesDoesNotStopLaterEdits()
+            Dim Row As DataRow = Table.Rows.Add("Ann", DBNull.Value, "a@example.com", 1)
+            Table.Columns("VirtualColumnsXML").ReadOnly = True
+            Assert.Throws(Of ReadOnlyException)(Sub() Row("Email1") = "b@example.com")
+            Table.Columns("VirtualColumnsXML").ReadOnly = False
+            Row("Email1") = "c@example.com"
+            StringAssert.Contains("c@example.com", CStr(Row("VirtualColumnsXML")))
+        End Sub
+
         <Test()> Public Sub SuspendedRowsCatchUpWhenResumed()
             Dim Row As DataRow = Table.Rows.Add("Ann", DBNull.Value, "a@example.com", 1)
             Assert.IsTrue(Manager.DisableXMLUpdating(Row))
