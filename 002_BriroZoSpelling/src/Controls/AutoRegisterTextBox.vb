@@ -85,7 +85,7 @@ Public Class AutoRegisterTextBox
             If p_UseEditMenu <> value Then
                 ' Dropping the built menu makes AssignContextMenuStrip rebuild it with the new
                 ' setting on the next focus.
-                If Not MyBase.ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault)
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_UseEditMenu = value
             End If
@@ -98,7 +98,7 @@ Public Class AutoRegisterTextBox
         End Get
         Set(ByVal value As Boolean)
             If p_UseSynonyms <> value Then
-                If Not MyBase.ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault)
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_UseSynonyms = value
             End If
@@ -115,7 +115,7 @@ Public Class AutoRegisterTextBox
         End Get
         Set(ByVal value As ContextMenuStrip)
             If Not p_ContextMenuStripDefault Is value Then
-                If Not MyBase.ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault)
+                If Not MyBase.ContextMenuStripDefault Is Nothing AndAlso Not p_ContextMenuStripDefault Is Nothing Then ToolStripManager.RevertMerge(MyBase.ContextMenuStripDefault, p_ContextMenuStripDefault)
                 MyBase.ContextMenuStripDefault = Nothing
                 p_ContextMenuStripDefault = value
             End If
