@@ -5,6 +5,14 @@ Imports BriroZo.RTF
 Namespace Framework
     ''' <summary>Imported libraries turn text into RTF, the contacts export turns it back, the report evens out its fonts.</summary>
     <TestFixture()> Public Class RTFTests
+        Private Class PasteBox
+            Inherits ExtendedRichTextBox
+            Public Sub PasteMessage()
+                Dim M As Message = Message.Create(Handle, 770, IntPtr.Zero, IntPtr.Zero) ' WM_PASTE
+                WndProc(M)
+            End Sub
+        End Class
+
         <Test()> Public Sub TextSurvivesTheTripThroughRTF()
             Using F As New Font("Arial", 10)
                 Dim RTF As String = RTFProcessor.ConvertTextToRTF("Roof is sound", F)
@@ -23,6 +31,21 @@ Namespace Framework
                 StringAssert.Contains("\fs24", RTF)
                 StringAssert.DoesNotContain("\fs20", RTF)
                 Assert.AreEqual("Roof is sound", RTFProcessor.ConvertRTFToText(RTF).TrimEnd())
+            End Using
+        End Sub
+
+        <Test()> Public Sub APasteWithAnEmptyClipboardDoesNotStopLaterPastes()
+            Using F As New Form(), Box As New PasteBox()
+                F.Controls.Add(Box)
+                F.Show()
+                Clipboard.Clear()
+                Box.PasteMessage()
+                Using Source As New RichTextBox()
+                    Source.Text = "Roof leaks"
+                    Clipboard.SetData(DataFormats.Rtf, Source.Rtf)
+                End Using
+                Box.PasteMessage()
+                Assert.AreEqual("Roof leaks", Box.Text.TrimEnd())
             End Using
         End Sub
 
