@@ -254,5 +254,24 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' With no form in the list (a library without user forms), the User Forms tab's name and
+        ''' text boxes take no typing, as when no form is chosen: there is no form to save them to.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub NoUserFormIsTypedInBeforeOneIsThere()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
+            Try
+                Using Host As New Form, Manager As New Global.DorraNex.Common.Controls.RichTextItemsManager
+                    Host.Controls.Add(Manager)
+                    Host.Show()
+                    Manager.Items = NewLibrary(Temp).Forms
+                    Assert.IsFalse(Manager.Controls.Find("tbName", True)(0).Enabled, "the name box")
+                    Assert.IsFalse(Manager.Controls.Find("ertbContent", True)(0).Enabled, "the text box")
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
     End Class
 End Namespace
