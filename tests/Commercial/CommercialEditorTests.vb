@@ -273,5 +273,31 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' A cost deleted on the Probable Costs tab (025 ProbableCostsManager.DeleteRow) is still met
+        ''' among the list's table rows (deleted, or detached as a row the file load left added) while
+        ''' the grid refreshes; the grand total, worked out again then, leaves it out and counts the rest.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ADeletedCostLeavesTheGrandTotal()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComCosts_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Costs As New Global.DorraNex.Common.DataSets.ProbableCostsDataSetEx()
+                Costs.DataFile = New FileInfo(Path.Combine(Temp.FullName, "ProbableCosts.xml"))
+                Costs.ProbableCosts.AddProbableCostsRow("Immediate Cost", "Roof repair", 2.0F, 100.0F, 0)
+                Costs.ProbableCosts.AddProbableCostsRow("Immediate Cost", "Gutters", 1.0F, 50.0F, 0)
+                Costs.Save()
+                Using Host As New Form, List As New Global.DorraNex.Common.Controls.ProbableCostsList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.DataFile = Costs.DataFile
+                    Assert.AreEqual(250.0F, List.GrandTotal)
+                    List.ProbableCosts.Select("[Description] = 'Roof repair'")(0).Delete()
+                    Assert.AreEqual(50.0F, List.GrandTotal)
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
     End Class
 End Namespace
