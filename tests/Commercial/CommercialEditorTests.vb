@@ -170,6 +170,29 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' Leaving the Scope tab (025 RichTextEditor) with edits asks to save them; answered Yes,
+        ''' the text is handed on to be saved and nothing is left unsaved, so the next leave asks
+        ''' no question.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub YesOnLeavingTheScopeLeavesNothingUnsaved()
+            Using Host As New Form, Scope As New Global.DorraNex.Common.Controls.RichTextEditor
+                Host.Controls.Add(Scope)
+                Host.Show()
+                Scope.Contents = "{\rtf1\ansi Roof\par}"
+                Dim Saved As String = Nothing
+                AddHandler Scope.AfterSave, Sub(ByRef Sender As Object, ByRef e As EventArgs) Saved = Scope.Contents
+                Dim Box As BriroZo.Controls.EnhancedRichTextBox = CType(Scope.Controls.Find("ertbMain", True)(0), BriroZo.Controls.EnhancedRichTextBox)
+                Box.RichTextBox.Focus()
+                Box.RichTextBox.SelectedText = "Gutters "
+                CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M) M.Controls.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Yes").PerformClick())
+                Host.ValidateChildren()
+                StringAssert.Contains("Gutters", Saved)
+                Assert.IsFalse(Scope.DirtyManager.IsDirty)
+                Assert.IsFalse(Scope.Controls.Find("btnSave", True)(0).Enabled)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' The User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
