@@ -26,10 +26,10 @@ Partial Public Class GeneralInformationPage
     ' This call is required by the ActiveReports Designer.
     InitializeComponent()
 
-    ' IIf evaluates both branches, so a new CommonHeader is constructed even when a header overlay
-    ' is passed in.
-    Me.HeaderOverlay = IIf(HeaderOverlay Is Nothing, New DorraNex.Commercial.Printing.Overlays.CommonHeader(Inspection), HeaderOverlay)
-    Me.FooterOverlay = IIf(FooterOverlay Is Nothing, New DorraNex.Commercial.Printing.Overlays.CommonFooter, FooterOverlay)
+    If HeaderOverlay Is Nothing Then HeaderOverlay = New DorraNex.Commercial.Printing.Overlays.CommonHeader(Inspection)
+    Me.HeaderOverlay = HeaderOverlay
+    If FooterOverlay Is Nothing Then FooterOverlay = New DorraNex.Commercial.Printing.Overlays.CommonFooter
+    Me.FooterOverlay = FooterOverlay
 
     ' This member is available to child forms through
     ' this public reference.
