@@ -468,9 +468,8 @@ Namespace Reports
             ' Set after InitializeComponent so these margins replace the designer values.
             Me.PageSettings.Margins = New Margins(0.75!, 0.0!, 0.75!, 0.0!)
 
-            ' IIf evaluates both arguments, so a new CompanyInfoHeader is built even when a header
-            ' is passed in.
-            Me.FirstPageHeaderOverlay = IIf(CompanyInfoHeader Is Nothing, New CompanyInfoHeader, CompanyInfoHeader)
+            If CompanyInfoHeader Is Nothing Then CompanyInfoHeader = New CompanyInfoHeader
+            Me.FirstPageHeaderOverlay = CompanyInfoHeader
             Me.Inspection = Inspection
             Me.CoverPageType = CoverPageType
 
@@ -481,7 +480,8 @@ Namespace Reports
                 grpOwnershipRights.Visible = False
             Else
                 Me.Name = "Report Cover Page"
-                Me.FooterOverlay = IIf(FooterOverlay Is Nothing, New CommonFooter, FooterOverlay)
+                If FooterOverlay Is Nothing Then FooterOverlay = New CommonFooter
+                Me.FooterOverlay = FooterOverlay
                 ' The notice text is set only here, so the binder version keeps the designer
                 ' placeholder but hides its group.
                 tbOwnershipRights.Text = "This report is the exclusive property of the Inspection Company and the client whose name appears herewith, and its use by any unauthorized persons is prohibited."
