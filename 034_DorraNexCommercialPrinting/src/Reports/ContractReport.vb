@@ -22,7 +22,8 @@ Public Class ContractReport
         MyBase.New("Contract: " & Contract.Name)
 
         InitializeComponent()
-        Me.FirstPageHeaderOverlay = CType(IIf(CompanyInfoHeader Is Nothing, New Printing.Overlays.CompanyInfoHeader, CompanyInfoHeader), BriroZo.ActiveReports.Reports.OverlayReport)
+        If CompanyInfoHeader Is Nothing Then CompanyInfoHeader = New Printing.Overlays.CompanyInfoHeader
+        Me.FirstPageHeaderOverlay = CompanyInfoHeader
 
         Me.CompanyInfoHeader = CompanyInfoHeader
         Me.Contract = Contract
