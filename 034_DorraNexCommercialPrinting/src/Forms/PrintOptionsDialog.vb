@@ -12,15 +12,17 @@ Namespace Forms
 Public Class PrintOptionsDialog
 
     Public Shared Function Display(ByVal Inspection As Inspection) As PreviewPrintActionEnum
-        Dim Dialog As New PrintOptionsDialog(Inspection)
-        BriroZo.Forms.Display(Dialog)
-        Return Dialog.DisplayResult
+        Using Dialog As New PrintOptionsDialog(Inspection)
+            BriroZo.Forms.Display(Dialog)
+            Return Dialog.DisplayResult
+        End Using
     End Function
 
     Public Shared Function Display(ByVal Inspection As Inspection, ByVal ParentForm As Form) As PreviewPrintActionEnum
-        Dim Dialog As New PrintOptionsDialog(Inspection)
-        BriroZo.Forms.Display(Dialog, ParentForm)
-        Return Dialog.DisplayResult
+        Using Dialog As New PrintOptionsDialog(Inspection)
+            BriroZo.Forms.Display(Dialog, ParentForm)
+            Return Dialog.DisplayResult
+        End Using
     End Function
 
 #Region "Member Variables"
