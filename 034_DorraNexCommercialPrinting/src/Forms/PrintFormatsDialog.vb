@@ -2,7 +2,9 @@ Namespace Forms
 Public Class PrintFormatsDialog
 
   Public Shared Shadows Function Display(Optional ByVal ParentForm As System.Windows.Forms.Form = Nothing) As System.Windows.Forms.DialogResult
-    Return BriroZo.Forms.Display(New PrintFormatsDialog, ParentForm)
+    Using Dialog As New PrintFormatsDialog
+      Return BriroZo.Forms.Display(Dialog, ParentForm)
+    End Using
   End Function
 
   ''' <summary>
