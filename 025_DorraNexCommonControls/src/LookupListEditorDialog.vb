@@ -11,12 +11,13 @@ Public Class LookupListEditorDialog
 	''' result returns Nothing.
 	''' </summary>
 	Public Shared Function Display(ByVal LookupList As LookupList, Optional ByVal ParentForm As Form = Nothing, Optional ByVal PreSelectedItem As String = Nothing) As String
-		Dim Dialog As LookupListEditorDialog = New LookupListEditorDialog(LookupList, PreSelectedItem)
-		If BriroZo.Forms.Display(Dialog, ParentForm) = DialogResult.OK Then
-			Return Dialog.SelectedItem
-		Else
-			Return Nothing
-		End If
+		Using Dialog As LookupListEditorDialog = New LookupListEditorDialog(LookupList, PreSelectedItem)
+			If BriroZo.Forms.Display(Dialog, ParentForm) = DialogResult.OK Then
+				Return Dialog.SelectedItem
+			Else
+				Return Nothing
+			End If
+		End Using
 	End Function
 
 
