@@ -470,6 +470,7 @@ Namespace Reports
 
             If CompanyInfoHeader Is Nothing Then CompanyInfoHeader = New CompanyInfoHeader
             Me.FirstPageHeaderOverlay = CompanyInfoHeader
+            Me.CompanyInfoHeader = TryCast(CompanyInfoHeader, CompanyInfoHeader)
             Me.Inspection = Inspection
             Me.CoverPageType = CoverPageType
 
