@@ -38,8 +38,9 @@ Public Class ItemWithNotesDialog
         grpName.Text = String.Format(IIf(bAdding, cstrAddNewNamePrompt, cstrUpdateNamePrompt), strType)
         grpNarrative.Text = String.Format(cstrNarrativePrompt, strType)
         ' This must run after InitializeComponent, which sets MaxLength to 128. The name column's
-        ' own limit then replaces that value.
-        tbName.MaxLength = Me.ActiveItem.Table.Columns(NameField).MaxLength
+        ' own limit then replaces that value; a column with no limit (-1) keeps 128.
+        Dim iMaxLength As Integer = Me.ActiveItem.Table.Columns(NameField).MaxLength
+        If iMaxLength >= 0 Then tbName.MaxLength = iMaxLength
 
     End Sub
 
