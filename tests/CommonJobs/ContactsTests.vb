@@ -189,5 +189,36 @@ Namespace CommonJobs
             End Try
         End Sub
 
+        ''' <summary>
+        ''' The export with a space typed as its custom delimiter: the fields are written with
+        ''' a space between them.
+        ''' </summary>
+        <Test()> Public Sub ContactsAreExportedWithASpaceAsTheirDelimiter()
+            Dim Contacts As New ContactsAccessTableAdapters.ContactsTableAdapter
+            Dim Table As ContactsAccess.ContactsDataTable = Contacts.GetData()
+            Dim Name As String = "Doe " & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Dim Row As ContactsAccess.ContactsRow = Table.NewContactsRow()
+            Row.Name = Name
+            Row.Company = "Acme"
+            Table.AddContactsRow(Row)
+            Contacts.Update(Row)
+            Table = Contacts.GetData()
+
+            Dim File As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Contacts_" & Guid.NewGuid().ToString("N") & ".txt")
+            Try
+                Modal.WhenShown(Of SelectExportOptions)(Sub(D)
+                                                            Modal.WhenShown("DialogForm", Sub(F) Modal.ChooseFile(F, File))
+                                                            Modal.WhenShown("MessageBoxForm", Sub(M) M.BeginInvoke(New MethodInvoker(AddressOf M.Close)))
+                                                            Modal.Find(Of RadioButton)(D, "rbCustom").Checked = True
+                                                            Modal.Find(Of TextBox)(D, "tbCustomDelimiter").Text = " "
+                                                            Modal.Find(Of Button)(D, "btnExport").PerformClick()
+                                                        End Sub)
+                SelectExportOptions.Display(Table, New String() {"ID", "VirtualColumnsXML", "PhotoData"}, New String() {"Notes"})
+                StringAssert.Contains(String.Format("""{0}"" Acme ", Name), System.IO.File.ReadAllText(File))
+            Finally
+                System.IO.File.Delete(File)
+            End Try
+        End Sub
+
     End Class
 End Namespace
