@@ -84,6 +84,21 @@ Namespace CommonJobs
             End Using
         End Sub
 
+        ''' <summary>
+        ''' The entry's distance calculator (DistanceBox's drop-down): once the end reading no
+        ''' longer reads as a number, OK is off and no earlier total is left to write back.
+        ''' </summary>
+        <Test()> Public Sub TheDistanceCalculatorDropsItsTotalWhenAReadingIsCleared()
+            Using Calculator As New Forms.DropDownForms.DistanceCalculator
+                Modal.Find(Of TextBox)(Calculator, "tbDistanceStart").Text = "100"
+                Modal.Find(Of TextBox)(Calculator, "tbDistanceEnd").Text = "150"
+                Assert.AreEqual(50.0F, Calculator.TotalDistance)
+                Modal.Find(Of TextBox)(Calculator, "tbDistanceEnd").Text = String.Empty
+                Assert.IsFalse(Modal.Find(Of Button)(Calculator, "btnOK").Enabled)
+                Assert.IsNull(Calculator.TotalDistance)
+            End Using
+        End Sub
+
         ''' <summary>The grid's last row is deleted: the row goes, and the panel goes on.</summary>
         <Test()> Public Sub TheLastRowIsDeleted()
             Dim Client As String = "Client " & Guid.NewGuid().ToString("N").Substring(0, 8)
