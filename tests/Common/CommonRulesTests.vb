@@ -103,5 +103,14 @@ Namespace Common
             Assert.AreEqual("ext. 12", Formatters.PhoneNumber(" ext. 12 "))
         End Sub
 
+        ''' <summary>
+        ''' The map of an inspection's address (Residential's Map command): a "#" or an ampersand
+        ''' in the street is sent inside the address value, so the city and state still reach the map.
+        ''' </summary>
+        <Test()> Public Sub AMapLinkKeepsTheWholeStreetInItsAddress()
+            Dim Link As String = Mapping.BuildMapURL("12 Oak & Elm St #4", "Springfield", "IL", "62701")
+            StringAssert.Contains("&address=12+Oak+%26+Elm+St+%234&city=Springfield&state=IL&zipcode=62701&country=US", Link)
+        End Sub
+
     End Class
 End Namespace
