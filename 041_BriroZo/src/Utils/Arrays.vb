@@ -27,7 +27,7 @@ Public NotInheritable Class Arrays
             Next
         Else
             For Idx As Integer = 0 To Array.Length - 1
-                If Array(Idx) = Value Then Return Idx
+                If StrComp(CStr(Array(Idx)), Value, CompareMethod.Binary) = 0 Then Return Idx
             Next
         End If
         Return -1
