@@ -81,7 +81,7 @@ Public Class AlsazoPanel
     End Sub
 
     ''' <summary>
-    ''' The base OnPaint is not called, so Paint event handlers never run.
+    ''' The borders are drawn first; the base OnPaint then raises the Paint event for its handlers.
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim borderRect As New Rectangle(0, 0, Me.Size.Width, Me.Size.Height)
@@ -94,6 +94,7 @@ Public Class AlsazoPanel
             borderRect.Inflate(-_InnerBorderInsetSize, -_InnerBorderInsetSize)
             ControlPaint.DrawBorder3D(e.Graphics, borderRect, PanelStyleTo3DStyle(_InnerBorderStyle))
         End If
+        MyBase.OnPaint(e)
     End Sub
 
     Private Function PanelStyleTo3DStyle(ByVal PanelBorderStyle As PanelBorderStyle) As Border3DStyle
