@@ -19,8 +19,9 @@ Public Class ImagePanel
 
         'to recalculate
         If Me.BackgroundImage IsNot Nothing Then
-            ' The zero width and height are overridden with the image size in SetBoundsCore.
-            SetBoundsCore(0, 0, 0, 0, System.Windows.Forms.BoundsSpecified.Size)
+            ' The zero width and height are overridden with the image size in SetBoundsCore; the
+            ' position stays.
+            SetBoundsCore(Me.Left, Me.Top, 0, 0, System.Windows.Forms.BoundsSpecified.Size)
         End If
     End Sub
 End Class
