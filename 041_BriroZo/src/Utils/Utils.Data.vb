@@ -67,7 +67,7 @@ Public Class Data
     ''' </summary>
     Public Shared Function FindRowIndexByField(ByVal DataTable As DataTable, ByVal FieldName As String, ByVal Value As String) As Integer
         For Idx As Integer = 0 To DataTable.Rows.Count - 1
-            If Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(DataTable.Rows(Idx)(FieldName), Value, False) Then Return Idx
+            If Not IsDBNull(DataTable.Rows(Idx)(FieldName)) AndAlso Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObjectEqual(DataTable.Rows(Idx)(FieldName), Value, False) Then Return Idx
         Next
         Return -1
     End Function
