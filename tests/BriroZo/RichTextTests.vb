@@ -16,5 +16,16 @@ Namespace BriroZoFramework
         <Test()> Public Sub BlankTextGivesAnEmptyResultWhenTrimmed()
             Assert.AreEqual(String.Empty, BriroZo.RichText.SimpleAlign("{\rtf1\ansi   \par}"))
         End Sub
+
+        ''' <summary>The shared worker is free again after blank text, so a narrative on another thread is formatted.</summary>
+        <Test()> Public Sub BlankTextLeavesTheWorkerFreeForAnotherThread()
+            Assert.AreEqual(String.Empty, BriroZo.RichText.SimpleAlign("{\rtf1\ansi   \par}"))
+            Dim Result As String = Nothing
+            Dim Other As New Threading.Thread(Sub() Result = BriroZo.RichText.SimpleFormat(Source, "Courier New", 14, TXTextControl.HorizontalAlignment.Center, False))
+            Other.IsBackground = True
+            Other.Start()
+            Assert.IsTrue(Other.Join(60000), "The other thread still waits for the worker.")
+            StringAssert.Contains("Roof leaks at the flashing.", Result)
+        End Sub
     End Class
 End Namespace
