@@ -76,5 +76,11 @@ Namespace BriroZoFramework
             Assert.IsNull(BriroZo.Utils.Data.FindRowByField(T, "Name", "z"))
         End Sub
 
+        <Test()> Public Sub FindRowIndexByFieldPassesOverANullCell()
+            Dim T As DataTable = Table("a", "b")
+            T.Rows(0)("Name") = DBNull.Value
+            Assert.AreEqual(1, BriroZo.Utils.Data.FindRowIndexByField(T, "Name", "b"))
+        End Sub
+
     End Class
 End Namespace
