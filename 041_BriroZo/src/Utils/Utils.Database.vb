@@ -86,7 +86,7 @@ Public Class Database
                 Return False
 
             Else
-                Dim ShortVersion As New Version(FullVersion.Major, FullVersion.Minor, FullVersion.Build)
+                Dim ShortVersion As New Version(FullVersion.Major, FullVersion.Minor, System.Math.Max(0, FullVersion.Build))
 
                 Return (ShortVersion < Target)
 
