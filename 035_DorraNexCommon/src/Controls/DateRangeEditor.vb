@@ -28,6 +28,7 @@ Public Class DateRangeEditor
         dtpDateCompleted.Value = dtDate
         dtpTimeStarted.Value = dtDate
         dtpTimeCompleted.Value = dtDate
+        UpdateUI()
     End Sub
 
     Private Sub UpdateUI()
