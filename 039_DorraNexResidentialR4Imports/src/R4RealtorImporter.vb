@@ -121,11 +121,11 @@ Public Class R4RealtorImporter
                 End If
             End While
         Catch e As IO.DirectoryNotFoundException
-            LogFile.WriteLine("ERROR:  Directory not found: {0}, {1} not imported", ContactListFile.DirectoryName, ContactListFile.Name.TrimEnd(ContactListFile.Extension.ToCharArray))
+            LogFile.WriteLine("ERROR:  Directory not found: {0}, {1} not imported", ContactListFile.DirectoryName, IO.Path.GetFileNameWithoutExtension(ContactListFile.Name))
             ImportResults.numNonSevereErrors += 1
             Return
         Catch e As IO.FileNotFoundException
-            LogFile.WriteLine("ERROR:  File not found: {0}, {1} not imported", ContactListFile.FullName, ContactListFile.Name.TrimEnd(ContactListFile.Extension.ToCharArray))
+            LogFile.WriteLine("ERROR:  File not found: {0}, {1} not imported", ContactListFile.FullName, IO.Path.GetFileNameWithoutExtension(ContactListFile.Name))
             ImportResults.numNonSevereErrors += 1
             Return
         Catch e As Exception
