@@ -215,6 +215,19 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>An inspection's general comments print in its general information also when the disclaimer is left empty.</summary>
+        <Test()> Public Sub GeneralCommentsPrintWithAnEmptyDisclaimer()
+            Dim LibraryID As Integer = Insert("INSERT INTO [Libraries] ([Name]) VALUES (@Name)", "@Name", "Comments " & Guid.NewGuid().ToString("N"))
+            Dim ID As Integer = Insert("INSERT INTO [Inspections] ([Name], [Library_ID]) VALUES (@Name, @L)", "@Name", "Comments " & Guid.NewGuid().ToString("N"), "@L", LibraryID)
+            Insert("INSERT INTO [InspectionGeneralComments] ([Parent_ID], [Summary], [FullText], [Selected]) VALUES (@P, 'Overall', @Text, 1)", "@P", ID, "@Text", Rtf("The house is well kept."))
+            Dim Options As New PrintOptions(CType(New InspectionAccess.InspectionsCollection(True).DataTable.Select("ID = " & ID)(0), InspectionAccess.InspectionsRow))
+            SelectSections(Options, PrintSectionTypeEnum.GeneralInformation)
+            Options.FullReportOptions.Disclaimer = String.Empty
+            Using Report As New FullReport(Options)
+                StringAssert.Contains("The house is well kept.", String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText)))
+            End Using
+        End Sub
+
         ''' <summary>The chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())
