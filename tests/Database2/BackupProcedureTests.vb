@@ -14,8 +14,10 @@ Namespace Database2
     ''' </summary>
     <TestFixture()> Public Class BackupProcedureTests
 
+        Private Shared Conn As String
+
         <OneTimeSetUp()> Public Sub UseStandIn()
-            Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
+            Conn = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
             BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
         End Sub
 
@@ -115,6 +117,42 @@ Namespace Database2
                 IO.File.Delete(BackupFile)
             End Try
         End Sub
+
+        ''' <summary>A merge (Modify) of a system backup that holds no company info says so and leaves the company info in place.</summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub SystemMergeWithoutCompanyInfoKeepsTheCompanyInfo()
+            Dim Before As Integer = CompanyInfoCount()
+            Assert.Greater(Before, 0)
+            Dim BackupFile As String = TempFile("System")
+            Try
+                Dim Backup As New TransportDesktop
+                Backup.ExportSystemTypes()
+                Backup.SystemDataSet.Tables("CompanyInfo").Rows.Clear()
+                Backup.SaveSystemTypesToFile(BackupFile)
+                Backup.CloseMyDatabase()
+
+                Dim Said As String = Nothing
+                CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M)
+                                                                 Said = M.Text
+                                                                 M.Close()
+                                                             End Sub)
+                Dim Info As New ImportInfo
+                Info.ImportType = ImportTypeEnum.SystemComponent
+                Info.ImportAction = ImportActionEnum.Modify
+                Info.OldName = "System Files"
+                Assert.AreEqual(DialogResult.OK, RestoreProgressDialog.Display(BackupFile, Info))
+                Assert.IsNotNull(Said)
+                Assert.AreEqual(Before, CompanyInfoCount())
+            Finally
+                IO.File.Delete(BackupFile)
+            End Try
+        End Sub
+
+        Private Shared Function CompanyInfoCount() As Integer
+            Using Connection As New System.Data.SqlClient.SqlConnection(Conn), Command As New System.Data.SqlClient.SqlCommand("SELECT COUNT(*) FROM [CompanyInfo]", Connection)
+                Connection.Open()
+                Return CInt(Command.ExecuteScalar())
+            End Using
+        End Function
 
         ''' <summary>
         ''' The history panel's backup takes only the entries of its filter's days (spBackup_InspectionHistory), and the
