@@ -228,6 +228,21 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>A form prints its title and text, without the client and signature blocks of a contract.</summary>
+        <Test()> Public Sub FormPrintsWithoutTheContractBlocks()
+            Dim LibraryID As Integer = Insert("INSERT INTO [Libraries] ([Name]) VALUES (@Name)", "@Name", "Form " & Guid.NewGuid().ToString("N"))
+            Dim ID As Integer = Insert("INSERT INTO [Inspections] ([Name], [Library_ID]) VALUES (@Name, @L)", "@Name", "Form " & Guid.NewGuid().ToString("N"), "@L", LibraryID)
+            Insert("INSERT INTO [InspectionDocuments] ([Parent_ID], [DocumentType_ID], [Name], [Content]) VALUES (@P, @Type, 'Radon Disclosure', @Text)", "@P", ID, "@Type", CInt(DorraNex.Common.Enums.DocumentType.Form), "@Text", Rtf("Radon levels were not tested."))
+            Dim Options As New PrintOptions(CType(New InspectionAccess.InspectionsCollection(True).DataTable.Select("ID = " & ID)(0), InspectionAccess.InspectionsRow))
+            SelectSections(Options, PrintSectionTypeEnum.Forms)
+            Using Report As New FullReport(Options)
+                Dim All As String = String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText))
+                StringAssert.Contains("Radon levels were not tested.", All)
+                StringAssert.DoesNotContain("Client Information:", All)
+                StringAssert.DoesNotContain("Client Signature", All)
+            End Using
+        End Sub
+
         ''' <summary>The chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())
