@@ -243,6 +243,27 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>The company header of the report cover shows the company's phone and e-mail also when it has no address.</summary>
+        <Test()> Public Sub CompanyHeaderShowsThePhoneWithoutAnAddress()
+            Dim Company As DorraNex.Common.DAL.CompanyInfoAccess.CompanyInfoRow = DorraNex.Common.Globals.CompanyInfo
+            Dim Phone As String = Company.Phone1Value, Email As String = Company.Email
+            Company.Phone1Value = "555-0142"
+            Company.Email = "office@example.com"
+            Try
+                StringAssert.IsMatch("^\s*$", Company.CompanyAddress.ToString())
+                Dim Options As New PrintOptions(LoadInspection())
+                SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage)
+                Using Report As New FullReport(Options)
+                    Dim All As String = String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText))
+                    StringAssert.Contains("555-0142", All)
+                    StringAssert.Contains("office@example.com", All)
+                End Using
+            Finally
+                Company.Phone1Value = Phone
+                Company.Email = Email
+            End Try
+        End Sub
+
         ''' <summary>The chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())
