@@ -183,6 +183,26 @@ Namespace Residential
             StringAssert.Contains("Key under mat.", CType(Inspections.FindRow("ID", Inspection.ID), InspectionAccess.InspectionsRow).Notes)
         End Sub
 
+        ''' <summary>General Info keeps an afternoon inspection time under a culture without AM/PM designators (German).</summary>
+        <Test()> Public Sub GeneralInfoKeepsAnAfternoonTimeUnderAGermanCulture()
+            Dim Inspections As InspectionAccess.InspectionsCollection = Nothing
+            Dim Inspection As InspectionAccess.InspectionsRow = NewInspection(Inspections)
+            Inspection.DateOfInspection = New Date(2026, 5, 4, 14, 5, 0)
+            Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            ' German as Windows has it: no AM/PM designators.
+            Dim German As Globalization.CultureInfo = CType(New Globalization.CultureInfo("de-DE").Clone(), Globalization.CultureInfo)
+            German.DateTimeFormat.AMDesignator = String.Empty
+            German.DateTimeFormat.PMDesignator = String.Empty
+            Threading.Thread.CurrentThread.CurrentCulture = German
+            Try
+                WhenShown(Of DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog)(Sub(I) Find(Of Button)(I, "btnOK").PerformClick())
+                DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog.Display(Inspection, DorraNex.Common.Forms.BaseForms.ItemEditDialogBase.DialogButtonMode.OkCancel, Nothing)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = Culture
+            End Try
+            Assert.AreEqual(New Date(2026, 5, 4, 14, 5, 0), Inspection.DateOfInspection)
+        End Sub
+
         ''' <summary>
         ''' An inspection opened in the editor and closed is deleted from the main list as
         ''' ConfirmDeleteDialog does it; the closed editor no longer follows the list.
