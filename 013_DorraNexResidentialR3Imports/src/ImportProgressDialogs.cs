@@ -34,7 +34,13 @@ namespace DorraNex.Residential.R3Imports
 			importer.ItemImported += (sender, e) => importThreadWorker.ReportProgress(0, e);
 			importThreadWorker.DoWork += (sender, e) => this.importer.BeginImport(e.Argument);
 			importThreadWorker.ProgressChanged += (sender, e) => { ShowProgress((EventArgs)e.UserState); Refresh(); };
-			importThreadWorker.RunWorkerCompleted += (sender, e) => Close();
+			importThreadWorker.RunWorkerCompleted += (sender, e) => {
+				if (e.Error != null) {
+					MessageBox.Show(this, e.Error.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error);
+					DialogResult = DialogResult.Abort;
+				}
+				Close();
+			};
 		}
 
 		protected override void OnLoad(EventArgs e)
