@@ -1041,7 +1041,7 @@ Public Class SmartList
         If CellArgs.Cancel Then Exit Sub
         OnCellClicked(New SmartListCellEventArgs(Me, e.ColumnIndex))
         ' A file-based list's tick flips at a click (the Residential views flip their own).
-        If _ItemsCollection IsNot Nothing AndAlso e.RowIndex >= 0 AndAlso TypeOf DataGridView.Columns(e.ColumnIndex) Is Columns.SelectedColumn Then ToggleSelected()
+        If _ItemsCollection IsNot Nothing AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf DataGridView.Columns(e.ColumnIndex) Is Columns.SelectedColumn Then ToggleSelected()
     End Sub
 
     Private Sub _DataGridView_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles _DataGridView.CellDoubleClick
