@@ -9,10 +9,10 @@ Public Class TextFieldEditor
 #Region "Member Variables"
     Private _ReadOnly As Boolean = False
     ''' <summary>
-    ''' This holds the designer width of the label column (60), truncated to Integer, and is the
-    ''' baseline for ShouldSerializeDividerPos and ResetDividerPos.
+    ''' This holds the designer width of the label column (60) and is the baseline for
+    ''' ShouldSerializeDividerPos and ResetDividerPos.
     ''' </summary>
-    Private OrigDividerPos As Integer
+    Private OrigDividerPos As Single
     Private OrigField1Label As String
     Private OrigField2Label As String
     Private OrigField3Label As String
@@ -65,7 +65,7 @@ Public Class TextFieldEditor
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        OrigDividerPos = CInt(DividerPos)
+        OrigDividerPos = DividerPos
         ' These labels are captured right after InitializeComponent, so they hold the designer
         ' texts ("Field1:" and so on). They are the baseline for the ShouldSerialize and Reset
         ' methods.
@@ -197,7 +197,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldserializeField2Label() As Boolean
-        Return (Field2Label <> OrigField2Label)
+        Return Not String.Equals(Field2Label, OrigField2Label)
     End Function
     Public Sub ResetField2Label()
         Field2Label = OrigField2Label
@@ -212,7 +212,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField3Label() As Boolean
-        Return (Field3Label <> OrigField3Label)
+        Return Not String.Equals(Field3Label, OrigField3Label)
     End Function
     Public Sub ResetField3Label()
         Field3Label = OrigField3Label
@@ -228,7 +228,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField4Label() As Boolean
-        Return (Field4Label <> OrigField4Label)
+        Return Not String.Equals(Field4Label, OrigField4Label)
     End Function
 
     Public Sub ResetField4Label()
@@ -245,7 +245,7 @@ Public Class TextFieldEditor
     End Property
 
     Private Function ShouldSerializeField5Label() As Boolean
-        Return (Field5Label <> OrigField5Label)
+        Return Not String.Equals(Field5Label, OrigField5Label)
     End Function
 
     Public Sub ResetField5Label()
@@ -262,7 +262,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField6Label() As Boolean
-        Return (Field6Label <> OrigField6Label)
+        Return Not String.Equals(Field6Label, OrigField6Label)
     End Function
 
     Public Sub ResetField6Label()
@@ -279,7 +279,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField7Label() As Boolean
-        Return (Field7Label <> OrigField7Label)
+        Return Not String.Equals(Field7Label, OrigField7Label)
     End Function
 
     Public Sub ResetField7Label()
@@ -295,7 +295,7 @@ Public Class TextFieldEditor
         End Set
     End Property
     Private Function ShouldSerializeField8Label() As Boolean
-        Return (Field8Label <> OrigField8Label)
+        Return Not String.Equals(Field8Label, OrigField8Label)
     End Function
     Public Sub ResetField8Label()
         Field8Label = OrigField8Label
@@ -611,8 +611,6 @@ Public Class TextFieldEditor
     End Property
 
     Private Function ShouldSerializeDividerPos() As Boolean
-        ' A Single is compared with the truncated Integer baseline. A divider of 60.5 therefore
-        ' counts as changed, and a reset sets it to 60.
         Return (DividerPos <> OrigDividerPos)
     End Function
 
@@ -620,7 +618,7 @@ Public Class TextFieldEditor
     '''Resets the divider position to its original value
     '''</Summary>
     Public Sub ResetDividerPos()
-        ' This restores the width captured in the constructor, which was truncated to Integer.
+        ' This restores the width captured in the constructor.
         DividerPos = OrigDividerPos
     End Sub
 
