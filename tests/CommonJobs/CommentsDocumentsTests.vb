@@ -102,5 +102,37 @@ Namespace CommonJobs
             StringAssert.Contains("Thank you for choosing us.", CStr(Letter("Content")))
         End Sub
 
+        ''' <summary>
+        ''' A letter kept as a file (NewDocumentDialog's existing-file option): a rename saved while
+        ''' its file is of a type that can't be kept (notes.doc) is refused, and the letter keeps its
+        ''' name and file.
+        ''' </summary>
+        <Test()> Public Sub ARefusedSaveOfAFileLetterKeepsItsName()
+            Dim ID As Integer = NewInspection()
+            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Using Host As New Form, Manager As New Controls.DocumentCollectionManager
+                Host.Controls.Add(Manager)
+                Manager.Items = Letters
+                Host.Show()
+                Letters.LoadByID(ID)
+
+                Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
+                                                                Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Report"
+                                                                Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
+                                                                Modal.Find(Of Controls.ExternalFilePicker)(D, "efpMain").Text = "/tmp/report.pdf"
+                                                                Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                            End Sub)
+                ClickTool(Manager, "slMain", "toolNew")
+                Assert.AreEqual("/tmp/report.pdf", CStr(Letters.CurrentRow("Content")))
+
+                Modal.Find(Of Controls.SpellCheckTextBox)(Manager, "txtTitle").Text = "Renamed"
+                Modal.Find(Of Controls.ExternalFilePicker)(Manager, "efpMain").Text = "/tmp/notes.doc"
+                Modal.WhenShown("MessageBoxForm", Sub(M) M.Close())
+                Modal.Find(Of Button)(Manager, "btnSave").PerformClick()
+                Assert.AreEqual("Report", CStr(Letters.CurrentRow("Name")))
+                Assert.AreEqual("/tmp/report.pdf", CStr(Letters.CurrentRow("Content")))
+            End Using
+        End Sub
+
     End Class
 End Namespace
