@@ -170,6 +170,29 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' Leaving the Scope tab (025 RichTextEditor) with edits asks to save them; answered Yes,
+        ''' the text is handed on to be saved and nothing is left unsaved, so the next leave asks
+        ''' no question.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub YesOnLeavingTheScopeLeavesNothingUnsaved()
+            Using Host As New Form, Scope As New Global.DorraNex.Common.Controls.RichTextEditor
+                Host.Controls.Add(Scope)
+                Host.Show()
+                Scope.Contents = "{\rtf1\ansi Roof\par}"
+                Dim Saved As String = Nothing
+                AddHandler Scope.AfterSave, Sub(ByRef Sender As Object, ByRef e As EventArgs) Saved = Scope.Contents
+                Dim Box As BriroZo.Controls.EnhancedRichTextBox = CType(Scope.Controls.Find("ertbMain", True)(0), BriroZo.Controls.EnhancedRichTextBox)
+                Box.RichTextBox.Focus()
+                Box.RichTextBox.SelectedText = "Gutters "
+                CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M) M.Controls.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Yes").PerformClick())
+                Host.ValidateChildren()
+                StringAssert.Contains("Gutters", Saved)
+                Assert.IsFalse(Scope.DirtyManager.IsDirty)
+                Assert.IsFalse(Scope.Controls.Find("btnSave", True)(0).Enabled)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' The User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
@@ -193,6 +216,106 @@ Namespace Commercial
                     CType(Manager.Controls.Find("tbName", True)(0), TextBox).Text = "Agreement"
                     CType(Manager.Controls.Find("btnSave", True)(0), Button).PerformClick()
                     Assert.LessOrEqual(Split(Agreement.Content, "\par").Length, Paragraphs)
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Add on the editor's building list (035 SmartList) with a building selected asks for the
+        ''' new one just below it: the building named in the prompt goes there, not to the top.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBuilding_" & Guid.NewGuid().ToString("N")))
+            ' The inspection reads its schemas from the program's folders beside the running program
+            ' (035 AppDirsClass), laid out here as the start command lays them out.
+            Dim Made As New List(Of String)
+            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
+                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
+                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
+            Next
+            Dim Written As New List(Of String)
+            Try
+                For Each Name As String In Directory.GetFiles(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas"))
+                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Path.GetFileName(Name))
+                    If Not File.Exists(Target) Then
+                        File.Copy(Name, Target)
+                        Written.Add(Target)
+                    End If
+                Next
+                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                ' The building's info dialog fills its lists from the lookups in the database.
+                CommonJobs.Modal.UseStandIn()
+                Dim Inspections As Global.DorraNex.Commercial.Objects.InspectionsCollection = CType(Activator.CreateInstance( _
+                    GetType(Global.DorraNex.Commercial.Objects.InspectionsCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                    Nothing, New Object() {Temp}, Nothing), Global.DorraNex.Commercial.Objects.InspectionsCollection)
+                Dim Inspection As Global.DorraNex.Commercial.Objects.Inspection = Inspections.Add("Riverside Center", "")
+                Dim North As Global.DorraNex.Commercial.Objects.Building = Inspection.Buildings.Add("North Tower")
+                Inspection.Buildings.Add("South Tower")
+
+                Using Host As New Global.DorraNex.Panels.PanelManagerForm, Editor As New Global.DorraNex.Commercial.Desktop.InspectionEditor(Inspection)
+                    Host.Controls.Add(Editor)
+                    Host.Show()
+                    Dim Buildings As Global.DorraNex.Common.Controls.SmartList = CommonJobs.Modal.Find(Of Global.DorraNex.Common.Controls.SmartList)(Editor, "slBuildings")
+                    Buildings.SelectedItem = North
+                    ' The name prompt (Visual Basic's InputBox, a plain form under Mono), then the new building's info dialog, cancelled.
+                    CommonJobs.Modal.WhenShown(Function(F) F.GetType() Is GetType(Form) AndAlso F.Controls.OfType(Of TextBox)().Any(), _
+                        Sub(F)
+                            CommonJobs.Modal.WhenShown(Of Global.DorraNex.Commercial.Desktop.Forms.BuildingInfoDialog)(Sub(D) D.DialogResult = DialogResult.Cancel)
+                            F.Controls.OfType(Of TextBox)().First().Text = "Annex"
+                            F.AcceptButton.PerformClick()
+                        End Sub)
+                    Buildings.RequestAdd()
+                End Using
+                Dim Names As String() = Inspection.Buildings.DataTable.Rows.Cast(Of DataRow)().Select(Function(R) CStr(R("Name"))).ToArray()
+                CollectionAssert.AreEqual({"North Tower", "Annex", "South Tower"}, Names)
+            Finally
+                Temp.Delete(True)
+                Written.ForEach(Sub(F) If File.Exists(F) Then File.Delete(F))
+                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' With no form in the list (a library without user forms), the User Forms tab's name and
+        ''' text boxes take no typing, as when no form is chosen: there is no form to save them to.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub NoUserFormIsTypedInBeforeOneIsThere()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
+            Try
+                Using Host As New Form, Manager As New Global.DorraNex.Common.Controls.RichTextItemsManager
+                    Host.Controls.Add(Manager)
+                    Host.Show()
+                    Manager.Items = NewLibrary(Temp).Forms
+                    Assert.IsFalse(Manager.Controls.Find("tbName", True)(0).Enabled, "the name box")
+                    Assert.IsFalse(Manager.Controls.Find("ertbContent", True)(0).Enabled, "the text box")
+                End Using
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' A cost deleted on the Probable Costs tab (025 ProbableCostsManager.DeleteRow) is still met
+        ''' among the list's table rows (deleted, or detached as a row the file load left added) while
+        ''' the grid refreshes; the grand total, worked out again then, leaves it out and counts the rest.
+        ''' </summary>
+        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ADeletedCostLeavesTheGrandTotal()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComCosts_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim Costs As New Global.DorraNex.Common.DataSets.ProbableCostsDataSetEx()
+                Costs.DataFile = New FileInfo(Path.Combine(Temp.FullName, "ProbableCosts.xml"))
+                Costs.ProbableCosts.AddProbableCostsRow("Immediate Cost", "Roof repair", 2.0F, 100.0F, 0)
+                Costs.ProbableCosts.AddProbableCostsRow("Immediate Cost", "Gutters", 1.0F, 50.0F, 0)
+                Costs.Save()
+                Using Host As New Form, List As New Global.DorraNex.Common.Controls.ProbableCostsList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.DataFile = Costs.DataFile
+                    Assert.AreEqual(250.0F, List.GrandTotal)
+                    List.ProbableCosts.Select("[Description] = 'Roof repair'")(0).Delete()
+                    Assert.AreEqual(50.0F, List.GrandTotal)
                 End Using
             Finally
                 Temp.Delete(True)

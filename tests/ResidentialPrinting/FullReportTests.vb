@@ -215,6 +215,55 @@ Namespace ResidentialPrinting
             End Using
         End Sub
 
+        ''' <summary>An inspection's general comments print in its general information also when the disclaimer is left empty.</summary>
+        <Test()> Public Sub GeneralCommentsPrintWithAnEmptyDisclaimer()
+            Dim LibraryID As Integer = Insert("INSERT INTO [Libraries] ([Name]) VALUES (@Name)", "@Name", "Comments " & Guid.NewGuid().ToString("N"))
+            Dim ID As Integer = Insert("INSERT INTO [Inspections] ([Name], [Library_ID]) VALUES (@Name, @L)", "@Name", "Comments " & Guid.NewGuid().ToString("N"), "@L", LibraryID)
+            Insert("INSERT INTO [InspectionGeneralComments] ([Parent_ID], [Summary], [FullText], [Selected]) VALUES (@P, 'Overall', @Text, 1)", "@P", ID, "@Text", Rtf("The house is well kept."))
+            Dim Options As New PrintOptions(CType(New InspectionAccess.InspectionsCollection(True).DataTable.Select("ID = " & ID)(0), InspectionAccess.InspectionsRow))
+            SelectSections(Options, PrintSectionTypeEnum.GeneralInformation)
+            Options.FullReportOptions.Disclaimer = String.Empty
+            Using Report As New FullReport(Options)
+                StringAssert.Contains("The house is well kept.", String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText)))
+            End Using
+        End Sub
+
+        ''' <summary>A form prints its title and text, without the client and signature blocks of a contract.</summary>
+        <Test()> Public Sub FormPrintsWithoutTheContractBlocks()
+            Dim LibraryID As Integer = Insert("INSERT INTO [Libraries] ([Name]) VALUES (@Name)", "@Name", "Form " & Guid.NewGuid().ToString("N"))
+            Dim ID As Integer = Insert("INSERT INTO [Inspections] ([Name], [Library_ID]) VALUES (@Name, @L)", "@Name", "Form " & Guid.NewGuid().ToString("N"), "@L", LibraryID)
+            Insert("INSERT INTO [InspectionDocuments] ([Parent_ID], [DocumentType_ID], [Name], [Content]) VALUES (@P, @Type, 'Radon Disclosure', @Text)", "@P", ID, "@Type", CInt(DorraNex.Common.Enums.DocumentType.Form), "@Text", Rtf("Radon levels were not tested."))
+            Dim Options As New PrintOptions(CType(New InspectionAccess.InspectionsCollection(True).DataTable.Select("ID = " & ID)(0), InspectionAccess.InspectionsRow))
+            SelectSections(Options, PrintSectionTypeEnum.Forms)
+            Using Report As New FullReport(Options)
+                Dim All As String = String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText))
+                StringAssert.Contains("Radon levels were not tested.", All)
+                StringAssert.DoesNotContain("Client Information:", All)
+                StringAssert.DoesNotContain("Client Signature", All)
+            End Using
+        End Sub
+
+        ''' <summary>The company header of the report cover shows the company's phone and e-mail also when it has no address.</summary>
+        <Test()> Public Sub CompanyHeaderShowsThePhoneWithoutAnAddress()
+            Dim Company As DorraNex.Common.DAL.CompanyInfoAccess.CompanyInfoRow = DorraNex.Common.Globals.CompanyInfo
+            Dim Phone As String = Company.Phone1Value, Email As String = Company.Email
+            Company.Phone1Value = "555-0142"
+            Company.Email = "office@example.com"
+            Try
+                StringAssert.IsMatch("^\s*$", Company.CompanyAddress.ToString())
+                Dim Options As New PrintOptions(LoadInspection())
+                SelectSections(Options, PrintSectionTypeEnum.ReportCoverPage)
+                Using Report As New FullReport(Options)
+                    Dim All As String = String.Join(" ", Report.Pages.Cast(Of Page)().Select(AddressOf PageText))
+                    StringAssert.Contains("555-0142", All)
+                    StringAssert.Contains("office@example.com", All)
+                End Using
+            Finally
+                Company.Phone1Value = Phone
+                Company.Email = Email
+            End Try
+        End Sub
+
         ''' <summary>The chosen sections and their order are kept with the inspection.</summary>
         <Test()> Public Sub SavedPrintOrderIsReadBack()
             Dim Options As New PrintOptions(LoadInspection())

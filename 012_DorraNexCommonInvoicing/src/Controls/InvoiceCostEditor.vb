@@ -22,7 +22,7 @@ Public Class InvoiceCostEditor
 
     Private Const c_ERR_LBL As String = "Attention"
     Private Const c_ERR_MSG As String = "{0} contains invalid input. Discard changes?"
-    Private Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d+)*(?:\.\d+)?$"
+    Private Const c_BASIC_REGEX As String = "^-?\d(?:(?:,\d{3})|\d)*(?:\.\d+)?$"
     Private ReadOnly Invoices As InvoicesCollection = Globals.MainInvoicesCollection
     Private Invoice As InvoicesRow
     Private OrigCost As CostInfo
@@ -85,6 +85,9 @@ Public Class InvoiceCostEditor
 
         Invoice = Invoices.CreateNewRow()
         Invoice.InvoiceNumber = txtInvoiceNumber.Text
+        Invoice.Cost.TaxRate = IIf(String.IsNullOrEmpty(txtTaxRate.Text), 0, txtTaxRate.Text)
+        Invoice.Cost.PreTaxAmount = IIf(String.IsNullOrEmpty(txtPreTaxTotal.Text), CDec(0), txtPreTaxTotal.Text)
+        Invoice.Cost.UntaxedAmount = IIf(String.IsNullOrEmpty(txtUntaxedTotal.Text), CDec(0), txtUntaxedTotal.Text)
         pteMain.SaveTo(Invoice.Cost.Payment)
 
         If Contact IsNot Nothing Then

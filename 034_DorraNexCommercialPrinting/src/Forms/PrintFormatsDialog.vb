@@ -2,7 +2,9 @@ Namespace Forms
 Public Class PrintFormatsDialog
 
   Public Shared Shadows Function Display(Optional ByVal ParentForm As System.Windows.Forms.Form = Nothing) As System.Windows.Forms.DialogResult
-    Return BriroZo.Forms.Display(New PrintFormatsDialog, ParentForm)
+    Using Dialog As New PrintFormatsDialog
+      Return BriroZo.Forms.Display(Dialog, ParentForm)
+    End Using
   End Function
 
   ''' <summary>
@@ -18,9 +20,8 @@ Public Class PrintFormatsDialog
   End Sub
 
   Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-    ' Setting DialogResult closes the modal dialog, returning Cancel exactly as the Cancel button
-    ' does.
-    Me.DialogResult = DialogResult.Cancel
+    ' Setting DialogResult closes the modal dialog, returning OK to the caller.
+    Me.DialogResult = DialogResult.OK
   End Sub
 
 End Class
