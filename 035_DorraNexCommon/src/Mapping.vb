@@ -38,11 +38,11 @@ Public Class Mapping
     Public Shared Function BuildMapURL(ByVal Address As String, ByVal City As String, ByVal State As String, ByVal Zip As String, Optional ByVal Country As String = "US") As String
         ' Only the text before the first CR of the address is used, so "12 Oak St" & vbCrLf &
         ' "Apt 4" yields "12+Oak+St". Each value is escaped, with spaces sent as "+".
-        Return String.Format(MapURL, EscapeValue(Address.Split(vbCr)(0)), EscapeValue(City), EscapeValue(State), EscapeValue(Zip), EscapeValue(Country)).Replace(" ", "+")
+        Return String.Format(MapURL, EscapeValue(Address.Split(vbCr)(0)), EscapeValue(City), EscapeValue(State), EscapeValue(Zip), EscapeValue(Country))
     End Function
 
     Public Shared Function BuildDirectionsURL(ByVal FromAddress As String, ByVal FromCity As String, ByVal FromState As String, ByVal FromZip As String, ByVal ToAddress As String, ByVal ToCity As String, ByVal ToState As String, ByVal ToZip As String) As String
-        Return String.Format(DirectionsURL, EscapeValue(FromAddress.Split(vbCr)(0)), EscapeValue(FromCity), EscapeValue(FromState), EscapeValue(FromZip), EscapeValue(ToAddress.Split(vbCr)(0)), EscapeValue(ToCity), EscapeValue(ToState), EscapeValue(ToZip)).Replace(" ", "+")
+        Return String.Format(DirectionsURL, EscapeValue(FromAddress.Split(vbCr)(0)), EscapeValue(FromCity), EscapeValue(FromState), EscapeValue(FromZip), EscapeValue(ToAddress.Split(vbCr)(0)), EscapeValue(ToCity), EscapeValue(ToState), EscapeValue(ToZip))
     End Function
 
     Public Shared Function BuildDirectionsURL(ByVal ToAddress As String, ByVal ToCity As String, ByVal ToState As String, ByVal ToZip As String) As String

@@ -47,13 +47,7 @@ Public NotInheritable Class GDI
                                             ByVal TargWidth As Integer, ByVal TargHeight As Integer, _
                                             Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions, _
                                             Optional ByVal ImageQuality As ImageResizeQuality = ImageResizeQuality.HighQuality) As Image
-        Dim Source As Bitmap = CacheLoadImageFile(ImagePath)
-        Dim Result As Image = ResizeImage(Source, _
-                           New Size(TargWidth, TargHeight), _
-                           ResizeMode, _
-                           ImageQuality)
-        If Result IsNot Source Then Source.Dispose()
-        Return Result
+        Return LoadImageResized(ImagePath, New Size(TargWidth, TargHeight), ResizeMode, ImageQuality)
     End Function
 
 
@@ -110,11 +104,6 @@ Public NotInheritable Class GDI
             G.DrawImage(SourceImage, 0, 0, Size.Width, Size.Height)
         End Using
         Return Result
-    End Function
-
-    Private Shared Function GetThumbnailImageAbort() As Boolean
-        'Keep Getting an Image
-        Return False
     End Function
 
 
