@@ -228,22 +228,9 @@ Namespace Commercial
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBuilding_" & Guid.NewGuid().ToString("N")))
-            ' The inspection reads its schemas from the program's folders beside the running program
-            ' (035 AppDirsClass), laid out here as the start command lays them out.
-            Dim Made As New List(Of String)
-            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
-                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
-                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
-            Next
-            Dim Written As New List(Of String)
+            ' The inspection reads its schemas from the program's folders beside the running program.
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                For Each Name As String In Directory.GetFiles(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas"))
-                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Path.GetFileName(Name))
-                    If Not File.Exists(Target) Then
-                        File.Copy(Name, Target)
-                        Written.Add(Target)
-                    End If
-                Next
                 ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
                 ' The building's info dialog fills its lists from the lookups in the database.
                 CommonJobs.Modal.UseStandIn()
@@ -272,8 +259,7 @@ Namespace Commercial
                 CollectionAssert.AreEqual({"North Tower", "Annex", "South Tower"}, Names)
             Finally
                 Temp.Delete(True)
-                Written.ForEach(Sub(F) If File.Exists(F) Then File.Delete(F))
-                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+                CommercialStartTests.RemoveProgramFolders(Made)
             End Try
         End Sub
 

@@ -138,24 +138,12 @@ Namespace Commercial
         <Test()> Public Sub AnOlderInspectionWhoseContactHasNoFaxOpensWithItsContacts()
             Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComContacts_" & Guid.NewGuid().ToString("N")))
             ' The inspection and the global contact list read their schemas from the program's folders
-            ' beside the running program (035 AppDirsClass), laid out here as the start command lays them out.
-            Dim Made As New List(Of String)
-            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
-                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
-                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
-            Next
-            Dim Written As New List(Of String)
+            ' beside the running program, and the list writes its files there.
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                For Each Name As String In {"Contacts.schema", "Companies.schema", "Inspections.schema", "Libraries.schema"}
-                    Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Name)
-                    If Not File.Exists(Target) Then
-                        File.Copy(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas", Name), Target)
-                        Written.Add(Target)
-                    End If
-                Next
                 For Each Name As String In {"MasterContacts.info", "MasterCompanies.info"}
                     Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Settings", Name)
-                    If Not File.Exists(Target) Then Written.Add(Target)
+                    If Not File.Exists(Target) Then Made.Add(Target)
                 Next
                 File.WriteAllText(Path.Combine(Temp.CreateSubdirectory("001").FullName, "InspectionContacts.info"), _
                     "<?xml version=""1.0"" standalone=""yes""?>" & vbCrLf & _
@@ -178,8 +166,7 @@ Namespace Commercial
                 Assert.AreEqual("", Inspection.RepresentedBy.PhoneNumbers.Fax)
             Finally
                 If Temp.Exists Then Temp.Delete(True)
-                Written.ForEach(Sub(F) If File.Exists(F) Then File.Delete(F))
-                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+                CommercialStartTests.RemoveProgramFolders(Made)
             End Try
         End Sub
 

@@ -93,15 +93,9 @@ Namespace Commercial
         ''' </summary>
         <Test()> Public Sub GeneralInformationAndTheSummaryOfEstimatesTakeOneTableOfContentsEntryEach()
             Dim Temp As New DirectoryInfo(Path.Combine(Path.GetTempPath(), "ComPrint_" & Guid.NewGuid().ToString("N")))
-            ' An inspection reads its contacts schema from the program's folders beside the running
-            ' program (035 AppDirsClass), laid out here as the start command lays them out.
-            Dim Made As New List(Of String)
-            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
-                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
-                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
-            Next
+            ' An inspection reads its contacts schema from the program's folders beside the running program.
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                File.Copy(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas/Contacts.schema"), Path.Combine(Windows.Forms.Application.StartupPath, "Schemas/Contacts.schema"), True)
                 Dim Totals As New Global.DorraNex.Commercial.Printing.DataSets.BuildingReportDataSet
                 Using Data As New Global.DorraNex.Commercial.Printing.DataAssemblers.BuildingReportDataAssembler("Cedar Hall", 1, WriteUnit(Temp), 0)
                     Totals.Merge(Data)
@@ -127,7 +121,7 @@ Namespace Commercial
                 Assert.AreEqual(1, Texts.Count(Function(T) T = "Summary of Estimates"), String.Join(", ", Texts))
             Finally
                 If Temp.Exists Then Temp.Delete(True)
-                Made.ForEach(Sub(Dir) Directory.Delete(Dir, True))
+                CommercialStartTests.RemoveProgramFolders(Made)
             End Try
         End Sub
 

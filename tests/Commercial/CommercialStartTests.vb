@@ -61,5 +61,37 @@ Namespace Commercial
             Return Path.Combine(Dir.FullName, "032_DorraNexCommercialDesktop/data")
         End Function
 
+        ''' <summary>
+        ''' Lays out the program's folders beside the running program (035 AppDirsClass reads its
+        ''' schemas there) as the start command lays them out, with 032's schemas copied in; returns
+        ''' the folders and files it made, for RemoveProgramFolders.
+        ''' </summary>
+        Friend Shared Function LayOutProgramFolders() As List(Of String)
+            Dim Made As New List(Of String)
+            For Each Name As String In {"Backups", "Images", "Inspections", "Libraries", "Lookups", "Schemas", "Settings", "Sounds"}
+                Dim Dir As String = Path.Combine(Windows.Forms.Application.StartupPath, Name)
+                If Not Directory.Exists(Dir) Then Made.Add(Directory.CreateDirectory(Dir).FullName)
+            Next
+            For Each Name As String In Directory.GetFiles(Path.Combine(FindDataFolder(), "Schemas"))
+                Dim Target As String = Path.Combine(Windows.Forms.Application.StartupPath, "Schemas", Path.GetFileName(Name))
+                If Not File.Exists(Target) Then
+                    File.Copy(Name, Target)
+                    Made.Add(Target)
+                End If
+            Next
+            Return Made
+        End Function
+
+        ''' <summary>Deletes the folders and files that LayOutProgramFolders (or the test) made.</summary>
+        Friend Shared Sub RemoveProgramFolders(ByVal Made As List(Of String))
+            For Each Item As String In Made
+                If File.Exists(Item) Then
+                    File.Delete(Item)
+                ElseIf Directory.Exists(Item) Then
+                    Directory.Delete(Item, True)
+                End If
+            Next
+        End Sub
+
     End Class
 End Namespace
