@@ -71,7 +71,9 @@ Public Class ComboButton
             If Me.Enabled Then
                 g.DrawIconUnstretched(m_Icon, r)
             Else
-                ControlPaint.DrawImageDisabled(g, m_Icon.ToBitmap(), r.X, r.Y, Me.BackColor)
+                Using bmp As Bitmap = m_Icon.ToBitmap()
+                    ControlPaint.DrawImageDisabled(g, bmp, r.X, r.Y, Me.BackColor)
+                End Using
             End If
         End If
 
