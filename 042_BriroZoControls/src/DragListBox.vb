@@ -257,6 +257,8 @@ Public Class DragListBox : Inherits ListBox
     ''' </summary>
     ''' <returns>True on successful item rename, False on error or cancelation</returns>
     Public Function RenameSelected() As Boolean
+        If SelectedIndex = -1 Then Return False
+
         Dim v As String = Me.SelectedItem
 
         Do
