@@ -90,11 +90,20 @@ Public Class HotButtonManager
     ''' </summary>
     Public Shared Sub UpdateButton(ByVal Button As Button)
         With Button
+            Dim OldFont As Font = .Font
             If .Enabled Then
                 .ForeColor = Color.White : .BackColor = Color.Red : .Font = New Font(.Font, FontStyle.Bold)
             Else
                 .ForeColor = SystemColors.ControlText : .BackColor = SystemColors.Control : .Font = New Font(.Font, FontStyle.Regular)
             End If
+            ' Only a font made here for this button is disposed, and only once the button has taken
+            ' its new one (.NET keeps the font it holds when an equal one is set).
+            Dim OwnFont As Font = Nothing
+            If OwnFonts.TryGetValue(Button, OwnFont) AndAlso OwnFont Is OldFont AndAlso Not .Font Is OldFont Then OldFont.Dispose()
+            OwnFonts.Remove(Button) : OwnFonts.Add(Button, .Font)
         End With
     End Sub
+
+    ''' <summary>The font UpdateButton last gave each button; a button that is let go is dropped with it.</summary>
+    Private Shared ReadOnly OwnFonts As New System.Runtime.CompilerServices.ConditionalWeakTable(Of Button, Font)
 End Class
