@@ -105,7 +105,7 @@ Public Class ImageViewer
         MyBase.OnResize(System.EventArgs.Empty)
     End Sub
 
-    <DefaultValue(GetType(ImageScaleMethodEnum), "Proportional")> _
+    <DefaultValue(GetType(ImageScaleMethodEnum), "Fit")> _
     Public Property ImageScaleMethod() As ImageScaleMethodEnum
         Get
             Return _ImageScaleMethod
