@@ -71,7 +71,7 @@ Public Class RichTextBoxEx
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
     Public Property SelectionBold() As Boolean
         Get
-            Return Me.SelectionFont.Bold
+            Return Not Me.SelectionFont Is Nothing AndAlso Me.SelectionFont.Bold
         End Get
         Set(ByVal Value As Boolean)
             ' Any exception while building the new font is swallowed, and the selection keeps its
@@ -93,7 +93,7 @@ Public Class RichTextBoxEx
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
     Public Property SelectionItalic() As Boolean
         Get
-            Return Me.SelectionFont.Italic
+            Return Not Me.SelectionFont Is Nothing AndAlso Me.SelectionFont.Italic
         End Get
         Set(ByVal Value As Boolean)
             Try
@@ -111,7 +111,7 @@ Public Class RichTextBoxEx
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
     Public Property SelectionUnderline() As Boolean
         Get
-            Return Me.SelectionFont.Underline
+            Return Not Me.SelectionFont Is Nothing AndAlso Me.SelectionFont.Underline
         End Get
         Set(ByVal Value As Boolean)
             Try
@@ -132,7 +132,7 @@ Public Class RichTextBoxEx
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden), System.ComponentModel.Browsable(False)> _
     Public Property SelectionStrikeOut() As Boolean
         Get
-            Return Me.SelectionFont.Strikeout
+            Return Not Me.SelectionFont Is Nothing AndAlso Me.SelectionFont.Strikeout
         End Get
         Set(ByVal Value As Boolean)
             Try
