@@ -119,7 +119,8 @@ Namespace Commercial
         ''' The Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
         ''' one, load and take typing; Bold clicked on a new line after a bold one (where Mono's
-        ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font.
+        ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font; clicked on
+        ''' a selection of bold and plain text (no one SelectionFont) it leaves the text as it is.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
             Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Scope As New BriroZo.Controls.EnhancedRichTextBox With {.Dock = DockStyle.Fill}
@@ -147,6 +148,12 @@ Namespace Commercial
                 Scope.RichTextBox.Select(5, 7)
                 Assert.IsFalse(Scope.RichTextBox.SelectionFont.Bold, "Bold clicked on the line after the bold one")
                 Assert.AreEqual(12, Scope.RichTextBox.SelectionFont.SizeInPoints, "the text's size")
+                Scope.Rtf = "{\rtf1\ansi Roof \b and\b0  paving\par}"
+                Scope.RichTextBox.Select(0, 8)
+                GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items(0))})
+                Scope.RichTextBox.Select(0, 4)
+                Assert.IsFalse(Scope.RichTextBox.SelectionFont.Bold, "Bold clicked on a selection of bold and plain text")
             End Using
         End Sub
 
