@@ -35,15 +35,15 @@ Public Module Uri
             TSB.AppendFormat("body={0}", System.Uri.EscapeDataString(Body))
         End If
 
-        Dim TBRV As New UriBuilder(System.Uri.UriSchemeMailto, Recipient)
+        Dim MailToBuilder As New UriBuilder(System.Uri.UriSchemeMailto, Recipient)
         If TSB.Length > 0 Then
             ' The Query setter adds the leading "?" itself, so the built string must not start
             ' with one.
-            TBRV.Query = TSB.ToString
+            MailToBuilder.Query = TSB.ToString
         End If
         ' Uri.Query is empty or starts with "?", so the result is "mailto:user@host" with the
         ' query appended only when one was set.
-        Return String.Format("{0}:{1}@{2}{3}", TBRV.Uri.Scheme, TBRV.Uri.UserInfo, TBRV.Uri.Host, TBRV.Uri.Query)
+        Return String.Format("{0}:{1}@{2}{3}", MailToBuilder.Uri.Scheme, MailToBuilder.Uri.UserInfo, MailToBuilder.Uri.Host, MailToBuilder.Uri.Query)
     End Function
 
     Public Function MailTo(ByVal Recipient As String, ByVal Subject As String, ByVal Body As String) As String
