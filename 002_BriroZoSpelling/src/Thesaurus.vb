@@ -33,10 +33,10 @@ Public NotInheritable Class Thesaurus
         ' For example, with 80 synonyms and a cap of 50, the first 50 are kept in engine
         ' order. With 30 synonyms, all 30 are kept. A cap of 0 gives an empty list, and a
         ' negative cap makes GetRange throw ArgumentOutOfRangeException.
-        Dim hasToThrow As Boolean = hasItems AndAlso MaxItems.HasValue AndAlso allSynonyms.Count > MaxItems.Value
+        Dim hasToThrottle As Boolean = hasItems AndAlso MaxItems.HasValue AndAlso allSynonyms.Count > MaxItems.Value
         If hasItems Then
             Dim rangeItems As ArrayList = allSynonyms
-            If hasToThrow Then rangeItems = allSynonyms.GetRange(0, CInt(MaxItems))
+            If hasToThrottle Then rangeItems = allSynonyms.GetRange(0, CInt(MaxItems))
             newList.AddRange(DirectCast(rangeItems.ToArray(GetType(String)), String()))
         End If
         Return newList
