@@ -150,8 +150,7 @@ Public NotInheritable Class Math
 
         Public Shared Function GetOffset(ByVal P1 As Point, ByVal P2 As Point) As SizeF
             ' P2 minus P1. For example, (1, 2) and (4, 6) give (3, 4).
-            Dim O As New SizeF(P2.X - P1.X, P2.Y - P1.Y)
-            Return O
+            Return New SizeF(P2.X - P1.X, P2.Y - P1.Y)
         End Function
 #End Region
 #End Region
