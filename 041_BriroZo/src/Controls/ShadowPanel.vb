@@ -159,7 +159,7 @@ Namespace Controls
         ''' <summary>Gets or sets the padding of the ShadowPanel. It currently does not work yet.</summary>
         Public Shadows Property Padding() As Padding
             Get
-                Dim padding_interior As Padding = CType(MyBase.Padding, Padding)
+                Dim padding_interior As Padding = MyBase.Padding
                 ' The base Padding stores the public value plus 2 on every side, reserving the
                 ' band used by the outline and shadow. A base value of 5 reads back as 3.
                 Dim padding_exterior As New Padding(padding_interior.Left - 2, padding_interior.Top - 2, padding_interior.Right - 2, padding_interior.Bottom - 2)
