@@ -5,8 +5,8 @@ Imports System.Windows.Forms
 
 Public Class ExtendedRichTextBox
 
-    ' 1088 = WM_USER
-    Const c_RTF_WTF_MSG As Integer = 1088
+    ' 1088 = WM_USER + 64, the rich edit paste-special message
+    Const EM_PASTESPECIAL As Integer = 1088
 
     Private Pasting As Boolean 'Prevents recursion due to accessing clipboard, which may trigger another paste.
 
@@ -117,7 +117,7 @@ Public Class ExtendedRichTextBox
                     MyBase.WndProc(m)                            ' Process data the normal way.
                 End If
             ' Both messages are taken over in the same way as the paste keys.
-            Case c_RTF_WTF_MSG, 770                              ' 770 = WM_PASTE
+            Case EM_PASTESPECIAL, 770                            ' 770 = WM_PASTE
                 If Not Pasting Then
                     DoPaste()                                    ' Gets the text from the clipboard as RTF and outputs it.
                 End If
