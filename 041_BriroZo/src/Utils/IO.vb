@@ -288,7 +288,7 @@ Public Class [IO]
                 ' an empty string.
                 Tail = "\" & DirParts(DirParts.Length - i) & Tail
             Next
-            Return Tail.ToString
+            Return Tail
         End If
     End Function
 
