@@ -65,7 +65,7 @@ Public Class DragListBox : Inherits ListBox
                     SelectedIndex = nDragIndex
                 End If
 
-            Case &H200 ' WM_MOUSEMOVE
+            Case Win32.WM_MOUSEMOVE
                 If nDragIndex <> -1 Then
                     ' This message is being delivered because of a mouse move...
                     Dim pt As Point = LParamToPoint(m.LParam)
@@ -86,7 +86,7 @@ Public Class DragListBox : Inherits ListBox
                     End If
                 End If
 
-            Case &H202 ' WM_LBUTTONUP
+            Case Win32.WM_LBUTTONUP
                 ' Released on every button-up, even when no capture was taken, and the drag
                 ' ends. The message still reaches the base below.
                 Capture = False
