@@ -77,8 +77,8 @@ Public Class DragListBox : Inherits ListBox
                     ' one.
                     If nDropIndex <> -1 AndAlso nDropIndex <> nDragIndex Then
                         ' Swap the items!
-                        SwapRows(nDragIndex, CInt(nDropIndex))
-                        nDragIndex = CInt(nDropIndex)
+                        SwapRows(nDragIndex, nDropIndex)
+                        nDragIndex = nDropIndex
                         ' Returning before the base call keeps the native list from also
                         ' handling this move.
                         m.Result = IntPtr.Zero
