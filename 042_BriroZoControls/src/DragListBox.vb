@@ -65,7 +65,7 @@ Public Class DragListBox : Inherits ListBox
                     SelectedIndex = nDragIndex
                 End If
 
-            Case &H200 ' WM_MOUSEMOVE
+            Case Win32.WM_MOUSEMOVE
                 If nDragIndex <> -1 Then
                     ' This message is being delivered because of a mouse move...
                     Dim pt As Point = LParamToPoint(m.LParam)
@@ -77,8 +77,8 @@ Public Class DragListBox : Inherits ListBox
                     ' one.
                     If nDropIndex <> -1 AndAlso nDropIndex <> nDragIndex Then
                         ' Swap the items!
-                        SwapRows(nDragIndex, CInt(nDropIndex))
-                        nDragIndex = CInt(nDropIndex)
+                        SwapRows(nDragIndex, nDropIndex)
+                        nDragIndex = nDropIndex
                         ' Returning before the base call keeps the native list from also
                         ' handling this move.
                         m.Result = IntPtr.Zero
@@ -86,7 +86,7 @@ Public Class DragListBox : Inherits ListBox
                     End If
                 End If
 
-            Case &H202 ' WM_LBUTTONUP
+            Case Win32.WM_LBUTTONUP
                 ' Released on every button-up, even when no capture was taken, and the drag
                 ' ends. The message still reaches the base below.
                 Capture = False
