@@ -71,8 +71,8 @@ Public Module EntryPoint
             End Try
         Else
             If _Action = -1 Then _Action = PrintOptionsDialog.Display(_Inspection)
-            ' A result of 0 ends without printing.
-            If _Action = 0 Then Return
+            ' Cancel ends without printing.
+            If _Action = PreviewPrintActionEnum.Cancel Then Return
         End If
 
         With _PrintThread

@@ -383,9 +383,9 @@ Public Class InspectionEditor
     End Function
 
     Private Function ShouldSaveInLibrary(ByVal ObjectType As String) As Boolean
-        ' Only a dialog result of -1 means copy to the library; any other result declines.
+        ' Only UpdateLibrary means copy to the library; any other result declines.
         Dim ReturnValue As Integer = CInt(DorraNex.Common.Forms.UpdateLibraryDialog.Prompt(Inspection.Library.Name, ObjectType, Me.ParentForm))
-        Return (ReturnValue = -1)
+        Return (ReturnValue = DorraNex.Common.Forms.UpdateLibraryDialog.PromptResultEnum.UpdateLibrary)
     End Function
 
     ''' <summary>
