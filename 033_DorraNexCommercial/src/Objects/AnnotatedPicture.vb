@@ -74,9 +74,9 @@ Namespace Objects
          ' At first the original and the composite are the same 640 by 640 resize of the source,
          ' and the composite can later be replaced through UpdateImageFile. No annotations file is
          ' written here.
-         SaveImageToDisk(CType(BriroZo.Utils.GDI.ResizeImage(Source, 640, 640), Image), ImageFileType.Original)
-         SaveImageToDisk(CType(BriroZo.Utils.GDI.ResizeImage(Source, 640, 640), Image), ImageFileType.Composite)
-         SaveImageToDisk(CType(BriroZo.Utils.GDI.ResizeImage(Source, AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE), Image), ImageFileType.Thumbnail)
+         SaveImageToDisk(BriroZo.Utils.GDI.ResizeImage(Source, 640, 640), ImageFileType.Original)
+         SaveImageToDisk(BriroZo.Utils.GDI.ResizeImage(Source, 640, 640), ImageFileType.Composite)
+         SaveImageToDisk(BriroZo.Utils.GDI.ResizeImage(Source, AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE), ImageFileType.Thumbnail)
       End Sub  ' CreateImageFile
 
       '===============================================================================
@@ -91,7 +91,7 @@ Namespace Objects
          If (FileType = ImageFileType.Thumbnail) Then
             Size = New Size(AnnotatedPicture.THUMB_SIZE, AnnotatedPicture.THUMB_SIZE)
          End If
-         SaveImageToDisk(CType(BriroZo.Utils.GDI.ResizeImage(Picture, Size), Image), FileType)
+         SaveImageToDisk(BriroZo.Utils.GDI.ResizeImage(Picture, Size), FileType)
       End Sub  ' UpdateImageFile
 #End Region
 

@@ -262,7 +262,7 @@ Namespace Objects
                                     CompNarratives = CompLoop.Narratives
                                     NarrativeDT = CompNarratives.DataTable
                                     For Each DR In NarrativeDT.Rows
-                                        DR("selected") = CType(False, Boolean)
+                                        DR("selected") = False
                                         ' Progress here is sent with a Nothing file and 0 of 0, so
                                         ' update handlers must accept a missing Info.
                                         If UpdateCallback IsNot Nothing Then _

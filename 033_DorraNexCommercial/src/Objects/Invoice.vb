@@ -27,7 +27,7 @@ Namespace Objects
             Inspection = InspectionObject
 
             '//populate "custom prodperty bag" (PPB) dataset
-            DataSet.ReadXmlSchema(CType(Common.Globals.AppInfo.Dirs.SchemasDir("Invoice.schema", True), IO.FileInfo).FullName)
+            DataSet.ReadXmlSchema(Common.Globals.AppInfo.Dirs.SchemasDir("Invoice.schema", True).FullName)
 
             ' The file may not exist yet, so Revert and Delete check Exists before touching it.
             DataFile = BriroZo.IO.GetFileInDir( _

@@ -94,7 +94,7 @@ Namespace DataAssemblers
                       .NarrativeFullText = tblNarr.full_text
                       .NarrativePicturesOrderFileName = parsedNarrs.GetChildOrderFileName(tblNarr.key)
                       If Not tblNarr.Iscost_per_unitNull Then .CostPerUnit = CType(tblNarr.cost_per_unit, Double)
-                      If Not tblNarr.IsunitsNull Then .Units = CType(tblNarr.units, Single)
+                      If Not tblNarr.IsunitsNull Then .Units = tblNarr.units
                       ' Example: 12.5 per unit times 4 units gives 50, which is added to the unit
                       ' total.
                       .TotalCost = .CostPerUnit * .Units

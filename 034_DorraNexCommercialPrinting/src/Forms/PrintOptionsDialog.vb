@@ -379,7 +379,7 @@ Public Class PrintOptionsDialog
         ' Save the Print Sections
         Do While Not ThisNode Is Nothing
             ' Get the data associated with the current node
-            ThisSection = CType(CType(ftSections(ThisNode), PrintSectionWrapper).Row, PrintOptionsDataSet.PrintSectionsRow)
+            ThisSection = CType(ftSections(ThisNode), PrintSectionWrapper).Row
 
             ' Set the Expanded property
             ThisSection.Expanded = ThisNode.Expanded
