@@ -41,9 +41,7 @@ Namespace Forms
         ''' curly apostrophes and backticks are kept as stored.
         ''' </summary>
         Private Function CleanSQL(ByVal Source As String) As String
-            Dim tsFiltered = Source
-            tsFiltered = Replace(tsFiltered, "'", "''")
-            Return tsFiltered
+            Return Replace(Source, "'", "''")
         End Function
 
         Private Sub ApplyFilter(ByVal FiltVal As String)
