@@ -416,9 +416,9 @@ Public Class AnnotatedPictureList
 
         ' Re-entry guard. Drawing the cell from inside this handler must not start a second nested
         ' draw of the same kind.
-        Static b As Boolean = False
-        If b Then Exit Sub
-        b = True
+        Static IsDrawing As Boolean = False
+        If IsDrawing Then Exit Sub
+        IsDrawing = True
 
         Dim PictureName As String = flexMain(e.Row, 0).ToString
         Dim Photo As Objects.AnnotatedPicture = _Pictures.Item(PictureName)
@@ -434,7 +434,7 @@ Public Class AnnotatedPictureList
         e.Image = bmp
         e.DrawCell(DrawCellFlags.All)
         e.Handled = True
-        b = False
+        IsDrawing = False
     End Sub
 
     Private Sub m_abHelper_ToolClicked(ByVal sender As Object, ByVal e As Common.Controls.ActiveBarHelper.ABHelperClickEventArgs) Handles m_abHelper.ToolClicked

@@ -34,10 +34,10 @@ Partial Public Class PictureListDialog
 
     Public Shared Function Display(ByVal PictureListControl As AnnotatedPictureList) As DialogResult
 
-        Dim x As New PictureListDialog(PictureListControl)
+        Dim dlg As New PictureListDialog(PictureListControl)
         ' Set after construction so the dialog opens on the parent's current picture.
-        x.PictureList1.SelectedDataRowIndex = PictureListControl.SelectedDataRowIndex
-        Return BriroZo.Forms.Display(x, PictureListControl.ParentForm)
+        dlg.PictureList1.SelectedDataRowIndex = PictureListControl.SelectedDataRowIndex
+        Return BriroZo.Forms.Display(dlg, PictureListControl.ParentForm)
 
     End Function
 

@@ -144,10 +144,10 @@ Public Class AppInit
         End If
 
         'Create a new row for the appropriate IV collection
-        Dim ZipFld As String = CreateNewLibraryRow(row)
+        Dim LibraryKey As String = CreateNewLibraryRow(row)
 
         'Set the intended path of the ZIP file
-        Dim fld As DirectoryInfo = MainLibrariesCollection.GetChildItemDir(ZipFld)
+        Dim fld As DirectoryInfo = MainLibrariesCollection.GetChildItemDir(LibraryKey)
         fld.Create()
 
         'Restore the backup file into the intended ZIP file 

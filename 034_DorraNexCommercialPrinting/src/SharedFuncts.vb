@@ -26,10 +26,10 @@ Public NotInheritable Class Functions
         Dim Action As Common.Printing.Enums.PreviewPrintActionEnum = PrintOptionsDialog.Display(I)
         If Action = Common.Printing.Enums.PreviewPrintActionEnum.Cancel Then Exit Sub
         ' Resolved once on the first call; later calls reuse the same helper path.
-        Static B As IO.FileInfo = Common.Globals.AppInfo.Dirs.MainExeDir("DorraNex.Commercial.FastPrint.exe", True)
+        Static FastPrintExe As IO.FileInfo = Common.Globals.AppInfo.Dirs.MainExeDir("DorraNex.Commercial.FastPrint.exe", True)
         ' The path is quoted so spaces in it stay one argument; the helper gets the inspection
         ' key and the action name, such as Preview.
-        Dim Cmd As String = String.Format("""{0}"" {1} {2}", B.FullName, I.Key, Action.ToString)
+        Dim Cmd As String = String.Format("""{0}"" {1} {2}", FastPrintExe.FullName, I.Key, Action.ToString)
         Shell(Cmd, AppWinStyle.NormalFocus)
     End Sub
 

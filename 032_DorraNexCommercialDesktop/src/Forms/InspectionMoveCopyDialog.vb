@@ -352,8 +352,8 @@ Public Class InspectionMoveCopyDialog
     ''' </summary>
     Private Sub ProcessItems(ByVal ProcessType As ProcessTypeEnum)
 
-        Dim intMainCursor As Cursor
-        intMainCursor = Me.Cursor
+        Dim OldCursor As Cursor
+        OldCursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
 
         ' Lets the wait cursor paint before the long save work starts.
@@ -409,7 +409,7 @@ Public Class InspectionMoveCopyDialog
         'action taken in this routine
         If ProcessType = ProcessTypeEnum.Move Then Me.SourceItem.Delete()
 
-        Me.Cursor = intMainCursor
+        Me.Cursor = OldCursor
         Application.DoEvents()
     End Sub
 

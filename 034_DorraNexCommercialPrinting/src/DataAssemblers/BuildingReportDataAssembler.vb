@@ -50,7 +50,7 @@ Namespace DataAssemblers
       Dim tblNarr As DorraNex.Commercial.DataSets.NarrativesDataSet.itemsRow
       Dim tblFS As DataRowCollection
       Dim tblUnit As DorraNex.Commercial.DataSets.UnitsDataSet.itemsRow
-      Dim pU As Double
+      Dim UnitTotalCost As Double
       Me.BuildingName = BuildingName
       Me.BuildingIndex = BuildingIndex
       ' Starting value for picture set numbering. Each narrative that has pictures takes the next
@@ -59,7 +59,7 @@ Namespace DataAssemblers
       For Each tblUnit In parsedUnits.LoadRows(UnitsOrderFile)
         ' Running cost total for this unit. A unit with no selected narratives still gets an
         ' estimate row, with a total of 0.
-        pU = 0
+        UnitTotalCost = 0
         Status.Set("Preparing data for...", String.Format("Building: {1}{0}Unit: {2}", vbCrLf, BuildingName, tblUnit.name))
         UnitIndex += 1
         ' Narrative numbering restarts in every unit, and only selected narratives are counted.
@@ -98,7 +98,7 @@ Namespace DataAssemblers
                       ' Example: 12.5 per unit times 4 units gives 50, which is added to the unit
                       ' total.
                       .TotalCost = .CostPerUnit * .Units
-                      pU += .TotalCost
+                      UnitTotalCost += .TotalCost
                     End With
                     Narratives.AddNarrativesRow(tblRowNarr)
                     tblFS = parsedFS.LoadRows(parsedNarrs.GetChildOrderFile(tblNarr.key))
@@ -132,9 +132,9 @@ Namespace DataAssemblers
             Next
           Next
         Next
-        ' Added after every narrative of the unit is walked, so pU holds the full unit total.
+        ' Added after every narrative of the unit is walked, so UnitTotalCost holds the full unit total.
         EstimatesByUnit.AddEstimatesByUnitRow(BuildingIndex, BuildingName, _
-          UnitIndex, tblUnit.name, pU)
+          UnitIndex, tblUnit.name, UnitTotalCost)
       Next
     End Sub
 

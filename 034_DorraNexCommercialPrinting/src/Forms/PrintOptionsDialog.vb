@@ -755,8 +755,8 @@ Public Class PrintOptionsDialog
             With tbNarrativeFont
                 .Font = value
                 ' CInt rounds halves to even, e.g. 8.25 shows as 8pt and 10.5 shows as 10pt.
-                Dim F2PointSize As Integer = CInt(value.SizeInPoints)
-                .Text = String.Format("{0}pt {1}", F2PointSize, value.Name)
+                Dim PointSize As Integer = CInt(value.SizeInPoints)
+                .Text = String.Format("{0}pt {1}", PointSize, value.Name)
             End With
         End Set
     End Property
