@@ -23,7 +23,7 @@ Partial Public Class PictureListDialog
 
     End Sub
 
-    Private Sub PictureList1_SelectedDataRowChanging(ByVal sender As Object, ByVal e As AnnotatedPictureList.SelectedDataRowChangedEventArgs) Handles PictureList1.SelectedDataRowChanged
+    Private Sub PictureList1_SelectedDataRowChanged(ByVal sender As Object, ByVal e As AnnotatedPictureList.SelectedDataRowChangedEventArgs) Handles PictureList1.SelectedDataRowChanged
 
         ' The index carries over one to one because both lists hold the same Items.
         m_ParentPictureList.SelectedDataRowIndex = e.SelectedDataRowIndex

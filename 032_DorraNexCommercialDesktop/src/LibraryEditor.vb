@@ -9,7 +9,7 @@ Imports BriroZo
 Imports DorraNex.Commercial.Printing
 Imports DorraNex.Commercial.Controls
 Imports DorraNex.Commercial.Objects
-Imports mStr = DorraNex.Commercial.Controls.NarrativeEditor
+Imports CommercialNarrativeEditor = DorraNex.Commercial.Controls.NarrativeEditor
 Imports mVerbatimEditingOptions = DorraNex.Commercial.Controls.NarrativeEditor.VerbatimEditingOptions
 
 
@@ -148,7 +148,7 @@ Partial Public Class LibraryEditor
         neMain.AddNew(ItemsCollection, Position)
     End Sub
 
-    Private Sub neMain_ItemCreated(ByVal Sender As Object, ByVal e As mStr.NarrativeEventArgs) Handles neMain.ItemCreated
+    Private Sub neMain_ItemCreated(ByVal Sender As Object, ByVal e As CommercialNarrativeEditor.NarrativeEventArgs) Handles neMain.ItemCreated
         slNarratives.SelectedItem = e.Narrative
     End Sub
 
