@@ -361,17 +361,17 @@ Public Class InspectionMoveCopyDialog
 
         Dim TargetParentChildItems As IVBaseItemsCollection = Me.GetChildItems(Me.TargetParentItem)
 
-        'Conflict key is the internal key of the coflicting item.  -1 mens no conflict
+        'Conflict index is the position of the conflicting item.  -1 means no conflict
         Dim NewRow As DataRow = TargetParentChildItems.DataTable.NewRow
         Dim NewKey As String = TargetParentChildItems.GetNextAvailKey
         Dim NewName As String = Me.txtSourceName.Text.Trim
 
         'Check for conflicting name
-        Dim ConflictKey As Integer = TargetParentChildItems.FindIndexByName(NewName)
+        Dim ConflictIndex As Integer = TargetParentChildItems.FindIndexByName(NewName)
         ' FindIndexByName returns -1 when no child of the target has the new name. A same-named
         ' child is deleted outright; this is the overwrite the confirmations warn about. It runs
         ' on every move and copy, but CopyItems only asks first when the name is unchanged.
-        If ConflictKey > -1 Then TargetParentChildItems.Delete(ConflictKey)
+        If ConflictIndex > -1 Then TargetParentChildItems.Delete(ConflictIndex)
 
         ' Every column is copied from the source row except two. The key gets NewKey, and the name
         ' column gets the trimmed text from txtSourceName. Column names are compared lowercased,
