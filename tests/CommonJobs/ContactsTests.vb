@@ -84,7 +84,7 @@ Namespace CommonJobs
                 InspectionID = CInt(Cmd.ExecuteScalar())
             End Using
             Dim Contacts As New InspectionAccess.InspectionContactsCollection(InspectionID)
-            Dim Client As InspectionAccess.InspectionContactsRow = CType(Contacts.CreateNewRow(), InspectionAccess.InspectionContactsRow)
+            Dim Client As InspectionAccess.InspectionContactsRow = Contacts.CreateNewRow()
             Client.ContactType = "Client"
             Contacts.AddRow(Client)
             Contacts.Save()
@@ -116,11 +116,11 @@ Namespace CommonJobs
         ''' </summary>
         <Test()> Public Sub AnInspectionContactEditedInGeneralInfoIsSaved()
             Dim Inspections As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsCollection(True)
-            Dim Inspection As Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsRow = CType(Inspections.CreateNewRow(), Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsRow)
+            Dim Inspection As Global.DorraNex.Residential.DAL.InspectionAccess.InspectionsRow = Inspections.CreateNewRow()
             Inspection.Name = "Info " & Guid.NewGuid().ToString("N")
             Inspections.Save(Inspection)
             Dim Contacts As New InspectionAccess.InspectionContactsCollection(Inspection.ID)
-            Dim Client As InspectionAccess.InspectionContactsRow = CType(Contacts.CreateNewRow(), InspectionAccess.InspectionContactsRow)
+            Dim Client As InspectionAccess.InspectionContactsRow = Contacts.CreateNewRow()
             Client.ContactType = "Client"
             Contacts.AddRow(Client)
             Dim Details As New Objects.ContactInfo(Client) With {.Name = "Kim", .JobTitle = "Clerk", .Notes = "{\rtf1\ansi Call first\par}"}

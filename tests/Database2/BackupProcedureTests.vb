@@ -38,18 +38,18 @@ Namespace Database2
             Dim PictureID As Integer?
             Call New InspectionNarrativePicturesTableAdapter().Insert(PictureID, NarrativeID, "Ridge", Nothing, New Byte() {1, 2, 3}, Nothing, Nothing, New Byte() {4}, Nothing, False)
             Dim Contacts As New CommonInspection.InspectionContactsCollection(Source.ID)
-            Dim Client As CommonInspection.InspectionContactsRow = CType(Contacts.CreateNewRow(), CommonInspection.InspectionContactsRow)
+            Dim Client As CommonInspection.InspectionContactsRow = Contacts.CreateNewRow()
             Client.ContactType = "Client"
             Client.Name = "Pat Buyer"
             Contacts.Save(Client)
             Dim Comments As New CommonInspection.InspectionGeneralCommentsCollection(Source.ID)
-            Dim Comment As CommonInspection.InspectionGeneralCommentsRow = CType(Comments.CreateNewRow(), CommonInspection.InspectionGeneralCommentsRow)
+            Dim Comment As CommonInspection.InspectionGeneralCommentsRow = Comments.CreateNewRow()
             Comment.Summary = "Overall fair"
             Comment.FullText = "{\rtf1 Overall fair}"
             Comments.Save(Comment)
             Dim Contracts As New InspectionAccess.InspectionDocumentsCollection(DocumentType.Contract)
             Contracts.ParentID = Source.ID
-            Dim Contract As CommonInspection.InspectionDocumentsRow = CType(Contracts.CreateNewRow(), CommonInspection.InspectionDocumentsRow)
+            Dim Contract As CommonInspection.InspectionDocumentsRow = Contracts.CreateNewRow()
             Contract.Name = "Agreement"
             Contracts.Save(Contract)
 
@@ -70,7 +70,7 @@ Namespace Database2
                 IO.File.Delete(BackupFile)
             End Try
 
-            Dim Restored As InspectionsRow = CType(New InspectionsCollection(True).FindRow("Name", Source.Name & " restored"), InspectionsRow)
+            Dim Restored As InspectionsRow = New InspectionsCollection(True).FindRow("Name", Source.Name & " restored")
             Assert.IsNotNull(Restored)
             Dim Branch As InspectionSectionsRow = Only(Of InspectionSectionsRow)(New InspectionSectionsTableAdapter().GetData(Restored.ID, IDTypeEnum.Parent))
             Dim Category As InspectionCategoriesRow = Only(Of InspectionCategoriesRow)(New InspectionCategoriesTableAdapter().GetData(Branch.ID, IDTypeEnum.Parent))

@@ -19,7 +19,7 @@ Namespace Database2
 
         ''' <summary>As NewInspectionDialog does: a new row of the inspections collection, saved through it.</summary>
         Friend Shared Function NewInspection(ByVal Inspections As InspectionsCollection, ByVal Name As String) As InspectionsRow
-            Dim Row As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Dim Row As InspectionsRow = Inspections.CreateNewRow()
             Row.Name = Name & " " & Guid.NewGuid().ToString("N")
             Inspections.Save(Row)
             Return Row
@@ -37,7 +37,7 @@ Namespace Database2
         Friend Shared Function AddNarrative(ByVal ComponentID As Integer, ByVal Summary As String) As Integer
             Dim Narratives As New InspectionNarrativesCollection()
             Narratives.ParentID = ComponentID
-            Dim Row As InspectionNarrativesRow = CType(Narratives.CreateNewRow(), InspectionNarrativesRow)
+            Dim Row As InspectionNarrativesRow = Narratives.CreateNewRow()
             Row.Summary = Summary
             Row.FullText = "{\rtf1 " & Summary & "}"
             Row.NarrativeType = "Defect"
@@ -53,12 +53,12 @@ Namespace Database2
         ''' <summary>An inspection saved through the collection is read back with its virtual fields.</summary>
         <Test()> Public Sub InspectionSavedThroughTheCollectionIsReadBack()
             Dim Inspections As New InspectionsCollection(True)
-            Dim Row As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Dim Row As InspectionsRow = Inspections.CreateNewRow()
             Row.Name = "Main " & Guid.NewGuid().ToString("N")
             Row.AddressCity = "Springfield"
             Inspections.Save(Row)
 
-            Dim Found As InspectionsRow = CType(New InspectionsCollection(True).FindRow("ID", Row.ID), InspectionsRow)
+            Dim Found As InspectionsRow = New InspectionsCollection(True).FindRow("ID", Row.ID)
             Assert.AreEqual(Row.Name, Found.Name)
             Assert.AreEqual("Springfield", Found.AddressCity)
             Assert.AreEqual(Row.DateCreated.Date, Found.DateCreated.Date)
@@ -68,7 +68,7 @@ Namespace Database2
         <Test()> Public Sub TakenInspectionNameIsRefusedAsUniqueKey()
             Dim Inspections As New InspectionsCollection(True)
             Dim First As InspectionsRow = NewInspection(Inspections, "Taken")
-            Dim Second As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Dim Second As InspectionsRow = Inspections.CreateNewRow()
             Second.Name = First.Name
             Dim Ex As Exception = Assert.Catch(Sub() Inspections.Save(Second))
             StringAssert.Contains("UNIQUE KEY", Ex.Message)

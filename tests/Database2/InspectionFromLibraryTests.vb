@@ -21,7 +21,7 @@ Namespace Database2
 
             ' As NewInspectionDialog: a new inspection row on the library, saved through the collection.
             Dim Inspections As New InspectionsCollection(True)
-            Dim Inspection As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Dim Inspection As InspectionsRow = Inspections.CreateNewRow()
             Inspection.Name = "From library " & Guid.NewGuid().ToString("N")
             Inspection.Library_ID = LibraryID.Value
             Inspections.Save(Inspection)
@@ -61,7 +61,7 @@ Namespace Database2
             Call New LibrariesTableAdapter().Insert(LibraryID, "Lib " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Nothing, Nothing)
             Call New LibrarySectionsTableAdapter().Insert(SectionID, LibraryID.Value, "Roof", Nothing, Nothing)
             Dim Inspections As New InspectionsCollection(True)
-            Dim Inspection As InspectionsRow = CType(Inspections.CreateNewRow(), InspectionsRow)
+            Dim Inspection As InspectionsRow = Inspections.CreateNewRow()
             Inspection.Name = "Reopened " & Guid.NewGuid().ToString("N")
             Inspection.Library_ID = LibraryID.Value
             Inspections.Save(Inspection)

@@ -37,7 +37,7 @@ Namespace Residential
                 Assert.AreEqual(DialogResult.OK, RestoreProgressDialog.Display(BackupFile, Info))
 
                 Dim Libraries As New LibraryAccess.LibrariesCollection(True)
-                Dim Restored As LibraryAccess.LibrariesRow = CType(Libraries.FindRow("Name", Info.NewName), LibraryAccess.LibrariesRow)
+                Dim Restored As LibraryAccess.LibrariesRow = Libraries.FindRow("Name", Info.NewName)
                 Assert.IsNotNull(Restored)
                 Dim Sections As New LibraryAccess.LibrarySectionsCollection(Restored.ID, DorraNex.Common.Enums.IDTypeEnum.Parent)
                 Assert.AreEqual(1, Sections.Count)

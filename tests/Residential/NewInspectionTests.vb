@@ -23,7 +23,7 @@ Namespace Residential
             Dim ID As Integer?
             Call New LibrariesTableAdapter().Insert(ID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Vfm.XML, Nothing)
             Global.DorraNex.Residential.Globals.MainLibrariesCollection().Load(True)
-            Return CType(Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", ID.Value), LibraryAccess.LibrariesRow)
+            Return Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", ID.Value)
         End Function
 
         ''' <summary>The dialog shows the chosen library's notes and creates the inspection on it.</summary>

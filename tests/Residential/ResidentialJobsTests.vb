@@ -60,7 +60,7 @@ Namespace Residential
             Dim ComponentID As Integer? = NewLibraryComponent(LibraryID)
             Dim Narratives As New LibraryAccess.LibraryNarrativesCollection
             Narratives.LoadByID(ComponentID)
-            Dim Row As LibraryAccess.LibraryNarrativesRow = CType(Narratives.CreateNewRow(), LibraryAccess.LibraryNarrativesRow)
+            Dim Row As LibraryAccess.LibraryNarrativesRow = Narratives.CreateNewRow()
 
             WhenShown(Of DorraNex.Common.Forms.NarrativeEditDialog)(
                 Sub(D)
@@ -81,7 +81,7 @@ Namespace Residential
         ''' </summary>
         <Test()> Public Sub ThePrintedInvoiceListsTheSelectedLineItems()
             Dim Invoices As New InvoiceAccess.InvoicesCollection(True)
-            Dim Invoice As InvoiceAccess.InvoicesRow = CType(Invoices.CreateNewRow(), InvoiceAccess.InvoicesRow)
+            Dim Invoice As InvoiceAccess.InvoicesRow = Invoices.CreateNewRow()
             Invoice.InvoiceNumber = "INV-7"
             Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 2, "Inspection visit", 150D, True, True, Nothing)
             Invoice.LineItemsTable.AddInvoiceLineItemsRow(Invoice, 1, "Radon test", 50D, False, True, Nothing)
@@ -108,7 +108,7 @@ Namespace Residential
             Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Minor", "Worn shingles", "{\rtf1\ansi Worn.\par}", False, 1, Nothing)
             Call New LibraryNarrativesTableAdapter().Insert(Nothing, ComponentID.Value, "Defective", "Missing shingles", "{\rtf1\ansi Missing.\par}", False, 2, Nothing)
             Dim Inspections As New InspectionAccess.InspectionsCollection(True)
-            Dim Inspection As InspectionAccess.InspectionsRow = CType(Inspections.CreateNewRow(), InspectionAccess.InspectionsRow)
+            Dim Inspection As InspectionAccess.InspectionsRow = Inspections.CreateNewRow()
             Inspection.Name = "Inspection " & Guid.NewGuid().ToString("N")
             Inspection.Library_ID = LibraryID.Value
             Inspections.Save(Inspection)
@@ -149,7 +149,7 @@ Namespace Residential
                 Host.Show()
                 WhenShown(Of DorraNex.Residential.Forms.InspectionForms.NewInspectionDialog)(
                     Sub(D)
-                        D.SelectedLibrary = CType(Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", LibraryID.Value), LibraryAccess.LibrariesRow)
+                        D.SelectedLibrary = Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", LibraryID.Value)
                         Find(Of DorraNex.Common.Controls.SpellCheckTextBox)(D, "txtName").Text = Name
                         WhenShown(Of DorraNex.Residential.Forms.InspectionForms.InspectionInfoDialog)(Sub(I) Find(Of Button)(I, "btnOK").PerformClick())
                         Find(Of Button)(D, "btnSelect").PerformClick()
@@ -159,7 +159,7 @@ Namespace Residential
                 GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
                     .Invoke(Strip, New Object() {New ToolStripItemClickedEventArgs(Strip.Items("toolNew"))})
 
-                Dim Saved = CType(New InspectionAccess.InspectionsCollection(True).FindRow("Name", Name), InspectionAccess.InspectionsRow)
+                Dim Saved = New InspectionAccess.InspectionsCollection(True).FindRow("Name", Name)
                 Assert.AreEqual(Name, List.SelectedInspection.Name)
                 Assert.That(List.SelectedInspection.DateLastOpened, NUnit.Framework.Is.EqualTo(Saved.DateLastOpened).Within(1).Milliseconds)
             End Using
@@ -180,7 +180,7 @@ Namespace Residential
                 Find(Of DorraNex.Common.Controls.EditBox)(Find(Of TabPage)(Editor, "TabPage_Notes"), "ebNotes").PlainText = "Key under mat."
                 Editor.ClosePanel()
             End Using
-            StringAssert.Contains("Key under mat.", CType(Inspections.FindRow("ID", Inspection.ID), InspectionAccess.InspectionsRow).Notes)
+            StringAssert.Contains("Key under mat.", Inspections.FindRow("ID", Inspection.ID).Notes)
         End Sub
 
         ''' <summary>General Info keeps an afternoon inspection time under a culture without AM/PM designators (German).</summary>
