@@ -126,8 +126,8 @@ Namespace Residential
                 CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M) M.Controls.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "No").PerformClick())
                 ' A click on the second narrative, as the window system hands it to the list.
                 Dim WndProc As Reflection.MethodInfo = GetType(DataGridView).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, &H201, New IntPtr(1), At)})
-                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, &H202, IntPtr.Zero, At)})
+                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONDOWN, New IntPtr(1), At)})
+                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONUP, IntPtr.Zero, At)})
                 Assert.AreEqual("Worn shingles", Editor.CurrentNarrative.Summary)
                 Assert.AreEqual("Worn shingles, edited", Summary.Text)
             End Using
