@@ -146,10 +146,10 @@ Namespace Database2
             Dim InspectionID As Integer = NewInspection(New InspectionsCollection(True), "Selected").ID
             Dim ComponentID As Integer = AddItem(New InspectionComponentsCollection(), AddItem(New InspectionCategoriesCollection(), AddItem(New InspectionSectionsCollection(), InspectionID, "Roof"), "Flashing"), "Chimney")
             AddNarrative(ComponentID, "Loose flashing")
-            Dim Unchosen As New InspectionNarrativesTableAdapter()
-            Dim Narratives As InspectionNarrativesDataTable = Unchosen.GetData(ComponentID, IDTypeEnum.Parent)
+            Dim Adapter As New InspectionNarrativesTableAdapter()
+            Dim Narratives As InspectionNarrativesDataTable = Adapter.GetData(ComponentID, IDTypeEnum.Parent)
             Narratives.AddInspectionNarrativesRow(ComponentID, Nothing, "Not chosen", 2, "{\rtf1 x}", "Defect", False, Nothing, False, Nothing)
-            Unchosen.Update(Narratives)
+            Adapter.Update(Narratives)
 
             Dim Selected As SelectedNarrativesDataTable = New SelectedNarrativesTableAdapter().GetDataByInspectionID(InspectionID)
             Assert.AreEqual(1, Selected.Rows.Count)
