@@ -196,7 +196,7 @@ namespace TdsServer
                 {
                     string n;
                     if (next != null && next.K == TK.LParen) { int e = Match(toks, i + 1, b); n = Sub(toks, i + 2, e, c.VarType); i = e; }
-                    else { n = next.K == TK.Var ? next.T : next.T; i++; }
+                    else { n = next.T; i++; }
                     if (i + 1 < b && toks[i + 1].Is("PERCENT")) i++;
                     limits.Push(new KeyValuePair<int, string>(depth, "LIMIT (" + n + ")"));
                     continue;
