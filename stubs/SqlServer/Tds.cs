@@ -484,8 +484,7 @@ namespace TdsServer
                     {
                         bool pos = d[s] == 1;
                         var mag = new byte[16]; Buffer.BlockCopy(d, s + 1, mag, 0, len - 1);
-                        var v = new decimal(BitConverter.ToInt32(mag, 0), BitConverter.ToInt32(mag, 4), BitConverter.ToInt32(mag, 8), !pos, ti.Scale);
-                        return v;
+                        return new decimal(BitConverter.ToInt32(mag, 0), BitConverter.ToInt32(mag, 4), BitConverter.ToInt32(mag, 8), !pos, ti.Scale);
                     }
                 case 0x28: return new DateTime(1, 1, 1).AddDays(d[s] | d[s + 1] << 8 | d[s + 2] << 16);
                 case 0x2A: case 0x2B:
