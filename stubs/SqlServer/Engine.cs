@@ -286,7 +286,7 @@ namespace TdsServer
                     if (op == "+" && (Translator.IsTextType(v.Type))) val = (Values.ToText(v.Value) ?? "") + Values.ToText(val);
                     else
                     {
-                        var r = Db.Execute("SELECT @a " + op + " @b", n => n == "@a" ? v.Value : val, out _c);
+                        var r = Db.Execute("SELECT @a " + op + " @b", n => n == "@a" ? v.Value : val, out _);
                         val = r.Rows[0][0];
                     }
                 }
@@ -315,7 +315,7 @@ namespace TdsServer
             if (cp != null)
             {
                 Parser.ParseProc(cp.Source); // syntax check
-                Db.Execute("INSERT OR REPLACE INTO __procedures (name, source) VALUES (@n, @s)", n => n == "@n" ? cp.Name : cp.Source, out _c);
+                Db.Execute("INSERT OR REPLACE INTO __procedures (name, source) VALUES (@n, @s)", n => n == "@n" ? cp.Name : cp.Source, out _);
                 lock (procCache) procCache.Remove(Database + "." + cp.Name);
                 Sink.Done(0, null, f.InProc);
                 return;
@@ -367,8 +367,6 @@ namespace TdsServer
             if (cs != null) { RunCursor(cs, f); return; }
             // NoopStmt
         }
-
-        int _c;
 
         public void Tran(string op)
         {
@@ -499,7 +497,7 @@ namespace TdsServer
         RawResult Query(List<Tok> toks, Frame f)
         {
             var sql = Translator.Translate(toks, VarTypes(f));
-            return Exec(sql, f, out _c);
+            return Exec(sql, f, out _);
         }
 
         RawResult Exec(string sql, Frame f, out int changes)
@@ -519,13 +517,13 @@ namespace TdsServer
                 if (k.Is("NULL")) return null;
             }
             if (expr.Count == 0) return null;
-            var raw = Exec("SELECT " + Translator.Expr(expr, VarTypes(f)), f, out _c);
+            var raw = Exec("SELECT " + Translator.Expr(expr, VarTypes(f)), f, out _);
             return raw != null && raw.Rows.Count > 0 ? raw.Rows[0][0] : null;
         }
 
         bool Cond(List<Tok> cond, Frame f)
         {
-            var raw = Exec("SELECT CASE WHEN " + Translator.Expr(cond, VarTypes(f)) + " THEN 1 ELSE 0 END", f, out _c);
+            var raw = Exec("SELECT CASE WHEN " + Translator.Expr(cond, VarTypes(f)) + " THEN 1 ELSE 0 END", f, out _);
             return raw != null && raw.Rows.Count > 0 && Values.ToLong(raw.Rows[0][0]) == 1;
         }
 
@@ -581,7 +579,7 @@ namespace TdsServer
                     foreach (var row in raw.Rows)
                     {
                         var binder = Binder(f);
-                        Db.Execute(head + " VALUES (" + vals + ")", nm => nm.StartsWith("@__o") ? row[int.Parse(nm.Substring(4))] : binder(nm), out _c);
+                        Db.Execute(head + " VALUES (" + vals + ")", nm => nm.StartsWith("@__o") ? row[int.Parse(nm.Substring(4))] : binder(nm), out _);
                     }
                 }
                 else if (raw != null)
@@ -667,7 +665,7 @@ namespace TdsServer
                     var sql = Translator.Translate(create, null);
                     var inner = sql.Substring(sql.IndexOf('(') + 1); inner = inner.Substring(0, inner.Length - 1);
                     foreach (var col in SplitDefs(inner))
-                        Exec("ALTER TABLE " + Translator.Quote(table) + " ADD COLUMN " + col, f, out _c);
+                        Exec("ALTER TABLE " + Translator.Quote(table) + " ADD COLUMN " + col, f, out _);
                     Sink.Done(0, null, f.InProc);
                     return;
                 }
@@ -678,7 +676,7 @@ namespace TdsServer
                     int open = rest.FindIndex(x => x.K == TK.LParen);
                     var cols = rest.Skip(open).TakeWhile(x => x.K != TK.RParen).Where(x => x.IsName && !x.Is("ASC") && !x.Is("DESC")).Select(x => Translator.Quote(x.T));
                     string name = rest[0].Is("CONSTRAINT") ? rest[1].T : "UQ_" + table;
-                    Exec("CREATE UNIQUE INDEX IF NOT EXISTS " + Translator.Quote(table + "_" + name) + " ON " + Translator.Quote(table) + " (" + string.Join(", ", cols) + ")", f, out _c);
+                    Exec("CREATE UNIQUE INDEX IF NOT EXISTS " + Translator.Quote(table + "_" + name) + " ON " + Translator.Quote(table) + " (" + string.Join(", ", cols) + ")", f, out _);
                 }
                 else Console.Error.WriteLine("[tds] ignored ALTER TABLE " + table + " ADD " + string.Join(" ", rest.Take(3).Select(x => x.T)));
                 Sink.Done(0, null, f.InProc);
@@ -686,7 +684,7 @@ namespace TdsServer
             }
             if (i < toks.Count && toks[i].Is("DROP") && i + 1 < toks.Count && toks[i + 1].Is("COLUMN"))
             {
-                Exec("ALTER TABLE " + Translator.Quote(table) + " DROP COLUMN " + Translator.Quote(toks[i + 2].T), f, out _c);
+                Exec("ALTER TABLE " + Translator.Quote(table) + " DROP COLUMN " + Translator.Quote(toks[i + 2].T), f, out _);
                 Sink.Done(0, null, f.InProc);
                 return;
             }
