@@ -231,7 +231,7 @@ Public Class R4LibraryImporter
 
         Dim NewCategoryID As Int32 = 0
         Dim CategoryName As String = String.Empty
-        Dim SectionDir As IO.DirectoryInfo
+        Dim CategoryDir As IO.DirectoryInfo
         ' The list file is named after its folder. For example, folder "Roof" is read from
         ' "Roof\Roof.lst". Each line is a category name and also the name of a subfolder.
         Dim CategoryListFile As New IO.FileInfo(String.Concat(RootFolder.FullName, "\", RootFolder.Name, ".lst"))
@@ -247,8 +247,8 @@ Public Class R4LibraryImporter
                     CurrentBranch.Category = CategoryName
                     Categories.TableAdapter.Insert(NewCategoryID, NewSectionID, CategoryName, Nothing, Nothing)
                     RaiseEventItemImported(Me, New ImportedBranchEventArgs(CurrentBranch))
-                    SectionDir = New IO.DirectoryInfo(String.Concat(RootFolder.FullName, "\", CategoryName))
-                    ProcessComponents(NewCategoryID, SectionDir)
+                    CategoryDir = New IO.DirectoryInfo(String.Concat(RootFolder.FullName, "\", CategoryName))
+                    ProcessComponents(NewCategoryID, CategoryDir)
                 End While
             End With
         Catch ex As IO.DirectoryNotFoundException
@@ -274,12 +274,12 @@ Public Class R4LibraryImporter
 
         Dim NewComponentID As Int32 = 0
         Dim ComponentName As String = String.Empty
-        Dim NarrativeListFile As New IO.FileInfo(String.Concat(RootFolder.FullName, "\", RootFolder.Name, ".lst"))
-        Dim ComponentListFile As IO.FileInfo
+        Dim ComponentListFile As New IO.FileInfo(String.Concat(RootFolder.FullName, "\", RootFolder.Name, ".lst"))
+        Dim NarrativeListFile As IO.FileInfo
         Dim sr As IO.StreamReader = Nothing
 
         Try
-            sr = NarrativeListFile.OpenText()
+            sr = ComponentListFile.OpenText()
             With sr
                 While Not .EndOfStream
                     ComponentName = .ReadLine()
@@ -288,8 +288,8 @@ Public Class R4LibraryImporter
                     RaiseEventItemImported(Me, New ImportedBranchEventArgs(CurrentBranch))
                     ' For example, component "Shingles" under category folder "Covering" reads
                     ' "Covering\Shingles Category.lst" as its narrative list.
-                    ComponentListFile = New IO.FileInfo(String.Format("{0}\{1} Category.lst", RootFolder.FullName, ComponentName))
-                    ProcessNarratives(NewComponentID, ComponentListFile)
+                    NarrativeListFile = New IO.FileInfo(String.Format("{0}\{1} Category.lst", RootFolder.FullName, ComponentName))
+                    ProcessNarratives(NewComponentID, NarrativeListFile)
                 End While
             End With
         Catch ex As IO.DirectoryNotFoundException
