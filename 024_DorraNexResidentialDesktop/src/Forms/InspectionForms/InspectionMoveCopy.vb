@@ -227,7 +227,7 @@ Namespace Forms.InspectionForms
             '           (string refs to move/copy)
             '------------------------------------------------------------------
 
-            Dim TargetDesc As Integer 'defines verbose desc of target type (i.e., will seleft 'new category' if section is targt, 'category' if category, etc)
+            Dim TargetStepNumber As Integer
 
             If Mode = MoveCopyModeEnum.Move Then  'Move
                 Me.Text = "Move " & SourceType
@@ -245,9 +245,9 @@ Namespace Forms.InspectionForms
                 End With
                 btnOK.Text = "&Move"
             Else 'Copy 
-                ' TargetDesc is the step number of the destination group. It is 3 when the child
+                ' TargetStepNumber is the step number of the destination group. It is 3 when the child
                 ' list is shown as step 2, and 2 for narratives, which have no children.
-                TargetDesc = 3
+                TargetStepNumber = 3
                 Me.Text = "Copy " & SourceType
                 With grpStepOne
                     .Text = String.Format("Step 1 - Enter a new {0} for the copied {1}", DisplayColName.ToLower, SourceType)
@@ -255,14 +255,14 @@ Namespace Forms.InspectionForms
                 If ChildItems Is Nothing Then 'narratives
                     grpStepTwo.Visible = False
                     MainLayoutPanel.SetColumnSpan(grpStepOne, 2)
-                    TargetDesc = 2
+                    TargetStepNumber = 2
                 Else
                     With grpStepTwo
                         .Text = String.Format(.Text, ChildItems.IVTypeName(NameTypeEnum.Normal))
                     End With
                 End If
                 With grpStepThree
-                    .Text = String.Format(.Text, TargetDesc, String.Empty, TargetType, "copy", SourceType)
+                    .Text = String.Format(.Text, TargetStepNumber, String.Empty, TargetType, "copy", SourceType)
                 End With
                 btnOK.Text = "&Copy"
                 If ChildItems IsNot Nothing Then 'narratives have no children

@@ -126,7 +126,7 @@ Public Class LibraryMoveCopy
         ' HeirarchyLevelEnum changes how many destination lists get a column, as do the
         ' comparisons above.
         DestLayoutPanel.ColumnCount = SourceLevel - 1
-        Dim OptionCount As Integer
+        Dim TargetStepNumber As Integer
         With grpCurrentItemLocation
             .Text = String.Format(.Text, SourceItems.IVTypeName(NameTypeEnum.TypeName))
         End With
@@ -145,9 +145,9 @@ Public Class LibraryMoveCopy
             End With
             btnOK.Text = "&Move"
         Else
-            ' OptionCount is the step number shown for the destination. It is 3 when the child
+            ' TargetStepNumber is the step number shown for the destination. It is 3 when the child
             ' picker is shown and 2 when it is not.
-            OptionCount = 3
+            TargetStepNumber = 3
             Me.Text = "Copy " & SourceType
             With grpStepOne
                 .Text = String.Format("Step 1 - Enter a new {0} for the copied {1}", DisplayColName.ToLower, SourceType)
@@ -155,14 +155,14 @@ Public Class LibraryMoveCopy
             If ChildItems Is Nothing Then
                 grpStepTwo.Visible = False
                 MainLayoutPanel.SetColumnSpan(grpStepOne, 2)
-                OptionCount = 2
+                TargetStepNumber = 2
             Else
                 With grpStepTwo
                     .Text = String.Format(.Text, ChildItems.IVTypeName(NameTypeEnum.CollectionName))
                 End With
             End If
             With grpStepThree
-                .Text = String.Format(.Text, OptionCount, String.Empty, TargetType, "copy", SourceType)
+                .Text = String.Format(.Text, TargetStepNumber, String.Empty, TargetType, "copy", SourceType)
             End With
             btnOK.Text = "&Copy"
             If ChildItems IsNot Nothing Then
