@@ -37,15 +37,15 @@ Class CreateLibraryDialog
         ' Add any initialization after the InitializeComponent() call
         btnCreate.Enabled = False
 
-        Dim OptionsString As LibrariesRow
+        Dim LibraryRow As LibrariesRow
         Dim Counter As Integer = 0
         ' The designer already puts the "[None - Create a Blank Library]" entry at index 0, so
         ' library rows follow it and Counter stays 0 (the blank option) when nothing matches.
         For Each row As System.Data.DataRowView In CType(MainLibrariesCollection, BindingSource)
-            OptionsString = CType(row.Row, LibrariesRow)
-            lbSourceLibrary.Items.Add(OptionsString)
+            LibraryRow = CType(row.Row, LibrariesRow)
+            lbSourceLibrary.Items.Add(LibraryRow)
             If CurrentlySelectedLibrary IsNot Nothing _
-                AndAlso OptionsString.ID = CurrentlySelectedLibrary.ID Then
+                AndAlso LibraryRow.ID = CurrentlySelectedLibrary.ID Then
                 Counter = lbSourceLibrary.Items.Count - 1
             End If
         Next
