@@ -95,7 +95,7 @@ Namespace Reports
                     TB.Font = .Font
                     TB.ForeColor = .ForeColor
                     ' Only bit 2 of FormatMask lets the saved caption replace the text.
-                    If (.FormatMask And 2) <> 0 Then
+                    If (.FormatMask And FormatMask.Text) <> 0 Then
                         TB.Text = .Text
                     End If
                 End If

@@ -254,7 +254,7 @@ Public Class CoverPageReport
                 TB.ForeColor = .ForeColor
                 ' The saved text replaces the designer text only when bit value 2 of FormatMask is
                 ' set.
-                If (.FormatMask And 2) <> 0 Then TB.Text = .Text
+                If (.FormatMask And FormatMask.Text) <> 0 Then TB.Text = .Text
             End If
         End With
     End Sub

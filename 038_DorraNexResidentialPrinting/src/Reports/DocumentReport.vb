@@ -81,7 +81,7 @@ Namespace Reports
                     TB.ForeColor = .ForeColor
                     ' Format text replaces the box text only when bit value 2 is set in
                     ' FormatMask, e.g. mask 3 replaces, mask 1 does not.
-                    If (.FormatMask And 2) <> 0 Then
+                    If (.FormatMask And DF.FormatMask.Text) <> 0 Then
                         TB.Text = .Text
                     End If
                 End If

@@ -873,7 +873,7 @@ Public Class GeneralInfoReport
                 ' Only when bit value 2 of FormatMask is set does the stored text replace the
                 ' designer caption. A hidden control keeps its designer alignment, font and
                 ' colour.
-                If ((.FormatMask And 2) <> 0) Then
+                If ((.FormatMask And PrintFormattingAccess.FormatMask.Text) <> 0) Then
                     TB.Text = .Text
                 End If
             End If

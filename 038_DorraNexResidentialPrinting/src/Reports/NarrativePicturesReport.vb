@@ -256,7 +256,7 @@ Public Class NarrativePicturesReport
 
                 ' Text is replaced only when the value 2 bit of FormatMask is set. Otherwise the
                 ' designer text stays.
-                If (.FormatMask And 2) <> 0 Then
+                If (.FormatMask And FormatDAL.FormatMask.Text) <> 0 Then
                     TB.Text = .Text
                 End If
             End If

@@ -407,7 +407,7 @@ Public Class NarrativesReport
                 TB.Font = .Font
                 TB.ForeColor = .ForeColor
                 ' The text is replaced only when the bit with value 2 is set in FormatMask.
-                If (.FormatMask And 2) <> 0 Then TB.Text = .Text
+                If (.FormatMask And FormatMask.Text) <> 0 Then TB.Text = .Text
             End If
         End With
     End Sub

@@ -146,7 +146,7 @@ Partial Public Class SummaryReport
                 TB.Alignment = .Alignment
                 TB.Font = .Font
                 TB.ForeColor = .ForeColor
-                If (.FormatMask And 2) <> 0 Then TB.Text = .Text
+                If (.FormatMask And PrintFormattingAccess.FormatMask.Text) <> 0 Then TB.Text = .Text
             End If
         End With
     End Sub
