@@ -346,7 +346,7 @@ Partial Public Class InspectionEditor
     End Sub
 
     Private Sub SelectAndSaveNarrative()
-        SelectAndSaveNarrative(CType(cxNarratives.CurrentRow, DataRow))
+        SelectAndSaveNarrative(cxNarratives.CurrentRow)
     End Sub
 
     ''' <summary>

@@ -251,7 +251,7 @@ Public Class NarrativePicturesReport
 
             If TB.Visible Then
                 TB.Alignment = CType(.Alignment, TextAlignment)
-                TB.Font = CType(.Font, Font)
+                TB.Font = .Font
                 TB.ForeColor = .ForeColor
 
                 ' Text is replaced only when the value 2 bit of FormatMask is set. Otherwise the

@@ -144,7 +144,7 @@ Class CreateLibraryDialog
         Catch dex As Exception When TypeOf dex Is System.Data.DataException OrElse TypeOf dex Is System.Data.SqlClient.SqlException
             ' AddLibrariesRow has already put the row in the shared table. It must come out on
             ' failure, or a retry would trip the uniqueness check on its own leftover row.
-            CType(MainLibrariesCollection.DataTable, System.Data.DataTable).Rows.Remove(NewLibrary)
+            MainLibrariesCollection.DataTable.Rows.Remove(NewLibrary)
             NewLibrary = Nothing
             Dim ErrorTitle As String
             ' The match is on the exact runtime type name, so subclasses of DataException get the
