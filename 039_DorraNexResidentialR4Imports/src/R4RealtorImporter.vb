@@ -95,7 +95,7 @@ Public Class R4RealtorImporter
     Public Overrides Sub BeginImport(ByVal importObj As Object)
         Dim sr As IO.StreamReader = Nothing
         Dim line As String = String.Empty
-        Dim contactsTable As ContactsAccess.ContactTypesDataTable = ContactTypesAdapter.GetData
+        Dim contactTypesTable As ContactsAccess.ContactTypesDataTable = ContactTypesAdapter.GetData
         Dim selectedType As ContactsAccess.ContactTypesRow
 
         ContactListFile = DirectCast(importObj, IO.FileInfo)
@@ -104,12 +104,12 @@ Public Class R4RealtorImporter
         If ContactListFile.Name.Equals("Realtor.lst") Then
             ' Realtor.lst maps to Agent, referral.lst to Client, and anything else to Other.
             ' GetValue(0) throws if ContactTypes has no row with that name.
-            selectedType = DirectCast(contactsTable.Select(String.Format("TypeName = '{0}'", "Agent")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
+            selectedType = DirectCast(contactTypesTable.Select(String.Format("TypeName = '{0}'", "Agent")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
         ElseIf ContactListFile.Name.Equals("referral.lst") Then
-            selectedType = DirectCast(contactsTable.Select(String.Format("TypeName = '{0}'", "Client")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
+            selectedType = DirectCast(contactTypesTable.Select(String.Format("TypeName = '{0}'", "Client")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
         Else
             MsgBox("Unrecognized file name, R4RealterImportor.vb::BeginImport().  Classifying contact as type 'Other'")
-            selectedType = DirectCast(contactsTable.Select(String.Format("TypeName = '{0}'", "Other")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
+            selectedType = DirectCast(contactTypesTable.Select(String.Format("TypeName = '{0}'", "Other")).GetValue(0), DorraNex.Common.DAL.ContactsAccess.ContactTypesRow)
         End If
 
         Try
