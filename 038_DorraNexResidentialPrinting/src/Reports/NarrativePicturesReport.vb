@@ -251,12 +251,12 @@ Public Class NarrativePicturesReport
 
             If TB.Visible Then
                 TB.Alignment = CType(.Alignment, TextAlignment)
-                TB.Font = CType(.Font, Font)
+                TB.Font = .Font
                 TB.ForeColor = .ForeColor
 
                 ' Text is replaced only when the value 2 bit of FormatMask is set. Otherwise the
                 ' designer text stays.
-                If (.FormatMask And 2) <> 0 Then
+                If (.FormatMask And FormatDAL.FormatMask.Text) <> 0 Then
                     TB.Text = .Text
                 End If
             End If
