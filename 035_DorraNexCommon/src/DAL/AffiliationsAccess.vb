@@ -28,7 +28,7 @@ Partial Class AffiliationsAccess
     Public Sub ImportPictures(ByVal FileNames As String())
       Load(False)
       For Each FileName As String In FileNames
-        Dim Row As AffiliationsRow = CType(CreateNewRow(), AffiliationsRow)
+        Dim Row As AffiliationsRow = CreateNewRow()
         Row.Caption = System.IO.Path.GetFileNameWithoutExtension(FileName)
         Row.Selected = False
         Using Img As Image = Image.FromFile(FileName)
