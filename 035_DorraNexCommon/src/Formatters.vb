@@ -25,7 +25,7 @@ Public NotInheritable Class Formatters
         Case Not [Distance].HasValue
           Return [NullValue]
         Case Else
-          Return Format(CType([Distance].Value, Single), DistanceFormatString)
+          Return Format([Distance].Value, DistanceFormatString)
       End Select
     End If
   End Function
@@ -40,9 +40,9 @@ Public NotInheritable Class Formatters
         Return [NullValue]
       ' Singular only for exactly 1, so 1.2 formats as "1 Miles".
       Case [Distance].Value = 1
-        Return String.Format("{0} {1}", Format(CType([Distance].Value, Single), DistanceFormatString), [DistanceUnitsSingle])
+        Return String.Format("{0} {1}", Format([Distance].Value, DistanceFormatString), [DistanceUnitsSingle])
       Case Else
-        Return String.Format("{0} {1}", Format(CType([Distance].Value, Single), DistanceFormatString), [DistanceUnitsPlural])
+        Return String.Format("{0} {1}", Format([Distance].Value, DistanceFormatString), [DistanceUnitsPlural])
     End Select
   End Function
   ''' <summary>
