@@ -351,7 +351,7 @@ Public Class SmartList
     <System.ComponentModel.DefaultValue(True)> _
     Public Property AllowEdit() As Boolean
         Get
-            Return CBool(Me._AllowEdit)
+            Return Me._AllowEdit
         End Get
         Set(ByVal Value As Boolean)
             Me._AllowEdit = Value
@@ -420,7 +420,7 @@ Public Class SmartList
     <System.ComponentModel.DefaultValue(True)> _
     Public Property ShowExpand() As Boolean
         Get
-            Return CBool(Me._ShowExpand)
+            Return Me._ShowExpand
         End Get
         Set(ByVal Value As Boolean)
             Me._ShowExpand = Value
