@@ -63,7 +63,7 @@ Public Class ExternalFilePicker
 
     Private Sub SetSelectedFile(ByVal Value As Uri)
         Me.p_SelectedFile = Value
-        Me.btnLaunch.Enabled = CBool(Not (Me.SelectedFile) Is Nothing)
+        Me.btnLaunch.Enabled = Not (Me.SelectedFile) Is Nothing
         Me.lblFile.Text = If(Me.SelectedFile IsNot Nothing, Me.SelectedFile.LocalPath, Me.NoFileText)
         Me.dlgBrowse.FileName = If(Me.SelectedFile IsNot Nothing, Me.SelectedFile.LocalPath, String.Empty)
         Me.UpdatePreview()
