@@ -251,7 +251,7 @@ Namespace Controls
             End If
 
             If TextColor.HasValue = True Then
-                .SelectionColor = CType(TextColor.Value, System.Drawing.Color)
+                .SelectionColor = TextColor.Value
             Else
                 Dim HideSelect As Object = .HideSelection
                 .HideSelection = False
