@@ -233,12 +233,10 @@ Public Class SelectExportOptions
     ''' targetChar is returned unchanged.
     ''' </summary>
     Private Function Escape(ByVal inStr As String, ByVal targetChar As Char) As String
-        Dim escapedStr As String = Nothing
         If Not inStr.Contains(targetChar) Then
             Return inStr
         End If
-        escapedStr = Join(inStr.Split(targetChar), targetChar & targetChar)
-        Return escapedStr
+        Return Join(inStr.Split(targetChar), targetChar & targetChar)
     End Function
 
     ''' <summary>
