@@ -100,8 +100,8 @@ Public Class ContactSelector
         Dim Contact As New Objects.ContactInfo(ExtractContact(grdContacts.SelectedRows(0)))
         Dim ContactTypeNames As New List(Of String)
 
-        Dim CttAdapt As New DAL.ContactsAccessTableAdapters.ContactTypesTableAdapter
-        For Each ContactType As DAL.ContactsAccess.ContactTypesRow In CttAdapt.GetDataByContact(Contact.ID)
+        Dim ContactTypeAdapter As New DAL.ContactsAccessTableAdapters.ContactTypesTableAdapter
+        For Each ContactType As DAL.ContactsAccess.ContactTypesRow In ContactTypeAdapter.GetDataByContact(Contact.ID)
             ContactTypeNames.Add(ContactType.TypeName)
         Next ContactType
 
