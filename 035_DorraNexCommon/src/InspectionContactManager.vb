@@ -87,11 +87,11 @@ Public Class InspectionContactManager
 
         Dim ContactsToContactTypesTA As New ContactsAccessTableAdapters.ContactsToContactTypesTableAdapter
 
-        Dim ContactsI As Integer? = Nothing
+        Dim MasterContactID As Integer? = Nothing
         Dim MasterContactRow As ContactsAccess.ContactsRow
-        Dim ci As New ContactsAccessTableAdapters.ContactSubtypesTableAdapter
+        Dim ContactSubtypesTA As New ContactsAccessTableAdapters.ContactSubtypesTableAdapter
 
-        Dim cst As ContactsAccess.ContactSubtypesDataTable = ci.GetData
+        Dim cst As ContactsAccess.ContactSubtypesDataTable = ContactSubtypesTA.GetData
 
         ' Rows with neither a name nor a company are not copied to the directory.
         For Each Row As InspectionContactsRow In _Contacts.Rows
@@ -101,11 +101,11 @@ Public Class InspectionContactManager
                 If (Not .Name Is Nothing AndAlso Not .Name.Trim.Length = 0) _
                     OrElse (Not .Company Is Nothing AndAlso Not .Company.Trim.Length = 0) Then
                     'Look for the master row
-                    ContactsI = New ContactsAccessTableAdapters.ContactsTableAdapter().FindByLogicalKey(.Name, .Company)
+                    MasterContactID = New ContactsAccessTableAdapters.ContactsTableAdapter().FindByLogicalKey(.Name, .Company)
                     ' Nothing means no directory contact has this name and company, so a new one
                     ' is created.
-                    If ContactsI IsNot Nothing Then
-                        Globals.MasterContactsCollection.LoadByID(CType(ContactsI, Integer), IDTypeEnum.Sibling)
+                    If MasterContactID IsNot Nothing Then
+                        Globals.MasterContactsCollection.LoadByID(CType(MasterContactID, Integer), IDTypeEnum.Sibling)
                         MasterContactRow = Globals.MasterContactsCollection.CurrentRow
                     Else
                         'Didn't find the Contact...create a new one
