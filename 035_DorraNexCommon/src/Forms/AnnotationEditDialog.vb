@@ -85,7 +85,7 @@ Public Class AnnotationEditDialog
 
         m_Item.Item("OriginalImageData") = CreateByteArrayFromImage(m_Orig, Imaging.ImageFormat.Jpeg)
         ' The thumbnail fits within 80 by 80 and is built from the rotated m_Orig.
-        m_Item.Item("ThumbnailData") = CreateByteArrayFromImage(ResizeImage(m_Orig, 80, 80, ResizeModeEnum.Fit, 1), Imaging.ImageFormat.Jpeg)
+        m_Item.Item("ThumbnailData") = CreateByteArrayFromImage(ResizeImage(m_Orig, 80, 80, ResizeModeEnum.Fit, ImageResizeQuality.High), Imaging.ImageFormat.Jpeg)
 
         ' Both are reset to empty byte arrays on every save, dropping any earlier annotation.
         m_Item.Item("AnnotationData") = blank
