@@ -215,9 +215,7 @@ Public Class DateRange
         Return FormattedString(LineFormatStyle)
     End Function
     Public Overrides Function ToString() As String
-        ' Passes -1 as the format, so the end date goes on its own line unless
-        ' LineFormat_SingleLine equals -1.
-        Return FormattedString(-1)
+        Return FormattedString(BriroZo.Enums.LineFormatStyleEnum.SingleLine)
     End Function
 End Class
 '***************************************************************************************************************
