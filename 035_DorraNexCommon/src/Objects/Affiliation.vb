@@ -79,7 +79,7 @@ Public Class Affiliation
         ContainingCollection.Delete(Me, False)
     End Sub
 
-#Region "IINspectionComponent"
+#Region "IDataRowItem"
     Private _CacheUpdates As Boolean
 
     Public Property CacheUpdates() As Boolean Implements IDataRowItem.CacheUpdates
@@ -91,7 +91,7 @@ Public Class Affiliation
         End Set
     End Property
 
-    Private ReadOnly Property DataRow_IInspectionComponent() As DataRow Implements IDataRowItem.DataRow
+    Private ReadOnly Property IDataRowItem_DataRow() As DataRow Implements IDataRowItem.DataRow
         Get
             Return DataRow
         End Get
