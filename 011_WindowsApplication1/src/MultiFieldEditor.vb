@@ -25,8 +25,8 @@ Public Class MappingInfoDataTable
     ' ====================
     Public ReadOnly Property MappingInfoRows() As System.Collections.ObjectModel.Collection(Of MappingInfoRow)
         Get
-            Static mappingInfoRowsType As New System.Collections.ObjectModel.Collection(Of MappingInfoRow)(Rows)
-            Return mappingInfoRowsType
+            Static typedRows As New System.Collections.ObjectModel.Collection(Of MappingInfoRow)(Rows)
+            Return typedRows
         End Get
     End Property
 
