@@ -28,9 +28,6 @@ Public Class CloseButton
 
 		'Add any initialization after the InitializeComponent() call
 		Me.BackColor = Color.Transparent
-		' get a reference to the assembly (DLL) for this program
-		Dim assembly As System.Reflection.Assembly
-		assembly = System.Reflection.Assembly.GetExecutingAssembly
 		' Get the image resources from the DLL
 		close_lg_normal = BriroZo.Utils.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_normal.png")
 		close_lg_up = BriroZo.Utils.GDI.GetAssemblyImageResource(System.Reflection.Assembly.GetExecutingAssembly, "DorraNex.Panels.close_lg_up.png")
