@@ -87,8 +87,8 @@ Public Class RestoreItemDialog
   ''' </summary>
   Public Overloads Shared Function Display(ByVal sourceCollection As Objects.IVBaseItemsCollection, _
                                            Optional ByVal ParentForm As Form = Nothing) As DialogResult
-    Dim tmpRestore As New RestoreItemDialog(sourceCollection)
-    Display = BriroZo.Forms.Display(tmpRestore, ParentForm)
+    Dim dlg As New RestoreItemDialog(sourceCollection)
+    Display = BriroZo.Forms.Display(dlg, ParentForm)
   End Function
 #End Region
 
