@@ -468,16 +468,16 @@ Public Class RestoreItemDialog
     'Purpose: Handle restore abort due to cancel or error.
     'Inputs: None.
     'Returns: Nothing.
-    Dim pCap As String
+    Dim pMsg As String
 
     cleanup()
 
     ' Any abort type other than Cancel is reported as an error. The status label shows the detail
     ' from args.Info.
     If args.AbortType = BriroZo.Zip.CancelEventArgs.AbortTypes.Cancel Then
-      pCap = c_CANCEL_MESSAGE
+      pMsg = c_CANCEL_MESSAGE
     Else
-      pCap = c_ERROR_MESSAGE
+      pMsg = c_ERROR_MESSAGE
     End If
 
     Me.lblArchive.Text = String.Empty
@@ -488,7 +488,7 @@ Public Class RestoreItemDialog
     Me.btnRestore.Enabled = True
     Me.Cursor = Cursors.Default
     Windows.Forms.Application.DoEvents()
-    MessageBox.Show(pCap, c_ALERT_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+    MessageBox.Show(pMsg, c_ALERT_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
   End Sub
 #End Region
