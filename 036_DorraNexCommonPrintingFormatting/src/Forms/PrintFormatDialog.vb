@@ -104,8 +104,8 @@ Public Class PrintFormatDialog
         End If
         pfeMain.ReadFrom(Presets.CurrentRow)
         LoadedRow = Presets.CurrentRow
-        ' Delete is disabled while the selected preset's ID is 0.
-        btnDelete.Enabled = 0 <> cboPresetName.SelectedValue
+        ' Delete is disabled while the factory preset is selected.
+        btnDelete.Enabled = PrintFormatPresetsDataTable.FactoryPresetID <> cboPresetName.SelectedValue
     End Sub
 
     Private Sub Button_Click(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles _
