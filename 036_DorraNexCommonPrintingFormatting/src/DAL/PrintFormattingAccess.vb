@@ -358,8 +358,8 @@ Namespace DAL
                 Get
                     ' Created on first read and shared by every later caller for the life of the
                     ' process. The private constructor keeps this the only instance.
-                    Static initialized As PrintFormatPresetsCollection = New PrintFormatPresetsCollection
-                    Return initialized
+                    Static instance As PrintFormatPresetsCollection = New PrintFormatPresetsCollection
+                    Return instance
                 End Get
             End Property
             ''' <summary>
