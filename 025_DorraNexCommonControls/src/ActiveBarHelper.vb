@@ -61,7 +61,7 @@ Public Class ActiveBarHelper
         NewBand = HelpedActiveBar.Bands.Add(BandName)
         With NewBand
             .DisplayHandles = False
-            .DockingArea = CType(2, ActiveBarLibrary.DockingArea)
+            .DockingArea = ActiveBarLibrary.DockingArea.DDDABottom
             .Wrappable = True
             ' This replaces all band flags with DDBFStretch alone.
             .Flags = ABBandFlags.DDBFStretch
