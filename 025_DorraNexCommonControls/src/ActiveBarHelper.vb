@@ -126,11 +126,8 @@ Public Class ActiveBarHelper
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        Select Case CInt(m.Msg)
+        Select Case m.Msg
             Case UM_TOOLCLICKED
-                'cast to Int32 required to avoid compile error
-                '"case value is too large.
-
                 'handle "user messages" sent from background thread
                 RaiseEvent ToolClicked(Me, m_EventArgs)
                 m.Result = IntPtr.Zero
