@@ -13,7 +13,7 @@ Partial Public Class LookupListEditor
         With abHelper
             ' Only Add has to work on an empty list, so it alone is switched on here.
             ' UpdateToolbar sets the other tools once there is a selection.
-            DirectCast(.AddCommonTool("toolAdd", -1), ActiveBarLibrary.Tool).Enabled = True
+            .AddCommonTool("toolAdd", -1).Enabled = True
             .AddCommonTool("toolEdit", -1)
             .AddCommonTool("toolDelete", -1)
             .AddCommonTool("toolMoveUp", -1)
