@@ -120,7 +120,7 @@ Partial Public Class InspectionHistoryBase
 
         'if selection then edit
         If dgvInspectionHistory.CurrentRow Is Nothing Then
-            MessageBox.Show("Please select a row to edit.", "EDIT", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(MessageBoxOptions.DefaultDesktopOnly, MessageBoxOptions))
+            MessageBox.Show("Please select a row to edit.", "EDIT", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
             Exit Sub
         End If
 
