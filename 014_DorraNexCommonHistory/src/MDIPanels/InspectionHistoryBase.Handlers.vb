@@ -194,35 +194,35 @@ Partial Public Class InspectionHistoryBase
 
         ' preserve current selections...
         ' setup drop downs for filter
-        Dim ds, co, st, zi As New InspectionHistoryAccess.InspectionHistoryDataTable
+        Dim nameTable, cityTable, stateTable, zipTable As New InspectionHistoryAccess.InspectionHistoryDataTable
         Dim selItem As Object
 
         ' Each drop-down is reloaded from the database and then given back its earlier selection
         ' where that value still exists.
-        ds = _historyColl.TableAdapter.GetDataByColumnName("Name")
+        nameTable = _historyColl.TableAdapter.GetDataByColumnName("Name")
         selItem = cbFindByInspectionName.SelectedItem
         cbFindByInspectionName.Items.Clear()
-        cbFindByInspectionName.Items.AddRange(GetItemList(ds, "Name"))
+        cbFindByInspectionName.Items.AddRange(GetItemList(nameTable, "Name"))
         ResetSelectedItem(cbFindByInspectionName, selItem)
 
         ' City, state and zip are read from an XML column, and their values come back in a column
         ' named "Column1".
-        co = _historyColl.TableAdapter.GetDataByXMLColumn("AddressCity", "nvarchar(64)")
+        cityTable = _historyColl.TableAdapter.GetDataByXMLColumn("AddressCity", "nvarchar(64)")
         selItem = cbFindByInspectionCity.SelectedItem
         cbFindByInspectionCity.Items.Clear()
-        cbFindByInspectionCity.Items.AddRange(GetItemList(co, "Column1"))
+        cbFindByInspectionCity.Items.AddRange(GetItemList(cityTable, "Column1"))
         ResetSelectedItem(cbFindByInspectionCity, selItem)
 
-        st = _historyColl.TableAdapter.GetDataByXMLColumn("AddressState", "nvarchar(32)")
+        stateTable = _historyColl.TableAdapter.GetDataByXMLColumn("AddressState", "nvarchar(32)")
         selItem = cbFindByInspectionState.SelectedItem
         cbFindByInspectionState.Items.Clear()
-        cbFindByInspectionState.Items.AddRange(GetItemList(st, "Column1"))
+        cbFindByInspectionState.Items.AddRange(GetItemList(stateTable, "Column1"))
         ResetSelectedItem(cbFindByInspectionState, selItem)
 
-        zi = _historyColl.TableAdapter.GetDataByXMLColumn("AddressZip", "nvarchar(16)")
+        zipTable = _historyColl.TableAdapter.GetDataByXMLColumn("AddressZip", "nvarchar(16)")
         selItem = cbFindByInspectionZip.SelectedItem
         cbFindByInspectionZip.Items.Clear()
-        cbFindByInspectionZip.Items.AddRange(GetItemList(zi, "Column1"))
+        cbFindByInspectionZip.Items.AddRange(GetItemList(zipTable, "Column1"))
         ResetSelectedItem(cbFindByInspectionZip, selItem)
 
     End Sub
