@@ -81,11 +81,11 @@ Namespace Printing
             Dim y As Single
             Dim leftMargin As Single
             With _HistoryFooter
-                Dim footerSettings As PageSettings = CType(CType(_HistoryFooter, ActiveReport3).PageSettings, PageSettings)
+                Dim footerSettings As PageSettings = CType(_HistoryFooter, ActiveReport3).PageSettings
                 leftMargin = footerSettings.Margins.Left
                 ' The stamp sits where tbPageNo would in the footer. With PaperHeight 11, a footer
                 ' 0.5 high and tbPageNo.Top 0.1, y is 10.6.
-                y = CType(CType(_HistoryFooter, ActiveReport3).PageSettings, PageSettings).PaperHeight - CType(_HistoryFooter, EnhancedReport).PageFooterSection.Height + .tbPageNo.Top
+                y = CType(_HistoryFooter, ActiveReport3).PageSettings.PaperHeight - CType(_HistoryFooter, EnhancedReport).PageFooterSection.Height + .tbPageNo.Top
                 Dim width As Single = CType(_HistoryFooter, ActiveReport3).PrintWidth
                 Dim height As Single = .tbPageNo.Height
                 Dim pageNoFont As New Drawing.Font("Arial", 9, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point)
