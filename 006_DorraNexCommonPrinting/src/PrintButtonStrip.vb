@@ -46,8 +46,7 @@ Imports System.ComponentModel
     Private Sub ButtonHandler(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreatePDF.Click, btnClose.Click, btnPrint.Click, btnPreview.Click
         ' Select Case True runs the first Case whose comparison is True. A sender that is none of
         ' the four buttons raises nothing.
-        Dim BoolSW As Boolean = True
-        Select Case BoolSW
+        Select Case True
             Case sender Is btnPreview
                 OnRequestAction(ActionEnum.Preview)
             Case sender Is btnPrint
