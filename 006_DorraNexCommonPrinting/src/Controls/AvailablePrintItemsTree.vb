@@ -89,8 +89,8 @@ Public Class AvailablePrintItemsTree
         ' One handler serves both buttons, and the sender decides the direction.
         Dim Expand As Boolean = (sender Is toolExpandAll)
         Dim Item As PrintItemsRow
-        For Each DataView As DataRowView In lbMain.Items
-            Item = DataView.Row
+        For Each RowView As DataRowView In lbMain.Items
+            Item = RowView.Row
             'Don't expand the child sections
             If Item.PrintItemRowType = PrintItemRowType.Node Then
                 Item.PrintSection.Expanded = Expand
