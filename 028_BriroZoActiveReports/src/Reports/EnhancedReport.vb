@@ -391,14 +391,14 @@ Namespace Reports
 
 		'The property should never be seen as Nothing or empty, as that would
 		'prevent the default report name from being used.  By default, Nothing is ok.
-		Private _DefaultBookmarkNameName As String = Nothing
+		Private _DefaultBookmarkName As String = Nothing
 		''' <summary>
 		''' A blank or whitespace-only value is stored as Nothing, so the getter falls back to the
 		''' report Name.
 		''' </summary>
 		Public Property DefaultBookmarkName() As String
 			Get
-				Return IIf(_DefaultBookmarkNameName Is Nothing, Name, _DefaultBookmarkNameName)
+				Return IIf(_DefaultBookmarkName Is Nothing, Name, _DefaultBookmarkName)
 			End Get
 			Set(ByVal value As String)
 				If value IsNot Nothing Then
@@ -407,7 +407,7 @@ Namespace Reports
 						value = Nothing
 					End If
 				End If
-				_DefaultBookmarkNameName = value
+				_DefaultBookmarkName = value
 			End Set
 		End Property
 
