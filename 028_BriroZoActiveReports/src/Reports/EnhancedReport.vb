@@ -428,7 +428,7 @@ Namespace Reports
 			Set(ByVal value As Single)
 				' Only 1 (all offsets reset to 0 at report end), 0 (offsets left alone) or a
 				' negative value are accepted.
-				If value = 1 OrElse value <= 0 Then
+				If value = IGNOREOFFSETS OrElse value <= 0 Then
 					_OffsetBookmarksBy = value
 				Else
 					Throw New Exception("'OffsetBookmarksBy' must be 1, 0 (Zero) or negative")
