@@ -88,7 +88,6 @@ Namespace Printing
                 y = CType(_HistoryFooter, ActiveReport3).PageSettings.PaperHeight - CType(_HistoryFooter, EnhancedReport).PageFooterSection.Height + .tbPageNo.Top
                 Dim width As Single = CType(_HistoryFooter, ActiveReport3).PrintWidth
                 Dim height As Single = .tbPageNo.Height
-                Dim pageNoFont As New Drawing.Font("Arial", 9, Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point)
                 Dim docPage As Page
                 For Each docPage In Pages
                     With docPage
@@ -102,7 +101,6 @@ Namespace Printing
                         pg = pg + 1
                     End With
                 Next
-                pageNoFont.Dispose()
             End With
             Return pg
         End Function
