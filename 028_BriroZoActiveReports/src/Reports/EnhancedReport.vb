@@ -391,14 +391,14 @@ Namespace Reports
 
 		'The property should never be seen as Nothing or empty, as that would
 		'prevent the default report name from being used.  By default, Nothing is ok.
-		Private _DefaultBookmarkNameName As String = Nothing
+		Private _DefaultBookmarkName As String = Nothing
 		''' <summary>
 		''' A blank or whitespace-only value is stored as Nothing, so the getter falls back to the
 		''' report Name.
 		''' </summary>
 		Public Property DefaultBookmarkName() As String
 			Get
-				Return IIf(_DefaultBookmarkNameName Is Nothing, Name, _DefaultBookmarkNameName)
+				Return IIf(_DefaultBookmarkName Is Nothing, Name, _DefaultBookmarkName)
 			End Get
 			Set(ByVal value As String)
 				If value IsNot Nothing Then
@@ -407,7 +407,7 @@ Namespace Reports
 						value = Nothing
 					End If
 				End If
-				_DefaultBookmarkNameName = value
+				_DefaultBookmarkName = value
 			End Set
 		End Property
 
@@ -428,7 +428,7 @@ Namespace Reports
 			Set(ByVal value As Single)
 				' Only 1 (all offsets reset to 0 at report end), 0 (offsets left alone) or a
 				' negative value are accepted.
-				If value = 1 OrElse value <= 0 Then
+				If value = IGNOREOFFSETS OrElse value <= 0 Then
 					_OffsetBookmarksBy = value
 				Else
 					Throw New Exception("'OffsetBookmarksBy' must be 1, 0 (Zero) or negative")
