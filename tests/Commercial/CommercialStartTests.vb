@@ -55,10 +55,10 @@ Namespace Commercial
         ''' <summary>032's data folder (the start command lays it beside the program).</summary>
         Friend Shared Function FindDataFolder() As String
             Dim Dir As New DirectoryInfo(TestContext.CurrentContext.TestDirectory)
-            Do Until Dir Is Nothing OrElse Directory.Exists(Path.Combine(Dir.FullName, "032_DorraNexCommercialDesktop/data"))
+            Do Until Dir Is Nothing OrElse Directory.Exists(Path.Combine(Dir.FullName, "DorraNex.Commercial.Desktop/data"))
                 Dir = Dir.Parent
             Loop
-            Return Path.Combine(Dir.FullName, "032_DorraNexCommercialDesktop/data")
+            Return Path.Combine(Dir.FullName, "DorraNex.Commercial.Desktop/data")
         End Function
 
         ''' <summary>
