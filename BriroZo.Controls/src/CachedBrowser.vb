@@ -23,7 +23,7 @@ Public Class CachedBrowser
     End Property
 
     ''' <summary>
-    ''' The remote page and the file caching it, set one after the other (032 InspectionList): once
+    ''' The remote page and the file caching it, set one after the other (DorraNex.Commercial.Desktop InspectionList): once
     ''' both are set, the cached copy is shown and refreshed from the remote page.
     ''' </summary>
     Private _URL, _CacheFileName As String

@@ -6,7 +6,7 @@ Public Class PresetList
         Ignore
         AddInline
         UseTextbox
-        ' Other names the designers use (008, 014, 035): AddToList adds to the list, the others
+        ' Other names the designers use (DorraNex.Residential, DorraNex.Common.History, DorraNex.Common): AddToList adds to the list, the others
         ' keep non-preset entries in the textbox, whose caption they set.
         AddToList = AddInline
         Combine = UseTextbox

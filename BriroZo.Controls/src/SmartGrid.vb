@@ -9,7 +9,7 @@ Public Class SmartGrid
         NotInitialized
         EmptyData
         DataPresent
-        ' Other names the lists use (025 SmartList) for the same states.
+        ' Other names the lists use (DorraNex.Common.Controls SmartList) for the same states.
         NoData = EmptyData
         HasData = DataPresent
     End Enum
@@ -17,7 +17,7 @@ Public Class SmartGrid
         None
         Sort
         Manual
-        ' Other names the lists' designers use (025, 032) for the same modes.
+        ' Other names the lists' designers use (DorraNex.Common.Controls, DorraNex.Commercial.Desktop) for the same modes.
         NotAllowed = None
         Disabled = None
         Alphabetical = Sort

@@ -2,7 +2,7 @@ Option Explicit On
 
 Imports System.Data
 
-' The old top-level class Data clashed with the namespace BriroZo.Data (016, 031): its two files are now
+' The old top-level class Data clashed with the namespace BriroZo.Data (BriroZo.Data.Inspectors, BriroZo.Data.Migrations): its two files are now
 ' modules of that namespace, so callers still name BriroZo.Data.MoveRow and Imports BriroZo.Data.
 Namespace Data
 Public Module DataRows

@@ -9,7 +9,7 @@ Namespace Enums
         Node
         Leaf
         ChildItem
-        ' The names the residential print options (038) use.
+        ' The names the residential print options (DorraNex.Residential.Printing) use.
         Section = PrintSection
         Item = ChildItem
     End Enum

@@ -11,7 +11,7 @@ Imports System.ComponentModel
         Print
         CreatePDF
         Close
-        ' The names the print options dialog (038) uses.
+        ' The names the print options dialog (DorraNex.Residential.Printing) uses.
         ScreenPreview = Preview
         PDF = CreatePDF
     End Enum

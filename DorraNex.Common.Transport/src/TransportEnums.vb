@@ -7,7 +7,7 @@ Public Enum ImportActionEnum
     InsertNew_Delete = 2
     Merge_AddAndUpdateOnly = 3
     Merge_AddUpdateDelete = 4
-    ' The names the transport classes (040) test: the restore dialog's choices under them.
+    ' The names the transport classes (DorraNex.Residential.Transport) test: the restore dialog's choices under them.
     ImportAsCopy = InsertNew
     Rename = InsertNew_Rename
     Modify = Merge_AddAndUpdateOnly
@@ -23,7 +23,7 @@ Public Enum ImportTypeEnum
     Inspections = 1
     System = 2
     History = 3
-    ' The names the transport classes (040) and their callers (024) use.
+    ' The names the transport classes (DorraNex.Residential.Transport) and their callers (DorraNex.Residential.Desktop) use.
     Library = Libraries
     R5 = Libraries
     Inspection = Inspections

@@ -1,5 +1,5 @@
 // Stand-in for ComponentOne C1Zip (C1.C1Zip.C1ZipFile, C1ZipEntry, C1ZipEntryCollection), written
-// from its callers in 044 Backup.cs/Restore.cs. Archives are real zip files read and written with
+// from its callers in BriroZo.Zip Backup.cs/Restore.cs. Archives are real zip files read and written with
 // System.IO.Compression.
 using System;
 using System.Collections;

@@ -1,5 +1,5 @@
 // Stand-in for ComponentOne C1FlexGrid (C1.Win.C1FlexGrid.C1FlexGrid), written from its callers in
-// 023, 025, 032, 034 and 042: a grid control of its own that binds to a DataTable/DataView or holds
+// DorraNex.Commercial.Controls, DorraNex.Common.Controls, DorraNex.Commercial.Desktop, DorraNex.Commercial.Printing and BriroZo.Controls: a grid control of its own that binds to a DataTable/DataView or holds
 // unbound cells, shows tree nodes, check boxes and images, draws itself with System.Drawing and
 // answers the mouse and keys (selection, scrolling, sorting, column sizing, tree buttons, check
 // boxes, auto search and in-place text editing).

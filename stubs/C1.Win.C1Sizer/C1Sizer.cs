@@ -1,5 +1,5 @@
-// Stand-in for ComponentOne C1Sizer (C1.Win.C1Sizer.C1Sizer), written from the designer code of 023,
-// 025, 032 and 034: a panel whose GridDefinition ("size%:flag:fixed;...<tab>size%:flag:fixed;...",
+// Stand-in for ComponentOne C1Sizer (C1.Win.C1Sizer.C1Sizer), written from the designer code of DorraNex.Commercial.Controls,
+// DorraNex.Common.Controls, DorraNex.Commercial.Desktop and DorraNex.Commercial.Printing: a panel whose GridDefinition ("size%:flag:fixed;...<tab>size%:flag:fixed;...",
 // rows then columns) splits it into bands. Each child keeps the cells it covered when the form was
 // built; on resize fixed bands keep their pixels, the others share the change, and the children
 // follow their cells. Splitters between bands can be dragged when SplitterWidth > 0.

@@ -1,5 +1,5 @@
 // Stand-in for ComponentOne C1Spell (C1.Win.C1Spell.C1Spell and the types its callers name), written
-// from 041 Correction/CorrectionTools.vb and 032 Main.vb. Words are checked by SpellingStandIn
+// from BriroZo Correction/CorrectionTools.vb and DorraNex.Commercial.Desktop Main.vb. Words are checked by SpellingStandIn
 // (WeCantSpell.Hunspell, Debian's en_US); MainDictFile may name a Hunspell .dic or a word list;
 // CustomDictFiles are word lists, and words the user adds go to the first of them.
 using System;

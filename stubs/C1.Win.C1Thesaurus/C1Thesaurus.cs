@@ -1,5 +1,5 @@
 // Stand-in for ComponentOne C1Thesaurus (C1.Win.C1Thesaurus.C1Thesaurus), written from its caller in
-// 041 Correction/CorrectionTools.vb: CheckWord shows the word's meanings and synonyms from Debian's
+// BriroZo Correction/CorrectionTools.vb: CheckWord shows the word's meanings and synonyms from Debian's
 // mythes-en-us thesaurus and returns the word the user picks, or the word itself.
 using System.ComponentModel;
 using SpellingStandIn;

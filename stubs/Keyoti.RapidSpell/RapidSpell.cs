@@ -1,6 +1,6 @@
 // Stand-in for Keyoti RapidSpell (Keyoti.RapidSpell: RapidSpellDialog, RapidSpellAsYouType,
 // RapidSpellAYTDialogCoupler, AYTTextBox, AYTRichTextBox, IAYTTextBox, UnderlineStyle), written from
-// its callers in 002 BriroZoSpelling, 008 Globals.vb and 035. Words are checked by SpellingStandIn
+// its callers in BriroZo.Spelling BriroZoSpelling, DorraNex.Residential Globals.vb and DorraNex.Common. Words are checked by SpellingStandIn
 // (WeCantSpell.Hunspell, Debian's en_US) plus the user dictionary, a word list that "Add" extends.
 using System;
 using System.Collections.Generic;

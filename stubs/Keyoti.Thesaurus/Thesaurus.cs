@@ -1,5 +1,5 @@
 // Stand-in for Keyoti Thesaurus (Keyoti.Thesaurus.Windows.Thesaurus and its ThesaurusEngine), written
-// from its caller 002 Thesaurus.vb: GetAllSynonyms lists every synonym of a word from Debian's
+// from its caller BriroZo.Spelling Thesaurus.vb: GetAllSynonyms lists every synonym of a word from Debian's
 // mythes-en-us thesaurus.
 using System.Collections;
 using System.ComponentModel;

@@ -1,6 +1,6 @@
 // LicenceServices: a stand-in for the maker's authorization, product and purchase web services
 // (SOAP 1.1, namespace http://tempuri.org/), which DorraNex Commercial calls through the proxies in
-// 032 com/dorranex/dev/purc/startup.vb. It always refuses and gives nothing that passes a licence
+// DorraNex.Commercial.Desktop com/dorranex/dev/purc/startup.vb. It always refuses and gives nothing that passes a licence
 // check: ConfirmSubscription answers no subscription, GetLatestVersion no version and
 // ActivatePurchase no activation code (each an empty response); any other call gets a SOAP fault.
 //

@@ -1,6 +1,6 @@
 // Stand-in for SQL Server Compact (System.Data.SqlServerCe: SqlCeConnection, SqlCeCommand,
 // SqlCeDataReader, SqlCeResultSet, SqlCeUpdatableRecord, SqlCeParameterCollection,
-// ResultSetOptions), written from its caller 040 TransportMobile.vb. The .sdf named in the
+// ResultSetOptions), written from its caller DorraNex.Residential.Transport TransportMobile.vb. The .sdf named in the
 // connection string is an SQLite database opened through Mono.Data.Sqlite; result sets are read
 // into memory, and their Update/Insert are written back to the table they were read from.
 using System.Collections.Generic;

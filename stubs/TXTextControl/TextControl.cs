@@ -1,5 +1,5 @@
 // Stand-in for TX Text Control (TXTextControl.TextControl, Selection, ParagraphFormat and the enums
-// the code names), written from its callers in 041 RichText.vb and 034 BuildingNarrativesReport.vb.
+// the code names), written from its callers in BriroZo RichText.vb and DorraNex.Commercial.Printing BuildingNarrativesReport.vb.
 // It loads RTF into runs of formatted text and paragraphs, changes the font, size, bold, italic,
 // underline and alignment of the selection, and writes the result back as RTF. Mono's WinForms
 // RichTextBox drops fonts, underline and alignment when it re-writes RTF, so the text is kept here.

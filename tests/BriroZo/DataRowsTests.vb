@@ -4,8 +4,8 @@ Imports NUnit.Framework
 Namespace BriroZoFramework
     ''' <summary>
     ''' BriroZo.Utils.Data (with the members of the old top-level class Data) moves rows in the lists of
-    ''' 023, 034 and 042, finds rows by key or name for 025, 033 and 035 and fills the one-row option
-    ''' tables of 034 and 035.
+    ''' DorraNex.Commercial.Controls, DorraNex.Commercial.Printing and BriroZo.Controls, finds rows by key or name for DorraNex.Common.Controls, DorraNex.Commercial and DorraNex.Common and fills the one-row option
+    ''' tables of DorraNex.Commercial.Printing and DorraNex.Common.
     ''' </summary>
     <TestFixture()> Public Class DataRowsTests
 

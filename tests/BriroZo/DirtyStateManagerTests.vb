@@ -4,7 +4,7 @@ Imports BriroZo.Components
 
 Namespace BriroZoFramework
     ''' <summary>
-    ''' The editors' OK and Cancel buttons (014, 023, 035) follow DirtyStateManager.IsDirty, and their
+    ''' The editors' OK and Cancel buttons (DorraNex.Common.History, DorraNex.Commercial.Controls, DorraNex.Common) follow DirtyStateManager.IsDirty, and their
     ''' handlers run on IsDirtyChanged.
     ''' </summary>
     <TestFixture()> Public Class DirtyStateManagerTests

@@ -5,7 +5,7 @@ Imports BriroZo.Data
 
 Namespace BriroZoFramework
     ''' <summary>
-    ''' 032 (Main.vb) and 035 (IVBaseItemsCollection) load column settings from a .dsxprops file and
+    ''' DorraNex.Commercial.Desktop (Main.vb) and DorraNex.Common (IVBaseItemsCollection) load column settings from a .dsxprops file and
     ''' lay them on their data sets' columns through ExtendedPropertiesManager.
     ''' </summary>
     <TestFixture()> Public Class ExtendedPropertiesTests

@@ -4,7 +4,7 @@ Imports BriroZo.Forms
 
 Namespace BriroZoFramework
     ''' <summary>
-    ''' Cancel on InputBoxEx leaves 024's inspection status unchanged (Nothing) and ends 032's comment
+    ''' Cancel on InputBoxEx leaves DorraNex.Residential.Desktop's inspection status unchanged (Nothing) and ends DorraNex.Commercial.Desktop's comment
     ''' edit through the exception that its caller catches (ThrowOnCancel).
     ''' </summary>
     <TestFixture()> Public Class InputBoxExTests

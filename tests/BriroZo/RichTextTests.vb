@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 
 Namespace BriroZoFramework
-    ''' <summary>Narrative text is reformatted for the reports through BriroZo.RichText (034 BuildingNarrativesReport).</summary>
+    ''' <summary>Narrative text is reformatted for the reports through BriroZo.RichText (DorraNex.Commercial.Printing BuildingNarrativesReport).</summary>
     <TestFixture()> Public Class RichTextTests
         Private Const Source As String = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\fs20 Roof leaks at the flashing.\par}"
 

@@ -4,7 +4,7 @@ Imports BriroZo.Data
 Imports CommercialDataSets = DorraNex.Commercial.DataSets
 
 Namespace Commercial
-    ''' <summary>The Commercial editors' item lists (032 InspectionEditor, LibraryEditor; 023 AnnotatedPictureList).</summary>
+    ''' <summary>The Commercial editors' item lists (DorraNex.Commercial.Desktop InspectionEditor, LibraryEditor; DorraNex.Commercial.Controls AnnotatedPictureList).</summary>
     <TestFixture()> Public Class CommercialEditorTests
 
         ''' <summary>
@@ -28,7 +28,7 @@ Namespace Commercial
 
         ''' <summary>
         ''' A narrative's pictures file, as its picture collection writes it (NarrativePicturesDataSet to
-        ''' AnnotatedPictures.order), is what the report reads (034 BuildingReportDataAssembler through
+        ''' AnnotatedPictures.order), is what the report reads (DorraNex.Commercial.Printing BuildingReportDataAssembler through
         ''' NarrativePicturesParser): one row a picture, its caption, and its composite image in its folder.
         ''' </summary>
         <Test()> Public Sub ThePicturesFileTheCollectionWritesIsReadByTheReportParser()
@@ -52,7 +52,7 @@ Namespace Commercial
             End Try
         End Sub
 
-        ''' <summary>The libraries of a Libraries folder, as 033 Globals.MainLibrariesCollection builds them.</summary>
+        ''' <summary>The libraries of a Libraries folder, as DorraNex.Commercial Globals.MainLibrariesCollection builds them.</summary>
         Friend Shared Function LibrariesIn(ByVal Dir As DirectoryInfo) As Global.DorraNex.Commercial.Objects.LibrariesCollection
             Return CType(Activator.CreateInstance( _
                 GetType(Global.DorraNex.Commercial.Objects.LibrariesCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
@@ -65,8 +65,8 @@ Namespace Commercial
         End Function
 
         ''' <summary>
-        ''' A narrative added to a component (023 NarrativeEditor.Save, and the library update of
-        ''' 032 InspectionEditor.EnsureExistsInLibrary) is written with its summary, type, text and
+        ''' A narrative added to a component (DorraNex.Commercial.Controls NarrativeEditor.Save, and the library update of
+        ''' DorraNex.Commercial.Desktop InspectionEditor.EnsureExistsInLibrary) is written with its summary, type, text and
         ''' costs; its row has no name of its own, which stopped every add.
         ''' </summary>
         <Test()> Public Sub ANarrativeAddedToAComponentIsSavedWithItsTypeTextAndCosts()
@@ -116,7 +116,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' The Scope tab's box (042 EnhancedRichTextBox in 025 RichTextEditor), filled while the
+        ''' The Scope tab's box (BriroZo.Controls EnhancedRichTextBox in DorraNex.Common.Controls RichTextEditor), filled while the
         ''' tab is not shown yet, shows the saved bold; a text ending in an empty line, and an empty
         ''' one, load and take typing; Bold clicked on a new line after a bold one (where Mono's
         ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font; clicked on
@@ -158,7 +158,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' Cancel on the Scope tab (025 RichTextEditor) puts the saved text back and leaves nothing
+        ''' Cancel on the Scope tab (DorraNex.Common.Controls RichTextEditor) puts the saved text back and leaves nothing
         ''' unsaved, so leaving the tab asks no question.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelOnTheScopeLeavesNothingUnsaved()
@@ -177,7 +177,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' Leaving the Scope tab (025 RichTextEditor) with edits asks to save them; answered Yes,
+        ''' Leaving the Scope tab (DorraNex.Common.Controls RichTextEditor) with edits asks to save them; answered Yes,
         ''' the text is handed on to be saved and nothing is left unsaved, so the next leave asks
         ''' no question.
         ''' </summary>
@@ -200,7 +200,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' The User Forms and Contracts tabs (025 RichTextItemsManager) save a form's name and
+        ''' The User Forms and Contracts tabs (DorraNex.Common.Controls RichTextItemsManager) save a form's name and
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
         ''' </summary>
@@ -230,7 +230,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' Add on the editor's building list (035 SmartList) with a building selected asks for the
+        ''' Add on the editor's building list (DorraNex.Common SmartList) with a building selected asks for the
         ''' new one just below it: the building named in the prompt goes there, not to the top.
         ''' </summary>
         <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
@@ -290,7 +290,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' A cost deleted on the Probable Costs tab (025 ProbableCostsManager.DeleteRow) is still met
+        ''' A cost deleted on the Probable Costs tab (DorraNex.Common.Controls ProbableCostsManager.DeleteRow) is still met
         ''' among the list's table rows (deleted, or detached as a row the file load left added) while
         ''' the grid refreshes; the grand total, worked out again then, leaves it out and counts the rest.
         ''' </summary>

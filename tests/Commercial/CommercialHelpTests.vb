@@ -2,7 +2,7 @@ Imports System.IO
 Imports NUnit.Framework
 
 Namespace Commercial
-    ''' <summary>The Commercial program's Help and Online items that leave the program (032 Main, MainForm).</summary>
+    ''' <summary>The Commercial program's Help and Online items that leave the program (DorraNex.Commercial.Desktop Main, MainForm).</summary>
     <TestFixture()> Public Class CommercialHelpTests
 
         ''' <summary>

@@ -4,7 +4,7 @@ Imports BriroZo.Data
 Imports DorraNex.Commercial.Objects
 
 Namespace Commercial
-    ''' <summary>The Commercial library editor's work (032 LibraryEditor, CreateLibraryDialog) on 033's library classes.</summary>
+    ''' <summary>The Commercial library editor's work (DorraNex.Commercial.Desktop LibraryEditor, CreateLibraryDialog) on DorraNex.Commercial's library classes.</summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class CommercialLibraryTests
 
         Private Temp As DirectoryInfo
@@ -41,7 +41,7 @@ Namespace Commercial
 
         ''' <summary>
         ''' The create and move/copy dialogs (AutoScaleBaseSize forms) reopen at their saved size
-        ''' (041 WindowStateManager.Load in their constructors); Mono scaled it again at each
+        ''' (BriroZo WindowStateManager.Load in their constructors); Mono scaled it again at each
         ''' opening, until their buttons left the screen.
         ''' </summary>
         <Test()> Public Sub ADialogReopensAtItsSavedSize()

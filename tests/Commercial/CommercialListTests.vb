@@ -4,7 +4,7 @@ Imports NUnit.Framework
 Imports CommercialDataSets = DorraNex.Commercial.DataSets
 
 Namespace Commercial
-    ''' <summary>The Commercial inspection list (032 InspectionList) and its backup and restore (029, 044).</summary>
+    ''' <summary>The Commercial inspection list (DorraNex.Commercial.Desktop InspectionList) and its backup and restore (DorraNex.Common.BackupRestore, BriroZo.Zip).</summary>
     <TestFixture()> Public Class CommercialListTests
 
         ''' <summary>
@@ -132,7 +132,7 @@ Namespace Commercial
 
         ''' <summary>
         ''' An inspection kept by an older version (its InspectionContacts.info in the old format, with
-        ''' attributes on its root) is converted when it opens (033 InspectionContactsManager): a contact
+        ''' attributes on its root) is converted when it opens (DorraNex.Commercial InspectionContactsManager): a contact
         ''' with no fax number comes over with an empty one, beside the contact that has one.
         ''' </summary>
         <Test()> Public Sub AnOlderInspectionWhoseContactHasNoFaxOpensWithItsContacts()

@@ -5,7 +5,7 @@ Imports DorraNex.Commercial.Printing.Objects
 Imports CommercialDataSets = DorraNex.Commercial.DataSets
 
 Namespace Commercial
-    ''' <summary>The Commercial report's data (034), read from an inspection's item files.</summary>
+    ''' <summary>The Commercial report's data (DorraNex.Commercial.Printing), read from an inspection's item files.</summary>
     <TestFixture()> Public Class CommercialPrintTests
 
         ''' <summary>
@@ -126,7 +126,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' A narrative ticked by a double-click in the editor's list (035 SmartList over a
+        ''' A narrative ticked by a double-click in the editor's list (DorraNex.Common SmartList over a
         ''' component's narratives) is saved selected and so reaches the building's report data; the
         ''' one left unticked does not. The unit reads its divisions where an inspection's unit copies
         ''' them from: the library's Items folder.
@@ -178,7 +178,7 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
-        ''' On the Cost Estimates pages (034 BuildingEstimatesReport, laid out by its .resx) the
+        ''' On the Cost Estimates pages (DorraNex.Commercial.Printing BuildingEstimatesReport, laid out by its .resx) the
         ''' Units, Cost/Unit and Total Cost of a narrative stand on one line, side by side from left to
         ''' right, each under its heading; they were printed one above the other.
         ''' </summary>

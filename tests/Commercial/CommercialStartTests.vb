@@ -3,7 +3,7 @@ Imports System.Threading
 Imports NUnit.Framework
 
 Namespace Commercial
-    ''' <summary>The Commercial program's start (032 Main) and the data it ships with.</summary>
+    ''' <summary>The Commercial program's start (DorraNex.Commercial.Desktop Main) and the data it ships with.</summary>
     <TestFixture()> Public Class CommercialStartTests
 
         ''' <summary>
@@ -52,7 +52,7 @@ Namespace Commercial
             If Failure IsNot Nothing Then Assert.Fail(Failure.ToString())
         End Sub
 
-        ''' <summary>032's data folder (the start command lays it beside the program).</summary>
+        ''' <summary>DorraNex.Commercial.Desktop's data folder (the start command lays it beside the program).</summary>
         Friend Shared Function FindDataFolder() As String
             Dim Dir As New DirectoryInfo(TestContext.CurrentContext.TestDirectory)
             Do Until Dir Is Nothing OrElse Directory.Exists(Path.Combine(Dir.FullName, "DorraNex.Commercial.Desktop/data"))
@@ -62,8 +62,8 @@ Namespace Commercial
         End Function
 
         ''' <summary>
-        ''' Lays out the program's folders beside the running program (035 AppDirsClass reads its
-        ''' schemas there) as the start command lays them out, with 032's schemas copied in; returns
+        ''' Lays out the program's folders beside the running program (DorraNex.Common AppDirsClass reads its
+        ''' schemas there) as the start command lays them out, with DorraNex.Commercial.Desktop's schemas copied in; returns
         ''' the folders and files it made, for RemoveProgramFolders.
         ''' </summary>
         Friend Shared Function LayOutProgramFolders() As List(Of String)

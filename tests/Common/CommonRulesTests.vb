@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports DorraNex.Common
 
 Namespace Common
-    ''' <summary>Rules of the shared library (035) that its jobs rest on, without the database.</summary>
+    ''' <summary>Rules of the shared library (DorraNex.Common) that its jobs rest on, without the database.</summary>
     <TestFixture()> Public Class CommonRulesTests
 
         ''' <summary>The program's options file, as each program derives it from ProgramOptionsBase.</summary>

@@ -56,7 +56,7 @@ Namespace Common
         End Sub
 
         ''' <summary>
-        ''' CompanyInfoDialog's address box: 035's AddressEditor, which also serves the Commercial
+        ''' CompanyInfoDialog's address box: DorraNex.Common's AddressEditor, which also serves the Commercial
         ''' callers, shows an Objects.Address and writes an edit back to the stored company info.
         ''' </summary>
         <Test()> Public Sub TheAddressEditorShowsAndWritesBackTheCompanyAddress()

@@ -3,7 +3,7 @@ Imports DorraNex.Common.Controls
 
 Namespace Common2
     ''' <summary>
-    ''' The Commercial lists' toolbar (025 ActiveBarHelper, as LookupListEditor and
+    ''' The Commercial lists' toolbar (DorraNex.Common.Controls ActiveBarHelper, as LookupListEditor and
     ''' AnnotatedPictureList use it): the common tools come from the helper's layout and a click
     ''' comes back as ToolClicked.
     ''' </summary>
@@ -41,13 +41,13 @@ Namespace Common2
         End Sub
 
         ''' <summary>
-        ''' The button of a lookup combo (035 LookupCombo) on a file-based list, as the Commercial
-        ''' lookups are, opens 025's list editor, and the item chosen there lands in the combo.
+        ''' The button of a lookup combo (DorraNex.Common LookupCombo) on a file-based list, as the Commercial
+        ''' lookups are, opens DorraNex.Common.Controls' list editor, and the item chosen there lands in the combo.
         ''' </summary>
         <Test()> Public Sub TheButtonOfAFileListComboOpensTheListEditor()
             Dim FileName As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".lookup")
             Try
-                ' The dialog keeps its size (041 WindowStateManager), as the program does in its settings folder.
+                ' The dialog keeps its size (BriroZo WindowStateManager), as the program does in its settings folder.
                 BriroZo.Utils.UI.Forms.WindowStateManager.DataFile = New IO.FileInfo(FileName & ".windowstates")
                 Dim List As DorraNex.Common.Objects.LookupList = DorraNex.Common.Objects.LookupList.GetInstance(FileName, "Narrative Types")
                 List.Add("Repair")

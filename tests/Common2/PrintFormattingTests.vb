@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports DorraNex.Common.Printing.Formatting.DAL
 
 Namespace Common2
-    ''' <summary>Print formats (036): an item's colour and font rules, and presets saved from the editor.</summary>
+    ''' <summary>Print formats (DorraNex.Common.Printing.Formatting): an item's colour and font rules, and presets saved from the editor.</summary>
     <TestFixture()> Public Class PrintFormattingTests
 
         Private Shared Function NewItem() As PrintFormattingAccess.PrintFormatObjectsRow

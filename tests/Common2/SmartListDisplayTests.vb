@@ -6,7 +6,7 @@ Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 
 Namespace Common2
     ''' <summary>
-    ''' What a SmartList (035) shows of a Residential collection bound to it, as the library editor's
+    ''' What a SmartList (DorraNex.Common) shows of a Residential collection bound to it, as the library editor's
     ''' section list does, on the IVR5 database of the SQL Server stand-in (IVR5_CONNECTION).
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class SmartListDisplayTests

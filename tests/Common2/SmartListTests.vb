@@ -5,13 +5,13 @@ Imports DorraNex.Common.Objects
 
 Namespace Common2
     ''' <summary>
-    ''' The one SmartList (035) showing a file-based collection, as the Commercial lists (032) use it.
+    ''' The one SmartList (DorraNex.Common) showing a file-based collection, as the Commercial lists (DorraNex.Commercial.Desktop) use it.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class SmartListTests
 
         ''' <summary>
-        ''' A file-based collection built as 033's are (a DataSet over a folder) whose owner adds its
-        ''' items; 033 itself is not referenced by the tests.
+        ''' A file-based collection built as DorraNex.Commercial's are (a DataSet over a folder) whose owner adds its
+        ''' items; DorraNex.Commercial itself is not referenced by the tests.
         ''' </summary>
         Private Class OwnerAddedItems
             Inherits IVBaseItemsCollection

@@ -5,7 +5,7 @@ Imports DorraNex.Common.DAL.InspectionAccess
 
 Namespace CommonJobs
     ''' <summary>
-    ''' An inspection's general comments and documents, edited through 035's list
+    ''' An inspection's general comments and documents, edited through DorraNex.Common's list
     ''' controls and dialogs as the inspection editors host them, on the IVR5 database.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class CommentsDocumentsTests

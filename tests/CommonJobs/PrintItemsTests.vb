@@ -5,7 +5,7 @@ Imports DorraNex.Residential.Printing.Enums
 
 Namespace CommonJobs
     ''' <summary>
-    ''' The print options' item chooser (006 PrintItemsManager) over the Residential report's
+    ''' The print options' item chooser (DorraNex.Common.Printing PrintItemsManager) over the Residential report's
     ''' sections: items are added and removed, and the print order follows.
     ''' </summary>
     <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class PrintItemsTests

@@ -4,7 +4,7 @@ Imports DorraNex.Common.DAL.AffiliationsAccessTableAdapters
 
 Namespace Database
     ''' <summary>
-    ''' Company info's affiliations through 035's own AffiliationsTableAdapter and Mono's SqlClient,
+    ''' Company info's affiliations through DorraNex.Common's own AffiliationsTableAdapter and Mono's SqlClient,
     ''' against the SQL Server stand-in (IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class AffiliationsAdapterTests

@@ -7,7 +7,7 @@ Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 Namespace Database
     ''' <summary>
     ''' The library editor's jobs on the IVR5 database, against the SQL Server stand-in loaded with
-    ''' 037's Schema/IVR5.sql (IVR5_CONNECTION, or the stand-in's default port).
+    ''' DorraNex.Residential.DAL's Schema/IVR5.sql (IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class LibraryDALTests
 

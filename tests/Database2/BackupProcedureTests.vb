@@ -9,7 +9,7 @@ Imports CommonInspection = DorraNex.Common.DAL.InspectionAccess
 
 Namespace Database2
     ''' <summary>
-    ''' Backup and restore on the IVR5 database: the spBackup_* procedures read through 040's TransportDesktop, and the
+    ''' Backup and restore on the IVR5 database: the spBackup_* procedures read through DorraNex.Residential.Transport's TransportDesktop, and the
     ''' sp*_InsertFromTransport / _UpdateFromTransport procedures that its restore runs.
     ''' </summary>
     <TestFixture()> Public Class BackupProcedureTests

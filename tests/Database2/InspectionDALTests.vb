@@ -7,7 +7,7 @@ Imports DorraNex.Residential.DAL.InspectionAccessTableAdapters
 
 Namespace Database2
     ''' <summary>
-    ''' 037's inspection collections and TableAdapters on the IVR5 database: the SQL
+    ''' DorraNex.Residential.DAL's inspection collections and TableAdapters on the IVR5 database: the SQL
     ''' Server stand-in loaded with Schema/IVR5.sql (IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class InspectionDALTests

@@ -7,7 +7,7 @@ Namespace Framework
     ''' <summary>Program options and company info are kept through BriroZo.Persistence.</summary>
     <TestFixture()> Public Class PersistenceTests
 
-        ''' <summary>Properties written the way 035's option and company classes write them.</summary>
+        ''' <summary>Properties written the way DorraNex.Common's option and company classes write them.</summary>
         Private Class Options
             Inherits FilePersistedObjectBase
             Public Sub New(ByVal FileName As String)

@@ -6,7 +6,7 @@ Imports DorraNex.Residential.Transport
 
 Namespace Residential
     ''' <summary>
-    ''' Backup and restore of a library through 040's transport classes and its restore
+    ''' Backup and restore of a library through DorraNex.Residential.Transport's transport classes and its restore
     ''' dialog, on the IVR5 database (the SQL Server stand-in; IVR5_CONNECTION, or its default port).
     ''' </summary>
     <TestFixture()> Public Class BackupRestoreTests

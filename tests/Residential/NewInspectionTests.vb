@@ -5,7 +5,7 @@ Imports NewInspectionDialog = DorraNex.Residential.Forms.InspectionForms.NewInsp
 
 Namespace Residential
     ''' <summary>
-    ''' A new inspection from a library, through 008's NewInspectionDialog on the IVR5 database
+    ''' A new inspection from a library, through DorraNex.Residential's NewInspectionDialog on the IVR5 database
     ''' (the SQL Server stand-in; IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class NewInspectionTests

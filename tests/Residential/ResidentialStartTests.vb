@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports ResidentialOptions = DorraNex.Residential.Options
 
 Namespace Residential
-    ''' <summary>The Residential program's own start pieces (008): its options file.</summary>
+    ''' <summary>The Residential program's own start pieces (DorraNex.Residential): its options file.</summary>
     <TestFixture()> Public Class ResidentialStartTests
 
         ''' <summary>

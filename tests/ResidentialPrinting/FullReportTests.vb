@@ -11,7 +11,7 @@ Imports DorraNex.Residential.Printing.ReportAssemblers
 Namespace ResidentialPrinting
     ''' <summary>
     ''' Printing an inspection's full report and summary through the print options and the
-    ''' report assembly, against the SQL Server stand-in with 037's IVR5 schema. No licence is
+    ''' report assembly, against the SQL Server stand-in with DorraNex.Residential.DAL's IVR5 schema. No licence is
     ''' stored, so the program runs in demo mode and stamps its pages.
     ''' </summary>
     <TestFixture()> Public Class FullReportTests

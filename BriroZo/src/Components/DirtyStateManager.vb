@@ -20,7 +20,7 @@ Namespace Components
     <DefaultEvent("IsDirtyChanged")> Public Class DirtyStateManager : Inherits Component
 
         ' Set when the manager is made for a control, as the old Objects.DirtyManager (out of the
-        ' build) was by its callers in 023, 025 and 042: every switch of Enabled then reports a clean
+        ' build) was by its callers in DorraNex.Commercial.Controls, DorraNex.Common.Controls and BriroZo.Controls: every switch of Enabled then reports a clean
         ' state, so their Save and Cancel buttons are turned off after each reload.
         Private ReadOnly _ReportEnabledChanges As Boolean
 
@@ -197,7 +197,7 @@ Namespace Components
         End Property
 
         ''' <summary>
-        ''' Not IsDirty, the old DirtyManager's name that 025's ProbableCostEditor reads.
+        ''' Not IsDirty, the old DirtyManager's name that DorraNex.Common.Controls' ProbableCostEditor reads.
         ''' </summary>
         <Browsable(False)> Public ReadOnly Property IsClean() As Boolean
             Get

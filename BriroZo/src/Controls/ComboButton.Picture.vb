@@ -22,7 +22,7 @@ Partial Public Class ComboButton
 	End Sub
 
 	''' <summary>
-	''' The designers of the other ComboButton (042, 023, 025, 034) give the picture as an Icon: it is
+	''' The designers of the other ComboButton (BriroZo.Controls, DorraNex.Commercial.Controls, DorraNex.Common.Controls, DorraNex.Commercial.Printing) give the picture as an Icon: it is
 	''' shown as the custom Image.
 	''' </summary>
 	Public Property Icon() As Icon

@@ -49,7 +49,7 @@ Namespace Correction
             Never
             CancelOnly
             Always
-            ' 023's name for a check that speaks up only when it had something to say: after a cancel.
+            ' DorraNex.Commercial.Controls' name for a check that speaks up only when it had something to say: after a cancel.
             WhenSuggested = CancelOnly
         End Enum
 

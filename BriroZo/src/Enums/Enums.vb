@@ -68,7 +68,7 @@ Namespace Enums
         Pressed
         Disabled
         Hot = Hover
-        ' 003's close button: Up is the hovered look, Down the pressed one, Current redraws the last.
+        ' DorraNex.Panels's close button: Up is the hovered look, Down the pressed one, Current redraws the last.
         Up = Hover
         Down = Pressed
         Current = Last
@@ -109,7 +109,7 @@ Namespace Enums
     Public Enum ImageTypeEnum
         [Default]
         Custom
-        ' 035's designers: Embedded is the built-in arrow, None no built-in picture (the Image shows).
+        ' DorraNex.Common's designers: Embedded is the built-in arrow, None no built-in picture (the Image shows).
         Embedded = [Default]
         None = Custom
     End Enum

@@ -11,7 +11,7 @@ Public NotInheritable Class Arrays
 
 #Region " IndexOfString "
 
-    ' From the old top-level Arrays (out of the build), for 032's command-line check.
+    ' From the old top-level Arrays (out of the build), for DorraNex.Commercial.Desktop's command-line check.
     Public Shared Function IndexOfString(ByVal Array As System.Array, ByVal Value As String) As Integer
         Return IndexOfString(Array, Value, True)
     End Function

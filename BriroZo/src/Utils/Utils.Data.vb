@@ -37,7 +37,7 @@ Public Class Data
     End Sub
 
     ' MoveRow with AcceptChanges and FindRow(Index)ByField come from the old top-level class Data
-    ' (DataSet.vb, out of the build), for its callers in 023, 025, 033, 034, 035 and 042.
+    ' (DataSet.vb, out of the build), for its callers in DorraNex.Commercial.Controls, DorraNex.Common.Controls, DorraNex.Commercial, DorraNex.Commercial.Printing, DorraNex.Common and BriroZo.Controls.
 
     ''' <summary>
     ''' Positions are zero-based and are converted with CInt, so values beyond the Integer range

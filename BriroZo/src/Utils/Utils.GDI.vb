@@ -33,8 +33,8 @@ Public NotInheritable Class GDI
 
     End Function
 
-    ' The old top-level GDI's names (that class is out of the build), kept for its callers in 023,
-    ' 033 and 034.
+    ' The old top-level GDI's names (that class is out of the build), kept for its callers in DorraNex.Commercial.Controls,
+    ' DorraNex.Commercial and DorraNex.Commercial.Printing.
     Public Shared Function CacheImageFileInMemory(ByVal Path As String) As Bitmap
         Return CacheLoadImageFile(Path)
     End Function

@@ -1,6 +1,6 @@
 Option Strict On
 
-' BriroZo.Win32API: the older name of the window helpers, as 025, 042 and 043 call them (Win32.vb holds
+' BriroZo.Win32API: the older name of the window helpers, as DorraNex.Common.Controls, BriroZo.Controls and BriroZo.WindowStateManager call them (Win32.vb holds
 ' the helpers themselves). No user32 under Mono: the members act on the WinForms objects behind the handles.
 Namespace Win32API
 

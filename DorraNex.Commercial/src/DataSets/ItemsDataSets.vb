@@ -7,7 +7,7 @@ Namespace DataSets
     ''' The typed DataSets of the inspection item collections. Each holds one "items" table, written
     ''' to and read from the collection's .order file; Key, Name and ReadOnly as in LibrariesDataSet,
     ''' then the columns that the item classes read and write. Their itemsRow gives the report
-    ''' assemblers (034) typed access.
+    ''' assemblers (DorraNex.Commercial.Printing) typed access.
     ''' </summary>
     Public MustInherit Class ItemsDataSetBase
         Inherits System.Data.DataSet

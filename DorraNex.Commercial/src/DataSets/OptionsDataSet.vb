@@ -3,7 +3,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' The options file (Settings\CommonOptions.dat) that the file-based Options class (035 Options.vb,
+''' The options file (Settings\CommonOptions.dat) that the file-based Options class (DorraNex.Common Options.vb,
 ''' built in this assembly) reads and writes: one CommonOptions row. Only the option that the
 ''' Commercial program reads is a column: the height at which the company logo prints.
 ''' </summary>

@@ -1,6 +1,6 @@
 Namespace Controls
 ''' <summary>
-''' The panels' banner (024 InspectionList, CloseButtonBanner): BriroZo's Banner, whose image the
+''' The panels' banner (DorraNex.Residential.Desktop InspectionList, CloseButtonBanner): BriroZo's Banner, whose image the
 ''' designers set as BannerImage.
 ''' </summary>
 Public Class Banner

@@ -377,7 +377,7 @@ Public Class LookupCombo
 
         'Return if LookupColl is not defined
         If LookupColl Is Nothing Then
-            ' A file-based list opens DorraNex.Common.Controls' (025's) list editor, reached by its full
+            ' A file-based list opens DorraNex.Common.Controls' list editor, reached by its full
             ' name because that part builds on this one.
             If _LookupList IsNot Nothing Then
                 Dim NewSelection As Object = Type.GetType("DorraNex.Common.Controls.LookupListEditorDialog, DorraNex.Common.Controls", True).GetMethod("Display").Invoke(Nothing, New Object() {_LookupList, Me.ParentForm, cbMain.Text})

@@ -215,7 +215,7 @@ Public Class SmartList
     End Property
 
     Private WithEvents _Items As DAL.Collections.IVCollectionBase = Nothing
-    ' The Commercial lists (032, 025's RichTextItemsManager) show a file-based collection instead.
+    ' The Commercial lists (DorraNex.Commercial.Desktop, DorraNex.Common.Controls' RichTextItemsManager) show a file-based collection instead.
     Private _ItemsCollection As Objects.IVBaseItemsCollection = Nothing
 
     ''' <summary>
@@ -250,7 +250,7 @@ Public Class SmartList
 
     ''' <summary>
     ''' A file-based table marks the columns it shows with a "hidden" extended property of FALSE
-    ''' (its column settings, as 042 SmartGrid.FormatFromSchema reads them); those columns replace
+    ''' (its column settings, as BriroZo.Controls SmartGrid.FormatFromSchema reads them); those columns replace
     ''' the view's, after a tick for the table's Selected column, if it has one. A table with no
     ''' such marks keeps the view's columns.
     ''' </summary>
@@ -637,7 +637,7 @@ Public Class SmartList
 #End Region
 
 #Region " File-based Collections (Commercial lists) "
-    ' The Commercial side (032, 025's RichTextItemsManager) hands in an Objects.IVBaseItemsCollection
+    ' The Commercial side (DorraNex.Commercial.Desktop, DorraNex.Common.Controls' RichTextItemsManager) hands in an Objects.IVBaseItemsCollection
     ' and works with the selected IVBaseItem: these members serve it.
 
     Public Class IVBaseItemEventArgs

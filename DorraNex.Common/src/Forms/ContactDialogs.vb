@@ -128,7 +128,7 @@ Namespace Forms
     End Class
 
     ''' <summary>
-    ''' Referral marketing (024 InspectionList's menu item, shown only with the Debug menu): the
+    ''' Referral marketing (DorraNex.Residential.Desktop InspectionList's menu item, shown only with the Debug menu): the
     ''' contact directory, opened to be browsed.
     ''' </summary>
     Public Class ContactMarketingDialog

@@ -358,7 +358,7 @@ Namespace Objects
                 .State = "NJ"
                 .Zip = "00000"
             End With
-            ' A demo is licensed for no inspectors (033 Security.InspectorCount), so it keeps none.
+            ' A demo is licensed for no inspectors (DorraNex.Commercial Security.InspectorCount), so it keeps none.
             With Inspectors
                 .Clear()
                 .Save()

@@ -10,7 +10,7 @@ Public Enum HeirarchyLevelEnum
     Category = 3
     Component = 4
     Narrative = 5
-    ' The names 008 SelectedNarrativesDialog and 024 LibraryMoveCopy use for the same levels.
+    ' The names DorraNex.Residential SelectedNarrativesDialog and DorraNex.Residential.Desktop LibraryMoveCopy use for the same levels.
     Section_2 = Section
     Category_3 = Category
     Component_4 = Component

@@ -7,7 +7,7 @@ using WindowStateManager = BriroZo.Utils.UI.Forms.WindowStateManager;
 namespace CSharp.Tests.BriroZo
 {
     /// <summary>
-    /// The Commercial desktop's dialogs (032, 025 LookupListEditorDialog) keep their place and size
+    /// The Commercial desktop's dialogs (DorraNex.Commercial.Desktop, DorraNex.Common.Controls LookupListEditorDialog) keep their place and size
     /// between runs through WindowStateManager.Save and Load.
     /// </summary>
     [TestFixture]

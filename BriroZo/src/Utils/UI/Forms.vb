@@ -125,7 +125,7 @@ Namespace Utils.UI
             Private Shared _DataFile As New System.IO.FileInfo(System.Windows.Forms.Application.ExecutablePath & ".WindowState")
 
             ''' <summary>
-            ''' For App.exe the file is App.exe.WindowState. Setting another file (032 keeps its states
+            ''' For App.exe the file is App.exe.WindowState. Setting another file (DorraNex.Commercial.Desktop keeps its states
             ''' in its settings folder) loads the states in it beside those already read.
             ''' </summary>
             Public Shared Property DataFile() As System.IO.FileInfo
@@ -271,8 +271,8 @@ Namespace Utils.UI
 
             End Sub
 
-            ' Load, Save, WindowStateSaveType and CenterFormOnMainScreen: the entry points of 043's C#
-            ' WindowStateManager (out of the build), for its callers in 025 and 032.
+            ' Load, Save, WindowStateSaveType and CenterFormOnMainScreen: the entry points of BriroZo.WindowStateManager's C#
+            ' WindowStateManager (out of the build), for its callers in DorraNex.Common.Controls and DorraNex.Commercial.Desktop.
 
             Public Enum WindowStateSaveType
                 Size = 1
