@@ -4,7 +4,7 @@ Imports DorraNex.Common.Enums
 Imports DorraNex.Residential.DAL
 Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' What a SmartList (DorraNex.Common) shows of a Residential collection bound to it, as the library editor's
     ''' section list does, on the IVR5 database of the SQL Server stand-in (IVR5_CONNECTION).

@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports DorraNex.Common.Controls
 Imports DorraNex.Common.Objects
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' The one SmartList (DorraNex.Common) showing a file-based collection, as the Commercial lists (DorraNex.Commercial.Desktop) use it.
     ''' </summary>

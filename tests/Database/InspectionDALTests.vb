@@ -5,7 +5,7 @@ Imports DorraNex.Residential.DAL.Enums
 Imports DorraNex.Residential.DAL.InspectionAccess
 Imports DorraNex.Residential.DAL.InspectionAccessTableAdapters
 
-Namespace Database2
+Namespace Database
     ''' <summary>
     ''' DorraNex.Residential.DAL's inspection collections and TableAdapters on the IVR5 database: the SQL
     ''' Server stand-in loaded with Schema/IVR5.sql (IVR5_CONNECTION, or the stand-in's default port).

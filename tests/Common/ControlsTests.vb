@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 Imports DorraNex.Common.Controls
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' The Commercial lists' toolbar (DorraNex.Common.Controls ActiveBarHelper, as LookupListEditor and
     ''' AnnotatedPictureList use it): the common tools come from the helper's layout and a click

@@ -3,7 +3,7 @@ Imports DorraNex.Common.Invoicing.DAL.InvoiceAccess
 Imports DorraNex.Common.Invoicing.DAL.InvoiceAccessTableAdapters
 Imports DorraNex.Common.DAL.Collections
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' Invoices on the IVR5 database, against the SQL Server stand-in (IVR5_CONNECTION, or the
     ''' stand-in's default port).

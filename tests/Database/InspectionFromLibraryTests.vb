@@ -2,7 +2,7 @@ Imports NUnit.Framework
 Imports DorraNex.Residential.DAL.InspectionAccess
 Imports DorraNex.Residential.DAL.LibraryAccessTableAdapters
 
-Namespace Database2
+Namespace Database
     ''' <summary>A new inspection takes its library's items on the first load of its sections (IVR5 stand-in).</summary>
     <TestFixture()> Public Class InspectionFromLibraryTests
 

@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 Imports DorraNex.Common.Printing.Formatting.DAL
 
-Namespace Common2
+Namespace Common
     ''' <summary>Print formats (DorraNex.Common.Printing.Formatting): an item's colour and font rules, and presets saved from the editor.</summary>
     <TestFixture()> Public Class PrintFormattingTests
 

@@ -7,7 +7,7 @@ Imports DorraNex.Residential.DAL.InspectionAccessTableAdapters
 Imports DorraNex.Residential.Transport
 Imports CommonInspection = DorraNex.Common.DAL.InspectionAccess
 
-Namespace Database2
+Namespace Database
     ''' <summary>
     ''' Backup and restore on the IVR5 database: the spBackup_* procedures read through DorraNex.Residential.Transport's TransportDesktop, and the
     ''' sp*_InsertFromTransport / _UpdateFromTransport procedures that its restore runs.

@@ -3,7 +3,7 @@ Imports DorraNex.Common.History
 Imports DorraNex.Common.History.DAL
 Imports DorraNex.Common.History.InspectionHistoryAccessTableAdapters
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' The inspection history panel's filter on the IVR5 database, against the SQL Server
     ''' stand-in. City and inspectors are kept in VirtualColumnsXML.

@@ -1,7 +1,7 @@
 Imports NUnit.Framework
 Imports DorraNex.Common.Transport
 
-Namespace Common2
+Namespace Common
     ''' <summary>
     ''' The restore choice for a library whose name is taken: the dialog's answer is what the
     ''' transport classes act on.
