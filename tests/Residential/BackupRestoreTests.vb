@@ -6,7 +6,7 @@ Imports DorraNex.Residential.Transport
 
 Namespace Residential
     ''' <summary>
-    ''' Backup and restore of a library through 040's transport classes and its restore
+    ''' Backup and restore of a library through DorraNex.Residential.Transport's transport classes and its restore
     ''' dialog, on the IVR5 database (the SQL Server stand-in; IVR5_CONNECTION, or its default port).
     ''' </summary>
     <TestFixture()> Public Class BackupRestoreTests
@@ -37,7 +37,7 @@ Namespace Residential
                 Assert.AreEqual(DialogResult.OK, RestoreProgressDialog.Display(BackupFile, Info))
 
                 Dim Libraries As New LibraryAccess.LibrariesCollection(True)
-                Dim Restored As LibraryAccess.LibrariesRow = CType(Libraries.FindRow("Name", Info.NewName), LibraryAccess.LibrariesRow)
+                Dim Restored As LibraryAccess.LibrariesRow = Libraries.FindRow("Name", Info.NewName)
                 Assert.IsNotNull(Restored)
                 Dim Sections As New LibraryAccess.LibrarySectionsCollection(Restored.ID, DorraNex.Common.Enums.IDTypeEnum.Parent)
                 Assert.AreEqual(1, Sections.Count)

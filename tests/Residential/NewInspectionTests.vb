@@ -5,7 +5,7 @@ Imports NewInspectionDialog = DorraNex.Residential.Forms.InspectionForms.NewInsp
 
 Namespace Residential
     ''' <summary>
-    ''' A new inspection from a library, through 008's NewInspectionDialog on the IVR5 database
+    ''' A new inspection from a library, through DorraNex.Residential's NewInspectionDialog on the IVR5 database
     ''' (the SQL Server stand-in; IVR5_CONNECTION, or the stand-in's default port).
     ''' </summary>
     <TestFixture()> Public Class NewInspectionTests
@@ -23,7 +23,7 @@ Namespace Residential
             Dim ID As Integer?
             Call New LibrariesTableAdapter().Insert(ID, "Library " & Guid.NewGuid().ToString("N"), Nothing, Nothing, Vfm.XML, Nothing)
             Global.DorraNex.Residential.Globals.MainLibrariesCollection().Load(True)
-            Return CType(Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", ID.Value), LibraryAccess.LibrariesRow)
+            Return Global.DorraNex.Residential.Globals.MainLibrariesCollection().FindRow("ID", ID.Value)
         End Function
 
         ''' <summary>The dialog shows the chosen library's notes and creates the inspection on it.</summary>
