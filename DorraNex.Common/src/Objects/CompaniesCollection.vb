@@ -106,11 +106,7 @@ Public Class CompaniesCollection
     ''' curly apostrophes and backticks are kept as stored.
     ''' </summary>
     Private Function CleanSQL(ByVal Source As String) As String
-        Dim Result As String = Source
-
-        Result = Replace(Result, "'", "''")
-
-        Return Result
+        Return Replace(Source, "'", "''")
     End Function
 
 #End Region
