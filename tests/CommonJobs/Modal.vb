@@ -1,3 +1,11 @@
+Imports NUnit.Framework
+Imports NUnit.Framework.Interfaces
+
+' Every test on the one STA thread: Mono's WindowsFormsSynchronizationContext posts to the thread that
+' first used it, so a worker's completion, started from a test on another thread, waits for that one.
+<Assembly: Apartment(Threading.ApartmentState.STA)>
+<Assembly: CommonJobs.CloseUnansweredDialogs()>
+
 Namespace CommonJobs
     ''' <summary>
     ''' Answers a dialog that the code under test opens modally: Act runs on the first visible form
@@ -33,8 +41,9 @@ Namespace CommonJobs
         ''' <summary>
         ''' A dialog nobody answers (an unexpected message box) would hold the test run: one still
         ''' open at two checks 15 seconds apart is closed, and the test goes on to fail.
+        ''' Every test starts it (CloseUnansweredDialogsAttribute), also one that answers no dialog.
         ''' </summary>
-        Private Sub StartWatchdog()
+        Friend Sub StartWatchdog()
             If Watchdog IsNot Nothing Then Return
             Watchdog = New Timer With {.Interval = 15000}
             Seen = New Form() {}
@@ -74,4 +83,22 @@ Namespace CommonJobs
             End Try
         End Sub
     End Module
+
+    <AttributeUsage(AttributeTargets.Assembly)> Friend NotInheritable Class CloseUnansweredDialogsAttribute
+        Inherits Attribute
+        Implements ITestAction
+
+        Public Sub BeforeTest(ByVal Test As ITest) Implements ITestAction.BeforeTest
+            StartWatchdog()
+        End Sub
+
+        Public Sub AfterTest(ByVal Test As ITest) Implements ITestAction.AfterTest
+        End Sub
+
+        Public ReadOnly Property Targets As ActionTargets Implements ITestAction.Targets
+            Get
+                Return ActionTargets.Test
+            End Get
+        End Property
+    End Class
 End Namespace
