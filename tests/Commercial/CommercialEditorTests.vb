@@ -93,7 +93,7 @@ Namespace Commercial
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
         ''' its summary once the move is saved.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ANarrativeMovedAwayLeavesTheNextOneReadable()
+        <Test()> Public Sub ANarrativeMovedAwayLeavesTheNextOneReadable()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComMove_" & Guid.NewGuid().ToString("N")))
             Try
                 ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
@@ -122,7 +122,7 @@ Namespace Commercial
         ''' RichTextBox throws reading SelectionFont) gives plain text in the text's font; clicked on
         ''' a selection of bold and plain text (no one SelectionFont) it leaves the text as it is.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
+        <Test()> Public Sub TheScopeKeepsItsBoldAndTakesEmptyLines()
             Using Host As New Form, Tabs As New TabControl With {.Dock = DockStyle.Fill}, Scope As New BriroZo.Controls.EnhancedRichTextBox With {.Dock = DockStyle.Fill}
                 Tabs.TabPages.Add("Narratives")
                 Tabs.TabPages.Add("Scope")
@@ -161,7 +161,7 @@ Namespace Commercial
         ''' Cancel on the Scope tab (DorraNex.Common.Controls RichTextEditor) puts the saved text back and leaves nothing
         ''' unsaved, so leaving the tab asks no question.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelOnTheScopeLeavesNothingUnsaved()
+        <Test()> Public Sub CancelOnTheScopeLeavesNothingUnsaved()
             Using Host As New Form, Scope As New Global.DorraNex.Common.Controls.RichTextEditor
                 Host.Controls.Add(Scope)
                 Host.Show()
@@ -181,7 +181,7 @@ Namespace Commercial
         ''' the text is handed on to be saved and nothing is left unsaved, so the next leave asks
         ''' no question.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub YesOnLeavingTheScopeLeavesNothingUnsaved()
+        <Test()> Public Sub YesOnLeavingTheScopeLeavesNothingUnsaved()
             Using Host As New Form, Scope As New Global.DorraNex.Common.Controls.RichTextEditor
                 Host.Controls.Add(Scope)
                 Host.Show()
@@ -204,7 +204,7 @@ Namespace Commercial
         ''' text; saving the name reloads the list, which must not put the stored text back first,
         ''' and a text loaded and saved again gets no empty line added.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub AUserFormKeepsTheTextSavedWithItsName()
+        <Test()> Public Sub AUserFormKeepsTheTextSavedWithItsName()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
             Try
                 Dim Forms As Global.DorraNex.Commercial.Objects.UserFormsCollection = NewLibrary(Temp).Forms
@@ -233,7 +233,7 @@ Namespace Commercial
         ''' Add on the editor's building list (DorraNex.Common SmartList) with a building selected asks for the
         ''' new one just below it: the building named in the prompt goes there, not to the top.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
+        <Test()> Public Sub ABuildingAddedBelowTheSelectedOneStaysThere()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBuilding_" & Guid.NewGuid().ToString("N")))
             ' The inspection reads its schemas from the program's folders beside the running program.
             Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
@@ -274,7 +274,7 @@ Namespace Commercial
         ''' With no form in the list (a library without user forms), the User Forms tab's name and
         ''' text boxes take no typing, as when no form is chosen: there is no form to save them to.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub NoUserFormIsTypedInBeforeOneIsThere()
+        <Test()> Public Sub NoUserFormIsTypedInBeforeOneIsThere()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComForms_" & Guid.NewGuid().ToString("N")))
             Try
                 Using Host As New Form, Manager As New Global.DorraNex.Common.Controls.RichTextItemsManager
@@ -294,7 +294,7 @@ Namespace Commercial
         ''' among the list's table rows (deleted, or detached as a row the file load left added) while
         ''' the grid refreshes; the grand total, worked out again then, leaves it out and counts the rest.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ADeletedCostLeavesTheGrandTotal()
+        <Test()> Public Sub ADeletedCostLeavesTheGrandTotal()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComCosts_" & Guid.NewGuid().ToString("N")))
             Try
                 Dim Costs As New Global.DorraNex.Common.DataSets.ProbableCostsDataSetEx()

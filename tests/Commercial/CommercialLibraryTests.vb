@@ -5,7 +5,7 @@ Imports DorraNex.Commercial.Objects
 
 Namespace Commercial
     ''' <summary>The Commercial library editor's work (DorraNex.Commercial.Desktop LibraryEditor, CreateLibraryDialog) on DorraNex.Commercial's library classes.</summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class CommercialLibraryTests
+    <TestFixture()> Public Class CommercialLibraryTests
 
         Private Temp As DirectoryInfo
 

@@ -70,7 +70,7 @@ Namespace Commercial
         ''' BackupItemDialog's handlers, raised from the backup's own thread, run on the
         ''' dialog's: the master archive is packed, its message shows and the dialog closes.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ABackupEndsOnTheDialogsThread()
+        <Test()> Public Sub ABackupEndsOnTheDialogsThread()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComBackupDlg_" & Guid.NewGuid().ToString("N")))
             Try
                 Dim Pack As DirectoryInfo = Temp.CreateSubdirectory("Pack")
@@ -104,7 +104,7 @@ Namespace Commercial
         ''' its folders made: a backup holds no empty folder, and the library editor reads the forms
         ''' of the library its list selects (on a throw there, its notes stayed disabled).
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ARestoredLibraryIsShownWithItsForms()
+        <Test()> Public Sub ARestoredLibraryIsShownWithItsForms()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComRestoreDlg_" & Guid.NewGuid().ToString("N")))
             Try
                 Dim All As Global.DorraNex.Commercial.Objects.LibrariesCollection = CommercialEditorTests.LibrariesIn(Temp)

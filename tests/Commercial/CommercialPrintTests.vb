@@ -131,7 +131,7 @@ Namespace Commercial
         ''' one left unticked does not. The unit reads its divisions where an inspection's unit copies
         ''' them from: the library's Items folder.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ANarrativeTickedInTheEditorsListReachesTheBuildingData()
+        <Test()> Public Sub ANarrativeTickedInTheEditorsListReachesTheBuildingData()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComTick_" & Guid.NewGuid().ToString("N")))
             Try
                 BriroZo.Data.ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))

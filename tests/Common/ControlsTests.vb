@@ -7,7 +7,7 @@ Namespace Common
     ''' AnnotatedPictureList use it): the common tools come from the helper's layout and a click
     ''' comes back as ToolClicked.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ControlsTests
+    <TestFixture()> Public Class ControlsTests
 
         Private Shared Function FindTool(ByVal Parent As Control, ByVal Name As String) As ToolStripItem
             For Each Child As Control In Parent.Controls

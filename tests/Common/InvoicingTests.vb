@@ -52,7 +52,7 @@ Namespace Common
         ''' and is ticked there with a quantity. The grid leaves that line in edit, and the
         ''' invoice's Save writes what the line shows.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub MasterItemIsSavedAndUsedOnAnInvoice()
+        <Test()> Public Sub MasterItemIsSavedAndUsedOnAnInvoice()
             Dim Tag As String = "Radon " & Guid.NewGuid().ToString("N").Substring(0, 8)
             Dim Master As New MasterInvoiceItemsCollection(True)
             Dim Item As MasterInvoiceLineItemsRow = Master.CreateNewRow()
@@ -88,7 +88,7 @@ Namespace Common
         ''' A line added with the editor's Add New and then edited in the line item dialog: the
         ''' totals follow the edit at once (1 x 200.00 taxed at 0.1 gives 220.00).
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub EditedLineIsTotalled()
+        <Test()> Public Sub EditedLineIsTotalled()
             Dim Invoices As New InvoicesCollection(False)
             Invoices.Load()
             Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
@@ -118,7 +118,7 @@ Namespace Common
         End Sub
 
         ''' <summary>General Info of an invoiced inspection: its cost editor loads the invoice by its own ID.</summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CostEditorLoadsTheInvoiceByItsID()
+        <Test()> Public Sub CostEditorLoadsTheInvoiceByItsID()
             Dim Invoices As New InvoicesCollection(True)
             Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
             Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)
@@ -134,7 +134,7 @@ Namespace Common
         ''' An invoice marked paid by someone, with no date paid yet, loads in the payment editor:
         ''' the box is ticked and the payer shown.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub PaymentWithAPayerButNoDateLoads()
+        <Test()> Public Sub PaymentWithAPayerButNoDateLoads()
             Dim Invoices As New InvoicesCollection(True)
             Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
             Invoices.DataTable.AddInvoicesRow(Invoice)
@@ -150,7 +150,7 @@ Namespace Common
         ''' A line deleted in the invoice dialog, which is then shut with its window's close box:
         ''' the invoice keeps the line, as after Close.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ClosingTheInvoiceDialogDropsItsEdits()
+        <Test()> Public Sub ClosingTheInvoiceDialogDropsItsEdits()
             Dim Invoices As New InvoicesCollection(True)
             Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
             Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)
@@ -172,7 +172,7 @@ Namespace Common
         ''' The invoice's one saved line deleted in the editor: Edit and Delete, which act on the
         ''' current line, are no longer enabled.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub DeletingTheLastLineDisablesEditAndDelete()
+        <Test()> Public Sub DeletingTheLastLineDisablesEditAndDelete()
             Dim Invoices As New InvoicesCollection(True)
             Dim Invoice As InvoicesRow = Invoices.DataTable.NewInvoicesRow()
             Invoice.InvoiceNumber = "T-" & Guid.NewGuid().ToString("N").Substring(0, 8)

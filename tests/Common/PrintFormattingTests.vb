@@ -36,7 +36,7 @@ Namespace Common
         ''' PrintFormatDialog's Save As (print options): a new preset gets the items of the preset
         ''' shown, as they are edited.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub SaveAsGivesTheNewPresetTheItemsShown()
+        <Test()> Public Sub SaveAsGivesTheNewPresetTheItemsShown()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
             BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
             Dim Presets As PrintFormattingAccess.PrintFormatPresetsCollection = DorraNex.Common.Printing.Formatting.Globals.MainPrintFormatPresetsCollection
@@ -71,7 +71,7 @@ Namespace Common
         ''' changes saved at the prompt. The edit goes to the preset it was made in; the preset
         ''' chosen keeps its own items.
         ''' </summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub ChangesSavedOnASwitchOfPresetStayInTheirPreset()
+        <Test()> Public Sub ChangesSavedOnASwitchOfPresetStayInTheirPreset()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
             BriroZo.Utils.MySettings.AssignConnectionString = Sub(S) S("MainConnectionString") = Conn
             Dim Presets As PrintFormattingAccess.PrintFormatPresetsCollection = DorraNex.Common.Printing.Formatting.Globals.MainPrintFormatPresetsCollection

@@ -9,7 +9,7 @@ Namespace Common
     ''' What a SmartList (DorraNex.Common) shows of a Residential collection bound to it, as the library editor's
     ''' section list does, on the IVR5 database of the SQL Server stand-in (IVR5_CONNECTION).
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class SmartListDisplayTests
+    <TestFixture()> Public Class SmartListDisplayTests
 
         <OneTimeSetUp()> Public Sub UseStandIn()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")

@@ -7,7 +7,7 @@ Namespace Common
     ''' <summary>
     ''' The one SmartList (DorraNex.Common) showing a file-based collection, as the Commercial lists (DorraNex.Commercial.Desktop) use it.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class SmartListTests
+    <TestFixture()> Public Class SmartListTests
 
         ''' <summary>
         ''' A file-based collection built as DorraNex.Commercial's are (a DataSet over a folder) whose owner adds its

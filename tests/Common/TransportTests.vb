@@ -6,7 +6,7 @@ Namespace Common
     ''' The restore choice for a library whose name is taken: the dialog's answer is what the
     ''' transport classes act on.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class TransportTests
+    <TestFixture()> Public Class TransportTests
 
         Private Shared Function Find(Of T As Control)(ByVal Dialog As Form, ByVal Name As String) As T
             Return DirectCast(Dialog.Controls.Find(Name, True)(0), T)

@@ -8,7 +8,7 @@ Namespace CommonJobs
     ''' An inspection's general comments and documents, edited through DorraNex.Common's list
     ''' controls and dialogs as the inspection editors host them, on the IVR5 database.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class CommentsDocumentsTests
+    <TestFixture()> Public Class CommentsDocumentsTests
 
         <OneTimeSetUp()> Public Sub SetUp()
             Modal.UseStandIn()

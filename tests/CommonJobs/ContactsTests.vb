@@ -4,7 +4,7 @@ Imports DorraNex.Common.DAL
 
 Namespace CommonJobs
     ''' <summary>The contacts directory on the IVR5 database, against the SQL Server stand-in.</summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ContactsTests
+    <TestFixture()> Public Class ContactsTests
 
         <OneTimeSetUp()> Public Sub SetUp()
             Modal.UseStandIn()

@@ -7,7 +7,7 @@ Namespace CommonJobs
     ''' The inspection history panel as the Residential program derives it: an entry is
     ''' created, marked paid and deleted from its tool buttons, and the totals follow.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class HistoryPanelTests
+    <TestFixture()> Public Class HistoryPanelTests
 
         Private Class HistoryPanel
             Inherits MDIPanels.InspectionHistoryBase

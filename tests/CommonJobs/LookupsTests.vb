@@ -4,7 +4,7 @@ Imports DorraNex.Common.DAL
 
 Namespace CommonJobs
     ''' <summary>Lookup lists and narrative types on the IVR5 database, against the SQL Server stand-in.</summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class LookupsTests
+    <TestFixture()> Public Class LookupsTests
 
         <OneTimeSetUp()> Public Sub SetUp()
             Modal.UseStandIn()

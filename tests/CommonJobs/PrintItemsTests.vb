@@ -8,7 +8,7 @@ Namespace CommonJobs
     ''' The print options' item chooser (DorraNex.Common.Printing PrintItemsManager) over the Residential report's
     ''' sections: items are added and removed, and the print order follows.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class PrintItemsTests
+    <TestFixture()> Public Class PrintItemsTests
 
         Private Shared Function Order(ByVal Items As PrintItemsDataTable) As PrintSectionTypeEnum()
             Return Items.SelectedItems.Cast(Of DataRowView)().Select(Function(V) CType(CType(V.Row, PrintItemsRow).PrintSectionType, PrintSectionTypeEnum)).ToArray()

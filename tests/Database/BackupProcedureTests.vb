@@ -119,7 +119,7 @@ Namespace Database
         End Sub
 
         ''' <summary>A merge (Modify) of a system backup that holds no company info says so and leaves the company info in place.</summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub SystemMergeWithoutCompanyInfoKeepsTheCompanyInfo()
+        <Test()> Public Sub SystemMergeWithoutCompanyInfoKeepsTheCompanyInfo()
             Dim Before As Integer = CompanyInfoCount()
             Assert.Greater(Before, 0)
             Dim BackupFile As String = TempFile("System")

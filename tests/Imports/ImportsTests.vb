@@ -12,7 +12,7 @@ Namespace ImportJobs
     ''' folders made here in the readers' formats, into the IVR5 database (the SQL Server stand-in;
     ''' IVR5_CONNECTION, or its default port).
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ImportsTests
+    <TestFixture()> Public Class ImportsTests
 
         Private Root As DirectoryInfo
 

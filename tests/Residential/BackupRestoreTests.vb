@@ -48,7 +48,7 @@ Namespace Residential
         End Sub
 
         ''' <summary>Restore Inspections cancelled in its file dialog says nothing.</summary>
-        <Test(), Apartment(Threading.ApartmentState.STA)> Public Sub CancelledInspectionsRestoreSaysNothing()
+        <Test()> Public Sub CancelledInspectionsRestoreSaysNothing()
             Dim Watching As Boolean = True
             Dim Said As String = Nothing
             CommonJobs.Modal.WhenShown("DialogForm", Sub(F) F.CancelButton.PerformClick())

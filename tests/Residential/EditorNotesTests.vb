@@ -6,7 +6,7 @@ Namespace Residential
     ''' The editors' notes boxes (EditBox) and narrative lists (SmartList with a
     ''' NarrativesSmartListView), as the inspection and library editors hold them, under Xvfb.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class EditorNotesTests
+    <TestFixture()> Public Class EditorNotesTests
 
         <OneTimeSetUp()> Public Sub SetUp()
             ' The edit boxes need the mouse menus, which the program sets up at its start.

@@ -10,7 +10,7 @@ Namespace Residential
     ''' added through its dialog, the printed invoice, the inspection editor on the main
     ''' list's row.
     ''' </summary>
-    <TestFixture(), Apartment(Threading.ApartmentState.STA)> Public Class ResidentialJobsTests
+    <TestFixture()> Public Class ResidentialJobsTests
 
         <OneTimeSetUp()> Public Sub SetUp()
             Dim Conn As String = If(Environment.GetEnvironmentVariable("IVR5_CONNECTION"), "Data Source=tcp:127.0.0.1,14330;Initial Catalog=IVR5;User ID=sa;Password=x")
