@@ -103,6 +103,24 @@ Namespace CommonJobs
         End Sub
 
         ''' <summary>
+        ''' An inspection's letters, loaded and then loaded again without the CurrentIDChanged event:
+        ''' each load is reported through CollectionLoaded.
+        ''' </summary>
+        <Test()> Public Sub LoadsOfLettersAreReported()
+            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Dim Loads As Integer, Changes As Integer
+            AddHandler Letters.CollectionLoaded, Sub(S, E) Loads += 1
+            AddHandler Letters.CurrentIDChanged, Sub(S, E) Changes += 1
+            Letters.LoadByID(NewInspection())
+            Assert.AreEqual(1, Loads)
+            Assert.AreEqual(1, Changes)
+
+            Letters.LoadByID(NewInspection(), True)
+            Assert.AreEqual(2, Loads)
+            Assert.AreEqual(1, Changes)
+        End Sub
+
+        ''' <summary>
         ''' A letter kept as a file (NewDocumentDialog's existing-file option): a rename saved while
         ''' its file is of a type that can't be kept (notes.doc) is refused, and the letter keeps its
         ''' name and file.

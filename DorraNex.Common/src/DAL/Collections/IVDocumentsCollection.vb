@@ -118,6 +118,8 @@ Namespace DAL.Collections
             ' PrevCurrentID is not refreshed, and the next position change compares against the ID
             ' held before this load.
             If SuppressCurrentIDChangedEvent = False Then CheckIfCurrentIDChanged(ParentIDChanged)
+            ' Raised after every non-null load, including suppressed ones, as in the base class.
+            OnCollectionLoaded(System.EventArgs.Empty)
         End Sub
 
         ''' <summary>
