@@ -104,9 +104,10 @@ Namespace CommonJobs
 
         ''' <summary>
         ''' An inspection's letters, loaded and then loaded again without the CurrentIDChanged event:
-        ''' each load is reported through CollectionLoaded.
+        ''' each load is reported through CollectionLoaded, and a position check after the quiet load
+        ''' reports no change.
         ''' </summary>
-        <Test()> Public Sub LoadsOfLettersAreReported()
+        <Test()> Public Sub LoadsOfLettersAreReportedAndAQuietLoadStaysQuiet()
             Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
             Dim Loads As Integer, Changes As Integer
             AddHandler Letters.CollectionLoaded, Sub(S, E) Loads += 1
@@ -116,6 +117,7 @@ Namespace CommonJobs
             Assert.AreEqual(1, Changes)
 
             Letters.LoadByID(NewInspection(), True)
+            Letters.CheckIfCurrentIDChanged()
             Assert.AreEqual(2, Loads)
             Assert.AreEqual(1, Changes)
         End Sub

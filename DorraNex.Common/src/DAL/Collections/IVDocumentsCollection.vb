@@ -115,9 +115,9 @@ Namespace DAL.Collections
 
             ' ParentIDChanged is passed as ForceEvent, so a new parent always raises the event,
             ' even when both the old and new current IDs are Nothing. If the caller suppresses it,
-            ' PrevCurrentID is not refreshed, and the next position change compares against the ID
-            ' held before this load.
-            If SuppressCurrentIDChangedEvent = False Then CheckIfCurrentIDChanged(ParentIDChanged)
+            ' the current and parent IDs are recorded, so the next position change compares against
+            ' this load.
+            If SuppressCurrentIDChangedEvent Then MarkPrevLocation() Else CheckIfCurrentIDChanged(ParentIDChanged)
             ' Raised after every non-null load, including suppressed ones, as in the base class.
             OnCollectionLoaded(System.EventArgs.Empty)
         End Sub
