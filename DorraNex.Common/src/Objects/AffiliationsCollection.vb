@@ -110,7 +110,7 @@ Public Class AffiliationsCollection
         ItemWeakRefs.RemoveReference(ItemToDelete.Name.ToLower)
 
         'delete file if flag set
-        If DeleteImage Then AppInfo.Dirs.ImagesDir("Affiliations\" & ItemToDelete.FileName, True).Delete()
+        If DeleteImage Then AppInfo.Dirs.ImagesDir("Affiliations\" & ItemToDelete.ShortFileName, True).Delete()
 
         'Delete the item from the source
         ItemToDelete.DataRow.Delete()
