@@ -103,6 +103,26 @@ Namespace CommonJobs
         End Sub
 
         ''' <summary>
+        ''' An inspection's letters, loaded and then loaded again without the CurrentIDChanged event:
+        ''' each load is reported through CollectionLoaded, and a position check after the quiet load
+        ''' reports no change.
+        ''' </summary>
+        <Test()> Public Sub LoadsOfLettersAreReportedAndAQuietLoadStaysQuiet()
+            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Dim Loads As Integer, Changes As Integer
+            AddHandler Letters.CollectionLoaded, Sub(S, E) Loads += 1
+            AddHandler Letters.CurrentIDChanged, Sub(S, E) Changes += 1
+            Letters.LoadByID(NewInspection())
+            Assert.AreEqual(1, Loads)
+            Assert.AreEqual(1, Changes)
+
+            Letters.LoadByID(NewInspection(), True)
+            Letters.CheckIfCurrentIDChanged()
+            Assert.AreEqual(2, Loads)
+            Assert.AreEqual(1, Changes)
+        End Sub
+
+        ''' <summary>
         ''' A letter kept as a file (NewDocumentDialog's existing-file option): a rename saved while
         ''' its file is of a type that can't be kept (notes.doc) is refused, and the letter keeps its
         ''' name and file.
