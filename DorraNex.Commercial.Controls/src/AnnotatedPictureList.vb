@@ -397,6 +397,12 @@ Public Class AnnotatedPictureList
 
     Private Sub flexMain_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles flexMain.RowColChange
         If m_SupressRowChange Then Exit Sub
+        ' With no current row (the last picture deleted) there is no picture to read or report,
+        ' and only the toolbar follows.
+        If Me.SelectedDataRowIndex < 0 Then
+            UpdateToolbar()
+            Exit Sub
+        End If
 
         ' Reads the key and data row at the new selection, then reports the picture to listeners.
         Dim PictureName As String = flexMain(SelectedDataRowIndex, 0).ToString

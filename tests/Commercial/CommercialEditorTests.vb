@@ -89,6 +89,38 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' A narrative's picture list (DorraNex.Commercial.Controls AnnotatedPictureList) left with no current row, as the
+        ''' expanded list (PictureListDialog) passes on a list with none or as deleting its last picture leaves it,
+        ''' stays open with no picture selected.
+        ''' </summary>
+        <Test()> Public Sub APictureListLeftWithNoCurrentRowStaysOpen()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComPics_" & Guid.NewGuid().ToString("N")))
+            ' A picture added reads the program's folders beside the running program.
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                    .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
+                Using Picture As New System.Drawing.Bitmap(40, 30)
+                    Pictures.Add("Leak on roof", Picture)
+                End Using
+                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Pictures
+                    List.SelectedDataRowIndex = -1
+                    Assert.IsNull(List.SelectedDataRow)
+                    List.SelectedDataRowIndex = 0
+                    Pictures.Item(0).Delete()
+                    Assert.AreEqual(-1, List.SelectedDataRowIndex)
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' A narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
         ''' its summary once the move is saved.
