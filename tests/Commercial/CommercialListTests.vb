@@ -170,6 +170,41 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>
+        ''' An inspection's invoice (DorraNex.Commercial Invoice, kept in the inspection's Invoice.xml) read again has the tax
+        ''' rate it was saved with, and its total; an invoice file kept without a rate reads with none.
+        ''' </summary>
+        <Test()> Public Sub AnInvoiceReadAgainKeepsItsTaxRate()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComInvoice_" & Guid.NewGuid().ToString("N")))
+            ' The invoice reads its schema from the program's folders beside the running program.
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Global.BriroZo.Data.ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                Dim Inspections As Global.DorraNex.Commercial.Objects.InspectionsCollection = CType(Activator.CreateInstance( _
+                    GetType(Global.DorraNex.Commercial.Objects.InspectionsCollection), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, _
+                    Nothing, New Object() {Temp}, Nothing), Global.DorraNex.Commercial.Objects.InspectionsCollection)
+                Dim Inspection As Global.DorraNex.Commercial.Objects.Inspection = Inspections.Add("Riverside Center", "")
+                Dim Invoice As Global.DorraNex.Commercial.Objects.Invoice = Inspection.CreateInvoice()
+                Invoice.InvoiceItems.Rows.Add("Inspection", 100D, True)
+                Invoice.InvoiceItems.Rows.Add("Travel", 50D, False)
+                Invoice.TaxPercent = "8"
+
+                Dim Again As New Global.DorraNex.Commercial.Objects.Invoice(Inspection)
+                Assert.AreEqual("8", Again.TaxPercent)
+                Assert.AreEqual(158.0, Again.Total, 0.001)
+
+                File.WriteAllText(Path.Combine(Inspection.Directory.FullName, "Invoice.xml"), _
+                    "<Invoice><Invoice><InvoiceNumber>17</InvoiceNumber></Invoice><items><Description>Inspection</Description><Price>100</Price><Taxable>true</Taxable></items></Invoice>")
+                Dim Older As New Global.DorraNex.Commercial.Objects.Invoice(Inspection)
+                Assert.AreEqual("17", Older.InvoiceNumber)
+                Assert.AreEqual("0", Older.TaxPercent)
+                Assert.AreEqual(100.0, Older.Total, 0.001)
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
         ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
         Private Shared Sub Backup(ByVal B As BriroZo.Zip.Backup, ByVal PacketSize As Integer)
             Dim Done As New ManualResetEvent(False)

@@ -176,18 +176,19 @@ Namespace Objects
         End Property
 
         ''' <summary>
-        ''' Defaults to "0", so no tax applies until a rate is set.
+        ''' Kept in the Invoice row with the other details. Reads "0" when no rate is set (also in a
+        ''' file saved without one), so no tax applies until a rate is set.
         ''' </summary>
-        Private _TaxPercent As String = "0"
         Public Property TaxPercent() As String
             Get
-                Return _TaxPercent
+                If InvoiceDetails.IsNull("TaxPercent") Then Return "0"
+                Return InvoiceDetails.Item("TaxPercent")
             End Get
             Set(ByVal Value As String)
                 Try
                     ' The round trip through Single normalises the text, e.g. "3.50" becomes
                     ' "3.5". Text that is not a number throws and keeps the previous value.
-                    _TaxPercent = CStr(Single.Parse(Value))
+                    InvoiceDetails("TaxPercent") = CStr(Single.Parse(Value))
                 Catch ex As Exception
                     Throw New ApplicationException("Incorrect format - enter numbers only. " &
                                     "For example, enter a 3.5% tax rate as 3.5")
