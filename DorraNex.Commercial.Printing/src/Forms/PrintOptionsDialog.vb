@@ -387,7 +387,7 @@ Public Class PrintOptionsDialog
             ' Set the Selected Property
             Select Case GetCheckedState(ThisNode.Row.Index)
                 ' Any state not listed here marks the section as selected.
-                Case CheckEnum.None, CheckEnum.Unchecked, CheckEnum.TSChecked
+                Case CheckEnum.None, CheckEnum.Unchecked, CheckEnum.TSUnchecked
                     ThisSection.Selected = False
                 Case Else
                     ThisSection.Selected = True
@@ -528,7 +528,7 @@ Public Class PrintOptionsDialog
         With ftSections
             Select Case .GetCellCheck(Index, .Tree.Column)
                 ' Grayed means only some children are checked, and it still counts as selected.
-                Case CheckEnum.Checked, CheckEnum.Grayed, CheckEnum.TSUnchecked
+                Case CheckEnum.Checked, CheckEnum.Grayed, CheckEnum.TSChecked
                     Return True
                 Case Else
                     Return False
