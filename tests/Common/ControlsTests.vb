@@ -70,5 +70,33 @@ Namespace Common
             End Try
         End Sub
 
+        ''' <summary>
+        ''' A new picture's AnnotationEditDialog (DorraNex.Common) loads the picture file named in the
+        ''' row's caption, fitted to 800 by 800, and Save stores it under the file's name.
+        ''' </summary>
+        <Test()> Public Sub ANewPictureIsLoadedFromTheFileInItsCaption()
+            Dim FileName As String = IO.Path.Combine(IO.Path.GetTempPath(), "Porch " & Guid.NewGuid().ToString("N") & ".png")
+            Try
+                Using Picture As New Bitmap(40, 20)
+                    Picture.Save(FileName, Imaging.ImageFormat.Png)
+                End Using
+                Dim Table As New DataTable
+                Table.Columns.Add("Caption", GetType(String))
+                For Each Column As String In New String() {"OriginalImageData", "ThumbnailData", "AnnotationData", "CompositeImageData"}
+                    Table.Columns.Add(Column, GetType(Byte()))
+                Next
+                Dim Row As DataRow = Table.Rows.Add(FileName)
+
+                CommonJobs.Modal.WhenShown(Of Global.DorraNex.Common.Forms.AnnotationEditDialog)(Sub(D) CommonJobs.Modal.Find(Of Button)(D, "btnSave").PerformClick())
+                Assert.AreEqual(DialogResult.OK, Global.DorraNex.Common.Forms.AnnotationEditDialog.Display(Row, BriroZo.Enums.EditModeEnum.AddNew))
+                Assert.AreEqual(IO.Path.GetFileNameWithoutExtension(FileName), Row("Caption"))
+                Using Stored As Image = BriroZo.Utils.GDI.CreateImageFromByteArray(CType(Row("OriginalImageData"), Byte()))
+                    Assert.AreEqual(New Size(800, 400), Stored.Size)
+                End Using
+            Finally
+                IO.File.Delete(FileName)
+            End Try
+        End Sub
+
     End Class
 End Namespace

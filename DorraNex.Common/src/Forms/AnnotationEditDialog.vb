@@ -46,7 +46,7 @@ Public Class AnnotationEditDialog
 #Region " Event Handlers "
     Private Sub AnnotationEditDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If m_Mode = EditModeEnum.New Then 'no image data, create a selection rectangle
-            m_Orig = ResizeImage(CType(m_Item.Item("Caption"), Image), 800, 800, ResizeModeEnum.Fit, ImageResizeQuality.High)
+            m_Orig = LoadImageResized(CType(m_Item.Item("Caption"), String), 800, 800, ResizeModeEnum.Fit, ImageResizeQuality.High)
             txtCaption.Text = System.IO.Path.GetFileNameWithoutExtension(CType(m_Item.Item("Caption"), String))
         Else
             ' Existing rows start from OriginalImageData, so earlier saved rotations carry over.
