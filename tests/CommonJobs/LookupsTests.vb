@@ -36,6 +36,28 @@ Namespace CommonJobs
             Assert.AreEqual(New String() {"Clear", "Cloudy", "Rain", "Snow"}, Values("Climate"))
         End Sub
 
+        ''' <summary>
+        ''' A numeric LookupCombo adds the number in its text, with the decimal mark of the user's
+        ''' number format: a dot in en-GB, a comma in de-DE.
+        ''' </summary>
+        <Test()> Public Sub ANumericLookupKeepsTheDecimalMarkOfTheNumberFormat()
+            Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Try
+                For Each Entered As String() In New String()() {New String() {"en-GB", "12.5 m", "12.5"}, New String() {"de-DE", "7,5 m", "7,5"}}
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(Entered(0))
+                    Using Combo As New Controls.LookupCombo
+                        Combo.LookupCollectionKey = "ApproxArea"
+                        Combo.Numeric = True
+                        Combo.Text = Entered(1)
+                        Assert.IsTrue(Combo.AutoAdd())
+                    End Using
+                    Assert.That(Values("ApproxArea"), Has.Member(Entered(2)))
+                Next
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = Culture
+            End Try
+        End Sub
+
         ''' <summary>DefineNarrativeTypeDialog: a new type with a picked colour is stored and read back with it.</summary>
         <Test()> Public Sub ANewNarrativeTypeIsSavedWithItsColour()
             Dim Name As String = "Cosmetic " & Guid.NewGuid().ToString("N").Substring(0, 6)

@@ -191,12 +191,6 @@ Public Class LookupCombo
 
 
     Private _AutoAddEnabled As Boolean = m_AutoAddEnabledDefault
-    ''' <summary>
-    ''' The current region is read once, when the control is constructed, so later culture changes
-    ''' do not affect ExtractNumber. (A RegionInfo made from the culture's LCID throws under the
-    ''' invariant culture, as on a machine with no locale set.)
-    ''' </summary>
-    Private _myRegion As System.Globalization.RegionInfo = System.Globalization.RegionInfo.CurrentRegion
     Private _Numeric As Boolean = False
 
     <DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible), _
@@ -334,20 +328,14 @@ Public Class LookupCombo
 
         Dim strBuilder As New System.Text.StringBuilder
         Dim chThisChar As Char
-        Dim DecimalMark As Char
-        ' The decimal mark comes from the region's IsMetric flag, not from the culture's number
-        ' format: "," when metric, "." otherwise.
-        If _myRegion.IsMetric = False Then
-            DecimalMark = "."c
-        Else
-            DecimalMark = ","c
-        End If
+        ' The decimal mark is the one of the user's number format.
+        Dim DecimalMark As Char = CChar(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
 
         'Loop through each character in string
         For Each chThisChar In Value
             Select Case chThisChar
                 ' Digits and the decimal mark are kept and everything else is dropped, so "approx.
-                ' 12,5 mm" becomes "12,5" in a metric region, where the dot is dropped too.
+                ' 12,5 mm" becomes "12,5" where the decimal mark is a comma, the dot being dropped.
                 ' Several marks are all kept, so "1,2,3" stays as it is.
                 Case "0"c To "9"c, DecimalMark
                     strBuilder.Append(chThisChar)
