@@ -134,5 +134,31 @@ Namespace CommonJobs
             End Using
         End Sub
 
+        ''' <summary>
+        ''' A letter made from an existing file of another type (notes.doc) is kept as that file:
+        ''' the editor shows it in its file picker, not its path as the letter's text.
+        ''' </summary>
+        <Test()> Public Sub ANewLetterFromAFileOfAnotherTypeIsKeptAsTheFile()
+            Dim ID As Integer = NewInspection()
+            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
+            Using Host As New Form, Manager As New Controls.DocumentCollectionManager
+                Host.Controls.Add(Manager)
+                Manager.Items = Letters
+                Host.Show()
+                Letters.LoadByID(ID)
+
+                Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
+                                                                Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Notes"
+                                                                Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
+                                                                Modal.Find(Of Controls.ExternalFilePicker)(D, "efpMain").Text = "/tmp/notes.doc"
+                                                                Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                            End Sub)
+                ClickTool(Manager, "slMain", "toolNew")
+                Assert.AreEqual(CInt(Enums.ContentType.UnknownContentType), CInt(Letters.CurrentRow("ContentType_ID")))
+                Assert.IsFalse(Modal.Find(Of Controls.EditBox)(Manager, "ebMain").Visible)
+                Assert.AreEqual("/tmp/notes.doc", Modal.Find(Of Controls.ExternalFilePicker)(Manager, "efpMain").Text)
+            End Using
+        End Sub
+
     End Class
 End Namespace

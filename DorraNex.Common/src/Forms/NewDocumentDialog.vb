@@ -62,9 +62,8 @@ Public Class NewDocumentDialog
 
     Protected Overrides Sub SaveToData()
         Me.ActiveItem.Item("Name") = Me.tbName.Text.Trim
-        ' RawRTF is the default. Only an external file with a .PDF, .RTF or .TXT extension
-        ' replaces it. Another extension, such as notes.doc, stores its path in Content but keeps
-        ' RawRTF.
+        ' RawRTF is the default. An external file takes the type of its .PDF, .RTF or .TXT
+        ' extension; another extension, such as notes.doc, is UnknownContentType, still a file.
         Me.ActiveItem.Item("ContentType_ID") = ContentType.RawRTF
         If rbExternal.Checked Then
             Me.ActiveItem.Item("Content") = efpMain.SelectedFile.AbsolutePath
@@ -78,6 +77,8 @@ Public Class NewDocumentDialog
                 Me.ActiveItem.Item("ContentType_ID") = ContentType.RtfFile
             ElseIf extension = ".TXT" Then
                 Me.ActiveItem.Item("ContentType_ID") = ContentType.TextFile
+            Else
+                Me.ActiveItem.Item("ContentType_ID") = ContentType.UnknownContentType
             End If
         End If
     End Sub
