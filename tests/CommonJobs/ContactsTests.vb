@@ -63,6 +63,33 @@ Namespace CommonJobs
         End Sub
 
         ''' <summary>
+        ''' The directory's filter: Apply takes the whole type in the box, picked with a part of it
+        ''' highlighted or typed.
+        ''' </summary>
+        <Test()> Public Sub TheDirectoryFilterTakesTheTypeInItsBox()
+            Using Host As New Form, Selector As New Controls.ContactSelector
+                Host.Controls.Add(Selector)
+                Host.Show()
+                Dim Filter As Controls.ContactSelectorFilter = Modal.Find(Of Controls.ContactSelectorFilter)(Selector, "MainFilter")
+                Dim Requested As Controls.ContactSelectorFilter.FilterRequestedEventArgs = Nothing
+                AddHandler Filter.FilterRequested, Sub(S, E) Requested = E
+                Dim Types As ComboBox = Modal.Find(Of ComboBox)(Filter, "cboType")
+
+                Types.SelectedItem = "Attorney"
+                Types.Select(0, 3)
+                Modal.Find(Of Button)(Filter, "btnApply").PerformClick()
+                Assert.AreEqual("Attorney", Requested.ContactType)
+                Modal.Find(Of Button)(Filter, "btnClear").PerformClick()
+                Assert.IsTrue(Requested.IsReset)
+
+                Types.Text = "Surveyor"
+                Modal.Find(Of Button)(Filter, "btnApply").PerformClick()
+                Assert.AreEqual("Surveyor", Requested.ContactType)
+                Assert.IsEmpty(Selector.DisplayedContacts.Rows)
+            End Using
+        End Sub
+
+        ''' <summary>
         ''' General Info's contacts tab: a directory contact picked with "Choose Contact..." is saved into the
         ''' inspection's contact by InspectionContactManager, with its name and details.
         ''' </summary>

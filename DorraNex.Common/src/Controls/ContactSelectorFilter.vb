@@ -47,11 +47,7 @@ Public Class ContactSelectorFilter
 
     Public Property ContactType() As String
         Get
-            ' SelectedText is the highlighted part of the edit box; when nothing is highlighted,
-            ' this falls back to the chosen list item, which is Nothing if none is chosen.
-            Dim Result As String = Me.cboType.SelectedText.Trim()
-            If Result.Length = 0 Then Result = CType(Me.cboType.SelectedItem, String)
-            Return Result
+            Return Me.cboType.Text.Trim()
         End Get
         Set(ByVal value As String)
             Me.cboType.SelectedItem = value
