@@ -64,7 +64,7 @@ Namespace CommonJobs
 
         ''' <summary>
         ''' The directory's filter: Apply takes the whole type in the box, picked with a part of it
-        ''' highlighted or typed.
+        ''' highlighted or typed, and Clear All empties it, a reset.
         ''' </summary>
         <Test()> Public Sub TheDirectoryFilterTakesTheTypeInItsBox()
             Using Host As New Form, Selector As New Controls.ContactSelector
@@ -86,6 +86,9 @@ Namespace CommonJobs
                 Modal.Find(Of Button)(Filter, "btnApply").PerformClick()
                 Assert.AreEqual("Surveyor", Requested.ContactType)
                 Assert.IsEmpty(Selector.DisplayedContacts.Rows)
+                Modal.Find(Of Button)(Filter, "btnClear").PerformClick()
+                Assert.IsTrue(Requested.IsReset)
+                Assert.AreEqual(String.Empty, Types.Text)
             End Using
         End Sub
 

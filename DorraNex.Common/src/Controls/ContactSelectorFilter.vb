@@ -50,7 +50,7 @@ Public Class ContactSelectorFilter
             Return Me.cboType.Text.Trim()
         End Get
         Set(ByVal value As String)
-            Me.cboType.SelectedItem = value
+            Me.cboType.Text = value
         End Set
     End Property
 
