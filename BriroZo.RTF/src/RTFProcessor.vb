@@ -26,11 +26,10 @@ Public Class RTFProcessor
     ' Matches strings like \fs20 (to remove all font size specifications)
     Private Const c_FontSizeRegex As String = "\\fs\d+"
 
-    ' Matches an embedded object RTF group
-    ' and the closing double of single bracket
-    ' There must be more than one bracket on the end: not everything will match, but there seem to be two in our cases.
+    ' Matches an embedded object RTF group up to its own closing bracket, counting the nested
+    ' groups (Depth) and skipping escaped brackets
     ' Important for embedded objects that don't contain an pict group
-    Private Const c_ObjectEmbeddedRegex As String = "{\\object.+}}}"
+    Private Const c_ObjectEmbeddedRegex As String = "{\\object(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
     ''' <summary>
     ''' [^}]+ stops at the first closing brace after {\pict.
     ''' </summary>
@@ -110,8 +109,7 @@ Public Class RTFProcessor
 
     ' Remove a block of text containing an embedded image
     Public Shared Function RemoveImages(ByVal RTF As String) As String
-        ' Objects are removed first so the \pict groups inside them go too. The greedy .+ spans
-        ' from the first {\object to the last }}} in the string.
+        ' Objects are removed first so the \pict groups inside them go too.
         Dim m_RTF As String = Regex.Replace(RTF, c_ObjectEmbeddedRegex, String.Empty, RegexOptions.Singleline)
         m_RTF = Regex.Replace(m_RTF, c_PictEmbeddedRegex, String.Empty)
         Return m_RTF

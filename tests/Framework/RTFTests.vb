@@ -49,6 +49,11 @@ Namespace Framework
             End Using
         End Sub
 
+        <Test()> Public Sub PastedObjectsAndPicturesGoAndTheTextAroundThemStays()
+            ' Two objects with text between them.
+            Assert.AreEqual("{\rtf1\ansi Before Between After\par}", RTFProcessor.RemoveImages("{\rtf1\ansi Before {\object\objemb{\*\objdata 0102}{\result{\pict 0a0b}}}Between {\object\objemb{\*\objdata 0304}{\result{\pict 0c0d}}}After\par}"))
+        End Sub
+
         ''' <summary>
         ''' The library imports turn each text into RTF on their BackgroundWorker while the UI thread
         ''' repaints the progress dialog's AutoEllipsis labels. Run in a Mono process of its own, whose
