@@ -31,9 +31,9 @@ Public Class RTFProcessor
     ' Important for embedded objects that don't contain an pict group
     Private Const c_ObjectEmbeddedRegex As String = "{\\object(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
     ''' <summary>
-    ''' [^}]+ stops at the first closing brace after {\pict.
+    ''' Matches a picture group up to its own closing bracket, with its nested groups, as above.
     ''' </summary>
-    Private Const c_PictEmbeddedRegex As String = "{\\pict[^}]+}"
+    Private Const c_PictEmbeddedRegex As String = "{\\pict(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
 
     ' Locking object for shared access
     Private Shared ReadOnly s_LockObj As New Object

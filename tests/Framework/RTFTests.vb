@@ -50,8 +50,9 @@ Namespace Framework
         End Sub
 
         <Test()> Public Sub PastedObjectsAndPicturesGoAndTheTextAroundThemStays()
-            ' Two objects with text between them.
+            ' Two objects with text between them, and a picture holding nested groups.
             Assert.AreEqual("{\rtf1\ansi Before Between After\par}", RTFProcessor.RemoveImages("{\rtf1\ansi Before {\object\objemb{\*\objdata 0102}{\result{\pict 0a0b}}}Between {\object\objemb{\*\objdata 0304}{\result{\pict 0c0d}}}After\par}"))
+            Assert.AreEqual("{\rtf1\ansi Roof leaks\par}", RTFProcessor.RemoveImages("{\rtf1\ansi Roof {\pict{\*\picprop{\sp{\sn wzName}{\sv Picture 1}}}\pngblip 89504e47}leaks\par}"))
         End Sub
 
         ''' <summary>
