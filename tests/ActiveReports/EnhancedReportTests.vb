@@ -138,6 +138,19 @@ Namespace Reporting
             Assert.AreEqual(0.0!, R.Document.Bookmarks(0).Offset)
         End Sub
 
+        <Test()> Public Sub ANegativeOffsetMovesBookmarksUp()
+            Dim Offsets As New List(Of Single)
+            For Each By As Single In {0, -0.1!}
+                Dim R As EnhancedReport = ListReport(1, Nothing, Nothing)
+                R.OffsetBookmarksBy = By
+                Dim Detail As Section = R.FindSection(SectionType.Detail)
+                AddHandler Detail.Format, Sub() Detail.AddBookmark("Row")
+                R.Run(True)
+                Offsets.Add(R.Document.Bookmarks.First(Function(B) B.Label = "Row").Offset)
+            Next
+            Assert.AreEqual(Offsets(0) - 0.1!, Offsets(1), 0.0001)
+        End Sub
+
         <Test()> Public Sub StackControlsSkipsHiddenControlsAndAddsPadding()
             Dim R As New EnhancedReport("Stack")
             Dim Detail As New Detail()

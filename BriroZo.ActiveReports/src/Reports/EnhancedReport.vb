@@ -853,7 +853,7 @@ Namespace Reports
 				'the top of the page
 				For Each B As DataDynamics.ActiveReports.Document.Bookmark In Document.Bookmarks
 					' The result is clamped at 0, so no bookmark offset ends up negative.
-					B.Offset = Math.Max(B.Offset - _OffsetBookmarksBy, 0)
+					B.Offset = Math.Max(B.Offset + _OffsetBookmarksBy, 0)
 				Next
 			End If
 		End Sub
