@@ -151,6 +151,13 @@ Namespace Reporting
             Assert.AreEqual(Offsets(0) - 0.1!, Offsets(1), 0.0001)
         End Sub
 
+        <Test()> Public Sub APageHeaderControlIsPlacedWhenTheReportHasNoReportHeader()
+            Dim R As EnhancedReport = ListReport(1, Nothing, Nothing)
+            Dim tb As New DataDynamics.ActiveReports.TextBox() With {.Top = 0.1!, .Width = 1, .Height = 0.2!}
+            R.PageHeaderSection.Controls.Add(tb)
+            Assert.AreEqual(R.PageSettings.Margins.Top + 0.1!, R.GetRectOnPage(tb).Top, 0.0001)
+        End Sub
+
         <Test()> Public Sub StackControlsSkipsHiddenControlsAndAddsPadding()
             Dim R As New EnhancedReport("Stack")
             Dim Detail As New Detail()

@@ -533,7 +533,7 @@ Namespace Reports
 					End With
 					' A visible report header sits above the page header, so the page header is
 					' pushed down by its height.
-					If ReportHeaderSection.Visible Then
+					If ReportHeaderSection IsNot Nothing AndAlso ReportHeaderSection.Visible Then
 						Pos.Offset(0, ReportHeaderSection.Height)
 					End If
 				Case S.Type = SectionType.PageFooter
