@@ -188,14 +188,14 @@ Public Class VirtualFieldManager
                 End If
 
             Else
-                ' The type attribute is written only when the element is created. Later sets
-                ' replace only its content.
+                ' The type attribute is written on every set, so it always names the type of the
+                ' content.
                 If e Is Nothing Then
                     e = CreateElement("field")
                     e.SetAttribute("name", Fieldname.ToLower)
-                    e.SetAttribute("type", value.GetType.FullName)
                     DocumentElement.AppendChild(e)
                 End If
+                e.SetAttribute("type", value.GetType.FullName)
 
                 'Serialize the object
                 e.InnerXml = Persistence.Globals.GetXmlFragmentFromObject(value)

@@ -41,6 +41,13 @@ Namespace Framework
             Assert.AreEqual(DBNull.Value, Row("Floors"))
         End Sub
 
+        <Test()> Public Sub AFieldSetAgainWithAnotherTypeReadsBackTheNewValue()
+            Dim Fields As New VirtualFieldManager()
+            Fields.Field("Floors") = 2
+            Fields.Field("Floors") = "Two and a half"
+            Assert.AreEqual("Two and a half", New VirtualFieldManager(Fields.XML).Field("Floors"))
+        End Sub
+
         <Test()> Public Sub AnEditTheXMLColumnRefusesDoesNotStopLaterEdits()
             Dim Row As DataRow = Table.Rows.Add("Ann", DBNull.Value, "a@example.com", 1)
             Table.Columns("VirtualColumnsXML").ReadOnly = True
