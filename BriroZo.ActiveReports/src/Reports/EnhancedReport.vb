@@ -533,7 +533,7 @@ Namespace Reports
 					End With
 					' A visible report header sits above the page header, so the page header is
 					' pushed down by its height.
-					If ReportHeaderSection.Visible Then
+					If ReportHeaderSection IsNot Nothing AndAlso ReportHeaderSection.Visible Then
 						Pos.Offset(0, ReportHeaderSection.Height)
 					End If
 				Case S.Type = SectionType.PageFooter
@@ -853,7 +853,7 @@ Namespace Reports
 				'the top of the page
 				For Each B As DataDynamics.ActiveReports.Document.Bookmark In Document.Bookmarks
 					' The result is clamped at 0, so no bookmark offset ends up negative.
-					B.Offset = Math.Max(B.Offset - _OffsetBookmarksBy, 0)
+					B.Offset = Math.Max(B.Offset + _OffsetBookmarksBy, 0)
 				Next
 			End If
 		End Sub
