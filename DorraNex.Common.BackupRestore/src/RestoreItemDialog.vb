@@ -207,20 +207,10 @@ Public Class RestoreItemDialog
     'Inputs: old backup row.
     'Returns: new row key value
     Dim pCol As DataColumn
-    Dim pName As String
-    Dim pIdx As Integer
-
-    pName = oldRow.Item(c_IVCOLL_NAME).ToString
-    pIdx = Me.m_targetCollection.FindIndexByName(pName)
-
-    ' An existing item with the same name is deleted here, before the replacement's files are
-    ' extracted. The user confirmed this overwrite in btnRestore_Click.
-    If pIdx > -1 Then
-      Me.m_targetCollection.Delete(pIdx)
-    End If
 
     ' The new row is not added to the table yet. m_restore_Complete adds and saves it once this
-    ' item's files are extracted.
+    ' item's files are extracted, and only then deletes an existing item of the same name, whose
+    ' overwrite the user confirmed in btnRestore_Click.
     Me.m_currentRow = Me.m_targetCollection.DataTable.NewRow
     ' The restored item gets a fresh key from the collection. The backup's own key is used only to
     ' find its zip file.
@@ -412,6 +402,7 @@ Public Class RestoreItemDialog
     'Returns: Nothing.
     Dim restoredItem As Objects.IVBaseItem
     Dim itemKey As String
+    Dim pIdx As Integer
 
     ' One Complete event ends three kinds of extraction: the archive pass, an item with more to
     ' follow, and the last item.
@@ -427,6 +418,10 @@ Public Class RestoreItemDialog
       ' The row is added and saved only after its files are in place. Initialize runs on the
       ' item fetched by its new key before the save, as the save shows the item in its list,
       ' whose views read the folders Initialize makes (a backup holds no empty folder).
+      pIdx = Me.m_targetCollection.FindIndexByName(Me.m_currentRow.Item(c_IVCOLL_NAME).ToString)
+      If pIdx > -1 Then
+        Me.m_targetCollection.Delete(pIdx)
+      End If
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)
@@ -439,6 +434,10 @@ Public Class RestoreItemDialog
       restoreNextItem()
     Else
       ' Last item: save it, reset state, report success and close.
+      pIdx = Me.m_targetCollection.FindIndexByName(Me.m_currentRow.Item(c_IVCOLL_NAME).ToString)
+      If pIdx > -1 Then
+        Me.m_targetCollection.Delete(pIdx)
+      End If
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)

@@ -131,6 +131,47 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' A library restored over one of the same name (RestoreItemDialog, the overwrite
+        ''' confirmed) whose archive turns out unreadable: the existing library stays, with its folder.
+        ''' </summary>
+        <Test()> Public Sub ALibraryIsKeptWhenTheRestoreOverwritingItFails()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComRestoreFail_" & Guid.NewGuid().ToString("N")))
+            Try
+                Dim All As Global.DorraNex.Commercial.Objects.LibrariesCollection = CommercialEditorTests.LibrariesIn(Temp)
+                Dim Office As Global.DorraNex.Commercial.Objects.Library = All.Add("Office")
+                Dim Pack As DirectoryInfo = Temp.CreateSubdirectory("Pack")
+                File.WriteAllText(Path.Combine(Pack.FullName, "001.backup"), "not an archive")
+                Dim Dialog As Type = GetType(Global.DorraNex.Common.BackupRestore.RestoreItemDialog)
+                Dim Hidden As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                Using Dlg As Form = CType(Activator.CreateInstance(Dialog, Hidden, Nothing, New Object() {All}, Nothing), Form)
+                    Dim Manifest As New DataSet
+                    Manifest.Tables.Add("Libraries").Columns.AddRange(New DataColumn() {New DataColumn("key"), New DataColumn("name")})
+                    Dialog.GetField("m_manifest", Hidden).SetValue(Dlg, Manifest)
+                    Dialog.GetField("m_selections", Hidden).SetValue(Dlg, New ArrayList From {Manifest.Tables(0).Rows.Add("001", "Office")})
+                    Dialog.GetField("m_tempFolder", Hidden).SetValue(Dlg, Pack)
+                    Dim Told As Boolean = False
+                    CommonJobs.Modal.WhenShown("MessageBoxForm", Sub(M)
+                                                                    Told = True
+                                                                    M.BeginInvoke(New MethodInvoker(AddressOf M.Close))
+                                                                End Sub)
+                    ' The dialog's window, without its Load (which asks for an archive): the handlers run on its thread.
+                    Dim Window As IntPtr = Dlg.Handle
+                    Dialog.GetMethod("restoreNextItem", Hidden).Invoke(Dlg, Nothing)
+                    Dim Deadline As Date = Now.AddSeconds(20)
+                    Do Until Told OrElse Now > Deadline
+                        Application.DoEvents()
+                        Thread.Sleep(20)
+                    Loop
+                    Assert.IsTrue(Told, "no message that the restore failed")
+                End Using
+                Assert.AreNotEqual(-1, All.FindIndexByName("Office"))
+                Assert.IsTrue(Office.Directory.Exists)
+            Finally
+                Temp.Delete(True)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' An inspection kept by an older version (its InspectionContacts.info in the old format, with
         ''' attributes on its root) is converted when it opens (DorraNex.Commercial InspectionContactsManager): a contact
         ''' with no fax number comes over with an empty one, beside the contact that has one.
