@@ -129,5 +129,43 @@ Namespace CommonJobs
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Find with the start date after the end date is refused: the printout keeps the dates of
+        ''' the last Find, whose rows it lists.
+        ''' </summary>
+        <Test()> Public Sub ARefusedDateRangeIsNotPrinted()
+            Dim Client As String = "Client " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim History As New History.DAL.InspectionHistoryCollection(True)
+            Dim Row As InspectionHistoryAccess.InspectionHistoryRow = History.CreateNewRow()
+            Row.Name = "Elm Street"
+            Row.ClientName = Client
+            History.DataTable.AddInspectionHistoryRow(Row)
+            Row.DateOfInspection = #2/1/2009#
+            History.Save(Row)
+            Using Host As New DorraNex.Common.MDIPanels.MDIPanelManagerForm, Panel As New HistoryPanel
+                Panel.Dock = DockStyle.Fill
+                Host.Controls.Add(Panel)
+                Host.Show()
+                Modal.Find(Of TextBox)(Panel, "tbClientName").Text = Client
+                Modal.Find(Of DateTimePicker)(Panel, "dtpStartDate").Value = #1/1/2009#
+                Modal.Find(Of DateTimePicker)(Panel, "dtpEndDate").Value = #3/1/2009#
+                Click(Panel, "tsbtnFindBy")
+                Modal.Find(Of DateTimePicker)(Panel, "dtpStartDate").Value = #4/1/2009#
+                Modal.WhenShown("MessageBoxForm", Sub(M) M.Close())
+                Click(Panel, "tsbtnFindBy")
+
+                Dim Printed As DataDynamics.ActiveReports.Document.Document = Nothing
+                Modal.WhenShown(Of DorraNex.Common.Printing.Forms.ReportViewer)(Sub(V)
+                                                                                   Printed = CType(V.GetType().GetField("ViewedDocument", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(V), DataDynamics.ActiveReports.Document.Document)
+                                                                                   V.Close()
+                                                                               End Sub)
+                ' The banner's print button, clicked.
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Modal.Find(Of Control)(Panel, "PrintButton"), New Object() {EventArgs.Empty})
+                Dim Texts As String() = Printed.Pages.SelectMany(Function(P) P.DrawItems).OfType(Of DataDynamics.ActiveReports.Document.TextItem)().Select(Function(T) T.Text).ToArray()
+                Assert.That(Texts, Has.Member(#1/1/2009#.ToShortDateString() & " - " & #3/1/2009#.ToShortDateString()))
+                Assert.That(Texts, Has.Member("Elm Street"))
+            End Using
+        End Sub
+
     End Class
 End Namespace

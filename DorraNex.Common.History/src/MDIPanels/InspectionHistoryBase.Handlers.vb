@@ -331,15 +331,14 @@ Partial Public Class InspectionHistoryBase
         If _FindByInspector.Length = 0 Then _FindByInspector = Nothing
 
         ' Date drops the time of day, so the range check and the query work on whole days.
-        _startDate = dtpStartDate.Value.Date
-        _endDate = dtpEndDate.Value.Date
-
-        ' An inverted range stops here, before the collection is cleared, so the grid keeps its
-        ' previous results.
-        If _startDate > _endDate Then
+        ' An inverted range stops here, before the dates are kept and the collection is cleared,
+        ' so the grid and the printout keep the previous filter's dates and rows.
+        If dtpStartDate.Value.Date > dtpEndDate.Value.Date Then
             MsgBox("Start Date cannot exceed End Date.  Please correct your 'Find By' selection.", MsgBoxStyle.Exclamation, "Invalid Find By Date Values")
             Return
         End If
+        _startDate = dtpStartDate.Value.Date
+        _endDate = dtpEndDate.Value.Date
 
         ' The collection is emptied first so the grid shows only the rows for this filter.
         _historyColl.Clear()
