@@ -245,6 +245,27 @@ Namespace Residential
             End Using
         End Sub
 
+        ''' <summary>
+        ''' The inspection's selected narratives (SelectedNarrativesDialog) show a name with a
+        ''' backslash and a summary with braces as they are stored.
+        ''' </summary>
+        <Test()> Public Sub SelectedNarrativesShowTheirNamesAsStored()
+            Dim Inspections As InspectionAccess.InspectionsCollection = Nothing
+            Dim Inspection As InspectionAccess.InspectionsRow = NewInspection(Inspections)
+            Dim SectionID As Integer = Database.InspectionDALTests.AddItem(New InspectionAccess.InspectionSectionsCollection(), Inspection.ID, "Garage\Carport")
+            Dim CategoryID As Integer = Database.InspectionDALTests.AddItem(New InspectionAccess.InspectionCategoriesCollection(), SectionID, "Doors")
+            Database.InspectionDALTests.AddNarrative(Database.InspectionDALTests.AddItem(New InspectionAccess.InspectionComponentsCollection(), CategoryID, "Hinges"), "Rust {minor}")
+            Dim Shown As String = Nothing
+            WhenShown(Of DorraNex.Residential.Forms.InspectionForms.SelectedNarrativesDialog)(
+                Sub(D)
+                    Shown = Find(Of RichTextBox)(D, "MainRichTextBox").Text
+                    D.Close()
+                End Sub)
+            DorraNex.Residential.Forms.InspectionForms.SelectedNarrativesDialog.Display(Inspection)
+            StringAssert.Contains("Section:" & vbTab & "Garage\Carport", Shown)
+            StringAssert.Contains("Summary:" & vbTab & "Rust {minor}", Shown)
+        End Sub
+
         ''' <summary>A new library with one section, category and component; returns the component's ID.</summary>
         Private Shared Function NewLibraryComponent(ByRef LibraryID As Integer?) As Integer?
             Dim SectionID, CategoryID, ComponentID As Integer?
