@@ -405,7 +405,12 @@ Public Class RestoreItemDialog
     Dim pIdx As Integer
 
     ' One Complete event ends three kinds of extraction: the archive pass, an item with more to
-    ' follow, and the last item.
+    ' follow, and the last item. Once an item's files are in place, an existing item of the same
+    ' name, whose overwrite the user confirmed, is deleted.
+    If Not Me.m_isInitPass Then
+      pIdx = Me.m_targetCollection.FindIndexByName(Me.m_currentRow.Item(c_IVCOLL_NAME).ToString)
+      If pIdx > -1 Then Me.m_targetCollection.Delete(pIdx)
+    End If
     If Me.m_isInitPass Then
       Me.lblStatus.Text = c_IDLE_MESSAGE
       Me.progStatus.Maximum = 0
@@ -418,10 +423,6 @@ Public Class RestoreItemDialog
       ' The row is added and saved only after its files are in place. Initialize runs on the
       ' item fetched by its new key before the save, as the save shows the item in its list,
       ' whose views read the folders Initialize makes (a backup holds no empty folder).
-      pIdx = Me.m_targetCollection.FindIndexByName(Me.m_currentRow.Item(c_IVCOLL_NAME).ToString)
-      If pIdx > -1 Then
-        Me.m_targetCollection.Delete(pIdx)
-      End If
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)
@@ -434,10 +435,6 @@ Public Class RestoreItemDialog
       restoreNextItem()
     Else
       ' Last item: save it, reset state, report success and close.
-      pIdx = Me.m_targetCollection.FindIndexByName(Me.m_currentRow.Item(c_IVCOLL_NAME).ToString)
-      If pIdx > -1 Then
-        Me.m_targetCollection.Delete(pIdx)
-      End If
       Me.m_targetCollection.DataTable.Rows.Add(Me.m_currentRow)
       itemKey = Me.m_currentRow.Item(c_IVCOLL_KEY).ToString()
       restoredItem = Me.m_targetCollection.Item(itemKey)
