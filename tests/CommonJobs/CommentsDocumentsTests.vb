@@ -125,7 +125,7 @@ Namespace CommonJobs
         ''' <summary>
         ''' A letter kept as a file (NewDocumentDialog's existing-file option): a rename saved while
         ''' its file is of a type that can't be kept (notes.doc) is refused, and the letter keeps its
-        ''' name and file.
+        ''' name and file; a new letter from such a file is kept as that file.
         ''' </summary>
         <Test()> Public Sub ARefusedSaveOfAFileLetterKeepsItsName()
             Dim ID As Integer = NewInspection()
@@ -151,22 +151,8 @@ Namespace CommonJobs
                 Modal.Find(Of Button)(Manager, "btnSave").PerformClick()
                 Assert.AreEqual("Report", CStr(Letters.CurrentRow("Name")))
                 Assert.AreEqual("/tmp/report.pdf", CStr(Letters.CurrentRow("Content")))
-            End Using
-        End Sub
 
-        ''' <summary>
-        ''' A letter made from an existing file of another type (notes.doc) is kept as that file:
-        ''' the editor shows it in its file picker, not its path as the letter's text.
-        ''' </summary>
-        <Test()> Public Sub ANewLetterFromAFileOfAnotherTypeIsKeptAsTheFile()
-            Dim ID As Integer = NewInspection()
-            Dim Letters As New Global.DorraNex.Residential.DAL.InspectionAccess.InspectionDocumentsCollection(Enums.DocumentType.Letters)
-            Using Host As New Form, Manager As New Controls.DocumentCollectionManager
-                Host.Controls.Add(Manager)
-                Manager.Items = Letters
-                Host.Show()
-                Letters.LoadByID(ID)
-
+                ' A new letter from a file of that type is kept as the file, not its path as the letter's text.
                 Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
                                                                 Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Notes"
                                                                 Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
