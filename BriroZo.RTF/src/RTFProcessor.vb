@@ -26,14 +26,17 @@ Public Class RTFProcessor
     ' Matches strings like \fs20 (to remove all font size specifications)
     Private Const c_FontSizeRegex As String = "\\fs\d+"
 
-    ' Matches an embedded object RTF group up to its own closing bracket, counting the nested
-    ' groups (Depth) and skipping escaped brackets
+    ' The rest of an RTF group up to its own closing bracket, counting the nested groups (Depth)
+    ' and skipping escaped brackets
+    Private Const c_GroupRestRegex As String = "(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
+
+    ' Matches an embedded object RTF group up to its own closing bracket
     ' Important for embedded objects that don't contain an pict group
-    Private Const c_ObjectEmbeddedRegex As String = "{\\object(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
+    Private Const c_ObjectEmbeddedRegex As String = "{\\object" & c_GroupRestRegex
     ''' <summary>
-    ''' Matches a picture group up to its own closing bracket, with its nested groups, as above.
+    ''' Matches a picture group up to its own closing bracket, with its nested groups.
     ''' </summary>
-    Private Const c_PictEmbeddedRegex As String = "{\\pict(?>\\[\\{}]|[^{}]|{(?<Depth>)|}(?<-Depth>))*(?(Depth)(?!))}"
+    Private Const c_PictEmbeddedRegex As String = "{\\pict" & c_GroupRestRegex
 
     ' Locking object for shared access
     Private Shared ReadOnly s_LockObj As New Object

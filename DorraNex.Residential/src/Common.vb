@@ -22,4 +22,13 @@ Public NotInheritable Class ResidentialCommon
 
     Public Const ShortVersionName As String = "R5"
 
+    ''' <summary>
+    ''' A stored name or summary as rich text for the selected-narratives templates: backslashes
+    ''' and braces escaped, each line break a new paragraph. A narrative's full text is stored as
+    ''' rich text and goes in as it is.
+    ''' </summary>
+    Public Shared Function ToRichText(ByVal PlainText As String) As String
+        Return PlainText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}").Replace(vbCrLf, "\par ").Replace(vbCr, "\par ").Replace(vbLf, "\par ")
+    End Function
+
 End Class

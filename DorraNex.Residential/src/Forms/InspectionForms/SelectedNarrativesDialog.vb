@@ -17,14 +17,6 @@ Public Class SelectedNarrativesDialog
     Private Const SummaryTemplate As String = "\b Summary:\b0\tab [Summary]\par" & vbNewLine
     Private Const FullTextTemplate As String = "\par" & vbNewLine & "\b Narrative Full Text:\b0\par" & vbNewLine & "\par" & vbNewLine & "[FullText]\par" & vbNewLine
     Private Const TemplateEndCap As String = "}"
-
-    ''' <summary>
-    ''' A stored name or summary as rich text for the templates: backslashes and braces escaped,
-    ''' each line break a new paragraph. The full text is stored as rich text and goes in as it is.
-    ''' </summary>
-    Private Shared Function ToRichText(ByVal PlainText As String) As String
-        Return PlainText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}").Replace(vbCrLf, "\par ").Replace(vbCr, "\par ").Replace(vbLf, "\par ")
-    End Function
 #End Region
 
 #Region "Static Display Method"
@@ -101,18 +93,18 @@ Public Class SelectedNarrativesDialog
 
         Dim Template As New StringBuilder
 
-        Template.Append(SectionTemplate.Replace("[Section]", ToRichText(Row.Section_Name)))
+        Template.Append(SectionTemplate.Replace("[Section]", ResidentialCommon.ToRichText(Row.Section_Name)))
         ' These >= tests assume the enum values rise from Section through Category and Component
         ' to Narrative. A Component node then shows three lines and a Narrative node shows all
         ' five.
         If LNode.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Category Then
-            Template.Append(CategoryTemplate.Replace("[Category]", ToRichText(Row.Category_Name)))
+            Template.Append(CategoryTemplate.Replace("[Category]", ResidentialCommon.ToRichText(Row.Category_Name)))
         End If
         If LNode.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Component Then
-            Template.Append(ComponentTemplate.Replace("[Component]", ToRichText(Row.Component_Name)))
+            Template.Append(ComponentTemplate.Replace("[Component]", ResidentialCommon.ToRichText(Row.Component_Name)))
         End If
         If LNode.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Narrative Then
-            Template.Append(SummaryTemplate.Replace("[Summary]", ToRichText(Row.Narrative_Summary)))
+            Template.Append(SummaryTemplate.Replace("[Summary]", ResidentialCommon.ToRichText(Row.Narrative_Summary)))
             Template.Append(FullTextTemplate.Replace("[FullText]", Row.Narrative_FullText))
         End If
         ' Closes the RTF group that SectionTemplate opens, so SectionTemplate must always be

@@ -70,14 +70,6 @@ Public Class SelectedNarrativesDialog
     Private Const TemplateEndCap As String = "}"
 
     ''' <summary>
-    ''' A stored name or summary as rich text for the templates: backslashes and braces escaped,
-    ''' each line break a new paragraph. The full text is stored as rich text and goes in as it is.
-    ''' </summary>
-    Private Shared Function ToRichText(ByVal PlainText As String) As String
-        Return PlainText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}").Replace(vbCrLf, "\par ").Replace(vbCr, "\par ").Replace(vbLf, "\par ")
-    End Function
-
-    ''' <summary>
     ''' Displays the form to the user, returning either the selected narrative item
     ''' from the collection (as LevelInfo data), or Nothing if they cancel.
     ''' </summary>
@@ -161,19 +153,19 @@ Public Class SelectedNarrativesDialog
 
         Dim Builder As New StringBuilder
         With Builder
-            .Append(SectionTemplate.Replace("[Section]", ToRichText(Row.Section_Name)))
+            .Append(SectionTemplate.Replace("[Section]", ResidentialCommon.ToRichText(Row.Section_Name)))
             ' These checks depend on the enum ordering Section < Category < Component < Narrative.
             ' For example, a component node shows the section, category and component lines, but
             ' no summary or full text.
             If Node.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Category_3 Then
-                .Append(CategoryTemplate.Replace("[Category]", ToRichText(Row.Category_Name)))
+                .Append(CategoryTemplate.Replace("[Category]", ResidentialCommon.ToRichText(Row.Category_Name)))
             End If
             If Node.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Component_4 Then
-                .Append(ComponentTemplate.Replace("[Component]", ToRichText(Row.Component_Name)))
+                .Append(ComponentTemplate.Replace("[Component]", ResidentialCommon.ToRichText(Row.Component_Name)))
             End If
             ' Only narrative nodes show the summary and full text.
             If Node.LevelInfo.Level >= Enums.HeirarchyLevelEnum.Narrative_5 Then
-                .Append(SummaryTemplate.Replace("[Summary]", ToRichText(Row.Narrative_Summary)))
+                .Append(SummaryTemplate.Replace("[Summary]", ResidentialCommon.ToRichText(Row.Narrative_Summary)))
                 .Append(FullTextTemplate.Replace("[FullText]", Row.Narrative_FullText))
             End If
             .Append(TemplateEndCap)
