@@ -136,13 +136,17 @@ Namespace CommonJobs
                 Host.Show()
                 Letters.LoadByID(ID)
 
-                Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
-                                                                Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Report"
-                                                                Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
-                                                                Modal.Find(Of Controls.ExternalFilePicker)(D, "efpMain").Text = "/tmp/report.pdf"
-                                                                Modal.Find(Of Button)(D, "btnOK").PerformClick()
-                                                            End Sub)
-                ClickTool(Manager, "slMain", "toolNew")
+                ' New on the letters, with an existing file chosen in NewDocumentDialog.
+                Dim AddFileLetter = Sub(Name As String, FileName As String)
+                                        Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
+                                                                                        Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = Name
+                                                                                        Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
+                                                                                        Modal.Find(Of Controls.ExternalFilePicker)(D, "efpMain").Text = FileName
+                                                                                        Modal.Find(Of Button)(D, "btnOK").PerformClick()
+                                                                                    End Sub)
+                                        ClickTool(Manager, "slMain", "toolNew")
+                                    End Sub
+                AddFileLetter("Report", "/tmp/report.pdf")
                 Assert.AreEqual("/tmp/report.pdf", CStr(Letters.CurrentRow("Content")))
 
                 Modal.Find(Of Controls.SpellCheckTextBox)(Manager, "txtTitle").Text = "Renamed"
@@ -153,13 +157,7 @@ Namespace CommonJobs
                 Assert.AreEqual("/tmp/report.pdf", CStr(Letters.CurrentRow("Content")))
 
                 ' A new letter from a file of that type is kept as the file, not its path as the letter's text.
-                Modal.WhenShown(Of Forms.NewDocumentDialog)(Sub(D)
-                                                                Modal.Find(Of Controls.SpellCheckTextBox)(D, "tbName").Text = "Notes"
-                                                                Modal.Find(Of RadioButton)(D, "rbExternal").Checked = True
-                                                                Modal.Find(Of Controls.ExternalFilePicker)(D, "efpMain").Text = "/tmp/notes.doc"
-                                                                Modal.Find(Of Button)(D, "btnOK").PerformClick()
-                                                            End Sub)
-                ClickTool(Manager, "slMain", "toolNew")
+                AddFileLetter("Notes", "/tmp/notes.doc")
                 Assert.AreEqual(CInt(Enums.ContentType.UnknownContentType), CInt(Letters.CurrentRow("ContentType_ID")))
                 Assert.IsFalse(Modal.Find(Of Controls.EditBox)(Manager, "ebMain").Visible)
                 Assert.AreEqual("/tmp/notes.doc", Modal.Find(Of Controls.ExternalFilePicker)(Manager, "efpMain").Text)
