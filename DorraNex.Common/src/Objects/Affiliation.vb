@@ -39,13 +39,13 @@ Public Class Affiliation
 
     Public ReadOnly Property ShortFileName() As String
         Get
-            Return DataRow("FileName")
+            Return DataRow("file_name")
         End Get
     End Property
 
     Public ReadOnly Property FileName() As String
         Get
-            Return AppInfo.Dirs.ImagesDir("\Affiliations\" & ShortFileName, False).FullName
+            Return AppInfo.Dirs.ImagesDir("Affiliations\" & ShortFileName, False).FullName
         End Get
     End Property
 
