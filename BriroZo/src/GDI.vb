@@ -123,12 +123,12 @@ Optional ByVal ResizeMode As ResizeModeEnum = ResizeModeEnum.MaintainProportions
 			Dim tmpSize As Size = OriginalSize
 
 			If (ResizeMode And ResizeModeEnum.ZoomOnly) <> 0 Then _
-			 tmpSize = New Size(Math.Max(tmpSize.Width, TargetSize.Width), _
-			Math.Max(tmpSize.Height, TargetSize.Height))
+			 tmpSize = New Size(System.Math.Max(tmpSize.Width, TargetSize.Width), _
+			System.Math.Max(tmpSize.Height, TargetSize.Height))
 
 			If (ResizeMode And ResizeModeEnum.ShrinkOnly) <> 0 Then _
-			 tmpSize = New Size(Math.Min(tmpSize.Width, TargetSize.Width), _
-			Math.Min(tmpSize.Height, TargetSize.Height))
+			 tmpSize = New Size(System.Math.Min(tmpSize.Width, TargetSize.Width), _
+			System.Math.Min(tmpSize.Height, TargetSize.Height))
 
 			Return tmpSize
 
