@@ -404,7 +404,7 @@ Public Class SmartGrid
                 If Value >= 0 Then
                     ndr = Me.DataTable.Rows(Value)
                     ndrv = Me.DataTable.DefaultView
-                    For intIndex As Integer = 0 To Me.DataTable.Rows.Count - 1
+                    For intIndex As Integer = 0 To ndrv.Count - 1
                         ' A view index maps to a grid row by adding the fixed rows. With one
                         ' header row, view index 3 is grid row 4. This holds only while grid order
                         ' equals DefaultView order.

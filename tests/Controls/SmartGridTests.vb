@@ -31,6 +31,16 @@ Namespace BriroZoControlsTests
             End Using
         End Sub
 
+        <Test()> Public Sub SelectingARowFilteredOutOfTheViewClearsTheSelection()
+            Using Grid As SmartGrid = NewGrid("a", "b", "c")
+                Grid.DataTable.DefaultView.RowFilter = "Name <> 'c'"
+                Grid.SelectedDataRowIndex = 1
+                Assert.AreEqual(1, Grid.SelectedDataRowIndex)
+                Grid.SelectedDataRowIndex = 2
+                Assert.AreEqual(-1, Grid.SelectedGridRowIndex)
+            End Using
+        End Sub
+
         <Test()> Public Sub SpringColumnTakesTheWidthTheOthersLeave()
             Using Grid As New FlexGridEx()
                 Grid.Cols.Count = 3
