@@ -42,7 +42,8 @@ Public Module Globals
     End Function
 
     Public Function NeedsUpdate(ByVal Connection As String, ByVal Target As Version) As Boolean
-        Return NeedsUpdate(GetVersion(Connection), Target)
+        Dim S As Version = GetVersion(Connection)
+        Return S Is Nothing OrElse NeedsUpdate(S, Target)
     End Function
 
     Public Delegate Function GetScriptDelegate(ByVal Name As String) As String

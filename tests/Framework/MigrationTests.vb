@@ -30,5 +30,9 @@ Namespace Framework
             Assert.IsFalse(Globals.NeedsUpdate(New Version(1, 2, 0, 9), New Version(1, 2, 0, 10)))
             Assert.IsTrue(Globals.NeedsUpdate(New Version(1, 2, 0), New Version(1, 2, 1)))
         End Sub
+
+        <Test()> Public Sub ADatabaseWithNoVersionNeedsTheUpdate()
+            Assert.IsTrue(Globals.NeedsUpdate("", New Version(1, 2, 1)))
+        End Sub
     End Class
 End Namespace
