@@ -425,22 +425,25 @@ Public Class AnnotatedPictureList
         Static IsDrawing As Boolean = False
         If IsDrawing Then Exit Sub
         IsDrawing = True
+        ' The guard is cleared even when the thumbnail cannot be read, so later cells are drawn.
+        Try
+            Dim PictureName As String = flexMain(e.Row, 0).ToString
+            Dim Photo As Objects.AnnotatedPicture = _Pictures.Item(PictureName)
+            ' Image.FromFile holds the file open until the image is disposed. Copying it into a new
+            ' Bitmap and disposing the original lets the thumbnail file be changed or deleted while
+            ' the copy is displayed.
+            Dim thumb As System.Drawing.Image = Image.FromFile(Photo.ThumbnailFileName)
+            Dim bmp As New Bitmap(thumb)
+            thumb.Dispose()
+            thumb = Nothing
 
-        Dim PictureName As String = flexMain(e.Row, 0).ToString
-        Dim Photo As Objects.AnnotatedPicture = _Pictures.Item(PictureName)
-        ' Image.FromFile holds the file open until the image is disposed. Copying it into a new
-        ' Bitmap and disposing the original lets the thumbnail file be changed or deleted while
-        ' the copy is displayed.
-        Dim thumb As System.Drawing.Image = Image.FromFile(Photo.ThumbnailFileName)
-        Dim bmp As New Bitmap(thumb)
-        thumb.Dispose()
-        thumb = Nothing
-
-        e.Text = Photo.Name
-        e.Image = bmp
-        e.DrawCell(DrawCellFlags.All)
-        e.Handled = True
-        IsDrawing = False
+            e.Text = Photo.Name
+            e.Image = bmp
+            e.DrawCell(DrawCellFlags.All)
+            e.Handled = True
+        Finally
+            IsDrawing = False
+        End Try
     End Sub
 
     Private Sub m_abHelper_ToolClicked(ByVal sender As Object, ByVal e As Common.Controls.ActiveBarHelper.ABHelperClickEventArgs) Handles m_abHelper.ToolClicked

@@ -120,6 +120,61 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>A narrative's pictures: two, each a red picture.</summary>
+        Private Shared Function RedPictures(ByVal Temp As DirectoryInfo) As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection
+            ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+            Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
+            Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
+                Paint.Clear(System.Drawing.Color.Red)
+                Pictures.Add("Leak on roof", Picture)
+                Pictures.Add("Cracked flashing", Picture)
+            End Using
+            Return Pictures
+        End Function
+
+        ''' <summary>Whether the control, drawn, shows the red of a picture's thumbnail.</summary>
+        Private Shared Function DrawsRed(ByVal Control As Control) As Boolean
+            Using Drawn As New System.Drawing.Bitmap(Control.Width, Control.Height)
+                Control.DrawToBitmap(Drawn, New System.Drawing.Rectangle(0, 0, Drawn.Width, Drawn.Height))
+                For X As Integer = 0 To Drawn.Width - 1 Step 4
+                    For Y As Integer = 0 To Drawn.Height - 1 Step 4
+                        If Drawn.GetPixel(X, Y).ToArgb() = System.Drawing.Color.Red.ToArgb() Then Return True
+                    Next
+                Next
+            End Using
+            Return False
+        End Function
+
+        ''' <summary>
+        ''' A narrative's picture list drawn while a thumbnail's file cannot be read (moved away) draws
+        ''' the thumbnails again once the file is back.
+        ''' </summary>
+        <Test()> Public Sub APictureListDrawsItsThumbnailsAgainOnceAFileIsBack()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComThumbs_" & Guid.NewGuid().ToString("N")))
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
+                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Pictures
+                    Dim Grid As Control = List.Controls.Find("flexMain", True)(0)
+                    Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
+                    File.Move(Thumbnail, Thumbnail & ".away")
+                    Try
+                        DrawsRed(Grid)
+                    Catch ex As FileNotFoundException
+                    End Try
+                    File.Move(Thumbnail & ".away", Thumbnail)
+                    Assert.IsTrue(DrawsRed(Grid))
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
         ''' <summary>
         ''' A narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
