@@ -348,8 +348,11 @@ Public Class AnnotatedPictureList
         If Not StartCell.OverDataArea Then Exit Sub
 
         With flexMain
-            .Item(StartCell.Row, StartCell.Column) = Not .Item(StartCell.Row, StartCell.Column)
-            RaiseEvent ManualDataChanged(Me, New EventArgs)
+            ' A click toggles only a Boolean cell of an editable grid; a picture cell is left as it is.
+            If .AllowEditing AndAlso TypeOf .Item(StartCell.Row, StartCell.Column) Is Boolean Then
+                .Item(StartCell.Row, StartCell.Column) = Not .Item(StartCell.Row, StartCell.Column)
+                RaiseEvent ManualDataChanged(Me, New EventArgs)
+            End If
         End With
         Dragging = True
         LastCell = StartCell

@@ -176,6 +176,38 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' A left click on a picture in a narrative's picture list, as to select or drag it, selects it
+        ''' and leaves its cell as it was, reporting no change made in the list.
+        ''' </summary>
+        <Test()> Public Sub AClickOnAPictureInTheListChangesNothing()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComClick_" & Guid.NewGuid().ToString("N")))
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
+                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Pictures
+                    List.SelectedDataRowIndex = 1
+                    Dim Changed As Boolean = False
+                    AddHandler List.ManualDataChanged, Sub(S, E) Changed = True
+                    Dim Grid As C1.Win.C1FlexGrid.C1FlexGrid = DirectCast(List.Controls.Find("flexMain", True)(0), C1.Win.C1FlexGrid.C1FlexGrid)
+                    ' A click on the first picture, as the window system hands it to the grid.
+                    Dim At As New IntPtr(20 << 16 Or 20)
+                    Dim WndProc As Reflection.MethodInfo = GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONDOWN, New IntPtr(1), At)})
+                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONUP, IntPtr.Zero, At)})
+                    Assert.AreEqual(0, List.SelectedDataRowIndex)
+                    Assert.IsNull(Grid(0, 2))
+                    Assert.IsFalse(Changed)
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' A narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
         ''' its summary once the move is saved.
