@@ -426,6 +426,9 @@ Public Class AnnotatedPictureList
         ' Re-entry guard. Drawing the cell from inside this handler must not start a second nested
         ' draw of the same kind.
         Static IsDrawing As Boolean = False
+        ' The bitmap the previous cell was drawn with. When the grid measures a row it reads the
+        ' image after this handler returns, so each bitmap is disposed when the next cell comes.
+        Static LastThumbnail As Bitmap = Nothing
         If IsDrawing Then Exit Sub
         IsDrawing = True
         ' The guard is cleared even when the thumbnail cannot be read, so later cells are drawn.
@@ -444,6 +447,8 @@ Public Class AnnotatedPictureList
             e.Image = bmp
             e.DrawCell(DrawCellFlags.All)
             e.Handled = True
+            If LastThumbnail IsNot Nothing Then LastThumbnail.Dispose()
+            LastThumbnail = bmp
         Finally
             IsDrawing = False
         End Try
