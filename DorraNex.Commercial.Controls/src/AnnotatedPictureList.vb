@@ -348,8 +348,11 @@ Public Class AnnotatedPictureList
         If Not StartCell.OverDataArea Then Exit Sub
 
         With flexMain
-            .Item(StartCell.Row, StartCell.Column) = Not .Item(StartCell.Row, StartCell.Column)
-            RaiseEvent ManualDataChanged(Me, New EventArgs)
+            ' A click toggles only a Boolean cell of an editable grid; a picture cell is left as it is.
+            If .AllowEditing AndAlso TypeOf .Item(StartCell.Row, StartCell.Column) Is Boolean Then
+                .Item(StartCell.Row, StartCell.Column) = Not .Item(StartCell.Row, StartCell.Column)
+                RaiseEvent ManualDataChanged(Me, New EventArgs)
+            End If
         End With
         Dragging = True
         LastCell = StartCell
@@ -423,24 +426,32 @@ Public Class AnnotatedPictureList
         ' Re-entry guard. Drawing the cell from inside this handler must not start a second nested
         ' draw of the same kind.
         Static IsDrawing As Boolean = False
+        ' The bitmap the previous cell was drawn with. When the grid measures a row it reads the
+        ' image after this handler returns, so each bitmap is disposed when the next cell comes.
+        Static LastThumbnail As Bitmap = Nothing
         If IsDrawing Then Exit Sub
         IsDrawing = True
+        ' The guard is cleared even when the thumbnail cannot be read, so later cells are drawn.
+        Try
+            Dim PictureName As String = flexMain(e.Row, 0).ToString
+            Dim Photo As Objects.AnnotatedPicture = _Pictures.Item(PictureName)
+            ' Image.FromFile holds the file open until the image is disposed. Copying it into a new
+            ' Bitmap and disposing the original lets the thumbnail file be changed or deleted while
+            ' the copy is displayed.
+            Dim thumb As System.Drawing.Image = Image.FromFile(Photo.ThumbnailFileName)
+            Dim bmp As New Bitmap(thumb)
+            thumb.Dispose()
+            thumb = Nothing
 
-        Dim PictureName As String = flexMain(e.Row, 0).ToString
-        Dim Photo As Objects.AnnotatedPicture = _Pictures.Item(PictureName)
-        ' Image.FromFile holds the file open until the image is disposed. Copying it into a new
-        ' Bitmap and disposing the original lets the thumbnail file be changed or deleted while
-        ' the copy is displayed.
-        Dim thumb As System.Drawing.Image = Image.FromFile(Photo.ThumbnailFileName)
-        Dim bmp As New Bitmap(thumb)
-        thumb.Dispose()
-        thumb = Nothing
-
-        e.Text = Photo.Name
-        e.Image = bmp
-        e.DrawCell(DrawCellFlags.All)
-        e.Handled = True
-        IsDrawing = False
+            e.Text = Photo.Name
+            e.Image = bmp
+            e.DrawCell(DrawCellFlags.All)
+            e.Handled = True
+            If LastThumbnail IsNot Nothing Then LastThumbnail.Dispose()
+            LastThumbnail = bmp
+        Finally
+            IsDrawing = False
+        End Try
     End Sub
 
     Private Sub m_abHelper_ToolClicked(ByVal sender As Object, ByVal e As Common.Controls.ActiveBarHelper.ABHelperClickEventArgs) Handles m_abHelper.ToolClicked

@@ -120,6 +120,93 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>A narrative's pictures: two, each a red picture.</summary>
+        Private Shared Function RedPictures(ByVal Temp As DirectoryInfo) As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection
+            ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+            Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
+            Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
+                Paint.Clear(System.Drawing.Color.Red)
+                Pictures.Add("Leak on roof", Picture)
+                Pictures.Add("Cracked flashing", Picture)
+            End Using
+            Return Pictures
+        End Function
+
+        ''' <summary>Whether the control, drawn, shows the red of a picture's thumbnail.</summary>
+        Private Shared Function DrawsRed(ByVal Control As Control) As Boolean
+            Using Drawn As New System.Drawing.Bitmap(Control.Width, Control.Height)
+                Control.DrawToBitmap(Drawn, New System.Drawing.Rectangle(0, 0, Drawn.Width, Drawn.Height))
+                For X As Integer = 0 To Drawn.Width - 1 Step 4
+                    For Y As Integer = 0 To Drawn.Height - 1 Step 4
+                        If Drawn.GetPixel(X, Y).ToArgb() = System.Drawing.Color.Red.ToArgb() Then Return True
+                    Next
+                Next
+            End Using
+            Return False
+        End Function
+
+        ''' <summary>
+        ''' A narrative's picture list drawn while a thumbnail's file cannot be read (moved away) draws
+        ''' the thumbnails again once the file is back.
+        ''' </summary>
+        <Test()> Public Sub APictureListDrawsItsThumbnailsAgainOnceAFileIsBack()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComThumbs_" & Guid.NewGuid().ToString("N")))
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
+                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Pictures
+                    Dim Grid As Control = List.Controls.Find("flexMain", True)(0)
+                    Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
+                    File.Move(Thumbnail, Thumbnail & ".away")
+                    Try
+                        DrawsRed(Grid)
+                    Catch ex As FileNotFoundException
+                    End Try
+                    File.Move(Thumbnail & ".away", Thumbnail)
+                    Assert.IsTrue(DrawsRed(Grid))
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' A left click on a picture in a narrative's picture list, as to select or drag it, selects it
+        ''' and leaves its cell as it was, reporting no change made in the list.
+        ''' </summary>
+        <Test()> Public Sub AClickOnAPictureInTheListChangesNothing()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComClick_" & Guid.NewGuid().ToString("N")))
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
+                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
+                    Host.Controls.Add(List)
+                    Host.Show()
+                    List.Items = Pictures
+                    List.SelectedDataRowIndex = 1
+                    Dim Changed As Boolean = False
+                    AddHandler List.ManualDataChanged, Sub(S, E) Changed = True
+                    Dim Grid As C1.Win.C1FlexGrid.C1FlexGrid = DirectCast(List.Controls.Find("flexMain", True)(0), C1.Win.C1FlexGrid.C1FlexGrid)
+                    ' A click on the first picture, as the window system hands it to the grid.
+                    Dim At As New IntPtr(20 << 16 Or 20)
+                    Dim WndProc As Reflection.MethodInfo = GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONDOWN, New IntPtr(1), At)})
+                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONUP, IntPtr.Zero, At)})
+                    Assert.AreEqual(0, List.SelectedDataRowIndex)
+                    Assert.IsNull(Grid(0, 2))
+                    Assert.IsFalse(Changed)
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
         ''' <summary>
         ''' A narrative moved away (its source deleted, as InspectionMoveCopyDialog does): the next
         ''' one, asked for while the deleted row is still unsaved (as the editor's list asks), reads
