@@ -158,6 +158,16 @@ Namespace Reporting
             Assert.AreEqual(R.PageSettings.Margins.Top + 0.1!, R.GetRectOnPage(tb).Top, 0.0001)
         End Sub
 
+        <Test()> Public Sub APageFooterControlOnALandscapeReportIsPlacedFromTheShortPaperSide()
+            Dim R As EnhancedReport = ListReport(1, Nothing, Nothing)
+            R.PageSettings.Orientation = PageOrientation.Landscape
+            R.PageFooterSection.Height = 0.75!
+            Dim tb As New DataDynamics.ActiveReports.TextBox() With {.Top = 0.1!, .Width = 1, .Height = 0.2!}
+            R.PageFooterSection.Controls.Add(tb)
+            ' 8.5 x 11 paper in landscape is 8.5 high: 8.5 - bottom margin 0 - footer 0.75 + 0.1.
+            Assert.AreEqual(7.85!, R.GetRectOnPage(tb).Top, 0.0001)
+        End Sub
+
         <Test()> Public Sub StackControlsSkipsHiddenControlsAndAddsPadding()
             Dim R As New EnhancedReport("Stack")
             Dim Detail As New Detail()
