@@ -307,6 +307,7 @@ Public Class RestoreItemDialog
     'Returns: Nothing.
     If openArchive() Then
       'Archive selected and extracted
+      Me.lstSelect.Items.Clear()
       createTempFolder()
       extractArchive()
     Else

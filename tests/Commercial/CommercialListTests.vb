@@ -172,6 +172,48 @@ Namespace Commercial
         End Sub
 
         ''' <summary>
+        ''' RestoreItemDialog with a second archive opened (the open button's handler, which its Load
+        ''' runs for the first) after a first: the list shows the second archive's libraries only, as
+        ''' its rows are the ones restored.
+        ''' </summary>
+        <Test()> Public Sub ASecondArchiveOpenedListsOnlyItsOwnLibraries()
+            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComRestoreTwo_" & Guid.NewGuid().ToString("N")))
+            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
+            Try
+                Dim Archives As New List(Of String)
+                For Each Names As String() In {New String() {"Office", "Retail"}, New String() {"Warehouse"}}
+                    Dim Pack As DirectoryInfo = Temp.CreateSubdirectory("Pack" & Archives.Count)
+                    Dim Manifest As New DataSet
+                    Manifest.ReadXmlSchema(Path.Combine(CommercialStartTests.FindDataFolder(), "Schemas/Libraries.schema"))
+                    For Each Name As String In Names
+                        Manifest.Tables(0).Rows.Add((Manifest.Tables(0).Rows.Count + 1).ToString("000"), Name)
+                    Next
+                    Manifest.WriteXml(Path.Combine(Pack.FullName, "Libraries.order"), XmlWriteMode.IgnoreSchema)
+                    Archives.Add(Path.Combine(Temp.FullName, Names(0) & ".LibraryBackup"))
+                    Backup(New BriroZo.Zip.Backup(Pack, Archives.Last), 0)
+                Next
+                Dim Dialog As Type = GetType(Global.DorraNex.Common.BackupRestore.RestoreItemDialog)
+                Dim Hidden As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                Using Dlg As Form = CType(Activator.CreateInstance(Dialog, Hidden, Nothing, New Object() {CommercialEditorTests.LibrariesIn(Temp)}, Nothing), Form)
+                    Dim List As CheckedListBox = CommonJobs.Modal.Find(Of CheckedListBox)(Dlg, "lstSelect")
+                    For Each Archive As String In Archives
+                        CommonJobs.Modal.WhenShown("DialogForm", Sub(F) CommonJobs.Modal.ChooseFile(F, Archive))
+                        If Dlg.Visible Then Dialog.GetMethod("btnOpen_Click", Hidden).Invoke(Dlg, New Object() {Dlg, EventArgs.Empty}) Else Dlg.Show()
+                        Dim Deadline As Date = Now.AddSeconds(20)
+                        Do Until List.Items.Cast(Of Object)().Any(Function(I) I.ToString() = Path.GetFileNameWithoutExtension(Archive)) OrElse Now > Deadline
+                            Application.DoEvents()
+                            Thread.Sleep(20)
+                        Loop
+                    Next
+                    CollectionAssert.AreEqual({"Warehouse"}, List.Items.Cast(Of Object)().Select(Function(I) I.ToString()).ToArray())
+                End Using
+            Finally
+                Temp.Delete(True)
+                CommercialStartTests.RemoveProgramFolders(Made)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' An inspection kept by an older version (its InspectionContacts.info in the old format, with
         ''' attributes on its root) is converted when it opens (DorraNex.Commercial InspectionContactsManager): a contact
         ''' with no fax number comes over with an empty one, beside the contact that has one.
