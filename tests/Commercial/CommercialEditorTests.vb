@@ -88,6 +88,20 @@ Namespace Commercial
             End Try
         End Sub
 
+        ''' <summary>A narrative's pictures, one red picture under each name.</summary>
+        Private Shared Function RedPictures(ByVal Temp As DirectoryInfo, ByVal ParamArray Names As String()) As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection
+            ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+            Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
+            Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
+                Paint.Clear(System.Drawing.Color.Red)
+                For Each Name As String In Names
+                    Pictures.Add(Name, Picture)
+                Next
+            End Using
+            Return Pictures
+        End Function
+
         ''' <summary>
         ''' A narrative's picture list (DorraNex.Commercial.Controls AnnotatedPictureList) left with no current row, as the
         ''' expanded list (PictureListDialog) passes on a list with none or as deleting its last picture leaves it,
@@ -98,12 +112,7 @@ Namespace Commercial
             ' A picture added reads the program's folders beside the running program.
             Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
-                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
-                    .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
-                Using Picture As New System.Drawing.Bitmap(40, 30)
-                    Pictures.Add("Leak on roof", Picture)
-                End Using
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp, "Leak on roof")
                 Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
                     Host.Controls.Add(List)
                     Host.Show()
@@ -120,19 +129,6 @@ Namespace Commercial
             End Try
         End Sub
 
-        ''' <summary>A narrative's pictures: two, each a red picture.</summary>
-        Private Shared Function RedPictures(ByVal Temp As DirectoryInfo) As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection
-            ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
-            Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
-                .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
-            Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
-                Paint.Clear(System.Drawing.Color.Red)
-                Pictures.Add("Leak on roof", Picture)
-                Pictures.Add("Cracked flashing", Picture)
-            End Using
-            Return Pictures
-        End Function
-
         ''' <summary>Whether the control, drawn, shows the red of a picture's thumbnail.</summary>
         Private Shared Function DrawsRed(ByVal Control As Control) As Boolean
             Using Drawn As New System.Drawing.Bitmap(Control.Width, Control.Height)
@@ -147,43 +143,15 @@ Namespace Commercial
         End Function
 
         ''' <summary>
-        ''' A narrative's picture list drawn while a thumbnail's file cannot be read (moved away) draws
-        ''' the thumbnails again once the file is back.
+        ''' A left click on a picture in a narrative's picture list, as to select or drag it, selects it and
+        ''' leaves its cell as it was, reporting no change; the list drawn while a thumbnail's file cannot be
+        ''' read (moved away) draws the thumbnails again once the file is back.
         ''' </summary>
-        <Test()> Public Sub APictureListDrawsItsThumbnailsAgainOnceAFileIsBack()
-            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComThumbs_" & Guid.NewGuid().ToString("N")))
-            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
-            Try
-                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
-                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
-                    Host.Controls.Add(List)
-                    Host.Show()
-                    List.Items = Pictures
-                    Dim Grid As Control = List.Controls.Find("flexMain", True)(0)
-                    Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
-                    File.Move(Thumbnail, Thumbnail & ".away")
-                    Try
-                        DrawsRed(Grid)
-                    Catch ex As FileNotFoundException
-                    End Try
-                    File.Move(Thumbnail & ".away", Thumbnail)
-                    Assert.IsTrue(DrawsRed(Grid))
-                End Using
-            Finally
-                Temp.Delete(True)
-                CommercialStartTests.RemoveProgramFolders(Made)
-            End Try
-        End Sub
-
-        ''' <summary>
-        ''' A left click on a picture in a narrative's picture list, as to select or drag it, selects it
-        ''' and leaves its cell as it was, reporting no change made in the list.
-        ''' </summary>
-        <Test()> Public Sub AClickOnAPictureInTheListChangesNothing()
+        <Test()> Public Sub APictureListIsLeftAsItWasByAClickAndDrawsAgainOnceAFileIsBack()
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComClick_" & Guid.NewGuid().ToString("N")))
             Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp)
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp, "Leak on roof", "Cracked flashing")
                 Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
                     Host.Controls.Add(List)
                     Host.Show()
@@ -200,6 +168,15 @@ Namespace Commercial
                     Assert.AreEqual(0, List.SelectedDataRowIndex)
                     Assert.IsNull(Grid(0, 2))
                     Assert.IsFalse(Changed)
+
+                    Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
+                    File.Move(Thumbnail, Thumbnail & ".away")
+                    Try
+                        DrawsRed(Grid)
+                    Catch ex As FileNotFoundException
+                    End Try
+                    File.Move(Thumbnail & ".away", Thumbnail)
+                    Assert.IsTrue(DrawsRed(Grid))
                 End Using
             Finally
                 Temp.Delete(True)
