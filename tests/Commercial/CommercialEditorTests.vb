@@ -88,45 +88,49 @@ Namespace Commercial
             End Try
         End Sub
 
-        ''' <summary>A narrative's pictures, one red picture under each name.</summary>
-        Private Shared Function RedPictures(ByVal Temp As DirectoryInfo, ByVal ParamArray Names As String()) As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection
-            ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
-            Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
-                .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
-            Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
-                Paint.Clear(System.Drawing.Color.Red)
-                For Each Name As String In Names
-                    Pictures.Add(Name, Picture)
-                Next
-            End Using
-            Return Pictures
-        End Function
-
         ''' <summary>
-        ''' A narrative's picture list (DorraNex.Commercial.Controls AnnotatedPictureList) left with no current row, as the
-        ''' expanded list (PictureListDialog) passes on a list with none or as deleting its last picture leaves it,
-        ''' stays open with no picture selected.
+        ''' A narrative's picture list (DorraNex.Commercial.Controls AnnotatedPictureList) shown with the
+        ''' narrative's pictures, one red picture under each name, handed to Act.
         ''' </summary>
-        <Test()> Public Sub APictureListLeftWithNoCurrentRowStaysOpen()
+        Private Shared Sub WithPictureList(ByVal Act As Action(Of Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection, Global.DorraNex.Commercial.Controls.AnnotatedPictureList), ByVal ParamArray Names As String())
             Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComPics_" & Guid.NewGuid().ToString("N")))
             ' A picture added reads the program's folders beside the running program.
             Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
             Try
-                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp, "Leak on roof")
+                ExtendedPropertiesManager.DataFile = New FileInfo(Path.Combine(CommercialStartTests.FindDataFolder(), "Settings/DorraNex.Commercial.dsxprops"))
+                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = NewLibrary(Temp).Divisions.Add("Roofs").Sections.Add("Roofing") _
+                    .Categories.Add("Covering").Components.Add("Membrane").Narratives.Add("Seams worn").AnnotatedPictures
+                Using Picture As New System.Drawing.Bitmap(40, 30), Paint As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Picture)
+                    Paint.Clear(System.Drawing.Color.Red)
+                    For Each Name As String In Names
+                        Pictures.Add(Name, Picture)
+                    Next
+                End Using
                 Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
                     Host.Controls.Add(List)
                     Host.Show()
                     List.Items = Pictures
-                    List.SelectedDataRowIndex = -1
-                    Assert.IsNull(List.SelectedDataRow)
-                    List.SelectedDataRowIndex = 0
-                    Pictures.Item(0).Delete()
-                    Assert.AreEqual(-1, List.SelectedDataRowIndex)
+                    Act(Pictures, List)
                 End Using
             Finally
                 Temp.Delete(True)
                 CommercialStartTests.RemoveProgramFolders(Made)
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' A narrative's picture list left with no current row, as the expanded list (PictureListDialog)
+        ''' passes on a list with none or as deleting its last picture leaves it, stays open with no
+        ''' picture selected.
+        ''' </summary>
+        <Test()> Public Sub APictureListLeftWithNoCurrentRowStaysOpen()
+            WithPictureList(Sub(Pictures, List)
+                                List.SelectedDataRowIndex = -1
+                                Assert.IsNull(List.SelectedDataRow)
+                                List.SelectedDataRowIndex = 0
+                                Pictures.Item(0).Delete()
+                                Assert.AreEqual(-1, List.SelectedDataRowIndex)
+                            End Sub, "Leak on roof")
         End Sub
 
         ''' <summary>Whether the control, drawn, shows the red of a picture's thumbnail.</summary>
@@ -148,40 +152,29 @@ Namespace Commercial
         ''' read (moved away) draws the thumbnails again once the file is back.
         ''' </summary>
         <Test()> Public Sub APictureListIsLeftAsItWasByAClickAndDrawsAgainOnceAFileIsBack()
-            Dim Temp As DirectoryInfo = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ComClick_" & Guid.NewGuid().ToString("N")))
-            Dim Made As List(Of String) = CommercialStartTests.LayOutProgramFolders()
-            Try
-                Dim Pictures As Global.DorraNex.Commercial.Objects.AnnotatedPicturesCollection = RedPictures(Temp, "Leak on roof", "Cracked flashing")
-                Using Host As New Form, List As New Global.DorraNex.Commercial.Controls.AnnotatedPictureList
-                    Host.Controls.Add(List)
-                    Host.Show()
-                    List.Items = Pictures
-                    List.SelectedDataRowIndex = 1
-                    Dim Changed As Boolean = False
-                    AddHandler List.ManualDataChanged, Sub(S, E) Changed = True
-                    Dim Grid As C1.Win.C1FlexGrid.C1FlexGrid = DirectCast(List.Controls.Find("flexMain", True)(0), C1.Win.C1FlexGrid.C1FlexGrid)
-                    ' A click on the first picture, as the window system hands it to the grid.
-                    Dim At As New IntPtr(20 << 16 Or 20)
-                    Dim WndProc As Reflection.MethodInfo = GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONDOWN, New IntPtr(1), At)})
-                    WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONUP, IntPtr.Zero, At)})
-                    Assert.AreEqual(0, List.SelectedDataRowIndex)
-                    Assert.IsNull(Grid(0, 2))
-                    Assert.IsFalse(Changed)
+            WithPictureList(Sub(Pictures, List)
+                                List.SelectedDataRowIndex = 1
+                                Dim Changed As Boolean = False
+                                AddHandler List.ManualDataChanged, Sub(S, E) Changed = True
+                                Dim Grid As C1.Win.C1FlexGrid.C1FlexGrid = DirectCast(List.Controls.Find("flexMain", True)(0), C1.Win.C1FlexGrid.C1FlexGrid)
+                                ' A click on the first picture, as the window system hands it to the grid.
+                                Dim At As New IntPtr(20 << 16 Or 20)
+                                Dim WndProc As Reflection.MethodInfo = GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONDOWN, New IntPtr(1), At)})
+                                WndProc.Invoke(Grid, New Object() {Message.Create(Grid.Handle, BriroZo.Win32.Messages.WM_LBUTTONUP, IntPtr.Zero, At)})
+                                Assert.AreEqual(0, List.SelectedDataRowIndex)
+                                Assert.IsNull(Grid(0, 2))
+                                Assert.IsFalse(Changed)
 
-                    Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
-                    File.Move(Thumbnail, Thumbnail & ".away")
-                    Try
-                        DrawsRed(Grid)
-                    Catch ex As FileNotFoundException
-                    End Try
-                    File.Move(Thumbnail & ".away", Thumbnail)
-                    Assert.IsTrue(DrawsRed(Grid))
-                End Using
-            Finally
-                Temp.Delete(True)
-                CommercialStartTests.RemoveProgramFolders(Made)
-            End Try
+                                Dim Thumbnail As String = Pictures.Item(0).ThumbnailFileName
+                                File.Move(Thumbnail, Thumbnail & ".away")
+                                Try
+                                    DrawsRed(Grid)
+                                Catch ex As FileNotFoundException
+                                End Try
+                                File.Move(Thumbnail & ".away", Thumbnail)
+                                Assert.IsTrue(DrawsRed(Grid))
+                            End Sub, "Leak on roof", "Cracked flashing")
         End Sub
 
         ''' <summary>
