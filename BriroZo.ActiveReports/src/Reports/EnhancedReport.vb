@@ -538,9 +538,10 @@ Namespace Reports
 					End If
 				Case S.Type = SectionType.PageFooter
 					With PageSettings
-						' The footer is measured up from the page bottom, on the paper side that is the page height
-						' for the orientation. Page height 11, bottom margin 0 and footer 0.75 put the section top at 10.25.
-						Pos.Offset(.Margins.Left, IIf(ActualPageOrientation = DataDynamics.ActiveReports.Document.PageOrientation.Portrait, .PaperHeight, .PaperWidth) - .Margins.Bottom - PageFooterSection.Height)
+						' The footer is measured up from the bottom of the printable area, whose height
+						' (ClientHeight) follows the orientation. Page height 11, margins 0 and footer 0.75
+						' put the section top at 10.25.
+						Pos.Offset(.Margins.Left, .Margins.Top + ClientHeight - PageFooterSection.Height)
 					End With
 				Case Else
 					Throw New InvalidOperationException(String.Format("Not supported for controls in a {0} section", S.GetType.Name))
