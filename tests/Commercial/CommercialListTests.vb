@@ -157,11 +157,7 @@ Namespace Commercial
                     ' The dialog's window, without its Load (which asks for an archive): the handlers run on its thread.
                     Dim Window As IntPtr = Dlg.Handle
                     Dialog.GetMethod("restoreNextItem", Hidden).Invoke(Dlg, Nothing)
-                    Dim Deadline As Date = Now.AddSeconds(20)
-                    Do Until Told OrElse Now > Deadline
-                        Application.DoEvents()
-                        Thread.Sleep(20)
-                    Loop
+                    PumpUntil(Function() Told)
                     Assert.IsTrue(Told, "no message that the restore failed")
                 End Using
                 Assert.AreNotEqual(-1, All.FindIndexByName("Office"))
@@ -199,11 +195,7 @@ Namespace Commercial
                     For Each Archive As String In Archives
                         CommonJobs.Modal.WhenShown("DialogForm", Sub(F) CommonJobs.Modal.ChooseFile(F, Archive))
                         If Dlg.Visible Then Dialog.GetMethod("btnOpen_Click", Hidden).Invoke(Dlg, New Object() {Dlg, EventArgs.Empty}) Else Dlg.Show()
-                        Dim Deadline As Date = Now.AddSeconds(20)
-                        Do Until List.Items.Cast(Of Object)().Any(Function(I) I.ToString() = Path.GetFileNameWithoutExtension(Archive)) OrElse Now > Deadline
-                            Application.DoEvents()
-                            Thread.Sleep(20)
-                        Loop
+                        PumpUntil(Function() List.Items.Cast(Of Object)().Any(Function(I) I.ToString() = Path.GetFileNameWithoutExtension(Archive)))
                     Next
                     CollectionAssert.AreEqual({"Warehouse"}, List.Items.Cast(Of Object)().Select(Function(I) I.ToString()).ToArray())
                 End Using
@@ -286,6 +278,15 @@ Namespace Commercial
                 Temp.Delete(True)
                 CommercialStartTests.RemoveProgramFolders(Made)
             End Try
+        End Sub
+
+        ''' <summary>Runs the dialog's message loop, where its handlers run, until Done or 20 seconds on.</summary>
+        Private Shared Sub PumpUntil(ByVal Done As Func(Of Boolean))
+            Dim Deadline As Date = Now.AddSeconds(20)
+            Do Until Done() OrElse Now > Deadline
+                Application.DoEvents()
+                Thread.Sleep(20)
+            Loop
         End Sub
 
         ''' <summary>Runs a backup to its end (its own thread), failing on a cancel.</summary>
